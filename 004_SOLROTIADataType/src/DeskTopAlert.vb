@@ -1,0 +1,90 @@
+Option Explicit On
+Imports System.Drawing
+Imports System.IO
+Imports System.Reflection
+Imports Infragistics.Win.Misc
+Imports Infragistics
+Imports Microsoft.Win32
+
+Imports System.Management
+Imports SOLROTIA.Win32
+Imports Microsoft.SqlServer.Server
+
+Imports System.Data.SqlClient
+Imports Infragistics.Win.UltraWinGrid
+Imports Infragistics.Win
+Imports Infragistics.Win.UltraWinEditors
+Imports Infragistics.Win.UltraWinSchedule
+Public Class DeskTopAlert
+    Private scheduleOwner As Owner = Nothing
+    Private calendarLook As UltraCalendarLook = Nothing
+    Public Shared a As Misc.UltraDesktopAlert
+    Private Shared _notifySound As System.IO.Stream = Nothing
+    Private Shared ReadOnly linkFormatString As String = "<a><span style=""font-weight:{1}_x003B_"">{0}</span><br/></a>"
+    ''' <summary>
+    ''' {2} and {3} take six-digit hex colours without a '#'.
+    ''' </summary>
+    Private Shared ReadOnly linkFormatStringMultiLine As String = "<a><span style=""color:_x0023_{2}_x003B__x0020_font-weight:normal_x003B_"">{0}</span><br/><span style=""color:_x0023_{3}_x003B_"">{1}</span><br/></a>"
+
+    Public Shared Sub DisplayDeskAlart(ByVal Alert As Appointment)
+        Dim LineColor1 As Color = Color.Blue
+        Dim LineColor2 As Color = Color.Red
+        ' The alert control is shared, so buttons left from an earlier alert are removed first. It
+        ' must be assigned before this is called.
+        a.AlertButtons.Clear()
+        Dim showWindowInfo As New UltraDesktopAlertShowWindowInfo
+        ' Overwrites the appointment's own owner name with bold markup, so the caption below wraps
+        ' an already formatted name inside the green template.
+        Alert.Owner.Name = FormatLink(Alert.Owner.Name, True)
+        showWindowInfo.Caption = FormatLink(Alert.Owner.Name, "", Color.DarkGreen, Color.DarkGreen)
+        Dim CategoryName As String = Alert.Owner.Name
+        showWindowInfo.Text = FormatLink(Alert.Subject, Alert.Description, LineColor1, LineColor2)
+        showWindowInfo.Data = Alert.Description
+        showWindowInfo.Sound = NotifySound
+        a.Show(showWindowInfo)
+    End Sub
+
+    Private Shared ReadOnly Property NotifySound() As System.IO.Stream
+        Get
+            Dim resName As String = String.Format("{0}.{1}.{2}", "EzBackup", "NOTIFY", "WAV")
+            Dim esm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
+
+            ' Builds a new stream on every read and replaces the stored one. Returns Nothing if no
+            ' resource has exactly this name, and the lookup is case-sensitive.
+            _notifySound = esm.GetManifestResourceStream(resName)
+
+
+            Return _notifySound
+        End Get
+    End Property
+
+    Private Sub DeskAlertAddButton(ByVal Button As String)
+        Dim alertButton As Infragistics.Win.Misc.UltraDesktopAlertButton = a.AlertButtons.Add(Button)
+        Select Case Button
+            Case "delete"
+                alertButton.ToolTipText = "Delete this Appointment"
+            Case "snooze"
+            Case "dismiss"
+                alertButton.ToolTipText = "Dismiss this Appointment"
+        End Select
+    End Sub
+
+    Public Shared Function FormatLink(ByVal text As String, ByVal bold As Boolean) As String
+        Dim boldText As String = IIf(bold, "bold", "normal")
+        Return String.Format(linkFormatString, text, boldText)
+    End Function
+
+
+    Public Shared Function FormatLink(ByVal line1Text As String, ByVal line2Text As String, ByVal line1ForeColor As Color, ByVal line2ForeColor As Color)
+        Dim colorString1 As String
+        Dim colorString2 As String
+        ' Example: Color.Red gives &HFFFF0000, masked to &HFF0000, written as "ff0000". The
+        ' template supplies the leading '#'.
+        Dim v As Integer = line1ForeColor.ToArgb() And &HFFFFFF  'discard first byte (Alpha)
+        colorString1 = v.ToString("x6")     'get hex string (6 characters)
+        v = line2ForeColor.ToArgb() And &HFFFFFF  'discard first byte (Alpha)
+        colorString2 = v.ToString("x6")     'get hex string (6 characters)
+        Return String.Format(linkFormatStringMultiLine, line1Text, line2Text, colorString1, colorString2)
+    End Function
+
+End Class

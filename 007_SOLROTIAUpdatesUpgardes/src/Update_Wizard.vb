@@ -1,0 +1,156 @@
+Imports System.IO
+Imports SOLROTIA.DataType.DataTypes
+Imports SOLROTIA.Updates_Upgardes.WebServices.EzBackupUpdates
+Public Class UpdateWizard
+End Class
+Public Class UpgradeWizard
+    ''' <summary>
+    ''' The path ends with a backslash because driver file names are appended to it directly.
+    ''' </summary>
+    Public SystemPath As String = Environment.SystemDirectory + "\drivers\"
+
+    Private Upgradelogs As IO.StreamWriter
+
+    Public Sub Upgarde()
+        Try
+            Dim AssUpgraded As System.Reflection.Assembly
+            Dim AssInstalled As System.Reflection.Assembly
+            Dim InstalledVerInfo As System.Diagnostics.FileVersionInfo = Nothing
+            Dim UPgradeVer As String = ""
+            Dim Installedver As String = ""
+            Dim EzUpdatesInfo As EzUpdatesInfo = New EzUpdatesInfo
+            Dim FilesInfoPath As String = ""
+            Dim strInstalledVerPath, Upgradepath, SysInfopath As String
+
+
+            strInstalledVerPath = DataType.GlobalFunctions.GetIntallDir()
+            Upgradepath = DataType.GlobalModeul.AppPath
+
+            ' The installed exe is loaded from a renamed copy rather than from the install folder.
+            ' A loaded assembly holds its file open, and the install folder's EzBackup.exe is
+            ' overwritten later. An earlier copy is replaced.
+            File.Copy(strInstalledVerPath + "EzBackup.exe", Upgradepath + "InstalledEzBackup._exe", True)
+
+            ' If the installed copy cannot be loaded, Installedver stays empty. The upgrade still
+            ' goes on, and the title and dialog show an empty installed version.
+            Try
+                AssInstalled = Reflection.Assembly.LoadFrom(Upgradepath + "InstalledEzBackup._exe")
+                Installedver = AssInstalled.GetName.Version.ToString
+            Catch ex As Exception
+            End Try
+
+            ' There is no inner catch here. If the new exe is missing or is not an assembly, the
+            ' outer handler shows the error and no file is copied.
+            AssUpgraded = Reflection.Assembly.LoadFrom(Upgradepath + "EzBackup.exe")
+            UPgradeVer = AssUpgraded.GetName.Version.ToString
+
+            Dim UpadteReminder = New UpadteReminder()
+            UpadteReminder.PBUpgardeWizard.Visible = False
+            UpadteReminder.TBUpgrade.Visible = False
+            UpadteReminder.Text = String.Format("Upgrading {0} to {1} Version", Installedver, UPgradeVer)
+            UpadteReminder.PanelStartUpgarde.BringToFront()
+            UpadteReminder.PBUpgardeWizard.Visible = True
+            ' Only Cancel stops the upgrade. Every other dialog result goes on to copy files.
+            Dim dr = UpadteReminder.ShowUpgrades(Installedver, UPgradeVer)
+            Select Case dr
+                Case Windows.Forms.DialogResult.Cancel
+                    UpadteReminder.Close()
+                    Exit Sub
+                Case Else
+            End Select
+
+            UpadteReminder.LabelProgressType.Text = "Upgrade Progress.."
+            UpadteReminder.PanelUpdateProgress.BringToFront()
+
+            'Upadte from all folders
+            For Each folder In Directory.GetDirectories(Upgradepath)
+                UpgradeCurrentFolder(folder, Upgradepath, strInstalledVerPath)
+            Next
+
+            ' update the parent folder files
+            For Each upgradeFile In Directory.GetFiles(Upgradepath)
+                ' Paths are built by text replacement, so Upgradepath and the install directory
+                ' must both end with a separator. For example, with Upgradepath "C:\U\" and
+                ' install directory "D:\App\", "C:\U\a.dll" maps to "D:\App\a.dll".
+                Dim filepathToUpgrade = upgradeFile.Replace(Upgradepath, strInstalledVerPath)
+                Directory.CreateDirectory(Path.GetDirectoryName(filepathToUpgrade))
+
+                ' A failed copy of a top-level file is dropped without notice, and the loop goes
+                ' on with the next file.
+                Try
+                    File.Copy(upgradeFile, upgradeFile.Replace(Upgradepath, strInstalledVerPath), True)
+                Catch ex As Exception
+                End Try
+            Next
+
+            ' For example, Upgradepath "C:\U\" with "x86" gives "C:\U\system32\x86\". If that
+            ' folder is missing, GetFiles throws, and the completion message is never shown.
+            Dim SysDir As String = String.Format("{0}system32\{1}\", Upgradepath, Me.IsThat64Bit)
+            For Each sysFile In Directory.GetFiles(SysDir)
+                If sysFile.ToLower.Contains(".sys") Then
+                    ' An existing driver of the same name is overwritten. The first failure here
+                    ' skips the remaining drivers through the outer handler.
+                    File.Copy(sysFile, SystemPath + Path.GetFileName(sysFile), True)
+                End If
+            Next
+
+            UpadteReminder.LabelMessage.Text = "Upgrade process completed succssfully"
+            UpadteReminder.PanelUpdateMessage.BringToFront()
+            UpadteReminder.ShowDialog()
+            UpadteReminder.Close()
+
+        Catch ex As Exception
+            MsgBox("Upgarde ->" + ex.Message)
+        End Try
+
+    End Sub
+    ''' <summary>
+    ''' Walks the whole tree below folder. Each file goes to the same relative place under
+    ''' InstalledVerPath, and missing target folders are created first. Copy errors are written only
+    ''' when Upgradelogs is set; otherwise they are dropped.
+    ''' </summary>
+    Public Sub UpgradeCurrentFolder(ByVal folder As String, ByVal UpgradPath As String, ByVal InstalledVerPath As String)
+
+        For Each upgradeFile In Directory.GetFiles(folder)
+            Dim filepathToUpgrade = upgradeFile.Replace(UpgradPath, InstalledVerPath)
+            Directory.CreateDirectory(Path.GetDirectoryName(filepathToUpgrade))
+            Try
+                File.Copy(upgradeFile, filepathToUpgrade, True)
+            Catch ex As Exception
+                If Upgradelogs IsNot Nothing Then
+                    Upgradelogs.WriteLine("UpgradeCurrentFolder ->  " + ex.Message)
+                End If
+
+            End Try
+        Next
+
+        For Each subFolder In Directory.GetDirectories(folder)
+            UpgradeCurrentFolder(subFolder, UpgradPath, InstalledVerPath)
+        Next
+
+    End Sub
+    ''' <summary>
+    ''' The returned text names the subfolder under the upgrade folder's system32 folder whose
+    ''' drivers are installed.
+    ''' </summary>
+    Public Function IsThat64Bit() As String
+        If DataType.GlobalModeul.AppPath.Contains("(x86)") Then
+            Return "x64"
+        Else
+            Return "x86"
+        End If
+
+
+    End Function
+
+    Public Sub CollectModifiedFile(ByVal ver1 As String, ByVal ver2 As String, ByRef EzUpdatesInfo As EzUpdatesInfo)
+        Dim InstalledVer As System.Diagnostics.FileVersionInfo = Nothing
+        Try
+
+
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+End Class

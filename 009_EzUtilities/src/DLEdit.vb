@@ -1,0 +1,73 @@
+''' <summary>
+''' Tag holds the mode and tells BOk_Click which DiskManager.DLEdit calls to make. In those calls 0
+''' assigns a letter and 1 removes one.
+''' </summary>
+Public Class DLEdit
+
+    Public VolumeInfo As EzUtilities.Utilities.Volume
+    Public Function AddDriveLetter(ByVal volume As EzUtilities.Utilities.Volume) As DialogResult
+        VolumeInfo = volume
+
+        Dim t As New DiskManagerWizard
+
+
+        Me.Text = "Add Drive letter and path"
+        Me.Tag = "Add"
+        t.GetAllAvalibleDriveLetters(Me.CBAvalibleDriveLetters)
+        ' ShowDialog blocks until BOk or BCancel sets DialogResult.
+        Return Me.ShowDialog()
+    End Function
+    Public Function ChangeDriveLetter(ByVal volume As EzUtilities.Utilities.Volume) As DialogResult
+        VolumeInfo = volume
+
+
+        Dim t As New DiskManagerWizard
+
+        Me.Text = "Change Drive letter and path"
+        Me.Tag = "Change"
+        t.GetAllAvalibleDriveLetters(Me.CBAvalibleDriveLetters)
+        Return Me.ShowDialog()
+    End Function
+
+    Public Function RemoveDriveLetter(ByVal volume As EzUtilities.Utilities.Volume) As DialogResult
+        VolumeInfo = volume
+        Me.Text = "Remove Drive letter and path"
+        Me.Tag = "Remove"
+
+        If MsgBox("Removing the drive letter of a volume may couse programs to no longer run. Are you sure you want to remove this drive letter?", MsgBoxStyle.YesNo, "Confirm") = MsgBoxResult.Yes Then
+            ' Removal runs as soon as it is confirmed, and the dialog is never shown for this
+            ' mode.
+            Dim h As Integer = EzUtilities.Utilities.DiskManager.DLEdit(1, VolumeInfo.DriveLetter, VolumeInfo.DeviceName)
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+
+            Return DialogResult.OK
+        Else
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
+            Me.Close()
+        End If
+
+    End Function
+
+    Private Sub RBAssignDriveLetter_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBAssignDriveLetter.CheckedChanged
+        Me.CBAvalibleDriveLetters.Enabled = Me.RBAssignDriveLetter.Checked
+    End Sub
+
+    Private Sub BOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BOk.Click
+        Select Case Me.Tag
+            Case Is = "Add"
+                Dim s As Integer = EzUtilities.Utilities.DiskManager.DLEdit(0, CBAvalibleDriveLetters.Text, VolumeInfo.DeviceName)
+            Case Is = "Change"
+                ' The current letter is removed before the new one is assigned.
+                Dim h As Integer = EzUtilities.Utilities.DiskManager.DLEdit(1, VolumeInfo.DriveLetter, VolumeInfo.DeviceName)
+                Dim j As Integer = EzUtilities.Utilities.DiskManager.DLEdit(0, CBAvalibleDriveLetters.Text, VolumeInfo.DeviceName)
+        End Select
+
+        ' Setting DialogResult closes the modal form and is what ShowDialog returns. A Tag other
+        ' than Add or Change makes no call but still returns OK.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+    End Sub
+
+    Private Sub BCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BCancel.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+    End Sub
+End Class

@@ -1,0 +1,4 @@
+Partial Class DiskManagerWizard
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class Scheduling_Manager
+    Inherits System.Windows.Forms.Form
+
+End Class
