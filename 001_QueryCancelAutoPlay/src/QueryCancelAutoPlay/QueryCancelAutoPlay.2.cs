@@ -168,9 +168,8 @@ namespace QueryCancelAutoPlay
 				Microsoft.Win32.RegistryKeyPermissionCheck.ReadSubTree);
 
             object result;
-            // The lookup uses the lower-case GUID form while Register writes the upper-case one;
-            // registry value names are case-insensitive, so both match.
-            result = runOnceKey.GetValue(clsid.ToString());
+            // The lookup uses the upper-case name that Register writes (Mono's registry is case-sensitive).
+            result = runOnceKey.GetValue(clsid.ToString().ToUpper());
 
             if (result != null)
                 return true;
