@@ -1,7 +1,7 @@
 Imports VB = Microsoft.VisualBasic
-Imports CT = ConfigurationSetting
+Imports CT = SOLROTIA.DataType.ConfigurationSetting
 Imports Microsoft.Win32
-Imports MG = GlobalModeul
+Imports MG = SOLROTIA.DataType.GlobalModeul
 Imports W32 = SOLROTIA.Win32
 Imports System.Text
 Imports System.Management

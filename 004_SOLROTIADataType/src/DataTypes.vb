@@ -50,11 +50,16 @@ Public Class DataTypes
         Advisory
         Comercial
         Fraud
+        BackUp
+        InformationMessage
+        Report
     End Enum
 
     Public Enum StyleModes
         Silent
         Active
+        AllWindowsCombined
+        PerEmployee
     End Enum
 
     Public Enum EcxecutionSchedules
@@ -62,6 +67,8 @@ Public Class DataTypes
         SchduleIt
         ApplicationStartup
         ApplicationClosing
+        Now
+        Scheduled
     End Enum
     ''' <summary>
     ''' The values are set explicitly so that acpNone (-1) stays outside the zero-based range. The
@@ -76,6 +83,10 @@ Public Class DataTypes
         acpSelectedFiles = 3
         acpDefaultSchedule = 4
         acpMirroring = 5
+        DiskToDisk
+        NewAndModifiedFiles
+        SelectedFiles
+        Synchonizer
     End Enum
     Public Enum BackupModes
         ImageBackup
@@ -83,6 +94,15 @@ Public Class DataTypes
         IncrementalPartition
         FileBackup
         Invalid
+        Backup
+        Differential
+        Image
+        SeclectedFilesBackupOnly
+        ShadowImage
+        Sync
+        Syncronize
+        TimeMachine
+        VirtualMirror
     End Enum
 
     ''' <summary>
@@ -95,6 +115,7 @@ Public Class DataTypes
         IM
         Any = -1
         CurrentAppType = -2
+        Undefined = 3
     End Enum
 
     Public Enum offsettype
@@ -106,11 +127,21 @@ Public Class DataTypes
         PhysicalDisk
         LogicalVolume
         FileData
+        Ascii
+        BitMaps
+        CompletePartition
+        DiskData
+        FileDescriptor
+        Hex
+        Sector
+        VolumeData
     End Enum
 
     Public Enum ViewTypes
         Sector
         Cluster
+        View_as_Cluster
+        View_as_Sector
     End Enum
 
     ''' <summary>
@@ -474,6 +505,10 @@ Public Class DataTypes
         Public BlockvsOffset As Integer
         Public Block As Integer
         Public Offset As Integer
+        Public Enum GoToType
+            GoToAddr
+            GoToBlock
+        End Enum
     End Structure
 
     <Serializable()> Public Structure Searchmark
@@ -667,7 +702,7 @@ Public Class DataTypes
         Dim ComputerID As String
         Dim ComputerFootPrint As String
         Dim UserEmail As String
-        Dim LicenseSystem As Licensing.Licensing.LicenseSystem
+        Dim LicenseSystem As Object
         Dim Features As List(Of Feature)
         Dim Menus As List(Of Menu)
         Dim Popups As List(Of Popup)
@@ -748,6 +783,11 @@ Public Class DataTypes
     Public Structure DRIVE_LAYOUT_INFORMATION
         Public PartitionCount As UInt32
         Public Signature As UInt32
+        ''' <summary>
+        ''' Marshals as exactly four PARTITION_INFORMATION entries laid inline after the two
+        ''' counts. The array should hold four entries when passed to native code.
+        ''' </summary>
+        <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=4, ArraySubType:=Runtime.InteropServices.UnmanagedType.Struct)> _
         Public PartitionEntry() As PARTITION_INFORMATION
     End Structure
     ''' <summary>
@@ -930,6 +970,16 @@ Public Class DataTypes
     Public Enum DisplayType
         TypeDecimal
         TypeHex
+        Dec = TypeDecimal
+        DecValue = TypeDecimal
+        [Decimal] = TypeDecimal
+        DecimalBased = TypeDecimal
+        Hex = TypeHex
+        HexaDecimal = TypeHex
+        HexaDecimalBased = TypeHex
+        Offset_as_Decimal
+        Offset_as_Hex
+        Sectors
     End Enum
 
     ''' <summary>
@@ -1190,6 +1240,7 @@ Public Class DataTypes
         SystemStateBackup
         OutlookBackup
 
+        Guests
     End Enum
 
     <Serializable()> Public Structure Schedule

@@ -1497,6 +1497,13 @@ ByRef Buffer As Byte) As Integer
         Dim FlashUpgardeLable As System.Windows.Forms.Label
         Dim FlashUpgardeTextBox As System.Windows.Forms.TextBox
         Dim FlashProgressBar As Infragistics.Win.UltraWinProgressBar.UltraProgressBar
+        Dim SymbolicName As String
+        Dim AllDriveLetters As String
+        Dim PortId As String
+        Dim VendorModelNumber As String
+        Dim EzTocuhId As Enums.EzTouchIndetification
+        Dim vid As String
+        Dim pid As String
     End Structure
 
     Public Structure EzDuplicatorStartupOption
@@ -1730,6 +1737,10 @@ ByRef Buffer As Byte) As Integer
         EzSolution_Device = 7
         USB_Reader_Device = 8
         NoConnection = 255
+        DupliDisk5Manger
+        EzBackup
+        RecoveryWizard
+        Standard
     End Enum
 
     Public Structure ProductIDInfo
@@ -1999,6 +2010,7 @@ ByRef Buffer As Byte) As Integer
         TDM
         AUDIO
         TS
+        SerialPorts
     End Enum
 
     Public Enum mvAttribuate

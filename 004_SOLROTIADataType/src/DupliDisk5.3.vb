@@ -446,4 +446,29 @@ Partial Public Class DupliDisk5
 
 #End Region
 
+    ''' <summary>Command and sub-command codes of the adapter's serial-port requests.</summary>
+    Public Class EzCodes
+        Public Enum DD5CommandCode As Byte
+            Set_Serial_Port
+        End Enum
+        Public Enum DD5SetSerialPortSubCommand As Byte
+            Get_Descriptor_Info
+        End Enum
+    End Class
+
+    ''' <summary>Member numbers for GetDupliDiskFlashInfoMemberOffset.</summary>
+    Public Enum eFlashMember As Byte
+        uboot_base
+        uimage_base
+        rootfs_base
+        uimage_standBy
+        rootfs_standBy
+        EnvironmentOffs
+    End Enum
+
 End Class
+
+''' <summary>The flash-info members dd5_env reads, numbered as DupliDisk5.eFlashMember.</summary>
+Public Enum DupliDiskFlashInfoMembers As Byte
+    EnvironmentOffs = DupliDisk5.eFlashMember.EnvironmentOffs
+End Enum

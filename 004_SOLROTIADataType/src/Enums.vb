@@ -109,6 +109,7 @@ Public Class Enums
         PioDataOut = &H11
         DmaDataIn = &H20
         DmaDataOut = &H21
+        FirmWare_Update
     End Enum
 
     Public Enum EzTouchIndetification
@@ -149,6 +150,7 @@ Public Class Enums
         MIVEZO_SwitchDeviceType
         MIVEZO_ScanChannel
         MIVEZO_Duplicate
+        Send_Device_Type_Command
     End Enum
 
     Public Enum MIVEZO_ResetPointers_Sub
@@ -216,6 +218,12 @@ Public Class Enums
         Flex
         EzBackup247
         Duplicator
+        EZ_solution_powerHouse_
+        SATA_Flex_Mount_External_Hard_Drive_Mounting_Docks_3_5_PERSONAL_
+        VT101_USB_FireWire_Enclosure_3_5__with_optional_Mulit_Drive_Rotator_1_to_1
+        VT111_SATA_Triple_Hot_Swap_3_5__HDD_Dock
+        VTOP_100_ATA_External_to_SATA_RAID_Enclosure__5_25_Form_Factor
+        VTOP_200_SATA_Dual_Hot_Swap_3_5__HDD_Dock
     End Enum
 
 
@@ -223,6 +231,14 @@ Public Class Enums
     ''' ATA command opcodes. The Ext forms (&amp;H25, &amp;H27, &amp;H29, &amp;H35, &amp;H37,
     ''' &amp;H39, &amp;H42) are the 48-bit LBA versions of the 28-bit commands.
     ''' </summary>
+    Public Enum ATAXPPassthruCommand
+        ID_DRIVE = &HEC
+    End Enum
+
+    Public Enum VStatus
+        Success
+    End Enum
+
     Public Enum ATACommands
         Recalibrate = &H10
         Indentify_ATA_Device = &HEC
@@ -243,6 +259,11 @@ Public Class Enums
         Read_Native_Max_Address_Ext = &H27
         Set_Native_Max_Address = &HF9
         Set_Native_Max_Address_Ext = &H37
+        Identify_Device = Indentify_ATA_Device
+        Read_Sectors_Ext = &H24
+        Set_Features = &HEF
+        Enter_Sleep_Mode = &HE6
+        Pakcet = &HA0
     End Enum
 
     ''' <summary>
@@ -606,12 +627,19 @@ Public Class Enums
         Err_Mirrored_Channel_Failed
         Msg_BackupInProgress
         Msg_BackupComletedSuccesfully
+        FAILED_COULD_NOT_DISMOUNT_DISK
+        FAILED_SUCESS_PARTIAL_BOOT_PARTITION
+        SUCCESS_IMAGED
+        TargetDriveTooSmall
+        Target_Drive_Requires_Defrag
     End Enum
 
 
     Public Enum ImageType
         DedicatedImage
         SharedImage
+        Image
+        VHD
     End Enum
 
     Public Enum FileDuplication_CallBack
@@ -638,6 +666,11 @@ Public Class Enums
         Compressing
         Formating
         ExpendingFile
+        CalculatingSize
+        CreateImage
+        Creating
+        Restore
+        Transfer
     End Enum
 
 #End Region
@@ -801,6 +834,10 @@ Public Class Enums
         None
         Performance
         QuickRemoval
+        BestPerformance = Performance
+        BestRemoval = QuickRemoval
+        PerformanceRemoval = Performance
+        Removal = QuickRemoval
     End Enum
 
 #End Region
@@ -811,6 +848,9 @@ Public Class Enums
         Partition_style_MBR
         Partition_style_GPT
         Partition_style_RAW
+        MBR = Partition_style_MBR
+        GPT = Partition_style_GPT
+        RAW = Partition_style_RAW
     End Enum
 
     ''' <summary>
@@ -889,6 +929,7 @@ Public Class Enums
         EzSwitchMasterLogFilesList
         NewBackupModeSetting
         Exclude_ModifyGuid
+        Do_IniFile_Action
     End Enum
 
     ''' <summary>
@@ -925,6 +966,31 @@ Public Class Enums
         EzEraser '    'New product
         HexEditor '   'New product
         DupliDisk5
+        ezBackup5 = EzBackup50
+        EZDuplicarot = EzDuplicator
+        PartitionEx = PartitionExpress
+        Dupliskin5 = DupliDisk5
+        DCProductType
+        DISKIMAGEEXPRESS
+        DISKPARTITIONEXPRESS
+        DupliDisk
+        DupliDisk4
+        DuplidiskV
+        ElteRa
+        Enterprise
+        EzBackup_Professional
+        EzClone
+        EzComparePro
+        EzDiskEditor
+        EzDuplicator_Pro
+        EzHexEditor
+        EzMigrate
+        EzMigrationLicense
+        EzPartitioner
+        PartitionExpress_Pro
+        Primary
+        RecoveryWizard1
+        SafeZone
     End Enum
 
 
@@ -968,6 +1034,7 @@ Public Class Enums
         Minor
         Major
         Intermediate
+        Modified
     End Enum
 
     Public Enum ReturnCodes
@@ -996,11 +1063,20 @@ Public Class Enums
         Words
         Longs
         Quads
+        Bit_512
+        EIGHT_BYTES
+        FOUR_BYTES
+        GRID_SIZE_8
+        Grid512
+        ONE_BYTE
+        TWO_BYTES
+        ViewHardDiskIDBUffer
     End Enum
 
     Public Enum HPAOptions
         RemoveHPA
         CreateHPA
+        SetHPALBA
     End Enum
 
 #End Region
@@ -1065,6 +1141,21 @@ Public Class Enums
         Other
         Offsite
         ShowAll
+        AlternatePath
+        Application
+        BackupDevice
+        CommandCenter
+        FTPNetwork
+        LocalAndRemovedableMedia
+        LocalDevices
+        Local_Volume
+        Not_Selected
+        Offsite_Account
+        Ozio
+        Remote
+        Same
+        SharedVolume
+        Virtual
     End Enum
 #End Region
 
@@ -1079,6 +1170,13 @@ Public Class Enums
         BCD_Faild
         BCD_Exception
         BCD_Success
+        Success = BCD_Success
+        Succeeded = BCD_Success
+        Failed = BCD_Faild
+        NoVolume
+        ModifingBcdError
+        DISKPART_returnd_error
+        Repair_Boot_File_Failed
     End Enum
 #End Region
 

@@ -240,7 +240,7 @@ Public Class GlobalFunctions
     End Sub
     Public Shared Sub VerifySchedulesIntegrity(ByRef Schedules As List(Of DataTypes.Schedule))
 
-        Dim iCurrentConfiguration As ConfigurationSetting.CurrentConfigurationInfo
+        Dim iCurrentConfiguration As ConfigurationSetting.CurrentConfigurationInfo = Current_Configuration
 
         Dim EzTouchbuttonCount As Integer = 0
         Dim itemsToDelete As New List(Of DataTypes.Schedule)
@@ -764,13 +764,13 @@ Public Class GlobalFunctions
         Dim RegKey2 As RegistryKey = Registry.LocalMachine
         Dim T As String = Now.Ticks
         Regkey = Regkey.OpenSubKey("Software\SOLROTIA\EzBackup 5.0\Messages\" & Message.MessageID, True)
+        RegKey2 = Regkey
         Select Case Message.EcxectionTime
             Case DataTypes.EcxecutionSchedules.ApplicationStartup
                 RegKey2.SetValue("Exceution Time", "Application Startup")
             Case DataTypes.EcxecutionSchedules.ApplicationClosing
                 RegKey2.SetValue("Exceution Time", "Application Closing")
             Case DataTypes.EcxecutionSchedules.SchduleIt
-                RegKey2 = Regkey.OpenSubKey(Message.MessageID, True)
                 RegKey2.SetValue("Exceution Time", Message.Time)
         End Select
 
@@ -1242,6 +1242,17 @@ Public Class GlobalFunctions
         End If
         Return """" & value.Replace("""", "") & """"
 
+    End Function
+    ''' <summary>
+    ''' Wraps a value in double quotes for a command line. Embedded quotes become \" and one
+    ''' backslash is added after a trailing backslash so the closing quote is not escaped. For
+    ''' example, a"b becomes "a\"b" and \\srv\share\ becomes "\\srv\share\\". A Nothing value
+    ''' becomes "".
+    ''' </summary>
+    Private Shared Function QuoteArgument(ByVal value As String) As String
+        Dim text As String = If(value, "").Replace("""", "\""")
+        If text.EndsWith("\") Then text = text & "\"
+        Return """" & text & """"
     End Function
     Public Shared Sub AddCCAccount(ByVal Acct As DataTypes.CCAccount)
 

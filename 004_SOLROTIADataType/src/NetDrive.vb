@@ -46,10 +46,10 @@ Public Class NetDrive
   ''' Acct is changed and added to CCAcountManager only when the dialog ends with OK.
   ''' </summary>
   Public Sub ConnectSharedVolume(ByRef Acct As DataTypes.CCAccount)
-        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         ShowDialog()
 
-        If Me.DialogResult = Windows.Forms.DialogResult.OK Then
+        If Me.DialogResult = System.Windows.Forms.DialogResult.OK Then
             Acct.AccoutType = Enums.BackupLocations.Other
             Acct.anonyoums = True
             ' SelectedSharedPath keeps its initial value unless AddConnect returned without
@@ -205,7 +205,7 @@ Public Class NetDrive
                 ' returns Nothing and SetValue throws.
                 fiRootFolder = FBDType.GetField("rootFolder", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                 fiRootFolder.SetValue(FolderBrowserDialog1, Environment.SpecialFolder.Desktop)
-                If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                If FolderBrowserDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     If FolderBrowserDialog1.SelectedPath <> "" Then
                         TBSharedLocation.Text = FolderBrowserDialog1.SelectedPath
                     End If
@@ -227,7 +227,7 @@ Public Class NetDrive
     End Sub
 
 
-    Public Shared Function GetNetworkFolders(ByVal oFolderBrowserDialog As Windows.Forms.FolderBrowserDialog) As String
+    Public Shared Function GetNetworkFolders(ByVal oFolderBrowserDialog As System.Windows.Forms.FolderBrowserDialog) As String
         Dim FBDType As Type
         Dim fiRootFolder As System.Reflection.FieldInfo
         FBDType = oFolderBrowserDialog.GetType()
@@ -235,7 +235,7 @@ Public Class NetDrive
         ' dependency on the field name.
         fiRootFolder = FBDType.GetField("rootFolder", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         fiRootFolder.SetValue(oFolderBrowserDialog, CType(18, Environment.SpecialFolder))
-        If oFolderBrowserDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If oFolderBrowserDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Return oFolderBrowserDialog.SelectedPath
         Else
             ' On cancel the caller's text box is cleared, so TextChanged disables Finish.
@@ -282,7 +282,7 @@ Public Class NetDrive
             MapNetworkDrives(CBAvalibleVolumes.Text, TBSharedLocation.Text)
             ' MapNetworkDrives swallows every exception, so OK is set whenever both fields are
             ' non-empty, and the dialog then closes.
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         End If
         PanelButtons.Enabled = True
     End Sub
@@ -556,11 +556,11 @@ Public Class NetDrive
     Private Sub UBBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBBack.Click
         ' Setting DialogResult on a modal form closes it. ConnectSharedVolume then treats the
         ' close as cancelled.
-        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
 
     Private Sub UBCancle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBCancle.Click
-        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
 
     Private Sub LblSelectPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblSelectPath.Click
@@ -577,7 +577,7 @@ Public Class NetDrive
                 FBDType = FolderBrowserDialog1.GetType()
                 fiRootFolder = FBDType.GetField("rootFolder", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                 fiRootFolder.SetValue(FolderBrowserDialog1, Environment.SpecialFolder.Desktop)
-                If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                If FolderBrowserDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     If FolderBrowserDialog1.SelectedPath <> "" Then
                         TBSharedLocation.Text = FolderBrowserDialog1.SelectedPath
                     End If

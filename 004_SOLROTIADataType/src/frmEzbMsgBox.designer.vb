@@ -1,3 +1,5 @@
+Namespace Global.EzMsgBox
+
 Partial Class frmEzbMsgBox
     Inherits System.Windows.Forms.Form
 
@@ -324,3 +326,5 @@ Partial Class frmEzbMsgBox
   End Sub
 
 End Class
+
+End Namespace

@@ -1,5 +1,7 @@
 Imports Infragistics.Win
 
+Namespace Global.EzMsgBox
+
 Partial Public Class frmEzbMsgBox
     Inherits System.Windows.Forms.Form
 
@@ -95,6 +97,15 @@ Partial Public Class frmEzbMsgBox
   Protected Shared Slot4Of4 As Point
   Protected Shared LocationTable()() As Point
 
+  Shared Sub New()
+    Slot1Of1 = New Point(143, 43)
+    Slot1Of2 = New Point(91, 43) : Slot2Of2 = New Point(196, 43)
+    Slot1Of3 = New Point(37, 43) : Slot2Of3 = New Point(143, 43) : Slot3Of3 = New Point(249, 43)
+    Slot1Of4 = New Point(6, 43) : Slot2Of4 = New Point(97, 43) : Slot3Of4 = New Point(188, 43) : Slot4Of4 = New Point(279, 43)
+    LocationTable = New Point()() {New Point() {Slot1Of1}, New Point() {Slot1Of2, Slot2Of2}, _
+                                   New Point() {Slot1Of3, Slot2Of3, Slot3Of3}, New Point() {Slot1Of4, Slot2Of4, Slot3Of4, Slot4Of4}}
+  End Sub
+
 
   Private mouse_offset As Point
 
@@ -109,10 +120,13 @@ Partial Public Class frmEzbMsgBox
 
   Public Enum EzbMsgBoxButtons
     OK = MsgBoxStyle.OkOnly
+    OKOnly = OK
+    Okey = OK
     OKCancel = MsgBoxStyle.OkCancel
     AbortRetryIgnore = MsgBoxStyle.AbortRetryIgnore
     YesNoCancel = MsgBoxStyle.YesNoCancel
     YesNo = MsgBoxStyle.YesNo
+    Yes_No = YesNo
     RetryCancel = MsgBoxStyle.RetryCancel
     NeverLaterNow = 200
     ConfirmOverwrite = 201
@@ -147,10 +161,12 @@ Partial Public Class frmEzbMsgBox
 
   Public Shared Function ShowEzbMsgBox(ByVal Prompt As String, _
                 Optional ByVal Buttons As EzbMsgBoxButtons = EzbMsgBoxButtons.OK, _
-                Optional ByVal Title As String = Nothing) As EzbMsgBoxResult
+                Optional ByVal Title As String = Nothing, _
+                Optional ByVal Owner As Form = Nothing) As EzbMsgBoxResult
 
 
     Dim MsgBox As New frmEzbMsgBox
+    MsgBox.mScheduling_Manager = Owner
 
     MsgBox.UpdateTitle(Title)
     MsgBox.UpdateMessage(Prompt)
@@ -313,7 +329,7 @@ Partial Public Class frmEzbMsgBox
   Protected Delegate Sub RestoreWindowStateDlgt(ByVal owner As Form)
   Protected Delegate Function ShowDialogDlgt(ByVal owner As System.Windows.Forms.IWin32Window) As DialogResult
 
-  Private mScheduling_Manager As New Scheduling_Manager
+  Private mScheduling_Manager As Form
 
   Protected Sub SetLocationRelativeToMainWnd()
     ' Manual is needed or the CenterParent start position would replace the Location set here when
@@ -519,3 +535,5 @@ Partial Public Class frmEzbMsgBox
 #End Region
 
 End Class
+
+End Namespace

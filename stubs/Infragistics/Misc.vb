@@ -1,0 +1,347 @@
+' Stand-in for the commercial Infragistics WinForms control library (Infragistics.Win.Misc), which cannot be had here.
+' Each control is the nearest WinForms control; appearances are applied as plain colours, font and image.
+
+Imports System.ComponentModel
+Imports Infragistics.Win
+
+Namespace Infragistics.Win
+
+    ''' <summary>Puts the colours, font and image of an appearance onto a WinForms control.</summary>
+    Friend Module AppearanceApplier
+        Friend Sub ApplyAppearance(c As Control, a As AppearanceBase)
+            If a Is Nothing Then Return
+            Try
+                If Not a.BackColor.IsEmpty AndAlso c.BackColor <> a.BackColor Then c.BackColor = a.BackColor
+            Catch ex As ArgumentException
+            End Try
+            If Not a.ForeColor.IsEmpty AndAlso c.ForeColor <> a.ForeColor Then c.ForeColor = a.ForeColor
+            Dim name As String = If(a.FontData.Name, c.Font.Name)
+            Dim size As Single = If(a.FontData.SizeInPoints > 0, a.FontData.SizeInPoints, c.Font.SizeInPoints)
+            Dim style As FontStyle = c.Font.Style
+            If a.FontData.Bold = DefaultableBoolean.True Then style = style Or FontStyle.Bold
+            If a.FontData.Bold = DefaultableBoolean.False Then style = style And Not FontStyle.Bold
+            If c.Font.Name <> name OrElse c.Font.SizeInPoints <> size OrElse c.Font.Style <> style Then
+                c.Font = New Font(name, size, style)
+            End If
+            Dim img As Image = TryCast(a.Image, Image)
+            If img IsNot Nothing Then
+                If TypeOf c Is ButtonBase AndAlso DirectCast(c, ButtonBase).Image IsNot img Then DirectCast(c, ButtonBase).Image = img
+                If TypeOf c Is Label AndAlso DirectCast(c, Label).Image IsNot img Then DirectCast(c, Label).Image = img
+            End If
+        End Sub
+    End Module
+
+End Namespace
+
+Namespace Infragistics.Win.Misc
+
+    Public Enum GroupBoxBorderStyle
+        [Default] = 0
+        None
+        CustomSolid
+        Cutout
+        HeaderDoubleSolid
+        HeaderLine
+        ImageAreaRaised3D
+        Rounded3
+        Rounded6
+    End Enum
+
+    Public Enum GroupBoxExpansionIndicator
+        [Default] = 0
+        None
+        CheckBox
+        Near
+        Far
+        OutlookBar
+    End Enum
+
+    Public Enum GroupBoxHeaderPosition
+        [Default] = 0
+        BottomLeft
+        Right
+        TopInsideBorder
+        TopOnBorder
+        TopRight
+    End Enum
+
+    Public Enum GroupBoxViewStyle
+        [Default] = 0
+        Alternate
+        Banner
+        Office2003
+        Office2003Outlook
+        Office2007
+        Rectangular
+    End Enum
+
+    Public Enum GroupBoxCaptionAlignment
+        [Default] = 0
+        Near
+        Center
+        Far
+    End Enum
+
+    ''' <summary>A push button.</summary>
+    Public Class UltraButton
+        Inherits Button
+
+        Private _appearance As AppearanceBase = New Appearance
+        Public Property HotTrackAppearance As AppearanceBase = New Appearance
+        Public Property PressedAppearance As AppearanceBase = New Appearance
+        Public Property ButtonStyle As UIElementButtonStyle
+        Public Property ImageSize As Size
+        Public Property AcceptsFocus As Boolean = True
+        Public Property UseAppStyling As Boolean = True
+        Public Property UseHotTracking As DefaultableBoolean
+        Public Property UseOsThemes As DefaultableBoolean
+
+        Public Shadows Property Appearance As AppearanceBase
+            Get
+                Return _appearance
+            End Get
+            Set(value As AppearanceBase)
+                _appearance = value
+                ApplyAppearance(Me, value)
+            End Set
+        End Property
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            ApplyAppearance(Me, _appearance)
+            MyBase.OnPaint(e)
+        End Sub
+    End Class
+
+    ''' <summary>A text label.</summary>
+    Public Class UltraLabel
+        Inherits Label
+
+        Private _appearance As AppearanceBase = New Appearance
+        Public Property BorderStyleInner As UIElementBorderStyle
+        Public Property BorderStyleOuter As UIElementBorderStyle
+        Public Property UseAppStyling As Boolean = True
+        Public Property UseOsThemes As DefaultableBoolean
+
+        Public Property Appearance As AppearanceBase
+            Get
+                Return _appearance
+            End Get
+            Set(value As AppearanceBase)
+                _appearance = value
+                ApplyAppearance(Me, value)
+            End Set
+        End Property
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            ApplyAppearance(Me, _appearance)
+            MyBase.OnPaint(e)
+        End Sub
+    End Class
+
+    ''' <summary>A group box with a caption.</summary>
+    Public Class UltraGroupBox
+        Inherits GroupBox
+        Implements ISupportInitialize
+
+        Private _appearance As AppearanceBase = New Appearance
+        Public Property ContentAreaAppearance As AppearanceBase = New Appearance
+        Public Property HeaderAppearance As AppearanceBase = New Appearance
+        Public Property BorderStyle As GroupBoxBorderStyle
+        Public Property HeaderPosition As GroupBoxHeaderPosition
+        Public Property ViewStyle As GroupBoxViewStyle
+        Public Property CaptionAlignment As GroupBoxCaptionAlignment
+        Public Property UseAppStyling As Boolean = True
+        Public Property UseOsThemes As DefaultableBoolean
+
+        Public Property Appearance As AppearanceBase
+            Get
+                Return _appearance
+            End Get
+            Set(value As AppearanceBase)
+                _appearance = value
+                ApplyAppearance(Me, value)
+            End Set
+        End Property
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            ApplyAppearance(Me, _appearance)
+            MyBase.OnPaint(e)
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ''' <summary>A group box whose content panel collapses to the header.</summary>
+    Public Class UltraExpandableGroupBox
+        Inherits UltraGroupBox
+
+        Private _expanded As Boolean = True
+        Private _expandedSize As Size
+        Public Property ExpansionIndicator As GroupBoxExpansionIndicator
+
+        Public Event ExpandedStateChanged As EventHandler
+
+        Public Property ExpandedSize As Size
+            Get
+                Return If(_expandedSize.IsEmpty, Size, _expandedSize)
+            End Get
+            Set(value As Size)
+                _expandedSize = value
+                If _expanded Then Size = value
+            End Set
+        End Property
+
+        Public Property Expanded As Boolean
+            Get
+                Return _expanded
+            End Get
+            Set(value As Boolean)
+                If value = _expanded Then Return
+                If Not value Then _expandedSize = Size
+                _expanded = value
+                For Each c As Control In Controls
+                    c.Visible = value
+                Next
+                Size = If(value, _expandedSize, New Size(Width, Font.Height + 8))
+                RaiseEvent ExpandedStateChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+    End Class
+
+    Public Class UltraExpandableGroupBoxPanel
+        Inherits Panel
+    End Class
+
+    ''' <summary>A panel that lays its children out one under the other.</summary>
+    Public Class UltraGridBagLayoutPanel
+        Inherits FlowLayoutPanel
+        Implements ISupportInitialize
+
+        Public Property ExpandToFitWidth As Boolean
+
+        Public Sub New()
+            FlowDirection = FlowDirection.TopDown
+            WrapContents = False
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    Public Class UltraGridBagLayoutManager
+        Inherits Component
+        Implements ISupportInitialize
+
+        Public Sub New()
+        End Sub
+        Public Sub New(container As IContainer)
+            container.Add(Me)
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ''' <summary>Shows a control as a pop-up.</summary>
+    Public Class UltraPopupControlContainer
+        Inherits Component
+
+        Public Property PopupControl As Control
+
+        Public Sub New()
+        End Sub
+        Public Sub New(container As IContainer)
+            container.Add(Me)
+        End Sub
+    End Class
+
+    Public Class UltraDesktopAlertButton
+        Public Property Key As String
+        Public Property ToolTipText As String
+        Public Sub New(key As String)
+            Me.Key = key
+        End Sub
+    End Class
+
+    Public Class UltraDesktopAlertButtonsCollection
+        Inherits System.Collections.ObjectModel.Collection(Of UltraDesktopAlertButton)
+        Public Overloads Function Add(key As String) As UltraDesktopAlertButton
+            Dim b As New UltraDesktopAlertButton(key)
+            MyBase.Add(b)
+            Return b
+        End Function
+    End Class
+
+    Public Class UltraDesktopAlertShowWindowInfo
+        Public Property Caption As String
+        Public Property Text As String
+        Public Property Data As Object
+        Public Property Sound As IO.Stream
+    End Class
+
+    ''' <summary>A desktop alert: a balloon from a notification icon, with its sound.</summary>
+    Public Class UltraDesktopAlert
+        Inherits Component
+
+        Public ReadOnly Property AlertButtons As New UltraDesktopAlertButtonsCollection
+        Private _icon As NotifyIcon
+
+        Public Sub Show(info As UltraDesktopAlertShowWindowInfo)
+            If _icon Is Nothing Then _icon = New NotifyIcon With {.Icon = SystemIcons.Information, .Visible = True}
+            _icon.ShowBalloonTip(5000, StripMarkup(info.Caption), StripMarkup(info.Text), ToolTipIcon.Info)
+            If info.Sound IsNot Nothing Then
+                Try
+                    Call New Media.SoundPlayer(info.Sound).Play()
+                Catch ex As Exception
+                End Try
+            End If
+        End Sub
+
+        Private Shared Function StripMarkup(s As String) As String
+            If s Is Nothing Then Return ""
+            s = Text.RegularExpressions.Regex.Replace(s, "<br/>", " ")
+            Return Text.RegularExpressions.Regex.Replace(s, "<[^>]*>", "").Trim()
+        End Function
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso _icon IsNot Nothing Then _icon.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
+    End Class
+
+End Namespace
+
+Namespace Infragistics.Win.Misc.CommonControls
+
+    Public Enum AnimationType
+        File = 0
+        CopyFile = 161
+    End Enum
+
+    ''' <summary>Plays a video clip. No AVI player exists here, so it keeps the clip and its state.</summary>
+    Public Class AnimationControl
+        Inherits PictureBox
+
+        Public Property AnimationSource As AnimationType
+        Public Property FileName As String
+        Public Property AutoPlay As Boolean
+        Public Property AutoCenter As Boolean
+        Public ReadOnly Property IsPlaying As Boolean
+
+        Public Sub Play()
+            _IsPlaying = True
+        End Sub
+
+        Public Sub [Stop]()
+            _IsPlaying = False
+        End Sub
+    End Class
+
+End Namespace

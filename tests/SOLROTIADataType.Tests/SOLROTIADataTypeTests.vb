@@ -1,0 +1,233 @@
+Imports System.Runtime.Serialization.Formatters.Binary
+Imports Xunit
+Imports DT = SOLROTIA.DataType.DataTypes
+
+' The jobs of 004 as its callers use them. All share the library's global state (GlobalModeul,
+' the registry), so they sit in one class and run one after another.
+Public Class SOLROTIADataTypeTests
+
+    Private Const ProductKey As String = "Software\SOLROTIA\EzBackup 5.0\"
+
+    Private Shared Function NewFolder() As String
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "dt-" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(dir)
+        Return dir
+    End Function
+
+    ' The keys the installer creates.
+    Private Shared Function ProductRegKey() As RegistryKey
+        Registry.LocalMachine.CreateSubKey(ProductKey & "EzRegistration").Close()
+        Registry.LocalMachine.CreateSubKey(ProductKey & "Messages").Close()
+        Return Registry.LocalMachine.CreateSubKey(ProductKey)
+    End Function
+
+    Private Shared Function ReadFile(Of T)(file As String) As T
+        Using fs As New FileStream(file, FileMode.Open)
+            Return CType(New BinaryFormatter().Deserialize(fs), T)
+        End Using
+    End Function
+
+    Private Shared Sub WriteFile(file As String, value As Object)
+        Using fs As New FileStream(file, FileMode.Create)
+            Call New BinaryFormatter().Serialize(fs, value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Configuration_SaveLoadUpdateDelete()
+        Dim src As New DiskDrive(0, NewFolder(), "Physical")
+        Dim bak As New DiskDrive(1, NewFolder(), "Physical")
+        src.SymbolicName = "\\?\src" : bak.SymbolicName = "\\?\bak"
+        GlobalModeul.SystemDisks.Clear()
+        GlobalModeul.SystemDisks.Add(src) : GlobalModeul.SystemDisks.Add(bak)
+        Dim cfg As New ConfigurationSetting.EzConfiguration
+        cfg.SourceDrive = src : cfg.BackupDrive = bak
+        cfg.SourceDriveSymbolicName = src.SymbolicName : cfg.BackupDriveSymbolicName = bak.SymbolicName
+        cfg.ImageType = Enums.DedicationModes.DedicatedDrive
+        cfg.BackupMode = GlobalModeul.BackupModes.FileBackup
+        cfg.IsValidConfiguration = True
+        Dim current As New ConfigurationSetting.CurrentConfigurationInfo
+
+        Assert.Equal(GlobalModeul.ReturnCodes.SUCCESS, ConfigurationSetting.Save(cfg, current, True))
+        Dim srcFile As String = src.FirstDriveLetter & GlobalModeul.ConfigurationFile
+        Assert.True(File.Exists(srcFile))
+        Assert.True(File.Exists(bak.FirstDriveLetter & GlobalModeul.ConfigurationFile))
+
+        ProductRegKey().Close()
+        GlobalFunctions.SaveConfigurationPath(srcFile)
+        Dim loaded As New ConfigurationSetting.CurrentConfigurationInfo
+        ConfigurationSetting.Load(loaded)
+        Assert.True(loaded.IsValid)
+        Assert.Same(src, loaded.SourceDrive)
+        Assert.Equal(GlobalModeul.BackupModes.FileBackup, loaded.BackupMode)
+
+        loaded.ContainsValidImage = True
+        ConfigurationSetting.Update(loaded)
+        Dim reread As ConfigurationSetting.EzConfiguration
+        Assert.Equal(GlobalModeul.ReturnCodes.SUCCESS, ConfigurationSetting.ReadSpecificConfigurationFile(srcFile, reread))
+        Assert.True(reread.ContainsValidImage)
+
+        ConfigurationSetting.Delete(src.FirstDriveLetter)
+        Assert.False(File.Exists(srcFile))
+    End Sub
+
+    <Fact>
+    Public Sub RotationList_SaveReadReload()
+        Dim file As String = GlobalModeul.AppPath & "EzBackupSwapRotationList.dat"
+        If IO.File.Exists(file) Then IO.File.Delete(file)
+        Dim list As New List(Of DT.DayDriveRotation)
+        DiskDrive.LoadRotationList(list)
+        Assert.True(IO.File.Exists(file))
+        Assert.Empty(list)
+
+        Dim day As New DT.DayDriveRotation
+        day.WeekDay = "Monday" : day.SerialNumber = "S1" : day.Modified = True
+        list.Add(day)
+        DiskDrive.SaveDriveRotationList(list)
+        Dim read As New List(Of DT.DayDriveRotation)
+        DiskDrive.ReadRotationList(read)
+        Assert.Equal("S1", Assert.Single(read).SerialNumber)
+        Assert.False(read(0).Modified)
+
+        Dim reloaded As New List(Of DT.DayDriveRotation)
+        DiskDrive.LoadRotationList(reloaded)
+        Assert.Equal("Monday", Assert.Single(reloaded).WeekDay)
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub Accounts_AddRemoveLoad()
+        CCAcountManager.FTPAccountsPath = NewFolder() & "FTPAcounts.dat"
+        Dim a, b As DT.CCAccount
+        a.Volume = "X:\" : a.SiteName = "first"
+        b.Volume = "Y:\" : b.SiteName = "second"
+        CCAcountManager.Add(a)
+        CCAcountManager.Add(b)
+        a.SiteName = "again"
+        CCAcountManager.Add(a)
+        Assert.Equal(2, ReadFile(Of List(Of DT.CCAccount))(CCAcountManager.FTPAccountsPath).Count)
+
+        CCAcountManager.Remove(a)
+        CCAcountManager.LoadAccounts()
+        Dim left As DT.CCAccount = Assert.Single(ReadFile(Of List(Of DT.CCAccount))(CCAcountManager.FTPAccountsPath))
+        Assert.Equal("second", left.SiteName)
+    End Sub
+
+    <Fact>
+    Public Sub Statistics_CreateAddSaveRead()
+        GlobalModeul.StatsticsFile = NewFolder() & "Statistics.dat"
+        Using reg As RegistryKey = ProductRegKey().CreateSubKey("EzRegistration")
+            reg.SetValue("UserID", "U-42")
+        End Using
+        Dim stats As New Statistics
+        stats.Create()
+        stats.AddUserInfo()
+        Dim cfg As New ConfigurationSetting.EzConfiguration
+        cfg.SourceDrive = New DiskDrive With {.ModelNumber = "SRC"}
+        cfg.BackupDrive = New DiskDrive With {.ModelNumber = "BAK"}
+        Assert.Equal(GlobalModeul.ReturnCodes.SUCCESS, stats.AddConfiguration(cfg))
+        Assert.Equal(GlobalModeul.ReturnCodes.SUCCESS, stats.AddConfiguration(cfg))
+
+        Dim read As Statistics.Statistic = ReadFile(Of Statistics.Statistic)(GlobalModeul.StatsticsFile)
+        Assert.Equal("U-42", read.UserId)
+        Dim detail As Statistics.Detail = Assert.Single(read.Details)
+        Assert.Equal(2, detail.Count)
+        Assert.Equal("SRC", detail.SourceID)
+    End Sub
+
+    <Fact>
+    Public Sub Registry_RegistrationMessagesScheduler()
+        ProductRegKey().Close()
+        GlobalFunctions.SetRegistrationInfo(Enums.ProductsType.EzBackup50, "Name", "Ann")
+        Assert.Equal("Ann", GlobalFunctions.GetRegistrationInfo(Enums.ProductsType.EzBackup50, "Name"))
+        Assert.Equal("Ann", GlobalFunctions.GetUserName(Enums.ProductsType.EzBackup50))
+
+        Dim msg As New DT.WebMessages
+        msg.MessageID = "M" & Guid.NewGuid().ToString("N")
+        msg.MessageType = DT.MessagesTypes.Advisory
+        msg.EcxectionTime = DT.EcxecutionSchedules.SchduleIt
+        msg.Time = New Date(2030, 1, 2)
+        Assert.False(GlobalFunctions.IsMessageWasRecived(msg.MessageID))
+        GlobalFunctions.RegisterMessage(msg)
+        Assert.True(GlobalFunctions.IsMessageWasRecived(msg.MessageID))
+
+        GlobalFunctions.MessageSechduler(msg)
+        Using key As RegistryKey = Registry.LocalMachine.OpenSubKey(ProductKey & "Messages\" & msg.MessageID)
+            Assert.Equal("Pendding", key.GetValue("Status"))
+            Assert.Equal("Advisory", key.GetValue("Type"))
+            Assert.NotNull(key.GetValue("Exceution Time"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Schedules_CouponsAndTaskLogs_FromFiles()
+        Dim dir As String = NewFolder()
+        Using reg As RegistryKey = ProductRegKey()
+            reg.SetValue("InstallDir", dir)
+        End Using
+        Dim schedules As New List(Of DT.Schedule)
+        For Each freq As String In {"System Shutdown", "System Shutdown", GlobalFunctions.EzTouchButtonPressed, GlobalFunctions.EzTouchButtonPressed, "Daily"}
+            schedules.Add(New DT.Schedule With {.ID = Guid.NewGuid().ToString(), .Frequency = freq})
+        Next
+        WriteFile(dir & "EzBackupScheulesList.dat", schedules)
+        Dim current As ConfigurationSetting.CurrentConfigurationInfo = GlobalModeul.Current_Configuration
+        current.BackupMode = GlobalModeul.BackupModes.FileBackup
+        GlobalModeul.Current_Configuration = current
+        Dim loaded As New List(Of DT.Schedule)
+        GlobalFunctions.LoadAllScheduls(loaded)
+        Assert.Equal(3, loaded.Count)
+        Assert.Single(loaded, Function(s) s.Frequency = "System Shutdown")
+
+        Dim coupons As New List(Of DT.Coupons) From {New DT.Coupons With {.ProductID = "P1"}}
+        WriteFile(dir & GlobalFunctions.EzBackupCouponsList, coupons)
+        Dim readCoupons As New List(Of DT.Coupons)
+        GlobalFunctions.LoadCouponsValue(dir & GlobalFunctions.EzBackupCouponsList, readCoupons)
+        Assert.Equal("P1", Assert.Single(readCoupons).ProductID)
+
+        GlobalFunctions.TaskLogsPath = dir & "TasksLog.dat"
+        WriteFile(GlobalFunctions.TaskLogsPath, New List(Of DT.TaskLog) From {New DT.TaskLog With {.ID = "T1"}})
+        GlobalFunctions.ClearTaskInfoLogs()
+        Assert.Empty(ReadFile(Of List(Of DT.TaskLog))(GlobalFunctions.TaskLogsPath))
+    End Sub
+
+    <Fact>
+    Public Sub MessageBox_ShowsButtonsAndReturnsThePressedOne()
+        Dim shown As New List(Of String)
+        Dim timer As New Timer With {.Interval = 300}
+        Dim ticks As Integer
+        AddHandler timer.Tick,
+            Sub()
+                ticks += 1
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If TypeOf f Is EzMsgBox.frmEzbMsgBox Then
+                        For Each name As String In {"btnOK", "btnCancel", "btnYes", "BtnNo"}
+                            If f.Controls.Find(name, True)(0).Visible Then shown.Add(name)
+                        Next
+                        timer.Stop()
+                        CType(f.Controls.Find("BtnNo", True)(0), IButtonControl).PerformClick()
+                    ElseIf ticks > 30 Then
+                        f.Close()
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Dim result = EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox("Replace the file?", EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.YesNo, "Test", Nothing)
+        timer.Stop()
+        Assert.Equal(EzMsgBox.frmEzbMsgBox.EzbMsgBoxResult.No, result)
+        Assert.Equal({"btnYes", "BtnNo"}, shown)
+    End Sub
+
+    <Fact>
+    Public Sub SystemDPI_FontAdjustSize_RunsOnAForm()
+        Using f As New Form
+            Dim label As New Label With {.Font = New Drawing.Font("Verdana", 9.0!)}
+            f.Controls.Add(label)
+            Dim dpi As New SystemDPI
+            dpi.FontAdjustSize(f)
+            Assert.True(SystemDPI.scalex > 0)
+            Dim expected As Double = If(SystemDPI.scalex = 1, 9.0, 9.0 / SystemDPI.scalex)
+            Assert.Equal(expected, label.Font.Size, 2)
+        End Using
+    End Sub
+
+End Class
