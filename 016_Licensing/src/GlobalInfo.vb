@@ -58,6 +58,8 @@ Module GlobalInfo
 
     Public OemFileList As String = AppPath & "AllowedFeaturs.dat"
 
+    Public RecovertCDISOPath As String = AppPath & "RecoveryCD\EzBackupRecoveryCD.iso"
+
     Public Const EZBACKUP_KEY As String = "Software\SOLROTIA\EzBackup 5.0\"
 
     Public Const EZDuplicator_KEY As String = "Software\SOLROTIA\EzDuplicator\"

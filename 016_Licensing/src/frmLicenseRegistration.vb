@@ -510,7 +510,7 @@ Public Class frmLicenseRegistration
     ''' class was built. Paths without a Return yield 0, which equals ReturnCodes.SUCCESS.
     ''' </summary>
     Private Function UpdateSoloRegistrationData() As ReturnCodes
-        Dim wsDevRegRep As New WebServices.EzBackupUsers.EzBackupUsers
+        Dim wsDevRegRep As New LogsWizard.WebServices.EzBackupUsers.EzBackupUsers
         Try
             Dim update As Object
             If AlreadyRegistered Then
@@ -572,11 +572,11 @@ Public Class frmLicenseRegistration
     ''' </summary>
     Private Function UpdateSofwarePasswordRegistrationData() As ReturnCodes
         'Update User Info Database
-        Dim notification As New WebServices.EzBackupUsers.WebNotification
-        notification.UserInfo = New WebServices.EzBackupUsers.RegistrationInfo
-        notification.Type = WebServices.EzBackupUsers.NotificationType.UpdateRegNowUser
+        Dim notification As New LogsWizard.WebServices.EzBackupUsers.WebNotification
+        notification.UserInfo = New LogsWizard.WebServices.EzBackupUsers.RegistrationInfo
+        notification.Type = LogsWizard.WebServices.EzBackupUsers.NotificationType.UpdateRegNowUser
 
-        Dim wsDevRegRep As New WebServices.EzBackupUsers.EzBackupUsers
+        Dim wsDevRegRep As New LogsWizard.WebServices.EzBackupUsers.EzBackupUsers
 
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         'Get the user info from registration data
@@ -637,8 +637,8 @@ Public Class frmLicenseRegistration
         Dim user_GUID As String = GlobalInfo.GetRegistrationUserID
         Dim userName As String = System.Environment.UserName
         Dim computerName As String = System.Environment.MachineName
-        Dim wsDevRegRep As New WebServices.EzBackupUsers.EzBackupUsers
-        wsDevRegRep.UpdateInsertUserInfo(user_GUID, WebServices.EzBackupUsers.LicenseType.SoftwareKey, LicenseCode, Password, userName, computerName, txtCompany.Text.Trim, txtFirstName.Text.Trim,
+        Dim wsDevRegRep As New LogsWizard.WebServices.EzBackupUsers.EzBackupUsers
+        wsDevRegRep.UpdateInsertUserInfo(user_GUID, LogsWizard.WebServices.EzBackupUsers.LicenseType.SoftwareKey, LicenseCode, Password, userName, computerName, txtCompany.Text.Trim, txtFirstName.Text.Trim,
                                         txtLastName.Text.Trim, txtAddress1.Text.Trim, txtAddress2.Text.Trim, txtCity.Text.Trim, cmbState.Text.Trim,
                                         txtZipCode.Text.Trim, cmbCountry.Text.Trim, txtPhoneNumber.Text.Trim, txtEmailAddress.Text.Trim)
     End Sub

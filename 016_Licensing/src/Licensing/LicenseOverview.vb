@@ -7,11 +7,14 @@ Namespace Licensing
         SoftwareKey
         SoftwarePassport
         SoftSearch
+        Assign_by_CustomerID
+        EzBackup_Classic
+        EzBackup_DoMaintenance
 
     End Enum
 
     ''' <summary>
-    ''' Members take the values 0 to 8 in this order, so NotActivated is 0 and is the value of an
+    ''' Members take the values 0 to 11 in this order, so NotActivated is 0 and is the value of an
     ''' unset variable. Inserting or reordering members renumbers the later ones and changes any
     ''' value stored or compared as a number.
     ''' </summary>
@@ -30,6 +33,9 @@ Namespace Licensing
         Demo
         WrongProduct
         ContinueWithFullDemo
+        Registered
+        FullDemo
+        ActivationFailure
     End Enum
 
     ''' <summary>

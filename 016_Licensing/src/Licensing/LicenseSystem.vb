@@ -583,7 +583,7 @@ Namespace Licensing
                     SoftwarePassport.IsthatTheFirstTime()
             End Select
         End Sub
-        Private Shared Sub FillAllowedFeatures(ByVal Features As List(Of Feature))
+        Private Shared Sub FillAllowedFeatures(ByVal Features As List(Of SOLROTIA.DataType.DataTypes.Feature))
             If Features.Count = 0 Then
                 Return
             End If
@@ -1139,7 +1139,7 @@ Namespace Licensing
 
 
             Public Shared Function ShowActivationDialog(ByVal parentWnd As IWin32Window) As ActivationStatus
-                Dim Licensing As New WebServices.EzBackupUsers.EzBackupUsers
+                Dim Licensing As New LogsWizard.WebServices.EzBackupUsers.EzBackupUsers
                 Dim SoftwareKeySpecific As Integer = Nothing
                 Dim WebSupportNotification As New LogsWizard.WebSupport
                 Dim licinfo As MineTra.SOLOServer.Components.ClientServices.LicenseInfoCheck = Nothing
@@ -1446,12 +1446,12 @@ Namespace Licensing
                 Dim Regnumber As String = GlobalInfo.GetRegistrationUserID()
                 Dim AlternativeUsername As String = Environment.UserName
                 Dim User_Machine As String = Environment.MachineName
-                Dim EzbackupUsers As New WebServices.EzBackupUsers.EzBackupUsers
+                Dim EzbackupUsers As New LogsWizard.WebServices.EzBackupUsers.EzBackupUsers
 
 
                 Try
 
-                    EzbackupUsers.SetActivation(Regnumber, GetLicenseCode(), "", WebServices.EzBackupUsers.LicenseType.SofftwarePassword, AlternativeUsername, User_Machine, MaintenanceDate, GetMaintanceStatus)
+                    EzbackupUsers.SetActivation(Regnumber, GetLicenseCode(), "", LogsWizard.WebServices.EzBackupUsers.LicenseType.SofftwarePassword, AlternativeUsername, User_Machine, MaintenanceDate, GetMaintanceStatus)
                 Catch ex As Exception
                     GlobalInfo.Logexeption(ex)
                 End Try

@@ -148,6 +148,9 @@ Namespace WebServices.LogSupport
         End Function
     End Class
 
+    ' These four types stand again in 014's Reference.vb, with the delegates and EventArgs this proxy
+    ' lacks; EzMigration.vbproj builds that file with this one, so they are left out here.
+#If False Then
     ''' <summary>
     ''' Request payload for SendLogSupportPackage. XmlSerializer needs the public parameterless
     ''' constructor and the read-write properties, so keep both.
@@ -324,5 +327,6 @@ Namespace WebServices.LogSupport
             End Get
         End Property
     End Class
+#End If
 
 End Namespace

@@ -8,7 +8,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace WebServices.EzBackupUsers
+Namespace Global.LogsWizard.WebServices.EzBackupUsers
     
     ''' <summary>
     ''' SOAP client for the EzBackupUsers service. Each operation has a blocking method, which
@@ -116,7 +116,7 @@ Namespace WebServices.EzBackupUsers
             ' useDefaultCredentialsSetExplicitly still holds its Boolean default of False. The
             ' address comes from the application settings, so changing that setting points every
             ' new instance at a different service.
-            Me.Url = My.MySettings.Default.Licensing_Web_Services_EzBackupUsers
+            Me.Url = Global.Licensing.My.MySettings.Default.Licensing_Web_Services_EzBackupUsers
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 ' For a localhost address on port 1024 or higher, the client sends the current
                 ' Windows user's default credentials. This is the one place in this class where

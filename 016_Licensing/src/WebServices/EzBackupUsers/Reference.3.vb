@@ -7,7 +7,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace WebServices.EzBackupUsers
+Namespace Global.LogsWizard.WebServices.EzBackupUsers
     
     ''' <summary>
     ''' The XML serializer writes and reads these members by name, not number. Renaming one breaks

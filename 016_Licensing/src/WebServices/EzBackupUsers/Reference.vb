@@ -3,7 +3,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace WebServices.EzBackupUsers
+Namespace Global.LogsWizard.WebServices.EzBackupUsers
     
     ''' <summary>
     ''' One disk drive as sent to the licensing service. XmlSerializer builds this type through its

@@ -456,4 +456,8 @@ Namespace WebServices.EzSupport
         End Property
     End Class
     
+    Public Delegate Sub SendNotifyEmailToSOLROTIACompletedEventHandler(ByVal sender As Object, ByVal e As SendNotifyEmailToSOLROTIACompletedEventArgs)
+    Public Delegate Sub HelloWorldCompletedEventHandler(ByVal sender As Object, ByVal e As HelloWorldCompletedEventArgs)
+    Public Delegate Sub SendNotifyEmailToBrireliaTestCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+    
 End Namespace

@@ -5,7 +5,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace WebServices.EzBackupUsers
+Namespace Global.LogsWizard.WebServices.EzBackupUsers
     
     ''' <summary>
     ''' Security flags and two password byte arrays, carried as XML. The XmlType namespace qualifies

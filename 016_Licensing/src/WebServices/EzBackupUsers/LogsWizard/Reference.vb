@@ -8,7 +8,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace WebServices.EzBackupUsers
+Namespace Global.LogsWizard.WebServices.EzBackupUsers
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.1"),  _
      System.SerializableAttribute(),  _
@@ -51,7 +51,7 @@ Namespace WebServices.EzBackupUsers
         
         Private userIDField As String
         
-        Private serverField As ServerType
+        Private serverField As SOLROTIA.DataType.Enums.ServerType
         
         ''' <summary>
         ''' A value-type property is always written, because it has no matching Specified flag. An
@@ -141,7 +141,7 @@ Namespace WebServices.EzBackupUsers
             End Set
         End Property
         
-        Public Property Server() As ServerType
+        Public Property Server() As SOLROTIA.DataType.Enums.ServerType
             Get
                 Return Me.serverField
             End Get

@@ -3,7 +3,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace WebServices.EzBackupUsers
+Namespace Global.LogsWizard.WebServices.EzBackupUsers
     
     ''' <summary>
     ''' Data shape returned by the QueryInfo call (see QueryInfoCompletedEventArgs.Query).
