@@ -165,9 +165,9 @@ Namespace Infragistics.Win.UltraWinChart
         Friend Sub Bind(source As Object)
             _labels.Clear()
             _values.Clear()
-            Dim list As IList = ListBindingHelper.GetList(source)
+            Dim list As IList = Infragistics.Win.ResolveList(source, Nothing)
             If list Is Nothing Then Return
-            Dim props As PropertyDescriptorCollection = ListBindingHelper.GetListItemProperties(source)
+            Dim props As PropertyDescriptorCollection = Infragistics.Win.ResolveProperties(list)
             Dim label As PropertyDescriptor = props.Cast(Of PropertyDescriptor)().FirstOrDefault(Function(p) p.PropertyType Is GetType(String))
             Dim value As PropertyDescriptor = props.Cast(Of PropertyDescriptor)().FirstOrDefault(Function(p) IsNumeric(p.PropertyType))
             If value Is Nothing Then Return

@@ -25,9 +25,24 @@ Namespace Infragistics.Win.UltraWinDataSource
             MyBase.New(StringComparer.OrdinalIgnoreCase)
         End Sub
 
+        Friend Event Changed As EventHandler
+
         Protected Overrides Function GetKeyForItem(item As UltraDataColumn) As String
             Return item.Key
         End Function
+
+        Protected Overrides Sub InsertItem(index As Integer, item As UltraDataColumn)
+            MyBase.InsertItem(index, item)
+            RaiseEvent Changed(Me, EventArgs.Empty)
+        End Sub
+        Protected Overrides Sub RemoveItem(index As Integer)
+            MyBase.RemoveItem(index)
+            RaiseEvent Changed(Me, EventArgs.Empty)
+        End Sub
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            RaiseEvent Changed(Me, EventArgs.Empty)
+        End Sub
 
         Public Overloads Function Add(key As String) As UltraDataColumn
             Return Add(key, GetType(String))
@@ -42,9 +57,6 @@ Namespace Infragistics.Win.UltraWinDataSource
                 MyBase.Add(c)
             Next
         End Sub
-        Public Function Exists(key As String) As Boolean
-            Return Contains(key)
-        End Function
     End Class
 
     Public Class UltraDataBandsCollection
@@ -108,14 +120,6 @@ Namespace Infragistics.Win.UltraWinDataSource
             If TypeOf column Is String Then Return Band.Columns(DirectCast(column, String))
             Return Band.Columns(Convert.ToInt32(column))
         End Function
-
-        Public Function GetCellValue(column As Object) As Object
-            Return Item(column)
-        End Function
-
-        Public Sub SetCellValue(column As Object, value As Object)
-            Item(column) = value
-        End Sub
     End Class
 
     Public Class UltraDataRowsCollection

@@ -38,6 +38,7 @@ Namespace Infragistics.Win.UltraWinEditors
         End Property
 
         Private Sub RebuildButtons(sender As Object, e As EventArgs)
+            If _checkedIndex < 0 Then _checkedIndex = Items.ToList().FindIndex(Function(x) x.CheckState = CheckState.Checked)
             Controls.Clear()
             For i As Integer = 0 To Items.Count - 1
                 Dim item As ValueListItem = Items(i)
@@ -187,8 +188,6 @@ Namespace Infragistics.Win.UltraWinEditors
 
         Public ReadOnly Property Editor As New ColorPickerEditor
 
-        Public Event ColorChanged As EventHandler
-
         Public Property Color As Color
             Get
                 Return Editor.Color
@@ -197,7 +196,6 @@ Namespace Infragistics.Win.UltraWinEditors
                 Editor.Color = value
                 BackColor = value
                 MyBase.Text = value.Name
-                RaiseEvent ColorChanged(Me, EventArgs.Empty)
             End Set
         End Property
 

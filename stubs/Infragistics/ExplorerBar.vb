@@ -52,7 +52,7 @@ Namespace Infragistics.Win.UltraWinExplorerBar
 
     Public Class UltraExplorerBarGroup
         Friend Bar As UltraExplorerBar
-        Friend ReadOnly Header As New Button With {.FlatStyle = FlatStyle.Flat, .TextAlign = ContentAlignment.MiddleLeft, .Height = 26}
+        Friend ReadOnly Header As New Button With {.FlatStyle = FlatStyle.Flat, .TextAlign = ContentAlignment.MiddleLeft, .Height = 26, .BackColor = SystemColors.Control}
         Private _visible As Boolean = True
         Private _enabled As Boolean = True
         Public Property Key As String
@@ -128,10 +128,6 @@ Namespace Infragistics.Win.UltraWinExplorerBar
             Next
         End Sub
 
-        Public Function Exists(key As String) As Boolean
-            Return Me.Any(Function(x) String.Equals(x.Key, key, StringComparison.OrdinalIgnoreCase))
-        End Function
-
         Protected Overrides Sub InsertItem(index As Integer, item As UltraExplorerBarGroup)
             item.Bar = _bar
             MyBase.InsertItem(index, item)
@@ -180,7 +176,6 @@ Namespace Infragistics.Win.UltraWinExplorerBar
         Private _active As UltraExplorerBarGroup
 
         Public Event SelectedGroupChanging As EventHandler(Of CancelableGroupEventArgs)
-        Public Event SelectedGroupChanged As EventHandler(Of GroupEventArgs)
         Public Event ActiveGroupChanged As EventHandler(Of GroupEventArgs)
 
         Public Sub New()
@@ -208,7 +203,6 @@ Namespace Infragistics.Win.UltraWinExplorerBar
                 If value Is _selected Then Return
                 _selected = value
                 PerformLayout()
-                RaiseEvent SelectedGroupChanged(Me, New GroupEventArgs(value))
             End Set
         End Property
 
@@ -233,6 +227,7 @@ Namespace Infragistics.Win.UltraWinExplorerBar
                     If g.Container IsNot Nothing Then g.Container.Visible = False
                     Continue For
                 End If
+                ApplyAppearance(g.Header, g.Settings.AppearancesSmall.HeaderAppearance)
                 g.Header.SetBounds(0, y, ClientSize.Width, g.Header.Height)
                 y += g.Header.Height
                 If g.Container IsNot Nothing Then

@@ -181,7 +181,6 @@ Namespace Infragistics.Win.UltraWinGrid
         Public Property RowSpacingBefore As Integer
         Public Property SelectTypeCell As SelectType
         Public Property SelectTypeCol As SelectType
-        Public Property SelectTypeRow As SelectType
         Public Property SupportDataErrorInfo As SupportDataErrorInfo
     End Class
 
@@ -328,15 +327,12 @@ Namespace Infragistics.Win.UltraWinGrid
             Return c
         End Function
 
-        Public Function Exists(key As String) As Boolean
-            Return Contains(key)
-        End Function
     End Class
 
     Public Class UltraGridBand
         Friend Layout As UltraGridLayout
         Public Property Key As String
-        Public ReadOnly Property ParentIndex As Integer
+        Friend ReadOnly ParentIndex As Integer
         Public ReadOnly Property Columns As ColumnsCollection
         Public ReadOnly Property Override As New UltraGridOverride
         Public Property Expandable As Boolean = True
@@ -470,7 +466,6 @@ Namespace Infragistics.Win.UltraWinGrid
         Public Property Hidden As Boolean
         Public Property Style As ColumnStyle
         Public Property ValueList As Object
-        Public Property Activation As Activation
         Public Property Height As Integer
         Private _appearance As AppearanceBase
 
@@ -537,10 +532,6 @@ Namespace Infragistics.Win.UltraWinGrid
                 If dc IsNot Nothing Then dc.Selected = value
             End Set
         End Property
-
-        Public Sub Activate()
-            Grid.ActiveCell = Me
-        End Sub
     End Class
 
     Public Class CellsCollection
@@ -696,10 +687,6 @@ Namespace Infragistics.Win.UltraWinGrid
             End Set
         End Property
 
-        Public Sub Activate()
-            Grid.ActiveRow = Me
-        End Sub
-
         Public Sub ExpandAncestors()
         End Sub
 
@@ -736,9 +723,6 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
         End Property
 
-        Public Function GetRowEnumerator(rowTypes As GridRowType) As IEnumerable
-            Return _grid.RowList.ToArray()
-        End Function
         Public Function GetRowEnumerator(rowTypes As GridRowType, band As UltraGridBand, childBand As UltraGridBand) As IEnumerable
             Return _grid.RowList.ToArray()
         End Function
@@ -758,13 +742,6 @@ Namespace Infragistics.Win.UltraWinGrid
         End Sub
     End Class
 
-    Public Class SelectedRowsCollection
-        Inherits System.Collections.ObjectModel.ReadOnlyCollection(Of UltraGridRow)
-        Friend Sub New(list As IList(Of UltraGridRow))
-            MyBase.New(list)
-        End Sub
-    End Class
-
     Public Class Selected
         Private ReadOnly _grid As UltraGrid
         Friend Sub New(grid As UltraGrid)
@@ -778,15 +755,6 @@ Namespace Infragistics.Win.UltraWinGrid
                     If cell IsNot Nothing Then list.Add(cell)
                 Next
                 Return New SelectedCellsCollection(list)
-            End Get
-        End Property
-        Public ReadOnly Property Rows As SelectedRowsCollection
-            Get
-                Dim list As New List(Of UltraGridRow)
-                For Each r As DataGridViewRow In _grid.SelectedRows
-                    If r.Index < _grid.RowList.Count Then list.Add(_grid.RowList(r.Index))
-                Next
-                Return New SelectedRowsCollection(list)
             End Get
         End Property
     End Class
@@ -885,13 +853,13 @@ Namespace Infragistics.Win.UltraWinGrid
 
     Public Class CancelableLogicalPrintPageEventArgs
         Inherits CancelEventArgs
-        Public Property LogicalPageNumber As Integer
     End Class
 #End Region
 
     ''' <summary>A grid showing the rows of its DataSource.</summary>
     Public Class UltraGrid
         Inherits DataGridView
+        Implements ISupportInitialize
 
         Public ReadOnly Property DisplayLayout As UltraGridLayout
         Public ReadOnly Property Selected As Selected
@@ -906,6 +874,9 @@ Namespace Infragistics.Win.UltraWinGrid
         Private ReadOnly _rowOf As New Dictionary(Of Object, UltraGridRow)
         Private _syncing As Boolean
         Private _lastActive As Integer = -1
+        Private _initializing As Boolean
+        Private _dragStarted As Boolean
+        Private _boldFont As Font
 
         Public Event InitializeLayout As EventHandler(Of InitializeLayoutEventArgs)
         Public Event ClickCell As EventHandler(Of ClickCellEventArgs)
@@ -916,6 +887,8 @@ Namespace Infragistics.Win.UltraWinGrid
         Public Event BeforeCellActivate As EventHandler(Of CancelableCellEventArgs)
         Public Event BeforeCellListDropDown As EventHandler(Of CancelableCellEventArgs)
         Public Event BeforeRowActivate As EventHandler(Of RowEventArgs)
+        Public Event BeforeRowDeactivate As CancelEventHandler
+        Public Event SelectionDrag As CancelEventHandler
         Public Event AfterRowActivate As EventHandler
         Public Event AfterSelectChange As EventHandler(Of AfterSelectChangeEventArgs)
         Public Event AfterRowRegionScroll As EventHandler(Of RowScrollRegionEventArgs)
@@ -973,9 +946,24 @@ Namespace Infragistics.Win.UltraWinGrid
             Rebind(True)
         End Sub
 
+        ''' <summary>While the designer initializes the grid, binding waits for EndInit (as the data source's columns
+        ''' may come later).</summary>
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _initializing = True
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            _initializing = False
+            Rebind(True)
+        End Sub
+
         ''' <summary>Takes up the data source: its list, its fields and the columns of band 0.</summary>
         Friend Sub Rebind(raiseLayout As Boolean)
-            If _uds IsNot Nothing Then RemoveHandler _uds.Rows.ListChanged, AddressOf OnListChanged
+            If _initializing Then Return
+            If _uds IsNot Nothing Then
+                RemoveHandler _uds.Rows.ListChanged, AddressOf OnListChanged
+                RemoveHandler _uds.Band.Columns.Changed, AddressOf OnColumnsChanged
+            End If
             Dim bl As IBindingList = TryCast(_list, IBindingList)
             If bl IsNot Nothing Then RemoveHandler bl.ListChanged, AddressOf OnListChanged
             _uds = TryCast(_dataSource, UltraDataSource)
@@ -984,13 +972,13 @@ Namespace Infragistics.Win.UltraWinGrid
             Dim keys As New List(Of String)
             If _uds IsNot Nothing Then
                 AddHandler _uds.Rows.ListChanged, AddressOf OnListChanged
+                AddHandler _uds.Band.Columns.Changed, AddressOf OnColumnsChanged
                 For Each c As UltraDataColumn In _uds.Band.Columns
                     keys.Add(c.Key)
                 Next
             ElseIf _dataSource IsNot Nothing Then
-                _list = ListBindingHelper.GetList(_dataSource, _dataMember)
-                If TypeOf _list Is IListSource Then _list = DirectCast(_list, IListSource).GetList()
-                _props = ListBindingHelper.GetListItemProperties(_dataSource, _dataMember, Nothing)
+                _list = ResolveList(_dataSource, _dataMember)
+                _props = If(_list Is Nothing, New PropertyDescriptorCollection(Nothing), ResolveProperties(_list))
                 For Each p As PropertyDescriptor In _props
                     If Not GetType(IList).IsAssignableFrom(p.PropertyType) Then keys.Add(p.Name)
                 Next
@@ -1013,14 +1001,28 @@ Namespace Infragistics.Win.UltraWinGrid
                     If _props IsNot Nothing Then band.Columns(k).DataType = _props(k).PropertyType
                 Next
             End If
-            _rowOf.Clear()
             _rowList = Nothing
             SyncColumns()
             If raiseLayout AndAlso _dataSource IsNot Nothing Then RaiseEvent InitializeLayout(Me, New InitializeLayoutEventArgs(DisplayLayout))
         End Sub
 
+        ''' <summary>Columns added to or removed from the data source show at once in band 0.</summary>
+        Private Sub OnColumnsChanged(sender As Object, e As EventArgs)
+            Rebind(False)
+        End Sub
+
         Private Sub OnListChanged(sender As Object, e As ListChangedEventArgs)
             If e.ListChangedType = ListChangedType.ItemChanged Then
+                Invalidate()
+                Return
+            End If
+            Dim src As IList = SourceList()
+            If e.ListChangedType = ListChangedType.ItemAdded AndAlso _rowList IsNot Nothing AndAlso e.NewIndex = _rowList.Count AndAlso src.Count = _rowList.Count + 1 Then
+                ' A row added at the end: the grid grows by one row.
+                Dim r As New UltraGridRow(Me, src(e.NewIndex)) With {.Index_ = e.NewIndex}
+                _rowList.Add(r)
+                If r.ListObject IsNot Nothing Then _rowOf(r.ListObject) = r
+                If MyBase.Columns.Count > 0 Then MyBase.RowCount = _rowList.Count
                 Invalidate()
                 Return
             End If
@@ -1078,6 +1080,7 @@ Namespace Infragistics.Win.UltraWinGrid
                     If t IsNot GetType(Object) Then value = Convert.ChangeType(value, t)
                 End If
                 p.SetValue(item, value)
+                If TypeOf item Is DataRowView Then DirectCast(item, DataRowView).EndEdit()
                 Invalidate()
             End If
         End Sub
@@ -1116,13 +1119,7 @@ Namespace Infragistics.Win.UltraWinGrid
                     dc.ToolTipText = c.Header.ToolTipText
                     If c.MinWidth > 0 Then dc.MinimumWidth = Math.Max(2, c.MinWidth)
                     If AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill Then dc.FillWeight = Math.Max(1, c.Width) Else dc.Width = Math.Max(dc.MinimumWidth, c.Width)
-                    If TypeOf dc Is DataGridViewComboBoxColumn Then
-                        Dim combo As DataGridViewComboBoxColumn = DirectCast(dc, DataGridViewComboBoxColumn)
-                        combo.Items.Clear()
-                        For Each item As ValueListItem In DirectCast(c.ValueList, ValueList).ValueListItems
-                            combo.Items.Add(item.DisplayText)
-                        Next
-                    End If
+                    If TypeOf dc Is DataGridViewComboBoxColumn Then FillItems(DirectCast(dc, DataGridViewComboBoxColumn).Items, c.ValueList)
                 Next
                 Dim o As UltraGridOverride = DisplayLayout.Override
                 Me.ReadOnly = (o.AllowUpdate = DefaultableBoolean.False)
@@ -1133,6 +1130,20 @@ Namespace Infragistics.Win.UltraWinGrid
                 _syncing = False
             End Try
             SyncRowCount()
+        End Sub
+
+        Private Shared Sub FillItems(items As IList, list As Object)
+            items.Clear()
+            Dim vl As ValueList = TryCast(list, ValueList)
+            If vl Is Nothing Then Return
+            For Each item As ValueListItem In vl.ValueListItems
+                items.Add(item.DisplayText)
+            Next
+        End Sub
+
+        ''' <summary>Value errors stay inside the grid (no dialog), as in the grid this stands for.</summary>
+        Protected Overrides Sub OnDataError(displayErrorDialogIfNoHandler As Boolean, e As DataGridViewDataErrorEventArgs)
+            e.ThrowException = False
         End Sub
 
         Private Shared Function ColumnKindFits(dc As DataGridViewColumn, c As UltraGridColumn) As Boolean
@@ -1186,7 +1197,7 @@ Namespace Infragistics.Win.UltraWinGrid
             Dim ri As Integer = cell.Row.Index_
             If ri < 0 OrElse ri >= MyBase.Rows.Count Then Return Nothing
             For Each dc As DataGridViewColumn In MyBase.Columns
-                If dc.Tag Is cell.Column Then Return MyBase.Rows(ri).Cells(dc.Index)
+                If dc.Tag Is cell.Column Then Return Me(dc.Index, ri)
             Next
             Return Nothing
         End Function
@@ -1195,7 +1206,7 @@ Namespace Infragistics.Win.UltraWinGrid
             Dim cell As UltraGridCell = CellOf(e.RowIndex, e.ColumnIndex)
             If cell IsNot Nothing Then
                 Dim dc As DataGridViewColumn = MyBase.Columns(e.ColumnIndex)
-                If TypeOf dc Is DataGridViewComboBoxColumn OrElse TypeOf dc Is DataGridViewButtonColumn Then
+                If TypeOf dc Is DataGridViewComboBoxColumn OrElse TypeOf dc Is DataGridViewButtonColumn OrElse cell.ValueList IsNot Nothing Then
                     e.Value = cell.Text
                 Else
                     e.Value = cell.Value
@@ -1228,8 +1239,25 @@ Namespace Infragistics.Win.UltraWinGrid
                 If a Is Nothing Then Continue For
                 If Not a.ForeColor.IsEmpty Then e.CellStyle.ForeColor = a.ForeColor
                 If Not a.BackColor.IsEmpty Then e.CellStyle.BackColor = a.BackColor
-                If a.FontData.Bold = DefaultableBoolean.True Then e.CellStyle.Font = New Font(Font, FontStyle.Bold)
+                If a.FontData.Bold = DefaultableBoolean.True Then
+                    If _boldFont Is Nothing OrElse Not _boldFont.FontFamily.Equals(Font.FontFamily) OrElse _boldFont.Size <> Font.Size Then _boldFont = New Font(Font, FontStyle.Bold)
+                    e.CellStyle.Font = _boldFont
+                End If
             Next
+        End Sub
+
+        ''' <summary>A cell whose appearance holds an image shows it at its left.</summary>
+        Protected Overrides Sub OnCellPainting(e As DataGridViewCellPaintingEventArgs)
+            MyBase.OnCellPainting(e)
+            Dim cell As UltraGridCell = CellOf(e.RowIndex, e.ColumnIndex)
+            If cell Is Nothing OrElse e.Handled Then Return
+            Dim img As Image = TryCast(If(cell.HasAppearance, cell.Appearance.Image, Nothing), Image)
+            If img Is Nothing Then img = TryCast(cell.Column.CellAppearance.Image, Image)
+            If img Is Nothing Then Return
+            e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
+            Dim h As Integer = Math.Min(img.Height, e.CellBounds.Height - 2)
+            e.Graphics.DrawImage(img, e.CellBounds.X + 1, e.CellBounds.Y + (e.CellBounds.Height - h) \ 2, h * img.Width \ Math.Max(1, img.Height), h)
+            e.Handled = True
         End Sub
 #End Region
 
@@ -1243,8 +1271,8 @@ Namespace Infragistics.Win.UltraWinGrid
                 If value Is Nothing Then
                     CurrentCell = Nothing
                 ElseIf value.Index_ < MyBase.Rows.Count Then
-                    Dim col As DataGridViewColumn = MyBase.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
-                    If col IsNot Nothing Then CurrentCell = MyBase.Rows(value.Index_).Cells(col.Index)
+                    Dim col As DataGridViewColumn = MyBase.Columns.Cast(Of DataGridViewColumn)().Where(Function(x) x.Visible).OrderBy(Function(x) x.DisplayIndex).FirstOrDefault()
+                    If col IsNot Nothing Then CurrentCell = Me(col.Index, value.Index_)
                 End If
             End Set
         End Property
@@ -1273,14 +1301,39 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Protected Overrides Sub OnCellBeginEdit(e As DataGridViewCellCancelEventArgs)
             Dim cell As UltraGridCell = CellOf(e.RowIndex, e.ColumnIndex)
+            If cell IsNot Nothing AndAlso cell.Style = ColumnStyle.DropDownList AndAlso TypeOf cell.ValueList Is ValueList AndAlso
+               Not TypeOf MyBase.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then
+                ' A cell with its own list drops the list down instead of a text editor.
+                e.Cancel = True
+                Dim a As New CancelableCellEventArgs(cell)
+                RaiseEvent BeforeCellListDropDown(Me, a)
+                If Not a.Cancel AndAlso cell.Row.Activation = Activation.AllowEdit Then ShowCellList(cell, GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False))
+                Return
+            End If
             If cell IsNot Nothing Then
                 Dim a As New CancelableCellEventArgs(cell)
                 RaiseEvent BeforeCellActivate(Me, a)
-                If cell.Row.Activation <> Activation.AllowEdit OrElse cell.Activation <> Activation.AllowEdit Then a.Cancel = True
-                If TypeOf MyBase.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn AndAlso Not a.Cancel Then RaiseEvent BeforeCellListDropDown(Me, a)
+                If cell.Row.Activation <> Activation.AllowEdit Then a.Cancel = True
+                If TypeOf MyBase.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn AndAlso Not a.Cancel Then
+                    RaiseEvent BeforeCellListDropDown(Me, a)
+                    FillItems(DirectCast(Me(e.ColumnIndex, e.RowIndex), DataGridViewComboBoxCell).Items, If(cell.ValueList, cell.Column.ValueList))
+                End If
                 e.Cancel = a.Cancel
             End If
             MyBase.OnCellBeginEdit(e)
+        End Sub
+
+        Private Sub ShowCellList(cell As UltraGridCell, rect As Rectangle)
+            Dim menu As New ContextMenuStrip
+            For Each item As ValueListItem In DirectCast(cell.ValueList, ValueList).ValueListItems
+                Dim chosen As ValueListItem = item
+                menu.Items.Add(item.DisplayText, Nothing, Sub()
+                                                              cell.Value = chosen.DataValue
+                                                              RaiseEvent CellChange(Me, New CellEventArgs(cell))
+                                                              RaiseEvent AfterCellListCloseUp(Me, New CellEventArgs(cell))
+                                                          End Sub)
+            Next
+            menu.Show(Me, rect.Left, rect.Bottom)
         End Sub
 
         Protected Overrides Sub OnCellEndEdit(e As DataGridViewCellEventArgs)
@@ -1289,6 +1342,29 @@ Namespace Infragistics.Win.UltraWinGrid
             If cell IsNot Nothing AndAlso TypeOf MyBase.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then
                 RaiseEvent AfterCellListCloseUp(Me, New CellEventArgs(cell))
             End If
+        End Sub
+
+        Protected Overrides Sub OnRowValidating(e As DataGridViewCellCancelEventArgs)
+            MyBase.OnRowValidating(e)
+            Dim a As New CancelEventArgs
+            RaiseEvent BeforeRowDeactivate(Me, a)
+            If a.Cancel Then e.Cancel = True
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            _dragStarted = False
+            MyBase.OnMouseDown(e)
+        End Sub
+
+        ''' <summary>A move with the left button held over the cells starts a selection drag, once per press.</summary>
+        Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
+            If e.Button = MouseButtons.Left AndAlso Not _dragStarted AndAlso HitTest(e.X, e.Y).Type = DataGridViewHitTestType.Cell Then
+                _dragStarted = True
+                Dim a As New CancelEventArgs
+                RaiseEvent SelectionDrag(Me, a)
+                If a.Cancel Then Return
+            End If
+            MyBase.OnMouseMove(e)
         End Sub
 
         Protected Overrides Sub OnSelectionChanged(e As EventArgs)

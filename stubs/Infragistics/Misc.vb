@@ -8,25 +8,34 @@ Namespace Infragistics.Win
 
     ''' <summary>Puts the colours, font and image of an appearance onto a WinForms control.</summary>
     Friend Module AppearanceApplier
+        Private ReadOnly Applied As New System.Runtime.CompilerServices.ConditionalWeakTable(Of Control, String)
+
+        ''' <summary>Applies the appearance when its values differ from those applied last to this control.</summary>
         Friend Sub ApplyAppearance(c As Control, a As AppearanceBase)
             If a Is Nothing Then Return
+            Dim f As FontData = a.FontData
+            Dim sig As String = String.Join("|", a.BackColor.ToArgb(), a.ForeColor.ToArgb(), f.Name, f.SizeInPoints, f.Bold, If(a.Image Is Nothing, 0, a.Image.GetHashCode()))
+            Dim last As String = Nothing
+            If Applied.TryGetValue(c, last) Then
+                If last = sig Then Return
+                Applied.Remove(c)
+            End If
+            Applied.Add(c, sig)
             Try
-                If Not a.BackColor.IsEmpty AndAlso c.BackColor <> a.BackColor Then c.BackColor = a.BackColor
+                If Not a.BackColor.IsEmpty Then c.BackColor = a.BackColor
             Catch ex As ArgumentException
             End Try
-            If Not a.ForeColor.IsEmpty AndAlso c.ForeColor <> a.ForeColor Then c.ForeColor = a.ForeColor
-            Dim name As String = If(a.FontData.Name, c.Font.Name)
-            Dim size As Single = If(a.FontData.SizeInPoints > 0, a.FontData.SizeInPoints, c.Font.SizeInPoints)
-            Dim style As FontStyle = c.Font.Style
-            If a.FontData.Bold = DefaultableBoolean.True Then style = style Or FontStyle.Bold
-            If a.FontData.Bold = DefaultableBoolean.False Then style = style And Not FontStyle.Bold
-            If c.Font.Name <> name OrElse c.Font.SizeInPoints <> size OrElse c.Font.Style <> style Then
-                c.Font = New Font(name, size, style)
+            If Not a.ForeColor.IsEmpty Then c.ForeColor = a.ForeColor
+            If f.Name IsNot Nothing OrElse f.SizeInPoints > 0 OrElse f.Bold <> DefaultableBoolean.Default Then
+                Dim style As FontStyle = c.Font.Style
+                If f.Bold = DefaultableBoolean.True Then style = style Or FontStyle.Bold
+                If f.Bold = DefaultableBoolean.False Then style = style And Not FontStyle.Bold
+                c.Font = New Font(If(f.Name, c.Font.Name), If(f.SizeInPoints > 0, f.SizeInPoints, c.Font.SizeInPoints), style)
             End If
             Dim img As Image = TryCast(a.Image, Image)
             If img IsNot Nothing Then
-                If TypeOf c Is ButtonBase AndAlso DirectCast(c, ButtonBase).Image IsNot img Then DirectCast(c, ButtonBase).Image = img
-                If TypeOf c Is Label AndAlso DirectCast(c, Label).Image IsNot img Then DirectCast(c, Label).Image = img
+                If TypeOf c Is ButtonBase Then DirectCast(c, ButtonBase).Image = img
+                If TypeOf c Is Label Then DirectCast(c, Label).Image = img
             End If
         End Sub
     End Module
@@ -182,8 +191,6 @@ Namespace Infragistics.Win.Misc
         Private _expandedSize As Size
         Public Property ExpansionIndicator As GroupBoxExpansionIndicator
 
-        Public Event ExpandedStateChanged As EventHandler
-
         Public Property ExpandedSize As Size
             Get
                 Return If(_expandedSize.IsEmpty, Size, _expandedSize)
@@ -206,7 +213,6 @@ Namespace Infragistics.Win.Misc
                     c.Visible = value
                 Next
                 Size = If(value, _expandedSize, New Size(Width, Font.Height + 8))
-                RaiseEvent ExpandedStateChanged(Me, EventArgs.Empty)
             End Set
         End Property
     End Class
@@ -252,8 +258,6 @@ Namespace Infragistics.Win.Misc
     ''' <summary>Shows a control as a pop-up.</summary>
     Public Class UltraPopupControlContainer
         Inherits Component
-
-        Public Property PopupControl As Control
 
         Public Sub New()
         End Sub
@@ -333,14 +337,14 @@ Namespace Infragistics.Win.Misc.CommonControls
         Public Property FileName As String
         Public Property AutoPlay As Boolean
         Public Property AutoCenter As Boolean
-        Public ReadOnly Property IsPlaying As Boolean
+        Private _playing As Boolean
 
         Public Sub Play()
-            _IsPlaying = True
+            _playing = True
         End Sub
 
         Public Sub [Stop]()
-            _IsPlaying = False
+            _playing = False
         End Sub
     End Class
 

@@ -54,7 +54,6 @@ Namespace Infragistics.Win.UltraWinSchedule
         Public Property Owner As New Owner("", "")
         Public Property Tag As Object
         Public Property Appearance As AppearanceBase = New Appearance
-        Public Property Recurrence As AppointmentRecurrence
         Public ReadOnly Property Reminder As New Reminder
 
         Public Sub New(startDateTime As Date, endDateTime As Date)
@@ -66,12 +65,6 @@ Namespace Infragistics.Win.UltraWinSchedule
     Public Class AppointmentsCollection
         Inherits System.Collections.ObjectModel.Collection(Of Appointment)
         Friend Event Changed As EventHandler
-
-        Public Overloads Function Add(startDateTime As Date, endDateTime As Date, subject As String) As Appointment
-            Dim a As New Appointment(startDateTime, endDateTime) With {.Subject = subject}
-            Add(a)
-            Return a
-        End Function
 
         Protected Overrides Sub InsertItem(index As Integer, item As Appointment)
             MyBase.InsertItem(index, item)

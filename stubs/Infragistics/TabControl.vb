@@ -122,16 +122,6 @@ Namespace Infragistics.Win.UltraWinTabControl
             Next
         End Sub
 
-        Public Overloads Function Add(key As String, text As String) As UltraTab
-            Dim t As New UltraTab(key) With {.Text = text, .TabPage = New UltraTabPageControl}
-            Add(t)
-            Return t
-        End Function
-
-        Public Function Exists(key As String) As Boolean
-            Return Me.Any(Function(x) String.Equals(x.Key, key, StringComparison.OrdinalIgnoreCase))
-        End Function
-
         Protected Overrides Sub InsertItem(index As Integer, item As UltraTab)
             item.Owner = _owner
             MyBase.InsertItem(index, item)
@@ -158,8 +148,6 @@ Namespace Infragistics.Win.UltraWinTabControl
         Public Property UseOsThemes As DefaultableBoolean
         Public Property ViewStyle As ViewStyle
         Private _shared As UltraTabSharedControlsPage
-
-        Public Event SelectedTabChanged As EventHandler
 
         Public Sub New()
             Tabs = New UltraTabsCollection(Me)
@@ -216,20 +204,6 @@ Namespace Infragistics.Win.UltraWinTabControl
                 If value IsNot Nothing AndAlso value.TabPage IsNot Nothing AndAlso TabPages.Contains(value.TabPage) Then MyBase.SelectedTab = value.TabPage
             End Set
         End Property
-
-        Public Property ActiveTab As UltraTab
-            Get
-                Return SelectedTab
-            End Get
-            Set(value As UltraTab)
-                SelectedTab = value
-            End Set
-        End Property
-
-        Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
-            MyBase.OnSelectedIndexChanged(e)
-            RaiseEvent SelectedTabChanged(Me, EventArgs.Empty)
-        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub

@@ -67,15 +67,6 @@ Namespace Infragistics.Win.UltraWinToolTip
             End If
         End Sub
 
-        Public Function GetUltraToolTip(control As Control) As UltraToolTipInfo
-            Dim info As UltraToolTipInfo = Nothing
-            If Not _infos.TryGetValue(control, info) Then
-                info = New UltraToolTipInfo
-                _infos(control) = info
-            End If
-            Return info
-        End Function
-
         Public Sub ShowToolTip(control As Control)
             Dim info As UltraToolTipInfo = Nothing
             If Not _infos.TryGetValue(control, info) Then Return

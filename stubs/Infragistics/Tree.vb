@@ -185,11 +185,12 @@ Namespace Infragistics.Win.UltraWinTree
             SelectedImageIndex = ImageIndex
         End Sub
 
+        ''' <summary>Puts the node appearance on the node where it differs (called as the node is drawn).</summary>
         Friend Sub ApplyAppearance()
             Dim a As AppearanceBase = Override.NodeAppearance
-            If Not a.ForeColor.IsEmpty Then ForeColor = a.ForeColor
-            If Not a.BackColor.IsEmpty Then BackColor = a.BackColor
-            If a.FontData.Bold = DefaultableBoolean.True AndAlso TreeView IsNot Nothing Then NodeFont = New Font(TreeView.Font, FontStyle.Bold)
+            If Not a.ForeColor.IsEmpty AndAlso ForeColor <> a.ForeColor Then ForeColor = a.ForeColor
+            If Not a.BackColor.IsEmpty AndAlso BackColor <> a.BackColor Then BackColor = a.BackColor
+            If a.FontData.Bold = DefaultableBoolean.True AndAlso TreeView IsNot Nothing AndAlso (NodeFont Is Nothing OrElse Not NodeFont.Bold) Then NodeFont = New Font(TreeView.Font, FontStyle.Bold)
         End Sub
     End Class
 
@@ -244,9 +245,6 @@ Namespace Infragistics.Win.UltraWinTree
             End Get
         End Property
 
-        Public Function Add() As UltraTreeNode
-            Return Add(New UltraTreeNode())
-        End Function
         Public Function Add(key As String) As UltraTreeNode
             Return Add(key, key)
         End Function
@@ -256,32 +254,19 @@ Namespace Infragistics.Win.UltraWinTree
         Public Function Add(node As UltraTreeNode) As UltraTreeNode
             _nodes.Add(node)
             node.ShowImage()
-            node.ApplyAppearance()
             Return node
         End Function
-        Public Sub AddRange(nodes() As UltraTreeNode)
-            For Each n As UltraTreeNode In nodes
-                Add(n)
-            Next
-        End Sub
-
         Public Sub Clear()
             _nodes.Clear()
         End Sub
         Public Sub Remove(node As UltraTreeNode)
             _nodes.Remove(node)
         End Sub
-        Public Sub RemoveAt(index As Integer)
-            _nodes.RemoveAt(index)
-        End Sub
         Public Function IndexOf(node As UltraTreeNode) As Integer
             Return _nodes.IndexOf(node)
         End Function
         Public Function IndexOf(key As String) As Integer
             Return _nodes.IndexOfKey(key)
-        End Function
-        Public Function Exists(key As String) As Boolean
-            Return _nodes.ContainsKey(key)
         End Function
 
         Public Function GetEnumerator() As NodeEnumerator
@@ -348,6 +333,14 @@ Namespace Infragistics.Win.UltraWinTree
             Nodes = New UltraTreeNodesCollection(MyBase.Nodes)
             Override = New Override
             HideSelection = False
+            DrawMode = TreeViewDrawMode.OwnerDrawText
+        End Sub
+
+        Protected Overrides Sub OnDrawNode(e As DrawTreeNodeEventArgs)
+            Dim n As UltraTreeNode = TryCast(e.Node, UltraTreeNode)
+            If n IsNot Nothing Then n.ApplyAppearance()
+            e.DrawDefault = True
+            MyBase.OnDrawNode(e)
         End Sub
 
         Public Property Override As Override
@@ -380,11 +373,6 @@ Namespace Infragistics.Win.UltraWinTree
 
         Public Function GetNodeFromPoint(point As Point) As UltraTreeNode
             Return TryCast(GetNodeAt(point), UltraTreeNode)
-        End Function
-
-        Public Function GetNodeByKey(key As String) As UltraTreeNode
-            Dim found As TreeNode() = MyBase.Nodes.Find(key, True)
-            Return If(found.Length = 0, Nothing, TryCast(found(0), UltraTreeNode))
         End Function
 
         ''' <summary>Writes every node (key, text, checked state, children) to a file.</summary>

@@ -1,6 +1,8 @@
 ' Stand-in for the commercial Infragistics WinForms control library (Infragistics.Win), which cannot be had here.
 ' Appearances, value lists and style enums are plain holders: what the code sets, it reads back.
 
+Imports System.ComponentModel
+
 Namespace Infragistics.Win
 
     Public Enum DefaultableBoolean
@@ -152,7 +154,6 @@ Namespace Infragistics.Win
     End Class
 
     ''' <summary>Colours, font, image and alignment of a part of a control.</summary>
-    <Serializable()>
     Public MustInherit Class AppearanceBase
         Public Property AlphaLevel As Short
         Public Property BackColor As Color
@@ -174,7 +175,7 @@ Namespace Infragistics.Win
         Public Property TextVAlign As VAlign
         Public Property ThemedElementAlpha As Alpha
         Public Property StyleLibraryName As String
-        <NonSerialized()> Private _font As New FontData
+        Private _font As New FontData
 
         Public ReadOnly Property FontData As FontData
             Get
@@ -207,7 +208,6 @@ Namespace Infragistics.Win
         End Function
     End Class
 
-    <Serializable()>
     Public Class Appearance
         Inherits AppearanceBase
         Public Sub New()
@@ -267,7 +267,6 @@ Namespace Infragistics.Win
     Public Class UIElementDrawParams
         Public Property Element As UIElement
         Public Property AppearanceData As New AppearanceData
-        Public Property Graphics As Graphics
 
         Public Shared ReadOnly Property Office2007RadioButtonGlyphInfo As GlyphInfoBase = New GlyphInfoBase
     End Class
@@ -303,7 +302,7 @@ Namespace Infragistics.Win
     Public Class ValueListItemsCollection
         Inherits System.Collections.ObjectModel.Collection(Of ValueListItem)
 
-        Public Event Changed As EventHandler
+        Friend Event Changed As EventHandler
 
         Public Overloads Function Add(dataValue As Object) As ValueListItem
             Return Add(dataValue, Nothing)
@@ -351,5 +350,30 @@ Namespace Infragistics.Win
     Public Class ColorPickerEditor
         Public Property Color As Color
     End Class
+
+End Namespace
+
+Namespace Infragistics.Win
+
+    ''' <summary>Resolves a data source to its list and item properties (Mono lacks ListBindingHelper's overloads).</summary>
+    Friend Module ListResolver
+        Friend Function ResolveList(source As Object, member As String) As IList
+            If TypeOf source Is DataSet Then
+                Dim ds As DataSet = DirectCast(source, DataSet)
+                If ds.Tables.Count = 0 Then Return Nothing
+                source = If(String.IsNullOrEmpty(member), ds.Tables(0), ds.Tables(member))
+            End If
+            If TypeOf source Is DataTable Then Return DirectCast(source, DataTable).DefaultView
+            If TypeOf source Is IListSource Then Return DirectCast(source, IListSource).GetList()
+            Return TryCast(source, IList)
+        End Function
+
+        Friend Function ResolveProperties(list As IList) As PropertyDescriptorCollection
+            If TypeOf list Is ITypedList Then Return DirectCast(list, ITypedList).GetItemProperties(Nothing)
+            If list.Count > 0 AndAlso list(0) IsNot Nothing Then Return TypeDescriptor.GetProperties(list(0))
+            Dim itemType As Type = list.GetType().GetInterfaces().Where(Function(i) i.IsGenericType AndAlso i.GetGenericTypeDefinition() Is GetType(IList(Of ))).Select(Function(i) i.GetGenericArguments()(0)).FirstOrDefault()
+            Return If(itemType Is Nothing, New PropertyDescriptorCollection(Nothing), TypeDescriptor.GetProperties(itemType))
+        End Function
+    End Module
 
 End Namespace
