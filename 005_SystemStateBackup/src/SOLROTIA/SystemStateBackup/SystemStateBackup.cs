@@ -353,9 +353,8 @@ namespace SOLROTIA.SystemStateBackup
 
 			// Setup process start info...
 			proc.StartInfo.WorkingDirectory = userDirectory;
-			// Resolved against the working directory, where GenerateRegistryUtilities has just
-			// written the tool.
-			proc.StartInfo.FileName = "Regback.exe";
+			// The tool GenerateRegistryUtilities has just written into the backup folder.
+			proc.StartInfo.FileName = userDirectory + @"\Regback.exe";
 			proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
 			proc.StartInfo.CreateNoWindow = true;
 
@@ -408,7 +407,7 @@ namespace SOLROTIA.SystemStateBackup
 			object comAdmin;
 			Type comAdminType;
 			object[] backupArgs = {userDirectory + @"\COM+ Database\backup.dat"};
-			comAdminType = Type.GetTypeFromProgID("COMAdmin.COMAdminCatalog");
+			comAdminType = Environment.OSVersion.Platform == PlatformID.Win32NT ? Type.GetTypeFromProgID("COMAdmin.COMAdminCatalog") : Type.GetType("COMAdmin.COMAdminCatalog, COMAdmin");
 			comAdmin = Activator.CreateInstance(comAdminType);
 			// COM late binding through the COMAdmin catalog ProgID; the catalog writes the
 			// database into the given file.

@@ -165,7 +165,7 @@ namespace SOLROTIA.SystemStateBackup
 				progress = 30;
 
 				// Restore critical files and directories - 50%
-				UnmanagedRestore(userDirectory, @"c:\", false, 0);
+				UnmanagedRestore(userDirectory, TargetPath, false, 0);
 				progress = 90;
 
 				// Remove continuation utilities...
@@ -258,11 +258,12 @@ namespace SOLROTIA.SystemStateBackup
 			try
 			{
 				proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
-				proc.StartInfo.FileName = "Regrest.exe";
+				proc.StartInfo.FileName = userDirectory + @"\Regrest.exe";
+				proc.StartInfo.WorkingDirectory = userDirectory + @"\Registry Backup";
 				proc.StartInfo.CreateNoWindow = true;
 
 				// Arguments are the backup file, the file for the old hive, then the hive; names
-				// are relative to the current directory.
+				// are relative to the Registry Backup folder.
 				proc.StartInfo.Arguments = "software.bku software.old machine software";
 				proc.Start();
 				proc.WaitForExit();
