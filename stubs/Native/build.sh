@@ -3,4 +3,4 @@
 set -e
 cd "$(dirname "$0")"
 mkdir -p lib
-for n in user32 gdi32 EzImage; do cc -shared -fPIC -O2 -o lib/lib$n.so $n.c; done
+for f in *.c; do cc -shared -fPIC -O2 -o lib/lib${f%.c}.so $f; done
