@@ -130,6 +130,7 @@ Public Module FormService
         Task.TaskTimer.Start()
         Try
             If Task.BackupType = DataTypes.CopyType.DiskToDisk Then Throw New NotSupportedException("Image backups run through EzImage, not the file backup")
+            If String.IsNullOrEmpty(Task.BackupLocation) Then Throw New DirectoryNotFoundException("No backup location")
             If Not File.Exists(Task.SelectedFileList) Then Throw New FileNotFoundException("Job list not found", Task.SelectedFileList)
             Task.Phase = DataTypes.BackupTaslPhases.Scanning
             For Each Line As String In File.ReadAllLines(Task.SelectedFileList)

@@ -1,0 +1,143 @@
+Imports System.Runtime.Serialization.Formatters.Binary
+Imports System.Threading
+Imports BackgroundBackup
+Imports Xunit
+Imports DT = SOLROTIA.DataType.DataTypes
+
+' The Background Backup service as 009's Utility menu starts it. All tests share the service's
+' and the library's global state (schedules file, registry, tray), so they sit in one class.
+Public Class BackgroundBackupTests
+    Implements IDisposable
+
+    Private ReadOnly SchedulesFile As String = GlobalModeul.AppPath & "EzBackupScheulesList.dat"
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        File.Delete(SchedulesFile)
+    End Sub
+
+    Private Shared Function NewFolder() As String
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "bb-" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(dir)
+        Return dir
+    End Function
+
+    ' A saved configuration whose source and backup drives are the two folders.
+    Private Shared Sub Configure(src As String, target As String, mode As GlobalModeul.BackupModes)
+        Dim source As New DiskDrive(0, src, "Physical") With {.SymbolicName = "\\?\bb-src"}
+        Dim backup As New DiskDrive(1, target, "Physical") With {.SymbolicName = "\\?\bb-bak"}
+        GlobalModeul.SystemDisks.Clear()
+        GlobalModeul.SystemDisks.Add(source) : GlobalModeul.SystemDisks.Add(backup)
+        Dim cfg As New ConfigurationSetting.EzConfiguration With {.SourceDrive = source, .BackupDrive = backup,
+            .SourceDriveSymbolicName = source.SymbolicName, .BackupDriveSymbolicName = backup.SymbolicName,
+            .BackupMode = mode, .IsValidConfiguration = True}
+        Registry.LocalMachine.CreateSubKey("Software\SOLROTIA\EzBackup 5.0\").Close()
+        ConfigurationSetting.Save(cfg, New ConfigurationSetting.CurrentConfigurationInfo, True)
+        GlobalFunctions.SaveConfigurationPath(src & GlobalModeul.ConfigurationFile)
+    End Sub
+
+    ' One daily schedule of the job list, due now, saved as the Scheduling Editor saves it.
+    Private Function SaveDueSchedule(jobList As String) As DT.Schedule
+        Dim s As New DT.Schedule With {.ID = Guid.NewGuid().ToString(), .Valid = True, .IsEnabled = True,
+            .Type = "New/Modified Files", .Frequency = "Daily", .NextRun = Now, .Status = "Ready", .JobList = jobList}
+        Using fs As New FileStream(SchedulesFile, FileMode.Create)
+            Call New BinaryFormatter().Serialize(fs, New List(Of DT.Schedule) From {s})
+        End Using
+        Return s
+    End Function
+
+    Private Function SavedSchedule() As DT.Schedule
+        Using fs As New FileStream(SchedulesFile, FileMode.Open)
+            Return CType(New BinaryFormatter().Deserialize(fs), List(Of DT.Schedule)).Single()
+        End Using
+    End Function
+
+    ' Starts the service as the Utility menu does and lets its calendar run until done is true.
+    Private Shared Sub StartServiceUntil(done As Func(Of Boolean))
+        FormService.InitializeHardware(False)
+        FormService.InitializeSystemTray()
+        FormService.LoadSchedulesAppointments()
+        Dim limit As Date = Now.AddSeconds(15)
+        Do Until done() OrElse Now > limit
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Private Shared Function TrayText() As String
+        Dim tray = GetType(FormService).Assembly.GetType("BackgroundBackup.Scheduler").
+            GetProperty("mNotify", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Return CType(tray.GetValue(Nothing), NotifyIcon).Text
+    End Function
+
+    <Fact>
+    Public Sub DueSchedule_CopiesTheJobFiles_SavesItsStatus_ShowsProgressInTheTray()
+        Dim src As String = NewFolder(), target As String = NewFolder()
+        Directory.CreateDirectory(src & "docs")
+        File.WriteAllText(src & "docs/a.txt", "A")
+        File.WriteAllText(src & "docs/b.txt", "B")
+        File.WriteAllLines(src & "job.ezbjoblist", {src & "docs"})
+        Configure(src, target, GlobalModeul.BackupModes.FileBackup)
+        SaveDueSchedule(src & "job.ezbjoblist")
+
+        StartServiceUntil(Function() SavedSchedule().Status <> "Ready")
+
+        Dim copy As String = target & src.Substring(1) & "docs/"
+        Assert.Equal("A", File.ReadAllText(copy & "a.txt"))
+        Assert.Equal("B", File.ReadAllText(copy & "b.txt"))
+        Dim saved As DT.Schedule = SavedSchedule()
+        Assert.Equal("Success", saved.Status)
+        Assert.Equal(Today, saved.LastRun.Date)
+        Assert.Equal(Today.AddDays(1), saved.NextRun.Date)
+        Assert.Equal("EzGuard" & vbCrLf & "Backup in Progress 100%", TrayText())
+        Assert.Empty(FormService.RunningTasks)
+    End Sub
+
+    <Fact>
+    Public Sub HardDiskTarget_WithoutTheEzBackupLabel_IsRefused()
+        Dim src As String = NewFolder(), target As String = NewFolder()
+        File.WriteAllText(src & "a.txt", "A")
+        File.WriteAllLines(src & "job.ezbjoblist", {src & "a.txt"})
+        Configure(src, target, GlobalModeul.BackupModes.BackupToHardDiskDrive)
+        SaveDueSchedule(src & "job.ezbjoblist")
+        FormService.RunningTasks.Clear()
+
+        ' A refused task stays in the running list; nothing is copied or saved.
+        StartServiceUntil(Function() FormService.RunningTasks.Count > 0)
+
+        Assert.NotEqual("EzBackup", GlobalModeul.FSys.GetDrive(target).VolumeName)
+        Assert.Single(FormService.RunningTasks)
+        Assert.Empty(Directory.GetFiles(target, "a.txt", SearchOption.AllDirectories))
+        Assert.Equal("Ready", SavedSchedule().Status)
+        FormService.RunningTasks.Clear()
+    End Sub
+
+    ' Guest volumes: the first run copies every file, the next only the new and the modified ones.
+    <Fact>
+    Public Sub GuestVolumes_CopyOnlyNewOrModifiedFiles()
+        Dim src As String = NewFolder(), target As String = NewFolder(), guest As String = NewFolder()
+        File.WriteAllText(guest & "a.txt", "A")
+        File.WriteAllText(guest & "b.txt", "B")
+        File.WriteAllLines(src & "job.ezbjoblist", {"*--GuestVolumes Start:", guest.TrimEnd("/"c), "*--GuestVolumes End:"})
+        Dim run = Function()
+                      Dim task As DT.EzBackupTask = FormService.CreateBackupTask("Test", Nothing, DT.CopyType.NewAndModifiedFiles,
+                                                                                New DiskDrive(0, src), New DiskDrive(1, target))
+                      task.SelectedFileList = src & "job.ezbjoblist"
+                      task.lblHeader = New Label
+                      FormService.StartBackupTask(task)
+                      FormService.RunningTasks.Clear()
+                      Return task
+                  End Function
+
+        Assert.Equal(2, run().ToatalFilesBackutup)
+        File.WriteAllText(guest & "b.txt", "B2")
+        File.SetLastWriteTime(guest & "b.txt", Now.AddMinutes(1))
+        File.WriteAllText(guest & "c.txt", "C")
+        Dim second As DT.EzBackupTask = run()
+
+        Assert.Equal(2, second.ToatalFilesBackutup)
+        Assert.Equal("Success", second.Log.Status)
+        Assert.Equal(New String() {"b.txt", "c.txt"}, File.ReadAllLines("GestFileList.txt").Where(Function(l) l <> "").
+                     Select(Function(l) Path.GetFileName(l)).OrderBy(Function(n) n).ToArray())
+    End Sub
+
+End Class
