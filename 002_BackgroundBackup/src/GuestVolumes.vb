@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Windows.Forms
 Imports SOLROTIA.DataType
-Module GuestVolumes
+Public Module GuestVolumes
 
     Public FSys As Scripting.FileSystemObject = New Scripting.FileSystemObjectClass
     ''' <summary>

@@ -77,7 +77,7 @@ Public Class BackgroundBackupTests
         File.WriteAllText(src & "docs/b.txt", "B")
         File.WriteAllLines(src & "job.ezbjoblist", {src & "docs"})
         Configure(src, target, GlobalModeul.BackupModes.FileBackup)
-        SaveDueSchedule(src & "job.ezbjoblist")
+        Dim due As DT.Schedule = SaveDueSchedule(src & "job.ezbjoblist")
 
         StartServiceUntil(Function() SavedSchedule().Status <> "Ready")
 
@@ -86,8 +86,8 @@ Public Class BackgroundBackupTests
         Assert.Equal("B", File.ReadAllText(copy & "b.txt"))
         Dim saved As DT.Schedule = SavedSchedule()
         Assert.Equal("Success", saved.Status)
-        Assert.Equal(Today, saved.LastRun.Date)
-        Assert.Equal(Today.AddDays(1), saved.NextRun.Date)
+        Assert.InRange(saved.LastRun, due.NextRun, Now)
+        Assert.Equal(due.NextRun.AddDays(1), saved.NextRun)
         Assert.Equal("EzGuard" & vbCrLf & "Backup in Progress 100%", TrayText())
         Assert.Empty(FormService.RunningTasks)
     End Sub
