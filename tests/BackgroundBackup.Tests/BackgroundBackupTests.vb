@@ -10,9 +10,11 @@ Public Class BackgroundBackupTests
     Implements IDisposable
 
     Private ReadOnly SchedulesFile As String = GlobalModeul.AppPath & "EzBackupScheulesList.dat"
+    Private ReadOnly PreviousConfiguration As String = GlobalFunctions.GetConfigurationPath()
 
     Public Sub Dispose() Implements IDisposable.Dispose
         File.Delete(SchedulesFile)
+        GlobalFunctions.SaveConfigurationPath(PreviousConfiguration)
     End Sub
 
     Private Shared Function NewFolder() As String
