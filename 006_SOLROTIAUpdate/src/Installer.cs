@@ -158,8 +158,6 @@ namespace SOLROTIA.Update
                                 throw new ArgumentException("Install path is outside the application folder: " + destFile, "RelativeInstallPath");
                             }
 
-                            File.Delete(srcFile);
-
                             // If the new file exists then delete/overwrite
                             if (File.Exists(srcFile))
                             {
