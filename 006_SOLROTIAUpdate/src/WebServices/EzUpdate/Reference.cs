@@ -55,6 +55,7 @@ namespace SOLROTIA.Update.WebServices.EzUpdate {
     /// <summary>Products, versions, components and files: the current version information
     /// file of an installed program, and the updates the service answers.</summary>
     [XmlType(Namespace=EzUpdate.Ns)]
+    [XmlRoot(Namespace=EzUpdate.Ns)]
     public class VersionInformation {
         [XmlElement("Product")]
         public Product[] Product { get; set; }
