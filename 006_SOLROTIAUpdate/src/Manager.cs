@@ -321,7 +321,7 @@ namespace SOLROTIA.Update
 		{
 			// Shut down the calling application before the update and relaunch it afterwards
 			BeforeUpdate_ExitProcess = Process.GetCurrentProcess().Id;
-			AfterUpdate_LaunchApp = Process.GetCurrentProcess().MainModule.FileName;
+			AfterUpdate_LaunchApp = System.Reflection.Assembly.GetEntryAssembly().Location;
 			RunUpdateAsSeparateProcess = true;
 
 			Debug.WriteLine("--> Starting update of current process...");
