@@ -8,7 +8,7 @@ using Xunit;
 
 // Runs 006's Manager against the stand-in servers (stubs/Servers, default data folder and port):
 // the update service answers from the FTP root, where each test puts its own product's versions.
-public class ManagerTests
+public class ManagerTests : IDisposable
 {
     const string Ftp = "/tmp/suite-servers/ftp";
     readonly string Product = "EzMigrationTest" + Guid.NewGuid().ToString("N").Substring(0, 8);
@@ -37,6 +37,13 @@ public class ManagerTests
             "<VersionInformation xmlns=\"http://updates.example/webservices/EzUpdate\"><Product Name=\"" + Product + "\" LatestVersion=\"1.0.0.0\">" +
             "<Versions><Version Number=\"1.0.0.0\"><Components><Component Name=\"Program\" Version=\"1.0.0.0\" />" +
             "<Component Name=\"Help\" Version=\"1.0.0.0\" /><Component Name=\"Drivers\" Version=\"1.0.0.0\" /></Components></Version></Versions></Product></VersionInformation>");
+    }
+
+    public void Dispose()
+    {
+        Environment.CurrentDirectory = Path.GetTempPath();
+        Directory.Delete(InstallDir, true);
+        if (Directory.Exists(Path.Combine(Ftp, Product))) Directory.Delete(Path.Combine(Ftp, Product), true);
     }
 
     string Offer(string version, string component, string file, string text)
