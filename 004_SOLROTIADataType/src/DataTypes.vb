@@ -103,6 +103,13 @@ Public Class DataTypes
         Syncronize
         TimeMachine
         VirtualMirror
+        ExactCopy_Sync
+        Synchronization
+        ImageCloudBackup
+        Network
+        Select_Normall
+        Normal
+        Server
     End Enum
 
     ''' <summary>

@@ -1022,6 +1022,7 @@ Public Class Enums
     Public Enum ServerTypes
         FTP
         WEB
+        Automatic
     End Enum
 
     Public Enum ServerType

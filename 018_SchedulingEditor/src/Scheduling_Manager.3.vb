@@ -264,10 +264,10 @@ Partial Public Class Scheduling_Manager
 
         Select Case BackupMode
 
-            Case BackupModes.ExactCopy_Sync : BackupTypes.ValueListItems.Add("New/Modified Files")
+            Case DataTypes.BackupModes.ExactCopy_Sync : BackupTypes.ValueListItems.Add("New/Modified Files")
                 BackupTypes.ValueListItems.Add("Selected Files")
 
-            Case BackupModes.Synchronization : BackupTypes.ValueListItems.Add("Syncronize Data")
+            Case DataTypes.BackupModes.Synchronization : BackupTypes.ValueListItems.Add("Syncronize Data")
                 If AlllowCarbonCopy Then
                     BackupTypes.ValueListItems.Add("Selected Files")
                 End If
@@ -282,7 +282,7 @@ Partial Public Class Scheduling_Manager
 
                 Next
 
-            Case BackupModes.ImageBackup
+            Case DataTypes.BackupModes.ImageBackup
                 BackupTypes.ValueListItems.Add("Image Backup")
                 If AlllowCarbonCopy Then
                     BackupTypes.ValueListItems.Add("Selected Files")
@@ -294,7 +294,7 @@ Partial Public Class Scheduling_Manager
                     End If
                 Next
 
-            Case BackupModes.ImageCloudBackup
+            Case DataTypes.BackupModes.ImageCloudBackup
                 BackupTypes.ValueListItems.Add("Selected Files")
 
                 For Each Schedul In Schedules

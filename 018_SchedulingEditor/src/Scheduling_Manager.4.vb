@@ -29,14 +29,14 @@ Partial Public Class Scheduling_Manager
     ''' </summary>
     Private Function IsBackupTypeCorrect(ByVal sch As Schedule) As Boolean
         Select Case GlobalModule.BackupMode
-            Case BackupModes.Network
+            Case SOLROTIA.DataType.DataTypes.BackupModes.Network
                 If sch.Type = "Image Backup" OrElse sch.Type = "Syncronize" OrElse sch.Type = "Syncronize Data" Then Return False
-            Case BackupModes.Select_Normall
+            Case SOLROTIA.DataType.DataTypes.BackupModes.Select_Normall
                 ' Just make sure all options are selected....
                 If sch.Type = "Image Backup" OrElse (sch.Type = "Selected Files" AndAlso sch.BackupLocation = SOLROTIA.DataType.Enums.BackupLocations.Local) OrElse sch.Type = "New/Modified Files" Then Return False
-            Case BackupModes.Normal
+            Case SOLROTIA.DataType.DataTypes.BackupModes.Normal
                 If sch.Type = "New/Modified Files" OrElse (sch.Type = "Selected Files" AndAlso sch.BackupLocation = SOLROTIA.DataType.Enums.BackupLocations.Local) OrElse sch.Type = "Syncronize Data" Then Return False
-            Case BackupModes.Server
+            Case SOLROTIA.DataType.DataTypes.BackupModes.Server
                 If sch.Type = "New/Modified Files" OrElse sch.Type = "Image Backup" OrElse sch.Type = "Syncronize Data" Then Return False
         End Select
         ' Types are compared as exact, case-sensitive strings, so the spellings must match the
@@ -53,7 +53,7 @@ Partial Public Class Scheduling_Manager
     Private Function IsBackupFreqCorrect(ByVal sch As Schedule) As Boolean
 
         Select Case GlobalModule.BackupMode
-            Case BackupModes.Normal
+            Case SOLROTIA.DataType.DataTypes.BackupModes.Normal
                 If sch.Frequency = "System Shutdown" Then Return False
         End Select
         Return True
@@ -103,7 +103,7 @@ Partial Public Class Scheduling_Manager
         AddHandler tree.MouseEnterElement, AddressOf tree_MouseEnterElement
 
 
-        If File.Exists(Schedule.JobList) Then
+        If IO.File.Exists(Schedule.JobList) Then
             LoadJobListToTreeView(Schedule.JobList, tree)
         End If
 

@@ -8,10 +8,6 @@ Imports Infragistics.Win
 Partial Public Class Scheduling_Manager
     Inherits System.Windows.Forms.Form
 
-#Region "WndProc"
-    Private Const WM_COPYDATA As Integer = 74
-#End Region
-
     Private Sub TbScheduleDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim CurrentSchedule = New SOLROTIA.DataType.DataTypes.Schedule
         Dim ScheduleID As String
