@@ -12,7 +12,7 @@ Imports SOLROTIA.DataType.Enums
 Partial Public Class Scheduling_Manager
     Inherits System.Windows.Forms.Form
 
-    Private Sub ugrScheduls_AfterRowActivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ugrScheduls_AfterRowActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles ugrScheduls.AfterRowActivate
         Dim row As UltraGridRow = ugrScheduls.ActiveRow
         If row Is Nothing = True Then Exit Sub
         'format selected row
@@ -250,7 +250,7 @@ Partial Public Class Scheduling_Manager
         Return 0
     End Function
 
-    Private Sub ugrScheduls_DoubleClickRow(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.DoubleClickRowEventArgs)
+    Private Sub ugrScheduls_DoubleClickRow(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.DoubleClickRowEventArgs) Handles ugrScheduls.DoubleClickRow
         Dim Row As UltraGridRow = e.Row
         If Row.Index = -1 Then
             AddNewSchedule()

@@ -32,7 +32,7 @@ Partial Public Class Scheduling_Manager
 
 #Region ".  Shcedules  ."
 
-    Private Sub ugrScheduls_InitializeLayout(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs)
+    Private Sub ugrScheduls_InitializeLayout(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles ugrScheduls.InitializeLayout
 
         Dim Date1 As New UltraDateTimeEditor
         Dim Date2 As New UltraDateTimeEditor

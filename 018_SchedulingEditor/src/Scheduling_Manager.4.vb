@@ -247,7 +247,7 @@ Partial Public Class Scheduling_Manager
 #End Region
 
 #Region "Control Each fre vs next run Operation execution...."
-    Private Sub ugrScheduls_AfterCellUpdate(ByVal sender As Object, ByVal e As CellEventArgs)
+    Private Sub ugrScheduls_AfterCellUpdate(ByVal sender As Object, ByVal e As CellEventArgs) Handles ugrScheduls.AfterCellUpdate
 
         ' Only edits to the active row are handled. Changes that other rows receive from code are
         ' ignored.
@@ -314,7 +314,7 @@ Partial Public Class Scheduling_Manager
 
     End Sub
     ' We Have to manage Frequuency list according to situation of other rows
-    Private Sub ugrScheduls_BeforeCellListDropDown(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CancelableCellEventArgs)
+    Private Sub ugrScheduls_BeforeCellListDropDown(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CancelableCellEventArgs) Handles ugrScheduls.BeforeCellListDropDown
         ' Make Sure That frequency List which will be display is that OrginalDisplayList & Has a free setting for Curent Row 
         Dim ActiveRow As UltraGridRow = Me.ugrScheduls.ActiveRow
 
@@ -374,7 +374,7 @@ Partial Public Class Scheduling_Manager
     End Sub
 
 
-    Private Sub ugrScheduls_AfterCellListCloseUp(ByVal sender As Object, ByVal e As CellEventArgs)
+    Private Sub ugrScheduls_AfterCellListCloseUp(ByVal sender As Object, ByVal e As CellEventArgs) Handles ugrScheduls.AfterCellListCloseUp
         Dim l As SOLROTIA.DataType.Enums.BackupLocations
         Dim ActiveRow As UltraGridRow
         Dim NextRun As New UltraDateTimeEditor

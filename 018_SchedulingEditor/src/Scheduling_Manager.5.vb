@@ -140,7 +140,7 @@ Partial Public Class Scheduling_Manager
 
 #End Region
 
-    Private Sub ugrScheduls_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs)
+    Private Sub ugrScheduls_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles ugrScheduls.CellChange
         Dim thisrow As UltraGridRow
         thisrow = Me.ugrScheduls.ActiveRow
         If thisrow Is Nothing Then Return
@@ -157,7 +157,7 @@ Partial Public Class Scheduling_Manager
     End Sub
 
 
-    Private Sub ugrScheduls_ClickCell(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.ClickCellEventArgs)
+    Private Sub ugrScheduls_ClickCell(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.ClickCellEventArgs) Handles ugrScheduls.ClickCell
 
         Dim p As Point = Me.ugrScheduls.PointToClient(Control.MousePosition)
 

@@ -395,7 +395,7 @@ Partial Public Class Scheduling_Manager
 
     End Sub
 
-    Private Sub ugrScheduls_BeforeCellActivate(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CancelableCellEventArgs)
+    Private Sub ugrScheduls_BeforeCellActivate(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CancelableCellEventArgs) Handles ugrScheduls.BeforeCellActivate
         Dim SchduleRow As UltraGridRow = e.Cell.Row
         ' Locked LightGray rows reject cell activation.
         If SchduleRow.Appearance.BackColor = Color.LightGray Then
@@ -438,11 +438,11 @@ Partial Public Class Scheduling_Manager
         Me.Dispose()
     End Sub
 
-    Private Sub CreateNewScheduleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CreateNewScheduleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreateNewScheduleToolStripMenuItem.Click
         AddNewSchedule()
     End Sub
 
-    Private Sub ugrScheduls_BeforeRowActivate(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.RowEventArgs)
+    Private Sub ugrScheduls_BeforeRowActivate(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.RowEventArgs) Handles ugrScheduls.BeforeRowActivate
         If e.Row.Appearance.BackColor = Color.LightGray Then
             ugrScheduls.Rows(e.Row.Index).Cells("Frequency").Style = ColumnStyle.Edit
             ugrScheduls.Rows(e.Row.Index).Cells("Next Run").Style = ColumnStyle.Edit
@@ -470,11 +470,11 @@ Partial Public Class Scheduling_Manager
 
     End Sub
 
-    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
     End Sub
 
-    Private Sub DeleteAllSchedulesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeleteAllSchedulesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteAllSchedulesToolStripMenuItem.Click
         Dim tsmenu As ToolStripItem = sender
         Dim CurrentSchdule As SOLROTIA.DataType.DataTypes.Schedule = tsmenu.Tag
         Dim RowsArray As New ArrayList
@@ -496,7 +496,7 @@ Partial Public Class Scheduling_Manager
         End If
     End Sub
 
-    Private Sub SaveAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAllToolStripMenuItem.Click
         If MsgBox("Save all schedules?", MsgBoxStyle.YesNo, "Schedule Manager") = MsgBoxResult.Yes Then
             For Each SchduleRow As UltraGridRow In ugrScheduls.Rows
                 If SchduleRow.Cells("Job #").Tag = True Then
@@ -506,7 +506,7 @@ Partial Public Class Scheduling_Manager
         End If
     End Sub
 
-    Private Sub TBJobListName_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TBJobListName_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TBJobListName.Click
         ' The placeholder is cleared only when it is still the exact text, so a typed name is
         ' kept.
         If TBJobListName.Text = NewTaskListName Then
@@ -516,7 +516,7 @@ Partial Public Class Scheduling_Manager
 
     End Sub
 
-    Private Sub TBJobListName_LostFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TBJobListName_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles TBJobListName.LostFocus
 
         ' Empty text brings the placeholder back in red.
         If TBJobListName.Text = "" Then

@@ -8,7 +8,7 @@ Imports Infragistics.Win
 Partial Public Class Scheduling_Manager
     Inherits System.Windows.Forms.Form
 
-    Private Sub TbScheduleDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TbScheduleDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TbScheduleDescription.TextChanged
         Dim CurrentSchedule = New SOLROTIA.DataType.DataTypes.Schedule
         Dim ScheduleID As String
         If ugrScheduls.ActiveRow Is Nothing Then Exit Sub
@@ -26,7 +26,7 @@ Partial Public Class Scheduling_Manager
 
     End Sub
 
-    Private Sub ugrScheduls_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs)
+    Private Sub ugrScheduls_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles ugrScheduls.BeforeRowsDeleted
         e.DisplayPromptMsg = False
     End Sub
 
@@ -51,6 +51,16 @@ Partial Public Class Scheduling_Manager
     End Function
 
     Public Sub Start(ByVal Configuration As SOLROTIA.DataType.ConfigurationSetting.CurrentConfigurationInfo, Optional ByVal CarbonCopy As Boolean = False)
+        UseConfiguration(Configuration, CarbonCopy)
+
+        Me.ShowDialog()
+        Me.Text = "Scheduling Editor"
+    End Sub
+
+    Private Started As Boolean
+
+    Private Sub UseConfiguration(ByVal Configuration As SOLROTIA.DataType.ConfigurationSetting.CurrentConfigurationInfo, ByVal CarbonCopy As Boolean)
+        Started = True
         CurrentConfiguration = Configuration
         SourceVolumes = Configuration.SourceDrive.Volumes
         TargetVolumes = Configuration.BackupDrive.Volumes
@@ -59,9 +69,6 @@ Partial Public Class Scheduling_Manager
         AlllowCarbonCopy = CarbonCopy
         IntializeSpecificBackupModeSetting()
         LoadSchedulesEditor(0)
-
-        Me.ShowDialog()
-        Me.Text = "Scheduling Editor"
     End Sub
 
     Private Sub IntializeSpecificBackupModeSetting()
@@ -99,7 +106,7 @@ Partial Public Class Scheduling_Manager
         ugrScheduls.DisplayLayout.Bands(0).Columns.Item("Backup To..").ValueList = BackupLocations
     End Sub
 
-    Private Sub PrintSchedules_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintSchedules_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintSchedules.Click
         Dim PrintDialog1 As New PrintDialog
         With PrintDialog1
             .AllowPrintToFile = True
@@ -219,8 +226,8 @@ Partial Public Class Scheduling_Manager
         Return s.PadRight(s.Length + Math.Max(n - s.Length, 0) \ 2).PadLeft(n).Substring(0, n)
     End Function
 
-    Private Sub HelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub HelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItem.Click
+        ShowHelpTopic("Home Screen")
     End Sub
 
 #Region "Send EzBackup Message"
@@ -326,7 +333,7 @@ Partial Public Class Scheduling_Manager
 
     End Sub
 
-    Private Sub BtnMore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnMore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         Dim EzAccountManager As New EzUtilities.FTPAccountWizard
         Me.BtnEdit.Enabled = False
         Dim Brandlocatin As DataType.Enums.BackupLocations = Enums.BackupLocations.Same
@@ -350,7 +357,7 @@ Partial Public Class Scheduling_Manager
 
     End Sub
 
-    Private Sub ugrScheduls_MouseEnterElement(ByVal sender As System.Object, ByVal e As Infragistics.Win.UIElementEventArgs)
+    Private Sub ugrScheduls_MouseEnterElement(ByVal sender As System.Object, ByVal e As Infragistics.Win.UIElementEventArgs) Handles ugrScheduls.MouseEnterElement
         Dim Cell As UltraWinGrid.UltraGridCell = e.Element.GetContext(GetType(Infragistics.Win.UltraWinGrid.UltraGridCell))
         If Cell Is Nothing Then Exit Sub
         Dim Row As UltraWinGrid.UltraGridRow = Cell.Row
@@ -456,7 +463,7 @@ Partial Public Class Scheduling_Manager
 
     End Sub
 
-    Private Sub ugrScheduls_BeforeRowDeactivate(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub ugrScheduls_BeforeRowDeactivate(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ugrScheduls.BeforeRowDeactivate
         Dim Row As UltraWinGrid.UltraGridRow = ugrScheduls.ActiveRow
         If Row.Cells.Item("Details").Value = "Should be saved" Then
             SaveCurrentSchedule(Row, True)

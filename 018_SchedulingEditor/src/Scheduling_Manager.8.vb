@@ -364,7 +364,11 @@ Partial Public Class Scheduling_Manager
                         fileInodeNode.Override.NodeStyle = Infragistics.Win.UltraWinTree.NodeStyle.CheckBox
                     End If
 
-                    fileInodeNode.LeftImages.Add(WinAPI.GetSmallIconForPath(fileInodeNode.Key).ToBitmap)
+                    Try
+                        fileInodeNode.LeftImages.Add(WinAPI.GetSmallIconForPath(fileInodeNode.Key).ToBitmap)
+                    Catch ex As Exception
+                        ' No shell icon (no shell32 on Mono): the folder keeps the default icon.
+                    End Try
                     Try
                         ' A folder holding anything gets a placeholder child keyed
                         ' "<folder>\FAKE_NODE" so the tree draws an expansion indicator before its
@@ -539,7 +543,7 @@ Partial Public Class Scheduling_Manager
     ''' &lt;appPath&gt;JobLists\&lt;name&gt;.ezbjoblist. The row's "Backup Type" cell Tag holds its
     ''' tree, and the "Frequency" cell Tag holds the path of the job list loaded into that tree.
     ''' </summary>
-    Private Sub TaskFilesList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TaskFilesList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TaskFilesList.SelectedIndexChanged
 
         Dim DataRow As UltraGridRow
 

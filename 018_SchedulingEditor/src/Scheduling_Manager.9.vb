@@ -24,7 +24,7 @@ Partial Public Class Scheduling_Manager
     ''' Trimming therefore repeats until the text passes both checks. For example, a 103-character
     ''' paste is cut back to 100.
     ''' </summary>
-    Private Sub TBJobListName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TBJobListName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBJobListName.TextChanged
         Dim p As New Point ' Declare p to 0,0 point.
 
         Try
@@ -56,7 +56,7 @@ Partial Public Class Scheduling_Manager
     ''' The first list entry gets no menu. The items are rebuilt on every opening, so each Tag holds
     ''' the list name selected at that moment.
     ''' </summary>
-    Private Sub ContextMenuJobList_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub ContextMenuJobList_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuJobList.Opening
         If TaskFilesList.SelectedIndex = 0 Then
             e.Cancel = True
             Exit Sub
@@ -185,6 +185,15 @@ Partial Public Class Scheduling_Manager
 
 
         ToolTipManager.SetUltraToolTip(BtnEdit, New Infragistics.Win.UltraWinToolTip.UltraToolTipInfo("Click here to Create, Edit or Delete a Backup Location", Infragistics.Win.ToolTipImage.Info, Nothing, Infragistics.Win.DefaultableBoolean.True))
+
+        ' Opened with New and ShowDialog instead of Start: the editor loads the current configuration.
+        If Not Started Then
+            Dim Configuration As New ConfigurationSetting.CurrentConfigurationInfo
+            ConfigurationSetting.Load(Configuration)
+            If Configuration.SourceDrive Is Nothing Then Configuration.SourceDrive = New DiskDrive
+            If Configuration.BackupDrive Is Nothing Then Configuration.BackupDrive = New DiskDrive
+            UseConfiguration(Configuration, False)
+        End If
 
     End Sub
 

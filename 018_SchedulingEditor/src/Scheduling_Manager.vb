@@ -218,7 +218,7 @@ Partial Public Class Scheduling_Manager
     End Sub
 
 
-    Private Sub UTreeSites_AfterSelect(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinTree.SelectEventArgs)
+    Private Sub UTreeSites_AfterSelect(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinTree.SelectEventArgs) Handles UTreeSites.AfterSelect
 
 
         ' These controls start disabled and are re-enabled only when an FTP account is matched
@@ -400,7 +400,7 @@ Partial Public Class Scheduling_Manager
     ''' With nothing selected, Item(0) throws; the exception is swallowed so the new selection still
     ''' proceeds.
     ''' </summary>
-    Private Sub UTreeSites_BeforeSelect(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinTree.BeforeSelectEventArgs)
+    Private Sub UTreeSites_BeforeSelect(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinTree.BeforeSelectEventArgs) Handles UTreeSites.BeforeSelect
         Try
             Dim SelectedNode As SelectedNodesCollection = UTreeSites.SelectedNodes
             SelectedNode.Item(0).Override.NodeAppearance.BackColor = Color.White

@@ -5,3 +5,8 @@
 
 intptr_t GetDC(intptr_t hwnd) { (void)hwnd; return 1; }
 int ReleaseDC(intptr_t hwnd, intptr_t hdc) { (void)hwnd; return hdc != 0; }
+
+/* No other program's window exists here: FindWindow finds none, and a message sent to a window
+   goes nowhere and returns 0. */
+intptr_t FindWindow(const void *cls, const char *name) { (void)cls; (void)name; return 0; }
+intptr_t SendMessage(intptr_t hwnd, unsigned msg, intptr_t wparam, intptr_t lparam) { (void)hwnd; (void)msg; (void)wparam; (void)lparam; return 0; }
