@@ -103,13 +103,6 @@ Public Class DataTypes
         Syncronize
         TimeMachine
         VirtualMirror
-        ExactCopy_Sync
-        Synchronization
-        ImageCloudBackup
-        Network
-        Select_Normall
-        Normal
-        Server
     End Enum
 
     ''' <summary>

@@ -30,6 +30,9 @@ Public Module GlobalModeul
         OffSiteCopy
         BackupToNetworkLocation
         BackupToHardDiskDrive
+        ExactCopy_Sync
+        Synchronization
+        ImageCloudBackup
     End Enum
 
     <Serializable()> Public Class ApplicationList

@@ -264,10 +264,10 @@ Partial Public Class Scheduling_Manager
 
         Select Case BackupMode
 
-            Case DataTypes.BackupModes.ExactCopy_Sync : BackupTypes.ValueListItems.Add("New/Modified Files")
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.ExactCopy_Sync : BackupTypes.ValueListItems.Add("New/Modified Files")
                 BackupTypes.ValueListItems.Add("Selected Files")
 
-            Case DataTypes.BackupModes.Synchronization : BackupTypes.ValueListItems.Add("Syncronize Data")
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.Synchronization : BackupTypes.ValueListItems.Add("Syncronize Data")
                 If AlllowCarbonCopy Then
                     BackupTypes.ValueListItems.Add("Selected Files")
                 End If
@@ -282,7 +282,7 @@ Partial Public Class Scheduling_Manager
 
                 Next
 
-            Case DataTypes.BackupModes.ImageBackup
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.ImageBackup
                 BackupTypes.ValueListItems.Add("Image Backup")
                 If AlllowCarbonCopy Then
                     BackupTypes.ValueListItems.Add("Selected Files")
@@ -294,7 +294,7 @@ Partial Public Class Scheduling_Manager
                     End If
                 Next
 
-            Case DataTypes.BackupModes.ImageCloudBackup
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.ImageCloudBackup
                 BackupTypes.ValueListItems.Add("Selected Files")
 
                 For Each Schedul In Schedules

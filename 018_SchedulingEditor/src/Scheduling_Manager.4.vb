@@ -29,14 +29,14 @@ Partial Public Class Scheduling_Manager
     ''' </summary>
     Private Function IsBackupTypeCorrect(ByVal sch As Schedule) As Boolean
         Select Case GlobalModule.BackupMode
-            Case SOLROTIA.DataType.DataTypes.BackupModes.Network
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.Network
                 If sch.Type = "Image Backup" OrElse sch.Type = "Syncronize" OrElse sch.Type = "Syncronize Data" Then Return False
-            Case SOLROTIA.DataType.DataTypes.BackupModes.Select_Normall
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.Select_Normall
                 ' Just make sure all options are selected....
                 If sch.Type = "Image Backup" OrElse (sch.Type = "Selected Files" AndAlso sch.BackupLocation = SOLROTIA.DataType.Enums.BackupLocations.Local) OrElse sch.Type = "New/Modified Files" Then Return False
-            Case SOLROTIA.DataType.DataTypes.BackupModes.Normal
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.Normal
                 If sch.Type = "New/Modified Files" OrElse (sch.Type = "Selected Files" AndAlso sch.BackupLocation = SOLROTIA.DataType.Enums.BackupLocations.Local) OrElse sch.Type = "Syncronize Data" Then Return False
-            Case SOLROTIA.DataType.DataTypes.BackupModes.Server
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.Server
                 If sch.Type = "New/Modified Files" OrElse sch.Type = "Image Backup" OrElse sch.Type = "Syncronize Data" Then Return False
         End Select
         ' Types are compared as exact, case-sensitive strings, so the spellings must match the
@@ -53,7 +53,7 @@ Partial Public Class Scheduling_Manager
     Private Function IsBackupFreqCorrect(ByVal sch As Schedule) As Boolean
 
         Select Case GlobalModule.BackupMode
-            Case SOLROTIA.DataType.DataTypes.BackupModes.Normal
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.Normal
                 If sch.Frequency = "System Shutdown" Then Return False
         End Select
         Return True
