@@ -3,7 +3,8 @@ Imports System.Drawing.Printing
 ''' <summary>
 ''' Prints or previews a fixed-width text report: a title, a subtitle, up to four column-header
 ''' lines and the report text, in a monospaced font sized so that CharsPerLine characters fill
-''' the printable width, over as many pages as the text needs.
+''' the printable width, over as many pages as the text needs. Print goes to the default printer;
+''' where no printer is installed the report is previewed instead.
 ''' </summary>
 Public Class CPrintReportString
 
@@ -115,7 +116,7 @@ Public Class CPrintReportString
         AddHandler doc.BeginPrint, Sub(s, e) doc.NextLine = 0
         AddHandler doc.PrintPage, AddressOf PrintPage
 
-        If mode = PrintPreview.Print Then
+        If mode = PrintPreview.Print AndAlso doc.PrinterSettings.IsValid Then
             doc.Print()
         Else
             Using dlg As New PrintPreviewDialog

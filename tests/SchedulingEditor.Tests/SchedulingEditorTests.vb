@@ -1,0 +1,156 @@
+Imports System.Reflection
+Imports Infragistics.Win.UltraWinGrid
+Imports Scheduling_Editor
+Imports SOLROTIA.DataType.DataTypes
+Imports Xunit
+
+' Runs 018's jobs through the Scheduling Editor as 009 opens it (New, then shown), answering the
+' dialogs it shows the way a user would.
+Public Class SchedulingEditorTests
+    Implements IDisposable
+    Shared ReadOnly AppPath As String = Application.StartupPath & Path.DirectorySeparatorChar
+    Shared ReadOnly GlobalModule As Type = GetType(Scheduling_Manager).Assembly.GetType("Scheduling_Editor.GlobalModule")
+    ReadOnly Shown As New List(Of String)
+    Private Answer As String = "Yes"
+    WithEvents DialogTimer As New Timer With {.Interval = 200}
+
+    Sub New()
+        File.Delete(AppPath & "EzBackupScheulesList.dat")
+        File.Delete(AppPath & "FTPAcounts.dat")
+        If Directory.Exists(AppPath & "JobLists") Then Directory.Delete(AppPath & "JobLists", True)
+        DialogTimer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DialogTimer.Dispose()
+    End Sub
+
+    Shared Function Inv(o As Object, name As String, ParamArray args() As Object) As Object
+        Dim t As Type = If(TypeOf o Is Type, DirectCast(o, Type), o.GetType())
+        Return t.GetMethod(name, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static).Invoke(If(TypeOf o Is Type, Nothing, o), args)
+    End Function
+
+    Shared Function Mem(o As Object, name As String) As Object
+        Dim t As Type = If(TypeOf o Is Type, DirectCast(o, Type), o.GetType())
+        Const all As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
+        Dim p As PropertyInfo = t.GetProperty(name, all)
+        Dim target As Object = If(TypeOf o Is Type, Nothing, o)
+        Return If(p IsNot Nothing, p.GetValue(target), t.GetField(name, all).GetValue(target))
+    End Function
+
+    ' Answers each dialog: message boxes with Answer, the location wizard with an FTP site, the
+    ' print dialog with OK; a print preview is kept in Shown as its report's lines.
+    Private Sub DialogTimer_Tick(sender As Object, e As EventArgs) Handles DialogTimer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            Select Case f.GetType.Name
+                Case "MessageBoxForm", "frmEzbMsgBox"
+                    Shown.Add(String.Join(" ", f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(f))) &
+                              String.Join(" ", f.Controls.Find("lblMessage", True).Select(Function(c) c.Text)))
+                    Dim buttons = AllControls(f).OfType(Of IButtonControl).Cast(Of Control).Where(Function(b) b.Visible).ToList()
+                    CType(If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "").Trim = Answer), buttons.First), IButtonControl).PerformClick()
+                Case "FTPAccountWizard"
+                    Dim v = {"TBSiteName", "Updates Site", "TBSiteIP", "ftp.updates.example", "TBUserName", "updatesvc", "TBPassword", "<FTP_PASSWORD>"}
+                    For i As Integer = 0 To v.Length - 1 Step 2
+                        CType(Mem(f, v(i)), Control).Text = v(i + 1)
+                    Next
+                    CType(Mem(f, "BtnOK"), Button).PerformClick()
+                Case "DialogForm"
+                    AllControls(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                Case "PrintPreviewDialog"
+                    Dim report = CType(CType(f, PrintPreviewDialog).Document, CPrintReportString.ReportDocument)
+                    Shown.Add(report.Title & vbLf & String.Join(vbLf, report.Headers.Concat(report.Lines)))
+                    f.Close()
+            End Select
+        Next
+    End Sub
+
+    Shared Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    Shared Function Open() As Scheduling_Manager
+        Dim f As New Scheduling_Manager
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ' What a user does for a new schedule: Schedule > Create, pick the type and the next run.
+    Shared Function AddSchedule(f As Scheduling_Manager, type As String, nextRun As Date) As UltraGridRow
+        CType(Mem(f, "CreateNewScheduleToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+        Dim row As UltraGridRow = f.Controls.Find("ugrScheduls", True).Cast(Of UltraGrid).First.ActiveRow
+        row.Cells("Backup Type").Value = type
+        row.Cells("Next Run").Value = nextRun
+        Return row
+    End Function
+
+    Shared Function Saved() As List(Of Schedule)
+        Using s As New FileStream(AppPath & "EzBackupScheulesList.dat", FileMode.Open)
+            Return CType(New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(s), List(Of Schedule))
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Schedules_AreAddedListedDisabledEnabledAndDeleted()
+        Dim f = Open()
+        Dim first = AddSchedule(f, "Image Backup", Now.AddHours(3))
+        Assert.True(Inv(f, "SaveCurrentSchedule", first, False))
+        Dim second = AddSchedule(f, "Image Backup", Now.AddHours(5))
+        Assert.True(Inv(f, "SaveCurrentSchedule", second, False))
+        f.Close()
+        Assert.Equal(2, Saved.Count)
+
+        f = Open()
+        Dim grid As UltraGrid = f.Controls.Find("ugrScheduls", True)(0)
+        Assert.Equal(2, grid.Rows.Count)
+        Assert.Equal("Image Backup", grid.Rows(1).Cells("Backup Type").Text)
+        ' Listed disabled: their location is neither the backup device nor a saved account.
+        Assert.Equal("Disabled", grid.Rows(1).Cells("Details").Text)
+        Inv(f, "EnableSchedule_Click", New ToolStripMenuItem With {.Tag = grid.Rows(0)}, EventArgs.Empty)
+        Assert.Equal({"Ready", "Disabled"}, Saved.Select(Function(s) s.Status))
+        Inv(f, "DisableSchedule_Click", New ToolStripMenuItem With {.Tag = grid.Rows(0)}, EventArgs.Empty)
+        Assert.False(Saved(0).IsEnabled)
+        Inv(f, "DeleteSchedule_Click", New ToolStripMenuItem With {.Tag = grid.Rows(0)}, EventArgs.Empty)
+        Assert.Equal(1, grid.Rows.Count)
+        Assert.Equal(1, Saved.Count)
+        CType(Mem(f, "DeleteAllSchedulesToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+        Assert.Empty(Saved)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Schedules_OfOneTypeLessThanAnHourApartAreRefused()
+        Dim f = Open()
+        Dim at As Date = Now.AddHours(3)
+        Assert.True(Inv(f, "SaveCurrentSchedule", AddSchedule(f, "Image Backup", at), False))
+        Assert.False(Inv(f, "SaveCurrentSchedule", AddSchedule(f, "Image Backup", at.AddMinutes(40)), False))
+        Assert.Contains(Shown, Function(s) s.Contains("run time should be at least 1 hour later than Schedule Number 1"))
+        Assert.False(Inv(f, "SaveCurrentSchedule", AddSchedule(f, "Selected Files", at.AddMinutes(40)), False)) ' no job list named yet
+        Assert.Single(Saved)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub EventTriggers_KeepOneScheduleEach_AndTheTimedRunsFollowTheirFrequency()
+        Dim f = Open()
+        Dim list As List(Of Schedule) = Mem(GlobalModule, "Schedules")
+        list.Clear()
+        For Each id As String In {"1", "2", "3"}
+            list.Add(New Schedule With {.ID = id, .Type = "Image Backup", .Frequency = "EzTouch Button Pressed", .Valid = True, .IsEnabled = True, .FTPAccount = New CCAccount With {.AccoutType = SOLROTIA.DataType.Enums.BackupLocations.BackupDevice}})
+        Next
+        Inv(f, "VerifySchedulesIntegrity")
+        Assert.Equal("3", list.Single.ID)
+        Dim trigger = GetType(Scheduling_Manager).Assembly.GetType("Scheduling_Editor.Scheduling")
+        Assert.Equal("3", CType(Inv(trigger, "CheckForPushButtonEventSchedule"), Schedule).ID)
+        f.Dispose()
+
+        Dim at As New Date(2026, 3, 2, 14, 30, 0)
+        Dim daily As New Schedule With {.Frequency = "Daily", .Time = at}
+        Assert.Equal(at, Inv(trigger, "NextRunTime", daily, at.Date.AddHours(9)))
+        Assert.Equal(at.AddDays(1), Inv(trigger, "NextRunTime", daily, at.AddHours(1)))
+        Assert.Equal(at.AddHours(1), Inv(trigger, "NextRunTime", New Schedule With {.Frequency = "Hourly", .Time = at}, at))
+        Assert.Equal(at.AddDays(7), Inv(trigger, "NextRunTime", New Schedule With {.Frequency = "Weekly", .Time = at}, at))
+        Assert.Equal(at, f.CalulateNextRun("Weekly", at.AddMilliseconds(700)))
+        Assert.Equal(Date.MinValue, f.CalulateNextRun("System Shutdown", at))
+    End Sub
+End Class
