@@ -106,13 +106,8 @@ Public Class CPrintReportString
             If Not String.IsNullOrEmpty(h) Then doc.Headers.Add(h)
         Next
         doc.Lines.AddRange(text.Replace(vbCrLf, vbLf).TrimEnd(ChrW(10)).Split(ChrW(10)))
-        doc.DefaultPageSettings.Landscape = (orientation = PrintOrientation.Landscape)
-        With doc.DefaultPageSettings.Margins
-            .Left += LeftMarginExtender
-            .Right += RightMarginExtender
-            .Top += TopMarginExtender
-            .Bottom += BottomMarginExtender
-        End With
+        ' Page settings come from a printer; with none installed the preview keeps its defaults.
+        If doc.PrinterSettings.IsValid Then doc.DefaultPageSettings.Landscape = (orientation = PrintOrientation.Landscape)
         AddHandler doc.BeginPrint, Sub(s, e) doc.NextLine = 0
         AddHandler doc.PrintPage, AddressOf PrintPage
 
@@ -130,6 +125,8 @@ Public Class CPrintReportString
     Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
         Dim doc As ReportDocument = CType(sender, ReportDocument)
         Dim area As Rectangle = e.MarginBounds
+        area = New Rectangle(area.Left + LeftMarginExtender, area.Top + TopMarginExtender,
+                             area.Width - LeftMarginExtender - RightMarginExtender, area.Height - TopMarginExtender - BottomMarginExtender)
         Dim g As Graphics = e.Graphics
 
         ' A monospaced font whose width for doc.Chars characters fills the printable width.

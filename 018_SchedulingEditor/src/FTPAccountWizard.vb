@@ -19,7 +19,6 @@ Namespace Global.EzUtilities
         Friend WithEvents TBUserName As New TextBox
         Friend WithEvents TBPassword As New TextBox With {.UseSystemPasswordChar = True}
         Friend WithEvents CBanonyoums As New CheckBox With {.Text = "Anonymous login", .AutoSize = True}
-        Friend WithEvents CBServerType As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
         Friend WithEvents CBVolume As New ComboBox
         Friend WithEvents TBSharedVolumePath As New TextBox
         Friend WithEvents TBNotes As New TextBox
@@ -30,17 +29,16 @@ Namespace Global.EzUtilities
             Text = "Backup Location"
             FormBorderStyle = FormBorderStyle.FixedDialog
             StartPosition = FormStartPosition.CenterParent
-            ClientSize = New Size(380, 330)
+            ClientSize = New Size(380, 300)
             MaximizeBox = False
             MinimizeBox = False
             AcceptButton = BtnOK
             CancelButton = BtnCancel
-            CBServerType.Items.AddRange([Enum].GetNames(GetType(Enums.ServerTypes)))
             For Each d As DriveInfo In DriveInfo.GetDrives()
                 CBVolume.Items.Add(d.Name)
             Next
             Dim grid As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .Padding = New Padding(8)}
-            Dim rows As Object(,) = {{"Site name", TBSiteName}, {"Site address", TBSiteIP}, {"Port", TBPort}, {"Server type", CBServerType},
+            Dim rows As Object(,) = {{"Site name", TBSiteName}, {"Site address", TBSiteIP}, {"Port", TBPort},
                                      {"User name", TBUserName}, {"Password", TBPassword}, {"", CBanonyoums}, {"Volume", CBVolume},
                                      {"Shared path", TBSharedVolumePath}, {"Notes", TBNotes}}
             For i As Integer = 0 To rows.GetUpperBound(0)
@@ -90,21 +88,19 @@ Namespace Global.EzUtilities
             Else
                 account.SiteID = Now.Ticks.ToString
                 account.Port = 21
-                account.ServerType = Enums.ServerTypes.Automatic
                 account.AccoutType = If(isLocal, Enums.BackupLocations.AlternatePath, Enums.BackupLocations.FTPNetwork)
             End If
 
             TBSiteName.Text = account.SiteName
             TBSiteIP.Text = account.SiteIP
             TBPort.Text = account.Port.ToString
-            CBServerType.SelectedIndex = account.ServerType
             TBUserName.Text = account.UserName
             TBPassword.Text = account.Password
             CBanonyoums.Checked = account.anonyoums
             CBVolume.Text = account.Volume
             TBSharedVolumePath.Text = account.SharedVolumePath
             TBNotes.Text = account.Notes
-            For Each c As Control In New Control() {TBSiteIP, TBPort, CBServerType, CBanonyoums}
+            For Each c As Control In New Control() {TBSiteIP, TBPort, CBanonyoums}
                 c.Enabled = Not isLocal
             Next
             CBVolume.Enabled = isLocal
@@ -115,7 +111,6 @@ Namespace Global.EzUtilities
             account.SiteName = TBSiteName.Text.Trim
             account.SiteIP = TBSiteIP.Text.Trim
             Integer.TryParse(TBPort.Text, account.Port)
-            account.ServerType = CType(Math.Max(CBServerType.SelectedIndex, 0), Enums.ServerTypes)
             account.UserName = TBUserName.Text
             account.Password = TBPassword.Text
             account.anonyoums = CBanonyoums.Checked

@@ -12,6 +12,7 @@ Public Class SchedulingEditorTests
     Shared ReadOnly GlobalModule As Type = GetType(Scheduling_Manager).Assembly.GetType("Scheduling_Editor.GlobalModule")
     ReadOnly Shown As New List(Of String)
     Private Answer As String = "Yes"
+    Private SitePassword As String = "<FTP_PASSWORD>"
     WithEvents DialogTimer As New Timer With {.Interval = 200}
 
     Sub New()
@@ -49,7 +50,7 @@ Public Class SchedulingEditorTests
                     Dim buttons = AllControls(f).OfType(Of IButtonControl).Cast(Of Control).Where(Function(b) b.Visible).ToList()
                     CType(If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "").Trim = Answer), buttons.First), IButtonControl).PerformClick()
                 Case "FTPAccountWizard"
-                    Dim v = {"TBSiteName", "Updates Site", "TBSiteIP", "ftp.updates.example", "TBUserName", "updatesvc", "TBPassword", "<FTP_PASSWORD>"}
+                    Dim v = {"TBSiteName", "Updates Site", "TBSiteIP", "ftp.updates.example", "TBUserName", "updatesvc", "TBPassword", SitePassword}
                     For i As Integer = 0 To v.Length - 1 Step 2
                         CType(Mem(f, v(i)), Control).Text = v(i + 1)
                     Next
@@ -152,5 +153,64 @@ Public Class SchedulingEditorTests
         Assert.Equal(at.AddDays(7), Inv(trigger, "NextRunTime", New Schedule With {.Frequency = "Weekly", .Time = at}, at))
         Assert.Equal(at, f.CalulateNextRun("Weekly", at.AddMilliseconds(700)))
         Assert.Equal(Date.MinValue, f.CalulateNextRun("System Shutdown", at))
+    End Sub
+
+    <Fact>
+    Public Sub JobLists_AreSavedLoadedAndDeleted()
+        Dim f = Open()
+        Dim row = AddSchedule(f, "Selected Files", Now.AddHours(3))
+        Dim types = CType(row.Cells("Backup Type").Tag, Infragistics.Win.UltraWinTree.UltraTree).Nodes("Selected Files").Nodes("Specific File types")
+        types.Nodes("*--Documents").CheckedState = CheckState.Checked
+        types.Nodes("*--Music").CheckedState = CheckState.Checked
+        CType(Mem(f, "TBJobListName"), TextBox).Text = "Weekly"
+        Assert.True(Inv(f, "SaveCurrentSchedule", row, False))
+        Dim list As String = AppPath & "JobLists" & Path.DirectorySeparatorChar & "Weekly.ezbjoblist"
+        Assert.Equal({"*--Documents", "*--Music"}, File.ReadAllLines(list))
+        f.Close()
+
+        f = Open()
+        Dim files As ComboBox = Mem(f, "TaskFilesList")
+        Assert.Equal({"Create..", "Weekly"}, files.Items.Cast(Of String))
+        row = f.Controls.Find("ugrScheduls", True).Cast(Of UltraGrid).First.Rows(0)
+        types = CType(row.Cells("Backup Type").Tag, Infragistics.Win.UltraWinTree.UltraTree).Nodes("Selected Files").Nodes("Specific File types")
+        Assert.Equal({"Documents", "Music"}, types.Nodes.Cast(Of Infragistics.Win.UltraWinTree.UltraTreeNode).Where(Function(n) n.CheckedState = CheckState.Checked).Select(Function(n) n.Text))
+        files.SelectedIndex = 1
+        Inv(f, "DeleteCurrentJobList")
+        Assert.False(File.Exists(list))
+        Assert.Empty(Saved)
+        Assert.Contains(Shown, Function(s) s.Contains("Joblist - 'Weekly' is been used by schedules (1)"))
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub BackupLocations_AreEditedListedAndAnOffsiteOneNeedsAnFTPLogin()
+        Dim f = Open()
+        f.AlllowCarbonCopy = True
+        Dim row = AddSchedule(f, "Selected Files", Now.AddHours(3))
+        Inv(f, "BtnMore_Click", Mem(f, "BtnEdit"), EventArgs.Empty)
+        Dim sites As Infragistics.Win.UltraWinTree.UltraTree = Mem(f, "UTreeSites")
+        Assert.Equal("Updates Site", sites.Nodes("Sites").Nodes(0).Text)
+        Assert.Equal("ftp.updates.example", CType(Mem(f, "TBSiteIP"), TextBox).Text)
+        row.Cells("Backup To..").Value = "Offsite_Account"
+        Assert.False(Inv(f, "CheckForBackupLocation", row))
+
+        SitePassword = "wrong"
+        Inv(f, "BtnMore_Click", Mem(f, "BtnEdit"), EventArgs.Empty)
+        Assert.True(Inv(f, "CheckForBackupLocation", row))
+        Assert.Contains("Invalid Offsite account", Shown.Last)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PrintSchedules_PreviewsTheScheduleReport()
+        Dim f = Open()
+        Dim at As New Date(2031, 5, 6, 7, 30, 0)
+        Assert.True(Inv(f, "SaveCurrentSchedule", AddSchedule(f, "Image Backup", at), False))
+        CType(Mem(f, "PrintSchedules"), ToolStripMenuItem).PerformClick()
+        Dim report() As String = Shown.Last.Split(ChrW(10))
+        Assert.Equal("My EzBackup Schedules Report", report(0))
+        Assert.StartsWith("#   Backup Type         Frequency      Days      Next Run", report(1))
+        Assert.Equal("1  Image Backup        Daily          Every Day " & (at.ToShortDateString & " " & at.ToShortTimeString).PadRight(20) & "Ready", report(2).TrimEnd)
+        f.Dispose()
     End Sub
 End Class
