@@ -4,7 +4,7 @@ Imports System.Drawing.Printing
 ''' Prints or previews a fixed-width text report: a title, a subtitle, up to four column-header
 ''' lines and the report text, in a monospaced font sized so that CharsPerLine characters fill
 ''' the printable width, over as many pages as the text needs. Print goes to the default printer;
-''' where no printer is installed the report is previewed instead.
+''' where no printer is installed the report is previewed instead (ShowPages).
 ''' </summary>
 Public Class CPrintReportString
 
@@ -113,13 +113,43 @@ Public Class CPrintReportString
 
         If mode = PrintPreview.Print AndAlso doc.PrinterSettings.IsValid Then
             doc.Print()
-        Else
+        ElseIf doc.PrinterSettings.IsValid Then
             Using dlg As New PrintPreviewDialog
                 dlg.Document = doc
                 dlg.Text = title
                 dlg.ShowDialog()
             End Using
+        Else
+            ShowPages(doc, orientation)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The preview where no printer is installed (the print preview dialog needs one): each page is
+    ''' drawn on a Letter sheet at 100 dpi with one-inch margins and shown in a scrolling window.
+    ''' </summary>
+    Private Sub ShowPages(ByVal doc As ReportDocument, ByVal orientation As PrintOrientation)
+        Dim sheet As New Rectangle(0, 0, 850, 1100)
+        If orientation = PrintOrientation.Landscape Then sheet.Size = New Size(1100, 850)
+        Dim margins As Rectangle = Rectangle.Inflate(sheet, -100, -100)
+        Using view As New Form With {.Text = doc.Title, .Tag = doc, .Size = New Size(sheet.Width + 60, 700), .StartPosition = FormStartPosition.CenterParent}
+            Dim pages As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .BackColor = Color.Gray}
+            view.Controls.Add(pages)
+            Dim more As Boolean = True
+            doc.NextLine = 0
+            While more
+                Dim page As New Bitmap(sheet.Width, sheet.Height)
+                page.SetResolution(100, 100)
+                Using g As Graphics = Graphics.FromImage(page)
+                    g.Clear(Color.White)
+                    Dim e As New PrintPageEventArgs(g, margins, sheet, New PageSettings)
+                    PrintPage(doc, e)
+                    more = e.HasMorePages
+                End Using
+                pages.Controls.Add(New PictureBox With {.Image = page, .Size = page.Size})
+            End While
+            view.ShowDialog()
+        End Using
     End Sub
 
     Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)

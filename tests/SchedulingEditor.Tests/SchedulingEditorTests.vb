@@ -57,11 +57,13 @@ Public Class SchedulingEditorTests
                     CType(Mem(f, "BtnOK"), Button).PerformClick()
                 Case "DialogForm"
                     AllControls(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-                Case "PrintPreviewDialog"
-                    Dim report = CType(CType(f, PrintPreviewDialog).Document, CPrintReportString.ReportDocument)
-                    Shown.Add(report.Title & vbLf & String.Join(vbLf, report.Headers.Concat(report.Lines)))
-                    f.Close()
             End Select
+            Dim report = TryCast(f.Tag, CPrintReportString.ReportDocument)
+            If report IsNot Nothing Then
+                Shown.Add(report.Title & vbLf & String.Join(vbLf, report.Headers.Concat(report.Lines)))
+                Shown.Add("pages " & AllControls(f).OfType(Of PictureBox).Count)
+                f.Close()
+            End If
         Next
     End Sub
 
@@ -207,7 +209,8 @@ Public Class SchedulingEditorTests
         Dim at As New Date(2031, 5, 6, 7, 30, 0)
         Assert.True(Inv(f, "SaveCurrentSchedule", AddSchedule(f, "Image Backup", at), False))
         CType(Mem(f, "PrintSchedules"), ToolStripMenuItem).PerformClick()
-        Dim report() As String = Shown.Last.Split(ChrW(10))
+        Assert.Equal("pages 1", Shown.Last)
+        Dim report() As String = Shown(Shown.Count - 2).Split(ChrW(10))
         Assert.Equal("My EzBackup Schedules Report", report(0))
         Assert.StartsWith("#   Backup Type         Frequency      Days      Next Run", report(1))
         Assert.Equal("1  Image Backup        Daily          Every Day " & (at.ToShortDateString & " " & at.ToShortTimeString).PadRight(20) & "Ready", report(2).TrimEnd)
