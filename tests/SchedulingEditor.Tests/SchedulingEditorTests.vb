@@ -11,7 +11,6 @@ Public Class SchedulingEditorTests
     Shared ReadOnly AppPath As String = Application.StartupPath & Path.DirectorySeparatorChar
     Shared ReadOnly GlobalModule As Type = GetType(Scheduling_Manager).Assembly.GetType("Scheduling_Editor.GlobalModule")
     ReadOnly Shown As New List(Of String)
-    Private Answer As String = "Yes"
     Private SitePassword As String = "<FTP_PASSWORD>"
     WithEvents DialogTimer As New Timer With {.Interval = 200}
 
@@ -39,8 +38,8 @@ Public Class SchedulingEditorTests
         Return If(p IsNot Nothing, p.GetValue(target), t.GetField(name, all).GetValue(target))
     End Function
 
-    ' Answers each dialog: message boxes with Answer, the location wizard with an FTP site, the
-    ' print dialog with OK; a print preview is kept in Shown as its report's lines.
+    ' Answers each dialog: message boxes with Yes (or their only button), the location wizard with
+    ' an FTP site, the print dialog with OK; message texts and a preview's report go to Shown.
     Private Sub DialogTimer_Tick(sender As Object, e As EventArgs) Handles DialogTimer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             Select Case f.GetType.Name
@@ -48,7 +47,7 @@ Public Class SchedulingEditorTests
                     Shown.Add(String.Join(" ", f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(f))) &
                               String.Join(" ", f.Controls.Find("lblMessage", True).Select(Function(c) c.Text)))
                     Dim buttons = AllControls(f).OfType(Of IButtonControl).Cast(Of Control).Where(Function(b) b.Visible).ToList()
-                    CType(If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "").Trim = Answer), buttons.First), IButtonControl).PerformClick()
+                    CType(If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "").Trim = "Yes"), buttons.First), IButtonControl).PerformClick()
                 Case "FTPAccountWizard"
                     Dim v = {"TBSiteName", "Updates Site", "TBSiteIP", "ftp.updates.example", "TBUserName", "updatesvc", "TBPassword", SitePassword}
                     For i As Integer = 0 To v.Length - 1 Step 2
@@ -145,7 +144,6 @@ Public Class SchedulingEditorTests
         Assert.Equal("3", list.Single.ID)
         Dim trigger = GetType(Scheduling_Manager).Assembly.GetType("Scheduling_Editor.Scheduling")
         Assert.Equal("3", CType(Inv(trigger, "CheckForPushButtonEventSchedule"), Schedule).ID)
-        f.Dispose()
 
         Dim at As New Date(2026, 3, 2, 14, 30, 0)
         Dim daily As New Schedule With {.Frequency = "Daily", .Time = at}
@@ -155,6 +153,7 @@ Public Class SchedulingEditorTests
         Assert.Equal(at.AddDays(7), Inv(trigger, "NextRunTime", New Schedule With {.Frequency = "Weekly", .Time = at}, at))
         Assert.Equal(at, f.CalulateNextRun("Weekly", at.AddMilliseconds(700)))
         Assert.Equal(Date.MinValue, f.CalulateNextRun("System Shutdown", at))
+        f.Dispose()
     End Sub
 
     <Fact>
