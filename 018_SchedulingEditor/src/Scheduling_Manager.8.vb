@@ -659,7 +659,11 @@ Partial Public Class Scheduling_Manager
                     tNode = New Infragistics.Win.UltraWinTree.UltraTreeNode
                     tNode = GuestVolume.Nodes.Add(drive.Name)
                     tNode.Override.NodeStyle = Infragistics.Win.UltraWinTree.NodeStyle.CheckBox
-                    tNode.LeftImages.Add(WinAPI.GetSmallIconForPath(tNode.Key).ToBitmap)
+                    Try
+                        tNode.LeftImages.Add(WinAPI.GetSmallIconForPath(tNode.Key).ToBitmap)
+                    Catch ex As Exception
+                        ' No shell icon (no shell32 on Mono): the volume keeps the default icon.
+                    End Try
 
                     tNode.Nodes.Add(drive.Name + "\FAKE_NODE")
                 End If
@@ -728,7 +732,11 @@ Partial Public Class Scheduling_Manager
                     tNode = New Infragistics.Win.UltraWinTree.UltraTreeNode
                     tNode = GuestVolumesNodes.Nodes.Add(drive.Name)
                     tNode.Override.NodeStyle = Infragistics.Win.UltraWinTree.NodeStyle.CheckBox
-                    tNode.LeftImages.Add(WinAPI.GetSmallIconForPath(tNode.Key).ToBitmap)
+                    Try
+                        tNode.LeftImages.Add(WinAPI.GetSmallIconForPath(tNode.Key).ToBitmap)
+                    Catch ex As Exception
+                        ' No shell icon (no shell32 on Mono): the volume keeps the default icon.
+                    End Try
 
                     tNode.Nodes.Add(drive.Name + "\FAKE_NODE")
                 End If

@@ -41,6 +41,7 @@ Namespace Infragistics.Win.UltraWinTree
 
     Public Class Override
         Friend Tree As UltraTree
+        Friend Node As UltraTreeNode
         Private _nodeStyle As NodeStyle
         Public Property ShowExpansionIndicator As ShowExpansionIndicator
         Public Property NodeAppearance As AppearanceBase = New Appearance
@@ -52,6 +53,8 @@ Namespace Infragistics.Win.UltraWinTree
             Set(value As NodeStyle)
                 _nodeStyle = value
                 If Tree IsNot Nothing Then Tree.CheckBoxes = (value = NodeStyle.CheckBox OrElse value = NodeStyle.OptionButton)
+                ' A TreeView shows check boxes on all nodes or none: a node that asks for one turns them on.
+                If Node IsNot Nothing AndAlso Node.Control IsNot Nothing AndAlso (value = NodeStyle.CheckBox OrElse value = NodeStyle.OptionButton) Then Node.Control.CheckBoxes = True
             End Set
         End Property
     End Class
@@ -91,6 +94,7 @@ Namespace Infragistics.Win.UltraWinTree
         Public Sub New()
             Nodes = New UltraTreeNodesCollection(MyBase.Nodes)
             LeftImages.Node = Me
+            Override.Node = Me
         End Sub
 
         Public Sub New(key As String, text As String)
