@@ -29,14 +29,14 @@ Partial Public Class Scheduling_Manager
     ''' </summary>
     Private Function IsBackupTypeCorrect(ByVal sch As Schedule) As Boolean
         Select Case GlobalModule.BackupMode
-            Case BackupModes.Network
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.Network
                 If sch.Type = "Image Backup" OrElse sch.Type = "Syncronize" OrElse sch.Type = "Syncronize Data" Then Return False
-            Case BackupModes.Select_Normall
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.Select_Normall
                 ' Just make sure all options are selected....
                 If sch.Type = "Image Backup" OrElse (sch.Type = "Selected Files" AndAlso sch.BackupLocation = SOLROTIA.DataType.Enums.BackupLocations.Local) OrElse sch.Type = "New/Modified Files" Then Return False
-            Case BackupModes.Normal
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.Normal
                 If sch.Type = "New/Modified Files" OrElse (sch.Type = "Selected Files" AndAlso sch.BackupLocation = SOLROTIA.DataType.Enums.BackupLocations.Local) OrElse sch.Type = "Syncronize Data" Then Return False
-            Case BackupModes.Server
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.Server
                 If sch.Type = "New/Modified Files" OrElse sch.Type = "Image Backup" OrElse sch.Type = "Syncronize Data" Then Return False
         End Select
         ' Types are compared as exact, case-sensitive strings, so the spellings must match the
@@ -53,7 +53,7 @@ Partial Public Class Scheduling_Manager
     Private Function IsBackupFreqCorrect(ByVal sch As Schedule) As Boolean
 
         Select Case GlobalModule.BackupMode
-            Case BackupModes.Normal
+            Case SOLROTIA.DataType.GlobalModeul.BackupModes.Normal
                 If sch.Frequency = "System Shutdown" Then Return False
         End Select
         Return True
@@ -103,7 +103,7 @@ Partial Public Class Scheduling_Manager
         AddHandler tree.MouseEnterElement, AddressOf tree_MouseEnterElement
 
 
-        If File.Exists(Schedule.JobList) Then
+        If IO.File.Exists(Schedule.JobList) Then
             LoadJobListToTreeView(Schedule.JobList, tree)
         End If
 
@@ -247,7 +247,7 @@ Partial Public Class Scheduling_Manager
 #End Region
 
 #Region "Control Each fre vs next run Operation execution...."
-    Private Sub ugrScheduls_AfterCellUpdate(ByVal sender As Object, ByVal e As CellEventArgs)
+    Private Sub ugrScheduls_AfterCellUpdate(ByVal sender As Object, ByVal e As CellEventArgs) Handles ugrScheduls.AfterCellUpdate
 
         ' Only edits to the active row are handled. Changes that other rows receive from code are
         ' ignored.
@@ -314,7 +314,7 @@ Partial Public Class Scheduling_Manager
 
     End Sub
     ' We Have to manage Frequuency list according to situation of other rows
-    Private Sub ugrScheduls_BeforeCellListDropDown(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CancelableCellEventArgs)
+    Private Sub ugrScheduls_BeforeCellListDropDown(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CancelableCellEventArgs) Handles ugrScheduls.BeforeCellListDropDown
         ' Make Sure That frequency List which will be display is that OrginalDisplayList & Has a free setting for Curent Row 
         Dim ActiveRow As UltraGridRow = Me.ugrScheduls.ActiveRow
 
@@ -374,7 +374,7 @@ Partial Public Class Scheduling_Manager
     End Sub
 
 
-    Private Sub ugrScheduls_AfterCellListCloseUp(ByVal sender As Object, ByVal e As CellEventArgs)
+    Private Sub ugrScheduls_AfterCellListCloseUp(ByVal sender As Object, ByVal e As CellEventArgs) Handles ugrScheduls.AfterCellListCloseUp
         Dim l As SOLROTIA.DataType.Enums.BackupLocations
         Dim ActiveRow As UltraGridRow
         Dim NextRun As New UltraDateTimeEditor
