@@ -716,7 +716,7 @@ Public Class FTPSupport
                             File.Copy(s, SystemPath & Ver.Name, True)
                             Dim driverspath As String = String.Format("{0}system32\x86\{1}", Apppath, Ver.Name)
                             If Is64Bit Then driverspath = driverspath.ToLower.Replace("system32\x86", "system32\x64")
-                            File.Copy(driverspath, driverspath, True)
+                            File.Copy(s, driverspath, True)
                         Else
                             File.Copy(s, p, True)
                         End If
