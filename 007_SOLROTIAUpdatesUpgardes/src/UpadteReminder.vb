@@ -357,7 +357,8 @@ Public Class UpadteReminder
         Dim Process As New Diagnostics.Process
         Dim InstallDirectory As String = SOLROTIA.DataType.GlobalFunctions.GetIntallDir
 
-        Process.StartInfo.Arguments = String.Format("{0} {1}", Type, File)
+        ' The file goes in quotes: Mono splits the arguments as a shell does, where "\" outside quotes escapes.
+        Process.StartInfo.Arguments = String.Format("{0} ""{1}""", Type, File)
         Process.StartInfo.CreateNoWindow = True
         Process.StartInfo.FileName = InstallDirectory + "UpdateFilesInstaller.exe"
         Process.StartInfo.RedirectStandardOutput = True
@@ -453,5 +454,10 @@ Public Class UpadteReminder
     Private Sub UpadteReminder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim SystemAdjust As New SOLROTIA.DataType.SystemDPI()
         SystemAdjust.FontAdjustSize(Me)
+    End Sub
+
+    ' Mono's ShowDialog disables every open form, this one too when it was shown before.
+    Private Sub UpadteReminder_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Modal AndAlso Me.Visible Then Me.Enabled = True
     End Sub
 End Class
