@@ -45,6 +45,7 @@ Public Class UpdatesUpgardesTests
         Dim target As String = Path.Combine(folder, install.Substring(3))
         Directory.CreateDirectory(target)
         For i As Integer = 0 To files.Length - 1 Step 2
+            Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(target, files(i))))
             File.WriteAllText(Path.Combine(target, files(i)), files(i + 1))
         Next
         Return target
@@ -72,7 +73,7 @@ Public Class UpdatesUpgardesTests
     ' as a dialog once to act, with the name of its front panel; after a minute it closes them, so
     ' a test fails instead of hanging.
     Private Shared Function Drive(act As Action(Of Form, String)) As Timer
-        Dim t As New Timer With {.Interval = 100}, start As Integer = Environment.TickCount, done As New List(Of Form)
+        Dim t As New Timer With {.Interval = 100}, start As Integer = Environment.TickCount, done As New Dictionary(Of Form, Control)
         AddHandler t.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
@@ -80,8 +81,8 @@ Public Class UpdatesUpgardesTests
                         done.Remove(f)
                     ElseIf Environment.TickCount - start > 60000 Then
                         f.Close()
-                    ElseIf Not done.Contains(f) Then
-                        done.Add(f)
+                    ElseIf Not done.ContainsKey(f) OrElse done(f) IsNot f.Controls(0) Then
+                        done(f) = f.Controls(0)
                         If f.GetType().Name = "MessageBoxForm" Then
                             Boxes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                             f.DialogResult = DialogResult.OK
@@ -103,7 +104,10 @@ Public Class UpdatesUpgardesTests
         File.WriteAllText(install & "Notes.txt", "old notes")
         File.WriteAllText(install & "Engine.dll", "old engine")
         WriteStarter(install & "EzBackup.exe", install & "started")
-        Offer("90.0.0.1", install, "Same.txt", "same", "Notes.txt", "newer notes", "Engine.dll", "newer engine")
+        Directory.CreateDirectory(install & "system32/x86")
+        FTPSupport.SystemPath = install & "drivers/"
+        Directory.CreateDirectory(FTPSupport.SystemPath)
+        Offer("90.0.0.1", install, "Same.txt", "same", "Notes.txt", "newer notes", "Engine.dll", "newer engine", "system32/x86/EzTest.sys", "driver")
         Dim listed As New List(Of String)
         ' The running program holds Engine.dll, so it cannot be replaced now.
         Using running As New FileStream(install & "Engine.dll", FileMode.Open, FileAccess.Read, FileShare.Read),
@@ -114,8 +118,10 @@ Public Class UpdatesUpgardesTests
                         End Sub)
             FTPSupport.GetLatestUpdate("EzBackup", "90.0.0.0")
         End Using
-        Assert.Equal({"Engine.dll", "Notes.txt"}, listed)
+        Assert.Equal({"Engine.dll", "Notes.txt", "EzTest.sys"}, listed)
         Assert.Equal("newer notes", File.ReadAllText(install & "Notes.txt"))
+        Assert.Equal("driver", File.ReadAllText(install & "drivers/EzTest.sys"))
+        Assert.Equal("driver", File.ReadAllText(install & "system32/x86/EzTest.sys"))
         Assert.Equal({"Engine.dll@" & install.Substring(0, 3) & install.Substring(3).TrimEnd("/"c).Replace("/"c, "\"c)}, File.ReadAllLines(install & "UpdateFiles.txt"))
         ' 015 copies it from Updates and starts EzBackup again.
         Assert.True(WaitFor(install & "started"))
@@ -176,6 +182,57 @@ Public Class UpdatesUpgardesTests
         End Using
         Assert.Equal("EzBackup Upgarde Wizard", title)
         Assert.True(WaitFor(install & "installed"))
+    End Sub
+
+    ' An offered file replaces the installed one when it is missing, of a higher version, or of
+    ' another size unless the installed file is newer.
+    <Theory>
+    <InlineData("Missing.exe", "0.0.0.0", 0, 0, True)>
+    <InlineData("UpdateFilesInstaller.exe", "5.0.0.1", 0, 0, True)>
+    <InlineData("UpdateFilesInstaller.exe", "0.0.0.0", 0, 0, False)>
+    <InlineData("UpdateFilesInstaller.exe", "0.0.0.0", 0, 1, True)>
+    <InlineData("UpdateFilesInstaller.exe", "0.0.0.0", -1, 1, False)>
+    Public Sub IsInstalledFileShouldBeReplaced_ComparesVersionDateAndSize(name As String, version As String, days As Integer, sizeDelta As Integer, expected As Boolean)
+        Dim install As String = NewInstall()
+        Dim installed As New FileInfo(install & "UpdateFilesInstaller.exe")
+        Dim offered As New WebServices.EzUpdates.EzFilesVersions With {
+            .Name = name, .Version = version, .Size = CStr(installed.Length + sizeDelta), .RelativeInstallPath = "C:\" & install.Substring(3).TrimEnd("/"c),
+            .LastWriteTime = installed.LastWriteTime.AddDays(days), .LastWriteTimeUtc = installed.LastWriteTimeUtc.AddDays(days)}
+        Assert.Equal(expected, FTPSupport.IsInstalledFileShouldBeReplaced(offered))
+    End Sub
+
+    ' The unpacked upgrade is the folder the running program starts from (AppPath), as 009 runs it.
+    <Fact>
+    Public Sub Upgarde_CopiesTheUnpackedFolderOverTheInstallAndItsDrivers()
+        Dim install As String = NewInstall()
+        Dim unpacked As String = SOLROTIA.DataType.GlobalModeul.AppPath
+        Dim drivers As String = install & "drivers" & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(drivers)
+        File.Copy(install & "UpdateFilesInstaller.exe", install & "EzBackup.exe")
+        If Not File.Exists(unpacked & "EzBackup.exe") Then File.Copy(GetType(FTPSupport).Assembly.Location, unpacked & "EzBackup.exe")
+        Directory.CreateDirectory(Path.Combine(unpacked, "system32", "x86"))
+        File.WriteAllText(Path.Combine(unpacked, "system32", "x86", "EzTest.sys"), "driver")
+        Dim expected As String = String.Format("Upgrading {0} to {1} Version", Reflection.AssemblyName.GetAssemblyName(install & "EzBackup.exe").Version, Reflection.AssemblyName.GetAssemblyName(unpacked & "EzBackup.exe").Version)
+        Dim title As String = Nothing
+        Try
+            Using Drive(Sub(f, panel)
+                            If panel = "PanelStartUpgarde" Then
+                                title = f.Text
+                                C(f, "UBContniueUpgrade").PerformClick()
+                            Else
+                                C(f, "UBUdateOpenFiles").PerformClick()
+                            End If
+                        End Sub)
+                Call New UpgradeWizard With {.SystemPath = drivers}.Upgarde()
+            End Using
+        Finally
+            Directory.Delete(Path.Combine(unpacked, "system32"), True)
+        End Try
+        Assert.Equal(expected, title)
+        Assert.Equal("", String.Join("|", Boxes))
+        Assert.True(File.Exists(install & Path.GetFileName(Application.ExecutablePath)))
+        Assert.Equal("driver", File.ReadAllText(Path.Combine(install, "system32", "x86", "EzTest.sys")))
+        Assert.Equal("driver", File.ReadAllText(drivers & "EzTest.sys"))
     End Sub
 
     <Fact>
