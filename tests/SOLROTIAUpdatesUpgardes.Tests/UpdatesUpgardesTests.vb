@@ -11,6 +11,8 @@ Public Class UpdatesUpgardesTests
     ReadOnly Offered As New List(Of String)
 
     Shared Sub New()
+        ' Mono's registry of this run alone: other test runs set InstallDir too.
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(Path.GetTempPath(), "u007-registry-" & Guid.NewGuid().ToString("N")))
         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
         Dim here As String = Path.GetDirectoryName(GetType(UpdatesUpgardesTests).Assembly.Location)
         Process.Start("sh", Path.GetFullPath(Path.Combine(here, "../../../../../stubs/Servers/start.sh")) & " " & Data).WaitForExit()
