@@ -72,8 +72,8 @@ Public Class UpdatesUpgardesTests
     End Function
 
     ' While the code runs: answers each message box (keeping its text) and hands each window shown
-    ' as a dialog once to act, with the name of its front panel; after a minute it closes them, so
-    ' a test fails instead of hanging.
+    ' as a dialog to act once per front panel, with that panel's name; after a minute it closes
+    ' them, so a test fails instead of hanging.
     Private Shared Function Drive(act As Action(Of Form, String)) As Timer
         Dim t As New Timer With {.Interval = 100}, start As Integer = Environment.TickCount, done As New Dictionary(Of Form, Control)
         AddHandler t.Tick,
