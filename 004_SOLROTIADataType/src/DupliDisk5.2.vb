@@ -1741,6 +1741,8 @@ ByRef Buffer As Byte) As Integer
         EzBackup
         RecoveryWizard
         Standard
+        CD
+        ACTIVE_EZDUPLI
     End Enum
 
     Public Structure ProductIDInfo

@@ -11,8 +11,6 @@ Partial Public Class DiskManagerWizard
     Private Const DISK_IMAGE_NAME As String = "picDisk"
     Private Const DISK_LAYOUT_NAME As String = "pnlLayoutDisk"
 
-    Private Const VOLUME_HEADER_HEIGHT As Int32 = 14
-    Private Const DISK_GROUPBOX_SPACING As Int32 = 20
 
 
 

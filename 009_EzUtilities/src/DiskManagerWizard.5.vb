@@ -13,7 +13,6 @@ Partial Public Class DiskManagerWizard
 
     Private Const VOLUME_LABEL_NAME As String = "lblVolume"
     Private Const VOLUME_HEADER_NAME As String = "lblHeader"
-    Private Const VOLUME_HEADER_HEIGHT As Integer = 14
 
 #End Region
 

@@ -2,6 +2,7 @@ Imports System.IO
 Imports SOLROTIA.Win32
 Imports SOLROTIA.DataType
 Imports EzUtilities.Utilities
+Imports DiskDrive = SOLROTIA.DataType.DiskDrive
 Imports System.Runtime.InteropServices
 Imports Microsoft.Win32
 Imports EzMsgBox

@@ -4,6 +4,7 @@ Imports SOLROTIA.DataType
 Imports SOLROTIA.DataType.DataTypes
 Imports SOLROTIA.DataType.Enums
 Imports LogsWizard.WebServices.EzBackupUsers
+Imports DiskDrive = SOLROTIA.DataType.DiskDrive
 
 Partial Public Class General
     Inherits System.Windows.Forms.Form

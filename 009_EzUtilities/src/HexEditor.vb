@@ -47,7 +47,6 @@ Partial Public Class HexEditor
     ''' </summary>
     Public Const ADOBE_READER_DOWNLOAD As String = "http://www.adobe.com/products/acrobat/readstep2.html"
 
-    Public Const BRIRELIA_WEBSITE As String = "http://www.product.example"
 
     'No other file to be added since the main site will open by default
     Public Const VELDETIA_WEBSITE As String = "http://www.partner.example"

@@ -2,10 +2,10 @@ Imports EzUtilities.WebServices
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports System.IO
 Public Class Statistics
-    Dim Users As New List(Of WebServices.EzBackupUsers.Statistic)
+    Dim Users As New List(Of LogsWizard.WebServices.EzBackupUsers.Statistic)
     Public Sub ViewAllRecord(ByVal MyPath As String)
         'Add All RecordS to LIst of Dat
-        Dim myUser As New WebServices.EzBackupUsers.Statistic
+        Dim myUser As New LogsWizard.WebServices.EzBackupUsers.Statistic
         Dim bf As New BinaryFormatter
         CBUserID.Items.Clear()
         CBStatisticDate.Items.Clear()
@@ -24,7 +24,7 @@ Public Class Statistics
                 End Try
             End If
         Next
-        For Each MYell As WebServices.EzBackupUsers.Statistic In Users
+        For Each MYell As LogsWizard.WebServices.EzBackupUsers.Statistic In Users
             If Not MYell.UserId = "" Then
                 CBUserID.Items.Add(MYell.UserId)
             End If
@@ -36,8 +36,8 @@ Public Class Statistics
     End Sub
     Public Sub ViewCurrectRecord(ByVal RecordPath As String)
         Dim PathParts() As String
-        Dim myObject As New WebServices.EzBackupUsers.Statistic
-        Dim oWebService As New WebServices.EzBackupUsers.EzBackupUsers
+        Dim myObject As New LogsWizard.WebServices.EzBackupUsers.Statistic
+        Dim oWebService As New LogsWizard.WebServices.EzBackupUsers.EzBackupUsers
         Dim results As Boolean = oWebService.GetStatisticRecord(RecordPath, myObject)
         Users.Clear()
         PathParts = RecordPath.Split("_")
@@ -47,7 +47,7 @@ Public Class Statistics
         CBStatisticDate.Enabled = False
         CBStatisticDate.Text = PathParts(1)
         Users.Add(myObject)
-        For Each MyDetail As WebServices.EzBackupUsers.Detail In myObject.Details
+        For Each MyDetail As LogsWizard.WebServices.EzBackupUsers.Detail In myObject.Details
             Try
                 Dim Newrow As Infragistics.Win.UltraWinDataSource.UltraDataRow = Nothing
                 Newrow = UDSStatistics.Rows.Add()
@@ -60,7 +60,7 @@ Public Class Statistics
             End Try
 
         Next
-        For Each MYell As WebServices.EzBackupUsers.Statistic In Users
+        For Each MYell As LogsWizard.WebServices.EzBackupUsers.Statistic In Users
             If Not MYell.UserId = "" Then
                 CBUserID.Items.Add(MYell.UserId)
             End If
@@ -76,7 +76,7 @@ Public Class Statistics
         TBEmail.Text = Users(CBUserID.SelectedIndex).UserEmail
         TBUserName.Text = Users(CBUserID.SelectedIndex).UserName
         TBIntilizationTime.Text = Users(CBUserID.SelectedIndex).InstallTime
-        For Each MYell As WebServices.EzBackupUsers.Detail In Users(CBUserID.SelectedIndex).Details
+        For Each MYell As LogsWizard.WebServices.EzBackupUsers.Detail In Users(CBUserID.SelectedIndex).Details
             CBStatisticDate.Items.Add(MYell.Time)
         Next
         If CBStatisticDate.Items.Count > 0 Then
@@ -91,7 +91,7 @@ Public Class Statistics
 
     Private Sub CBStatisticDate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBStatisticDate.SelectedIndexChanged
         UDSStatistics.Rows.Clear()
-        For Each MYell As WebServices.EzBackupUsers.Detail In Users(CBUserID.SelectedIndex).Details
+        For Each MYell As LogsWizard.WebServices.EzBackupUsers.Detail In Users(CBUserID.SelectedIndex).Details
             Try
                 Dim Newrow As Infragistics.Win.UltraWinDataSource.UltraDataRow = Nothing
 
@@ -110,7 +110,7 @@ Public Class Statistics
 
     Private Sub ButtonLoadStatistic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLoadStatistic.Click
         'Add All RecordS to LIst of Dat
-        Dim myUser As New WebServices.EzBackupUsers.Statistic
+        Dim myUser As New LogsWizard.WebServices.EzBackupUsers.Statistic
         Dim bf As New BinaryFormatter
 
         OpenFileDialog1.FileName = ""
