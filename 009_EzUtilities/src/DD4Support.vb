@@ -192,7 +192,7 @@ Public Class DD4Support
                 ' 5,120,000,000 bytes. That is beyond UInt32, hence UInt64. For example, LBA &H10
                 ' reads from byte 8192.
                 Dim offset As UInt64 = Convert.ToUInt64(NupDownLba.Value * 512)
-                ReadVolumeData(volume, offset, pDataBuffer(0), numberOfBytesToRead)
+                HexEditor.ReadVolumeData(volume, offset, pDataBuffer(0), numberOfBytesToRead)
                 Dim DD4Utility As New SOLROTIA.DataType.DupliDisk5
 
                 DD4Utility.DisplayBuffer("volume e data  buffer", pDataBuffer, Convert.ToInt32(NupDownSectors.Value * 512))

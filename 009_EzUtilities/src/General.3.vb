@@ -39,7 +39,7 @@ Partial Public Class General
                 Ds.Show()
 
             Case "Jornaling/Exclude Files"
-                Dim Jor As New Jornaling
+                Dim Jor As New Journaling
                 Jor.Show()
 
             Case "Vista Boot Record Wizard"

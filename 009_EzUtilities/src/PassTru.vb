@@ -128,7 +128,7 @@ Public Class PassTru
                         ' Byte offset is LBA times 512, so LBA 2048 reads from byte 1048576.
                         ' Exactly one 512-byte sector is read into Buffer. On a non-zero status
                         ' the hex view keeps its previous contents.
-                        Dim Staus As Integer = ReadDiskData(DrivePath, Me.NPassTruLba.Value * 512, Buffer(0), 512)
+                        Dim Staus As Integer = HexEditor.ReadDiskData(DrivePath, Me.NPassTruLba.Value * 512, Buffer(0), 512)
                         If Staus = 0 Then
                             DisplayIDBuffer_Hex(512, Buffer)
                         End If
