@@ -5,6 +5,7 @@ Imports SOLROTIA.DataType.DataTypes
 Imports SOLROTIA.DataType.Enums
 Imports LogsWizard.WebServices.EzBackupUsers
 Imports DiskDrive = SOLROTIA.DataType.DiskDrive
+Imports NotificationType = LogsWizard.WebServices.EzBackupUsers.NotificationType
 
 Partial Public Class General
     Inherits System.Windows.Forms.Form

@@ -427,7 +427,7 @@ Partial Public Class HexEditor
         ' unchanged.
         Me.OpenFileDialog1.FileName = ""
         Me.OpenFileDialog1.Filter = "All files (*.*)|*.*"
-        If Me.OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If Me.OpenFileDialog1.ShowDialog = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
         Me.CBFile1.Text = Me.OpenFileDialog1.FileName
     End Sub
     Private Sub CBFile2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBFile2.Click
@@ -435,7 +435,7 @@ Partial Public Class HexEditor
         Me.OpenFileDialog1.CheckPathExists = True
         Me.OpenFileDialog1.FileName = ""
         Me.OpenFileDialog1.Filter = "All files (*.*)|*.*"
-        If Me.OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If Me.OpenFileDialog1.ShowDialog = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
         Me.CBFile2.Text = Me.OpenFileDialog1.FileName
     End Sub
 

@@ -143,7 +143,7 @@ Partial Public Class HexEditor_Functions
     ''' Now.
     ''' </summary>
     Private Sub UBGoToAdrress_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UBGoToAdrress.Click
-        DialogResult = Windows.Forms.DialogResult.OK
+        DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 
     ''' <summary>
@@ -164,7 +164,7 @@ Partial Public Class HexEditor_Functions
         Me.GBSerachValue.BringToFront()
         Dim DialogResult As DialogResult = Me.ShowDialog
 
-        If DialogResult <> Windows.Forms.DialogResult.OK Then
+        If DialogResult <> System.Windows.Forms.DialogResult.OK Then
             Return DialogResult
         End If
 
@@ -223,7 +223,7 @@ Partial Public Class HexEditor_Functions
     End Sub
 
     Private Sub GetOffsetButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Me.DialogResult = Windows.Forms.DialogResult.OK
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub UoValueTypes_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UoValueTypes.ValueChanged
@@ -275,10 +275,10 @@ Partial Public Class HexEditor_Functions
     ''' Anything but OK is reported as Cancel, so callers only have to test for OK.
     ''' </summary>
     Private Sub HexEditor_Functions_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        If Me.DialogResult = Windows.Forms.DialogResult.OK Then
+        If Me.DialogResult = System.Windows.Forms.DialogResult.OK Then
             Exit Sub
         End If
-        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
 
     Private Sub HexEditor_Functions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -345,7 +345,7 @@ Partial Public Class HexEditor_Functions
 
     Private Sub CBSearchReportName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBSearchReportName.Click
         Dim SdResult As DialogResult = Me.SaveFileDialog1.ShowDialog
-        If SdResult = Windows.Forms.DialogResult.Cancel Then
+        If SdResult = System.Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         End If
         Me.CBSearchReportName.Text = Me.SaveFileDialog1.FileName

@@ -319,6 +319,10 @@ Namespace Infragistics.Win.UltraWinGrid
             Next
         End Sub
 
+        Public Shadows Function GetEnumerator() As ColumnEnumerator
+            Return New ColumnEnumerator(Items.GetEnumerator())
+        End Function
+
         ''' <summary>Adds an unbound column; its cells keep their own values.</summary>
         Public Overloads Function Add(key As String) As UltraGridColumn
             Dim c As New UltraGridColumn(key) With {.Unbound = True}
@@ -534,6 +538,52 @@ Namespace Infragistics.Win.UltraWinGrid
         End Property
     End Class
 
+    ''' <summary>The enumerators the grid's collections hand out (rows, cells, columns).</summary>
+    Public Class GridItemEnumerator(Of T)
+        Implements IEnumerator(Of T)
+        Private ReadOnly _inner As IEnumerator(Of T)
+        Friend Sub New(inner As IEnumerator(Of T))
+            _inner = inner
+        End Sub
+        Public ReadOnly Property Current As T Implements IEnumerator(Of T).Current
+            Get
+                Return _inner.Current
+            End Get
+        End Property
+        Private ReadOnly Property Current1 As Object Implements IEnumerator.Current
+            Get
+                Return _inner.Current
+            End Get
+        End Property
+        Public Function MoveNext() As Boolean Implements IEnumerator.MoveNext
+            Return _inner.MoveNext()
+        End Function
+        Public Sub Reset() Implements IEnumerator.Reset
+            _inner.Reset()
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _inner.Dispose()
+        End Sub
+    End Class
+    Public Class RowEnumerator
+        Inherits GridItemEnumerator(Of UltraGridRow)
+        Friend Sub New(inner As IEnumerator(Of UltraGridRow))
+            MyBase.New(inner)
+        End Sub
+    End Class
+    Public Class CellEnumerator
+        Inherits GridItemEnumerator(Of UltraGridCell)
+        Friend Sub New(inner As IEnumerator(Of UltraGridCell))
+            MyBase.New(inner)
+        End Sub
+    End Class
+    Public Class ColumnEnumerator
+        Inherits GridItemEnumerator(Of UltraGridColumn)
+        Friend Sub New(inner As IEnumerator(Of UltraGridColumn))
+            MyBase.New(inner)
+        End Sub
+    End Class
+
     Public Class CellsCollection
         Implements IEnumerable(Of UltraGridCell)
         Private ReadOnly _row As UltraGridRow
@@ -576,7 +626,7 @@ Namespace Infragistics.Win.UltraWinGrid
         End Function
 
         Public Function GetEnumerator() As IEnumerator(Of UltraGridCell) Implements IEnumerable(Of UltraGridCell).GetEnumerator
-            Return _row.Band.Columns.Select(Function(c) Item(c)).GetEnumerator()
+            Return New CellEnumerator(_row.Band.Columns.Select(Function(c) Item(c)).GetEnumerator())
         End Function
         Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
             Return GetEnumerator()
@@ -728,7 +778,7 @@ Namespace Infragistics.Win.UltraWinGrid
         End Function
 
         Public Function GetEnumerator() As IEnumerator(Of UltraGridRow) Implements IEnumerable(Of UltraGridRow).GetEnumerator
-            Return DirectCast(_grid.RowList.ToArray(), IEnumerable(Of UltraGridRow)).GetEnumerator()
+            Return New RowEnumerator(DirectCast(_grid.RowList.ToArray(), IEnumerable(Of UltraGridRow)).GetEnumerator())
         End Function
         Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
             Return GetEnumerator()

@@ -12,7 +12,8 @@ Imports System.Diagnostics
 ''' logs both the command and its output. Formatting and labelling go through format.com and
 ''' label.exe instead.
 ''' </summary>
-Friend Module DiskPart
+Namespace Global.EzMigration
+Public Module DiskPart
 
 #Region "Error Messages"
     Private Const COULD_NOT_CREATE_PARTITION As String = "EzBackup could not create the incremental backup partition."
@@ -481,3 +482,4 @@ Friend Module DiskPart
 
 
 End Module
+End Namespace
