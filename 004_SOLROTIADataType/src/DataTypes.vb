@@ -12,16 +12,17 @@ Imports Infragistics.Win.Misc
 Public Class DataTypes
 
     ''' <summary>
-    ''' TotalOems is 2, the count of entries above it; keep it last.
+    ''' TotalOems is 3, the count of entries above it; keep it last.
     ''' </summary>
     Public Enum Oems
         SOLROTIA
         Practical
+        DorteRen
         TotalOems
     End Enum
 
     ''' <summary>
-    ''' TotalBuilds sits last so its value, 8, equals the number of builds above it. Add new builds
+    ''' TotalBuilds sits last so its value, 16, equals the number of builds above it. Add new builds
     ''' above it, or the count is wrong.
     ''' </summary>
     Public Enum SOLROTIABuilds
@@ -33,16 +34,27 @@ Public Class DataTypes
         EzBackup_24_7
         Cloning_Edition
         Hex_Editor
+        Advanced
+        Backup
+        Complete
+        CalveNor_Professional
+        CalveNor_Education
+        Vmware_Backup
+        Vmware_Complete
+        Vmware_Enterprise
         TotalBuilds
     End Enum
 
     ''' <summary>
-    ''' TotalBuilds is 3 here; keep it last so it stays the count.
+    ''' TotalBuilds is 6 here; keep it last so it stays the count.
     ''' </summary>
     Public Enum QuareroBuilds
         ATIN_1000
         ATIN_2000
         ATIN_3000
+        Professional
+        Education
+        Vmware_Professional
         TotalBuilds
     End Enum
 
@@ -135,6 +147,10 @@ Public Class DataTypes
         Hex
         Sector
         VolumeData
+        DiskDrive
+        File
+        HDS_FILE
+        Volume
     End Enum
 
     Public Enum ViewTypes
@@ -145,7 +161,7 @@ Public Class DataTypes
     End Enum
 
     ''' <summary>
-    ''' TotalCopons is 8, the count of categories above it. Add new categories above it.
+    ''' TotalCopons is 22, the count of categories above it. Add new categories above it.
     ''' </summary>
     Public Enum CouponCatagory
         Buy_Now
@@ -156,12 +172,29 @@ Public Class DataTypes
         One_Year_Maintenance
         Two_Years_Maintenance
         Three_Years_Maintenance
+        ProductKey
+        Upgrade_Slmp_To_Klsc
+        Upgrade_Klsc_To_Klsc
+        Domestic
+        USMex_Border
+        Supp_Software
+        Bundle
+        Single_Use
+        Valid_Once_Every_Quarter
+        Valid_Once_Every_6_Months
+        Valid_Once_Every_Year
+        Valid_Once_Every_2_Years
+        Valid_Once_Every_3_Years
+        Valid_Once_Every_5_Years
         TotalCopons
     End Enum
 
     Public Enum LisenceScheme
         SoftwareKey
         Software_Passport
+        Standard
+        ActivationScheme
+        ProductCodeScheme
     End Enum
 
     Public Enum LicenseFlag
@@ -956,6 +989,7 @@ Public Class DataTypes
         FAT32_A = &HC
         FAT16_B = &HE
         Extended_A = &HF
+        ExtentedPartition = &H5
     End Enum
 
     Public Enum VolumeCommands

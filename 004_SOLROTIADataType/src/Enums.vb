@@ -116,6 +116,7 @@ Public Class Enums
         None = 0
         Prolific = 1
         SunPlus = 2
+        Identified
     End Enum
 
 #End Region
@@ -632,6 +633,10 @@ Public Class Enums
         SUCCESS_IMAGED
         TargetDriveTooSmall
         Target_Drive_Requires_Defrag
+        Success
+        EzRet_File_Sizes_Are_Different
+        EzRet_No_Action_Required
+        EzRet_Operation_Canceled_By_The_User
     End Enum
 
 
@@ -717,6 +722,7 @@ Public Class Enums
         VhdDisk_ParentLocatorEntry6
         VhdDisk_ParentLocatorEntry7
         VhdDisk_ParentLocatorEntry8
+        Footer
     End Enum
 
     Public Enum VhdDataType
@@ -728,6 +734,9 @@ Public Class Enums
         ''' CurrentBlock is set to 5, so 4 has no name in this enum.
         ''' </summary>
         CurrentBlock = 5
+        Bat
+        Bitmap
+        HeaderFooter
     End Enum
 
 
@@ -991,6 +1000,7 @@ Public Class Enums
         Primary
         RecoveryWizard1
         SafeZone
+        All
     End Enum
 
 
@@ -1042,6 +1052,8 @@ Public Class Enums
         SUCCESS
         FAILURE
         Cancled
+        SC_SUCCESS
+        PR_FL
     End Enum
 
     Public Enum MaintenenceOptions
@@ -1130,6 +1142,8 @@ Public Class Enums
     Public Enum DedicationModes
         DedicatedDrive
         SharedDrive
+        Dedicated
+        [Shared]
     End Enum
 
     Public Enum DataIdenticalModes
@@ -1157,6 +1171,7 @@ Public Class Enums
         Same
         SharedVolume
         Virtual
+        CCopy
     End Enum
 #End Region
 
