@@ -582,4 +582,16 @@ End Sub
 
 #End Region
 
+    ''' <summary>
+    ''' Puts a generated disk box on the disk panel, below the lowest box already there.
+    ''' </summary>
+    Private Sub AddDiskGroupBoxToScreen(ByVal DiskBox As DiskGroupBox)
+        Dim bottom As Integer = grpDisk0.Top
+        For Each ctl As Control In pnlDiskContainer.Controls
+            If TypeOf ctl Is UltraExpandableGroupBox Then bottom = Math.Max(bottom, ctl.Bottom)
+        Next
+        DiskBox.GroupBox.Location = New Point(grpDisk0.Left, bottom + DISK_GROUPBOX_SPACING)
+        pnlDiskContainer.Controls.Add(DiskBox.GroupBox)
+    End Sub
+
 End Class

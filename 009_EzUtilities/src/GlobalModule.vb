@@ -26,6 +26,11 @@ Public Module GlobalModule
         GlobalFunctions.WriteToLog(sText)
     End Sub
 
+    ''' <summary>A diagnostic line for the log (DiskPart's format steps).</summary>
+    Public Sub WriteToDebug(ByVal sText As String)
+        GlobalFunctions.WriteToLog(sText)
+    End Sub
+
 #Region "Logs and data files"
     ' Logs of the file duplicator and the file/volume compare (General, FileDuplicator, FilesOpertaion).
     Public DuplicationErrors As String = AppPath & "DuplicationErrors.txt"

@@ -158,7 +158,7 @@ Public Class PassTru
 
             Case "SCSI"
 
-                SendElteRaCommandBuffer(DrivePath, Buffer(0))
+                SOLROTIA.DataType.DupliDisk5.SendElteRaCommandBuffer(DrivePath, Buffer(0), CUInt(Buffer.Length))
 
 
             Case "Vendor Specific"

@@ -77,6 +77,12 @@ Namespace Utilities
         Err_InvalidPartitionStructure
     End Enum
 
+    ''' <summary>Return codes of the engine's volume queries.</summary>
+    Public Enum EC As Integer
+        SUCCESS = 0
+        FAILURE = 1
+    End Enum
+
     ''' <summary>Storage bus of a disk, numbered as Windows' STORAGE_BUS_TYPE.</summary>
     Public Enum BusType As Byte
         Unknown = 0
