@@ -13,6 +13,7 @@ Public Class Functions
 
 
         Dim X64Bit As Boolean
+        AddHandler Application.ThreadException, AddressOf General.ThreadExceptionHandler.Application_ThreadException
         X64Bit = AreWeRunningWindows64Bit()
         UtilityWizard.GBUtilityWizard.BringToFront()
         StartUtilityMenu()

@@ -637,13 +637,14 @@ Partial Public Class General
 
         ''' <summary>
         ''' This has the signature of the Application.ThreadException event. Unhandled exceptions on
-        ''' the UI thread are passed to GlobalException together with the product label string.
+        ''' the UI thread are passed to GlobalException together with the program's file name, which it
+        ''' loads from the program's folder to report its version.
         ''' </summary>
         Public Shared Sub Application_ThreadException(ByVal sender As Object, _
            ByVal e As System.Threading.ThreadExceptionEventArgs)
 
             Dim Main As New LogsWizard.GlobalException
-            Main.HandleMyException(sender, e, "EzBackup 5.0")
+            Main.HandleMyException(sender, e, IO.Path.GetFileName(Application.ExecutablePath))
 
         End Sub
 
