@@ -8,7 +8,7 @@ Public Class HexIt
     ''' Writes a type 04 address record, then 16-byte data records read in 1024-byte chunks, then
     ''' the end record.
     ''' </summary>
-    Public Sub ConvertFileHex(ByVal FileName As String, ByVal outputfile As String, ByVal LiniarAddress As UInt32, ByVal offset As UInt32)
+    Public Sub ProcessBinaryFileToHexFile(ByVal FileName As String, ByVal outputfile As String, ByVal LiniarAddress As UInt32, ByVal offset As UInt32)
         Dim ReadBuffer(1024) As Byte
         Dim Bytesread As Integer
         Dim NumberOfBytesRead As Integer = 0

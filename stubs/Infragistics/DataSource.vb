@@ -115,6 +115,19 @@ Namespace Infragistics.Win.UltraWinDataSource
             End Set
         End Property
 
+        Private ReadOnly _children As New Dictionary(Of String, UltraDataRowsCollection)(StringComparer.OrdinalIgnoreCase)
+
+        ''' <summary>The rows of a child band under this row (created empty on first use).</summary>
+        Public Function GetChildRows(childBandKey As String) As UltraDataRowsCollection
+            Dim rows As UltraDataRowsCollection = Nothing
+            If Not _children.TryGetValue(childBandKey, rows) Then
+                Dim childBand As UltraDataBand = Band.ChildBands.FirstOrDefault(Function(b) String.Equals(b.Key, childBandKey, StringComparison.OrdinalIgnoreCase))
+                rows = New UltraDataRowsCollection(If(childBand, New UltraDataBand(childBandKey)), Me)
+                _children(childBandKey) = rows
+            End If
+            Return rows
+        End Function
+
         Private Function ColumnOf(column As Object) As UltraDataColumn
             If TypeOf column Is UltraDataColumn Then Return DirectCast(column, UltraDataColumn)
             If TypeOf column Is String Then Return Band.Columns(DirectCast(column, String))
@@ -128,8 +141,11 @@ Namespace Infragistics.Win.UltraWinDataSource
         Friend ReadOnly Band As UltraDataBand
         Friend Event ListChanged As ListChangedEventHandler
 
-        Friend Sub New(band As UltraDataBand)
+        Friend ReadOnly ParentRow As UltraDataRow
+
+        Friend Sub New(band As UltraDataBand, Optional parentRow As UltraDataRow = Nothing)
             Me.Band = band
+            Me.ParentRow = parentRow
         End Sub
 
         Friend Sub OnChanged(type As ListChangedType, index As Integer)
@@ -153,6 +169,7 @@ Namespace Infragistics.Win.UltraWinDataSource
 
         Protected Overrides Sub InsertItem(index As Integer, item As UltraDataRow)
             item.Owner = Me
+            If ParentRow IsNot Nothing Then item.ParentRow = ParentRow
             MyBase.InsertItem(index, item)
             OnChanged(ListChangedType.ItemAdded, index)
         End Sub
