@@ -1071,19 +1071,23 @@ Public Class Enums
         Ascii
     End Enum
 
+    ''' <summary>
+    ''' Bytes to Quads are the shift that turns 16 bytes a row into the cells a row shows (16, 8, 4,
+    ''' 2); ONE_BYTE to EIGHT_BYTES name the same four.
+    ''' </summary>
     Public Enum GridSize
         Bytes
         Words
         Longs
         Quads
         Bit_512
-        EIGHT_BYTES
-        FOUR_BYTES
         GRID_SIZE_8
         Grid512
-        ONE_BYTE
-        TWO_BYTES
         ViewHardDiskIDBUffer
+        ONE_BYTE = Bytes
+        TWO_BYTES = Words
+        FOUR_BYTES = Longs
+        EIGHT_BYTES = Quads
     End Enum
 
     Public Enum HPAOptions

@@ -84,4 +84,15 @@ Public Class DiskImage
         ByVal ImageType As Byte, _
         ByRef CancelOperation As Byte)
 
+    ''' <summary>Copies the source disk onto the target disk through the engine, reporting to callback.</summary>
+    Public Shared Function ImageDrive(ByVal source As SOLROTIA.DataType.DiskDrive, ByVal target As SOLROTIA.DataType.DiskDrive, ByVal callback As ImagingProgressCallback) As SOLROTIA.DataType.Enums.EzImageStatus
+        Dim request As New ImageRequestParameters
+        request.FunctionType = SOLROTIA.DataType.Enums.RequestType.Backup
+        request.RefreshDisk = 1
+        Dim buffer As Byte() = request.GetByte()
+        Dim result As Integer = DuplicateDiskData_B(buffer(0), callback, source.SymbolicName, target.SymbolicName, Guid.Empty)
+        If result = 0 Then Return SOLROTIA.DataType.Enums.EzImageStatus.SUCCESS_IMAGED
+        Return CType(result, SOLROTIA.DataType.Enums.EzImageStatus)
+    End Function
+
 End Class

@@ -651,7 +651,7 @@ Partial Public Class FilesOpertaion
 
         '2. Call Image Disk passing over Source Disk, Target Disk, update status function address
         Try
-            Dim ucb As New DiskImage.ImagingProgressCallback(AddressOf ImagingProgressCallback)
+            Dim ucb As New DiskImage.ImagingProgressCallback(AddressOf DriveCloning_ImagingProgress)
             ' If ImageDrive throws, result keeps its initial value, and the checks below decide
             ' from that value.
             result = DiskImage.ImageDrive(source, target, ucb)
@@ -719,5 +719,10 @@ Partial Public Class FilesOpertaion
 
 #End Region
 
+
+    ''' <summary>Start, while the form duplicates a volume file by file.</summary>
+    Private Sub UBStartVolume_DuplicateFileByFileHandler(ByVal sender As Object, ByVal e As EventArgs)
+        UBStart_VolumeDuplication()
+    End Sub
 
 End Class

@@ -6,7 +6,7 @@ Imports SOLROTIA.DataType
 ''' files of this part and as GlobalModule.X. What 004's GlobalModeul and GlobalFunctions already
 ''' hold is reached through the project imports; only what they lack stands here.
 ''' </summary>
-Public Module GlobalModule
+Partial Public Module GlobalModule
 
     ''' <summary>The program's folder, with a trailing separator.</summary>
     Public ReadOnly Property AppPath() As String

@@ -554,4 +554,10 @@ Partial Public Class HexEditor
 
     End Sub
 
+    ''' <summary>Opens the help topic of the editor's home screen.</summary>
+    Public Sub ShowHelpTapic()
+        Dim help As New SOLROTIA.DataType.HelpTopic
+        help.ShowHelpTapic("Home Screen", My.Resources.ResourceManager, Me)
+    End Sub
+
 End Class

@@ -37,6 +37,10 @@ Partial Public Class HexEditor
     Public Enum DisplayType
         TypeDecimal = 0
         TypeHex = 1
+        [Decimal] = TypeDecimal
+        Bytes = TypeDecimal
+        Hexadecimal = TypeHex
+        Hex = TypeHex
     End Enum
     Public Structure Rect
         Dim left As Integer

@@ -883,4 +883,10 @@ Partial Public Class HexEditor_Functions
     End Sub
 
 
+    ''' <summary>Puts a generated sequence group under the previous ones on the sequence panel.</summary>
+    Private Sub AddSequenceGroupBoxToScreen(ByVal SequenceBox As DiskGroupBox, ByVal Index As Integer)
+        SequenceBox.GroupBox.Location = New Point(Me.grpSequence.Left, Me.grpSequence.Top + Index * (Me.grpSequence.Height + Sequence_GROUPBOX_SPACING))
+        Me.pnlSequenceContainer.Controls.Add(SequenceBox.GroupBox)
+    End Sub
+
 End Class

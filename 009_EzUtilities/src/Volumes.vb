@@ -122,7 +122,7 @@ Public Class Volumes
             Dim i As Integer
             ' This reads the first 8192 bytes of the dump, starting at offset 0, into
             ' DiskDataBuffer.
-            i = ReadFileData_A(ViewInfo.SymbolicName, ViewInfo.Offset, ViewInfo.buffer(0), ViewInfo.DataSizeToView)
+            i = HexEditor.ReadFileData_A(ViewInfo.SymbolicName, ViewInfo.Offset, ViewInfo.buffer(0), ViewInfo.DataSizeToView)
             Dim ff As FilesOpertaion
             ff = New FilesOpertaion
             ff.LoadBitMapData(ViewInfo.buffer, 0, ViewInfo)
