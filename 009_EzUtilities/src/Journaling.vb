@@ -160,7 +160,7 @@ Public Class Journaling
     Public UserSelectedDate As New List(Of RestorePoint)
 
     Private Sub Journaling_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Dim JornalingPath As String = "G:\Journaling"
+        Dim JornalingPath As String = My.Settings.JournalingFolder
         MonthCalendar.RemoveAllBoldedDates()
         UCalendarRestoerPointInfo.Appointments.Clear()
         LoadJournalingDates(JornalingPath)

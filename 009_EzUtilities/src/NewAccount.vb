@@ -121,8 +121,8 @@ Public Class NewAccount
         If NewAccount.Features Is Nothing Then
             NewAccount.Features = New List(Of Feature)
         End If
-        If IO.File.Exists("C:\Projects\Applications\EzBackup 5.0\Setup\Oem\FeaturesList.txt") Then
-            Dim sr As StreamReader = File.OpenText("C:\Projects\Applications\EzBackup 5.0\Setup\Oem\FeaturesList.txt")
+        If IO.File.Exists(My.Settings.OemSetupFolder & "Oem\FeaturesList.txt") Then
+            Dim sr As StreamReader = File.OpenText(My.Settings.OemSetupFolder & "Oem\FeaturesList.txt")
             Do While sr.Peek() <> -1
                 ' Every line is added, including empty ones, unlike the menu and popup lists.
                 featureEntry.Name = sr.ReadLine()
@@ -138,8 +138,8 @@ Public Class NewAccount
         If NewAccount.Menus Is Nothing Then
             NewAccount.Menus = New List(Of Menu)
         End If
-        If IO.File.Exists("C:\Projects\Applications\EzBackup 5.0\Setup\Oem\MenuList.txt") Then
-            Dim sr As StreamReader = File.OpenText("C:\Projects\Applications\EzBackup 5.0\Setup\Oem\MenuList.txt")
+        If IO.File.Exists(My.Settings.OemSetupFolder & "Oem\MenuList.txt") Then
+            Dim sr As StreamReader = File.OpenText(My.Settings.OemSetupFolder & "Oem\MenuList.txt")
             Do While sr.Peek() <> -1
                 menus.Name = sr.ReadLine()
                 ' Blank lines are skipped here and in the popup list.
@@ -156,8 +156,8 @@ Public Class NewAccount
         If NewAccount.Popups Is Nothing Then
             NewAccount.Popups = New List(Of Popup)
         End If
-        If IO.File.Exists("C:\Projects\Applications\EzBackup 5.0\Setup\Oem\PopupsList.txt") Then
-            Dim sr As StreamReader = File.OpenText("C:\Projects\Applications\EzBackup 5.0\Setup\Oem\PopupsList.txt")
+        If IO.File.Exists(My.Settings.OemSetupFolder & "Oem\PopupsList.txt") Then
+            Dim sr As StreamReader = File.OpenText(My.Settings.OemSetupFolder & "Oem\PopupsList.txt")
             Do While sr.Peek() <> -1
                 popupEntry.Name = sr.ReadLine()
                 If popupEntry.Name <> "" Then

@@ -820,7 +820,7 @@ Public Class OemManger
     End Sub
     Private Sub GetBuildDefaultInformation(ByRef BuildInfo As OemSubAccount)
         Dim Filedata As StreamReader
-        Dim FullPath As String = "C:\Projects\Applications\EzBackup 5.0\Setup\Oem\OemDefualtSetting.txt"
+        Dim FullPath As String = My.Settings.OemSetupFolder & "Oem\OemDefualtSetting.txt"
         Dim ArrayData() As String
         Dim Line As String
         ' A missing file or any read error leaves these fields as they were, which is empty for a
@@ -885,7 +885,7 @@ Public Class OemManger
             ' Paths under the fixed setup folder are stored relative to it. For example,
             ' "<setup>\Oem\help.pdf" is stored as "Oem\help.pdf". Files elsewhere keep their full
             ' path.
-            Me.TBHelpFile.Text = FullPath.Replace("C:\Projects\Applications\EzBackup 5.0\Setup\", "")
+            Me.TBHelpFile.Text = FullPath.Replace(My.Settings.OemSetupFolder, "")
         End If
 
     End Sub
@@ -900,7 +900,7 @@ Public Class OemManger
         Me.OpenFileDialog1.Filter = "pdf files (*.pdf)|*.pdf"
         If Me.OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim FullPath As String = Me.OpenFileDialog1.FileName
-            Me.TBHelpTopics.Text = FullPath.Replace("C:\Projects\Applications\EzBackup 5.0\Setup\", "")
+            Me.TBHelpTopics.Text = FullPath.Replace(My.Settings.OemSetupFolder, "")
         End If
     End Sub
 

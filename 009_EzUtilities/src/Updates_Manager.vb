@@ -61,11 +61,11 @@ Partial Public Class Updates_Manager
     ''' This one has no trailing backslash while the folder paths below end in one, so add a
     ''' separator before appending a file name here.
     ''' </summary>
-    Public LocalUpdatePath As String = "E:\WebServices\EzBackupUpdates\Program Files\SOLROTIA\EzBackup 5.0"
-    Public IntermidiatePath As String = "E:\WebServices\EzBackupUpdates\Intermediate Files\Files\"
-    Public ModifiedPath As String = "E:\WebServices\EzBackupUpdates\Modified Files\Files\"
-    Public UpdatesPath As String = "E:\WebServices\EzBackupUpdates\EzBackup 5.0\Updates\"
-    Public UpgradePath As String = "E:\WebServices\EzBackupUpdates\EzBackup 5.0\Upgrades\"
+    Public LocalUpdatePath As String = My.Settings.UpdatesRoot & "Program Files\SOLROTIA\EzBackup 5.0"
+    Public IntermidiatePath As String = My.Settings.UpdatesRoot & "Intermediate Files\Files\"
+    Public ModifiedPath As String = My.Settings.UpdatesRoot & "Modified Files\Files\"
+    Public UpdatesPath As String = My.Settings.UpdatesRoot & "EzBackup 5.0\Updates\"
+    Public UpgradePath As String = My.Settings.UpdatesRoot & "EzBackup 5.0\Upgrades\"
     ''' <summary>
     ''' Holds only a file name, without a folder, so it must be combined with a path before use.
     ''' </summary>

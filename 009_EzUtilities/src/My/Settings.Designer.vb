@@ -1,6 +1,7 @@
 ' My.Settings of the utilities library: the URL of the coupon web service its CouponsManager proxy
-' calls (the proxy came from 008 with its setting name). A program's .config can point it elsewhere;
-' the default is this machine's service stand-in.
+' calls (the proxy came from 008 with its setting name), and the folders the tools work in, whose
+' defaults are the ones the code held. A program's .config can point them elsewhere; the URL's
+' default is this machine's service stand-in.
 Option Strict On
 Option Explicit On
 
@@ -25,5 +26,38 @@ Namespace My
                 Return CType(Me("EzMigration_WebServices_CouponsManager_CouponsManager"), String)
             End Get
         End Property
+
+        ''' <summary>Where Journaling finds the snapshot folders.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("G:\Journaling")> _
+        Public ReadOnly Property JournalingFolder() As String
+            Get
+                Return CType(Me("JournalingFolder"), String)
+            End Get
+        End Property
+
+        ''' <summary>The release engineer's updates tree (Updates_Manager); ends with a separator.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("E:\WebServices\EzBackupUpdates\")> _
+        Public ReadOnly Property UpdatesRoot() As String
+            Get
+                Return CType(Me("UpdatesRoot"), String)
+            End Get
+        End Property
+
+        ''' <summary>The setup folder whose Oem lists OemManger and NewAccount read; ends with a separator.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("C:\Projects\Applications\EzBackup 5.0\Setup\")> _
+        Public ReadOnly Property OemSetupFolder() As String
+            Get
+                Return CType(Me("OemSetupFolder"), String)
+            End Get
+        End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+        Friend ReadOnly Property Settings() As MySettings
+            Get
+                Return MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
