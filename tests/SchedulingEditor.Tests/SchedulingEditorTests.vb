@@ -11,7 +11,6 @@ Public Class SchedulingEditorTests
     Shared ReadOnly AppPath As String = Application.StartupPath & Path.DirectorySeparatorChar
     Shared ReadOnly GlobalModule As Type = GetType(Scheduling_Manager).Assembly.GetType("Scheduling_Editor.GlobalModule")
     ReadOnly Shown As New List(Of String)
-    Private Answer As String = "Yes"
     Private SitePassword As String = "<FTP_PASSWORD>"
     WithEvents DialogTimer As New Timer With {.Interval = 200}
 
@@ -39,8 +38,8 @@ Public Class SchedulingEditorTests
         Return If(p IsNot Nothing, p.GetValue(target), t.GetField(name, all).GetValue(target))
     End Function
 
-    ' Answers each dialog: message boxes with Answer, the location wizard with an FTP site, the
-    ' print dialog with OK; a print preview is kept in Shown as its report's lines.
+    ' Answers each dialog: message boxes with Yes (or their only button), the location wizard with
+    ' an FTP site, the print dialog with OK; message texts and a preview's report go to Shown.
     Private Sub DialogTimer_Tick(sender As Object, e As EventArgs) Handles DialogTimer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             Select Case f.GetType.Name
@@ -48,7 +47,7 @@ Public Class SchedulingEditorTests
                     Shown.Add(String.Join(" ", f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(f))) &
                               String.Join(" ", f.Controls.Find("lblMessage", True).Select(Function(c) c.Text)))
                     Dim buttons = AllControls(f).OfType(Of IButtonControl).Cast(Of Control).Where(Function(b) b.Visible).ToList()
-                    CType(If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "").Trim = Answer), buttons.First), IButtonControl).PerformClick()
+                    CType(If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "").Trim = "Yes"), buttons.First), IButtonControl).PerformClick()
                 Case "FTPAccountWizard"
                     Dim v = {"TBSiteName", "Updates Site", "TBSiteIP", "ftp.updates.example", "TBUserName", "updatesvc", "TBPassword", SitePassword}
                     For i As Integer = 0 To v.Length - 1 Step 2
@@ -57,11 +56,13 @@ Public Class SchedulingEditorTests
                     CType(Mem(f, "BtnOK"), Button).PerformClick()
                 Case "DialogForm"
                     AllControls(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-                Case "PrintPreviewDialog"
-                    Dim report = CType(CType(f, PrintPreviewDialog).Document, CPrintReportString.ReportDocument)
-                    Shown.Add(report.Title & vbLf & String.Join(vbLf, report.Headers.Concat(report.Lines)))
-                    f.Close()
             End Select
+            Dim report = TryCast(f.Tag, CPrintReportString.ReportDocument)
+            If report IsNot Nothing Then
+                Shown.Add(report.Title & vbLf & String.Join(vbLf, report.Headers.Concat(report.Lines)))
+                Shown.Add("pages " & AllControls(f).OfType(Of PictureBox).Count)
+                f.Close()
+            End If
         Next
     End Sub
 
@@ -143,7 +144,6 @@ Public Class SchedulingEditorTests
         Assert.Equal("3", list.Single.ID)
         Dim trigger = GetType(Scheduling_Manager).Assembly.GetType("Scheduling_Editor.Scheduling")
         Assert.Equal("3", CType(Inv(trigger, "CheckForPushButtonEventSchedule"), Schedule).ID)
-        f.Dispose()
 
         Dim at As New Date(2026, 3, 2, 14, 30, 0)
         Dim daily As New Schedule With {.Frequency = "Daily", .Time = at}
@@ -153,6 +153,7 @@ Public Class SchedulingEditorTests
         Assert.Equal(at.AddDays(7), Inv(trigger, "NextRunTime", New Schedule With {.Frequency = "Weekly", .Time = at}, at))
         Assert.Equal(at, f.CalulateNextRun("Weekly", at.AddMilliseconds(700)))
         Assert.Equal(Date.MinValue, f.CalulateNextRun("System Shutdown", at))
+        f.Dispose()
     End Sub
 
     <Fact>
@@ -207,7 +208,8 @@ Public Class SchedulingEditorTests
         Dim at As New Date(2031, 5, 6, 7, 30, 0)
         Assert.True(Inv(f, "SaveCurrentSchedule", AddSchedule(f, "Image Backup", at), False))
         CType(Mem(f, "PrintSchedules"), ToolStripMenuItem).PerformClick()
-        Dim report() As String = Shown.Last.Split(ChrW(10))
+        Assert.Equal("pages 1", Shown.Last)
+        Dim report() As String = Shown(Shown.Count - 2).Split(ChrW(10))
         Assert.Equal("My EzBackup Schedules Report", report(0))
         Assert.StartsWith("#   Backup Type         Frequency      Days      Next Run", report(1))
         Assert.Equal("1  Image Backup        Daily          Every Day " & (at.ToShortDateString & " " & at.ToShortTimeString).PadRight(20) & "Ready", report(2).TrimEnd)
