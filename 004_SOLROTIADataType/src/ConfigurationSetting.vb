@@ -350,7 +350,7 @@ Public Class ConfigurationSetting
 
         NewConfiguration.EzBackupPackage = LicenseSystem.EzBackupBuild
 
-        NewConfiguration.BootDriveGuid = GetVolumeGuid(System.Environment.SystemDirectory.Substring(0, 3))
+        NewConfiguration.BootDriveGuid = GetVolumeGuid(IO.Path.GetPathRoot(IO.Path.GetFullPath(System.Environment.SystemDirectory & "\..")))
 
 
         'Remove unisall EzImage service
@@ -382,7 +382,7 @@ Public Class ConfigurationSetting
                 End If
             End If
 
-            GlobalFunctions.SaveConfigurationPath(ConfigurationFilePath)
+            GlobalFunctions.SaveConfigurationPath(IO.Path.GetFullPath(ConfigurationFilePath))
         Catch ex As Exception
         End Try
 

@@ -994,7 +994,7 @@ Public Class DiskDrive
             NewDisk.m_DeviceLayout = SOLROTIA.DataType.DeviceLayOut.GetDeviceLayOut_A(NewDisk)
             IsCurrentDriveIncludeEzBackupSignature(NewDisk)
             ' Mark System Disk
-            j = Array.IndexOf(NewDisk.DriveLetters, System.IO.Path.GetPathRoot(Environment.SystemDirectory))
+            j = Array.IndexOf(NewDisk.DriveLetters, System.IO.Path.GetPathRoot(IO.Path.GetFullPath(Environment.SystemDirectory & "\..")))
             ' Array.IndexOf matches only exact strings, so the system root must appear in
             ' DriveLetters in the same form, such as "C:\".
             If j <> -1 Then

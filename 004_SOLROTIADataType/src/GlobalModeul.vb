@@ -169,7 +169,7 @@ Public Module GlobalModeul
     Public Declare Function ModifyDiskSignature Lib "EzImage" (ByVal DevicePath As String, ByRef NewSignature As UInt32) As Integer
     Public Declare Function RegisterBackupModeWithEzWatch Lib "EzImage" (ByVal BackupMode As BackupModes) As Integer
 
-    Public Declare Function GetStorageDevicesGuids Lib "EzImage" (ByRef Buffer As Byte, ByVal SizeOfPointer As Long, ByVal BufferSize As ULong, ByRef SizeAllocate As ULong) As Integer
+    Public Declare Function GetStorageDevicesGuids Lib "EzImage" (ByRef Buffer As Byte, ByRef SizeOfPointer As Long, ByVal BufferSize As ULong, ByRef SizeAllocate As ULong) As Integer
     Public Declare Function SetStorageDevicesData Lib "EzImage.dll" () As Integer
     Public Declare Function GetStorageDevicesInfoLength Lib "EzImage.dll" (ByVal Device As Integer) As Integer
     Public Declare Function GetDeviceInformation Lib "EzImage.dll" (ByVal Device As Integer, ByRef Buffer As Byte) As Integer

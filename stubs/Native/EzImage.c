@@ -1,5 +1,954 @@
-/* Plain stand-in for the product's own imaging engine EzImage.dll (a Windows driver and its
-   library), which cannot run here: only the functions the suite's jobs reach. No engine component
-   is installed, so asking for their versions fails (1 = FAILURE) and callers report none. */
+/* Stand-in for the product's own imaging engine EzImage.dll (a Windows disk filter driver and its
+   front-end library), which cannot run here. It is a plain device stand-in, not an engine:
+   - Disks are image files "*.img" in the folder named by the environment variable EZIMAGE_DISKS,
+     sorted by name; disk N is the N-th file. A disk's size is its file's length, its sectors are
+     the file's bytes, and its partitions are the MBR entries in the file's first sector.
+   - A disk's device path is "\\?\ezimage#<file name>"; "\\.\PhysicalDriveN" names disk N too.
+   - Drive letters given to partitions (by DLEdit or the diskpart stand-in) are kept in
+     "<image>.info" as "letterN=X" (N = MBR slot 1-4), beside optional "vendor=", "product=",
+     "serial=", "bus=", "removable=" lines. A lettered partition's files are the folder "X:" in the
+     disk folder (Mono reads "X:\name" as the relative path "X:/name").
+   - A disk with a file "<image>.dock" sits in a DD4/DD5 dock: that file holds the dock state
+     (present, keylock, power, security, password, firmware) that the dock commands read and
+     change. An ejected drive (present=0) is not enumerated.
+   Only the entry points the suite's callers declare and its jobs reach are here. */
+#include <stdint.h>
+#include <stdio.h>
+#include <stdlib.h>
+#include <string.h>
+#include <strings.h>
+#include <dirent.h>
+#include <sys/stat.h>
+#include <unistd.h>
+#include <errno.h>
 
-int GetEzImageComponentsVerstion(void *versions) { (void)versions; return 1; }
+#define SUCCESS 0
+#define FAILURE 1
+#define SECTOR 512
+#define MAXDISKS 32
+#define SLOT 260
+
+typedef void (*progress3_cb)(uint8_t percent, uint8_t phase, uint8_t value);
+typedef void (*dd4_cb)(int32_t progress, uint8_t phase);
+
+/* ---------- disks folder ---------- */
+
+static const char *disks_dir(void)
+{
+    const char *d = getenv("EZIMAGE_DISKS");
+    return (d && *d) ? d : NULL;
+}
+
+static int cmpstr(const void *a, const void *b) { return strcmp(*(char *const *)a, *(char *const *)b); }
+
+/* Names of the image files, sorted; returns the count. */
+static int list_images(char names[MAXDISKS][256])
+{
+    const char *dir = disks_dir();
+    if (!dir) return 0;
+    DIR *d = opendir(dir);
+    if (!d) return 0;
+    char *found[MAXDISKS];
+    int n = 0;
+    struct dirent *e;
+    while ((e = readdir(d)) && n < MAXDISKS) {
+        size_t l = strlen(e->d_name);
+        if (l > 4 && strcasecmp(e->d_name + l - 4, ".img") == 0) found[n++] = strdup(e->d_name);
+    }
+    closedir(d);
+    qsort(found, n, sizeof(char *), cmpstr);
+    for (int i = 0; i < n; i++) { snprintf(names[i], 256, "%s", found[i]); free(found[i]); }
+    return n;
+}
+
+static void image_path(const char *name, char *out, size_t len) { snprintf(out, len, "%s/%s", disks_dir(), name); }
+
+/* Disk index of a device path, or -1. */
+static int resolve(const char *dev)
+{
+    char names[MAXDISKS][256];
+    int n = list_images(names);
+    if (!dev || !*dev) return -1;
+    const char *p = strrchr(dev, '#');
+    if (!p) p = strrchr(dev, '\\');
+    if (!p) p = strrchr(dev, '/');
+    p = p ? p + 1 : dev;
+    if (strncasecmp(p, "PhysicalDrive", 13) == 0) {
+        int i = atoi(p + 13);
+        return i < n ? i : -1;
+    }
+    for (int i = 0; i < n; i++) if (strcasecmp(names[i], p) == 0) return i;
+    return -1;
+}
+
+static int disk_file(int index, char *out, size_t len)
+{
+    char names[MAXDISKS][256];
+    int n = list_images(names);
+    if (index < 0 || index >= n) return -1;
+    image_path(names[index], out, len);
+    return 0;
+}
+
+static uint64_t disk_size(int index)
+{
+    char f[1024];
+    struct stat st;
+    if (disk_file(index, f, sizeof f) || stat(f, &st)) return 0;
+    return (uint64_t)st.st_size;
+}
+
+static void device_path(int index, char *out, size_t len)
+{
+    char names[MAXDISKS][256];
+    list_images(names);
+    snprintf(out, len, "\\\\?\\ezimage#%s", names[index]);
+}
+
+static int rw_file(const char *file, uint64_t off, void *buf, uint32_t size, int write)
+{
+    FILE *f = fopen(file, write ? "r+b" : "rb");
+    if (!f) return errno == EACCES || errno == EBUSY ? 5 : FAILURE;
+    int rc = SUCCESS;
+    if (fseeko(f, (off_t)off, SEEK_SET)) rc = FAILURE;
+    else if (write) { if (fwrite(buf, 1, size, f) != size) rc = FAILURE; }
+    else {
+        size_t got = fread(buf, 1, size, f);
+        if (got < size) { memset((char *)buf + got, 0, size - got); if (got == 0) rc = 38; }
+    }
+    fclose(f);
+    return rc;
+}
+
+static int rw_disk(int index, uint64_t off, void *buf, uint32_t size, int write)
+{
+    char f[1024];
+    if (disk_file(index, f, sizeof f)) return FAILURE;
+    if (off + size > disk_size(index)) return FAILURE;
+    return rw_file(f, off, buf, size, write);
+}
+
+/* ---------- key=value side files ---------- */
+
+static void side_path(int index, const char *ext, char *out, size_t len)
+{
+    char f[1024];
+    disk_file(index, f, sizeof f);
+    snprintf(out, len, "%s.%s", f, ext);
+}
+
+static int side_exists(int index, const char *ext)
+{
+    char p[1100];
+    side_path(index, ext, p, sizeof p);
+    return access(p, F_OK) == 0;
+}
+
+static int kv_get(int index, const char *ext, const char *key, char *val, size_t len)
+{
+    char p[1100], line[512];
+    size_t kl = strlen(key);
+    side_path(index, ext, p, sizeof p);
+    FILE *f = fopen(p, "r");
+    if (!f) return 0;
+    int found = 0;
+    while (fgets(line, sizeof line, f)) {
+        if (strncmp(line, key, kl) == 0 && line[kl] == '=') {
+            line[strcspn(line, "\r\n")] = 0;
+            snprintf(val, len, "%s", line + kl + 1);
+            found = 1;
+        }
+    }
+    fclose(f);
+    return found;
+}
+
+static long kv_int(int index, const char *ext, const char *key, long dflt)
+{
+    char v[64];
+    return kv_get(index, ext, key, v, sizeof v) ? strtol(v, NULL, 0) : dflt;
+}
+
+static void kv_set(int index, const char *ext, const char *key, const char *val)
+{
+    char p[1100], tmp[1110], line[512];
+    size_t kl = strlen(key);
+    side_path(index, ext, p, sizeof p);
+    snprintf(tmp, sizeof tmp, "%s.new", p);
+    FILE *in = fopen(p, "r"), *out = fopen(tmp, "w");
+    if (!out) { if (in) fclose(in); return; }
+    if (in) {
+        while (fgets(line, sizeof line, in))
+            if (!(strncmp(line, key, kl) == 0 && line[kl] == '=')) fputs(line, out);
+        fclose(in);
+    }
+    if (val) fprintf(out, "%s=%s\n", key, val);
+    fclose(out);
+    rename(tmp, p);
+}
+
+static void kv_setint(int index, const char *ext, const char *key, long v)
+{
+    char s[32];
+    snprintf(s, sizeof s, "%ld", v);
+    kv_set(index, ext, key, s);
+}
+
+/* ---------- MBR ---------- */
+
+typedef struct { uint8_t boot, type; uint32_t start, count; int slot; } part_t;
+
+static uint32_t le32(const uint8_t *p) { return p[0] | p[1] << 8 | p[2] << 16 | (uint32_t)p[3] << 24; }
+static void put32(uint8_t *p, uint32_t v) { p[0] = v; p[1] = v >> 8; p[2] = v >> 16; p[3] = v >> 24; }
+static void put64(uint8_t *p, uint64_t v) { for (int i = 0; i < 8; i++) p[i] = (uint8_t)(v >> (8 * i)); }
+static uint64_t get64(const uint8_t *p) { uint64_t v = 0; for (int i = 7; i >= 0; i--) v = v << 8 | p[i]; return v; }
+
+static int read_mbr(int index, uint8_t mbr[SECTOR])
+{
+    if (rw_disk(index, 0, mbr, SECTOR, 0)) return FAILURE;
+    return (mbr[510] == 0x55 && mbr[511] == 0xAA) ? SUCCESS : FAILURE;
+}
+
+/* Used partitions in disk order. */
+static int partitions(int index, part_t p[4])
+{
+    uint8_t mbr[SECTOR];
+    int n = 0;
+    if (read_mbr(index, mbr)) return 0;
+    for (int i = 0; i < 4; i++) {
+        const uint8_t *e = mbr + 446 + 16 * i;
+        if (e[4] == 0 || le32(e + 12) == 0) continue;
+        p[n].boot = e[0]; p[n].type = e[4]; p[n].start = le32(e + 8); p[n].count = le32(e + 12); p[n].slot = i + 1;
+        n++;
+    }
+    for (int i = 1; i < n; i++)
+        for (int j = i; j > 0 && p[j].start < p[j - 1].start; j--) { part_t t = p[j]; p[j] = p[j - 1]; p[j - 1] = t; }
+    return n;
+}
+
+static uint32_t disk_signature(int index)
+{
+    uint8_t mbr[SECTOR];
+    return rw_disk(index, 0, mbr, SECTOR, 0) ? 0 : le32(mbr + 440);
+}
+
+static char part_letter(int index, int slot)
+{
+    char k[16], v[8];
+    snprintf(k, sizeof k, "letter%d", slot);
+    return kv_get(index, "info", k, v, sizeof v) ? v[0] : 0;
+}
+
+/* ---------- version, helpers ---------- */
+
+/* EzImageVersions (Pack 1): Units, Size, then five {Status, char[11]} for Dll, Sys, Snap, Mount, Spy. */
+int GetEzImageComponentsVerstion(uint8_t *v)
+{
+    static const char *ver = "5.0.0.1";
+    if (!v) return FAILURE;
+    memset(v, 0, 1 + 4 + 5 * 12);
+    v[0] = 5;
+    put32(v + 1, 1 + 4 + 5 * 12);
+    for (int i = 0; i < 5; i++) { v[5 + 12 * i] = 1; strncpy((char *)v + 6 + 12 * i, ver, 10); }
+    return SUCCESS;
+}
+
+uint32_t ConvertToLong(uint8_t b0, uint8_t b1, uint8_t b2, uint8_t b3)
+{
+    return b0 | b1 << 8 | b2 << 16 | (uint32_t)b3 << 24;
+}
+
+uint64_t ConvertToULongLong(uint8_t b0, uint8_t b1, uint8_t b2, uint8_t b3, uint8_t b4, uint8_t b5, uint8_t b6, uint8_t b7)
+{
+    return ConvertToLong(b0, b1, b2, b3) | (uint64_t)ConvertToLong(b4, b5, b6, b7) << 32;
+}
+
+int CopyBuffer(uint8_t *dst, const uint8_t *src, int len) { memmove(dst, src, len); return SUCCESS; }
+int CopyUlongBufferToByteBuffer(const uint32_t *u, uint8_t *b, uint32_t size) { memcpy(b, u, size); return SUCCESS; }
+int CopyByteBufferToULongBuffer(const uint8_t *b, uint32_t *u, uint32_t size) { memcpy(u, b, size); return SUCCESS; }
+
+/* Nothing is logged by the engine here, handles are not kept open, EzWatch and EzSpy are not installed. */
+int SetLogFilePath(const char *p) { (void)p; return SUCCESS; }
+int SetLoggingOptions(uint8_t d, uint8_t e) { (void)d; (void)e; return SUCCESS; }
+int CloseAllHandles(void) { return SUCCESS; }
+int CloseAllSignaturesHandles(void) { return SUCCESS; }
+int RegisterBackupModeWithEzWatch(int mode) { (void)mode; return FAILURE; }
+int EzSpySendCommand(int cmd, const char *path) { (void)cmd; (void)path; return FAILURE; }
+
+/* ---------- device enumeration and device record ---------- */
+
+/* Device record (GetDeviceDetialInformation, GetDeviceInformation): offsets by SysDeviceInfoMember. */
+enum { M_DiskNumber, M_Removable, M_InterfaceType, M_VendorId, M_ProductId, M_SerialNo, M_DriveLetter,
+       M_TotalPartitions, M_PartitionStyle, M_DiskSignature, M_DeviceGuid, M_BytesPerSector,
+       M_CylinderBoundary, M_IsSystemDisk, M_BootableDisk, M_DD4Device, M_PortId, M_48Bit, M_HPA,
+       M_MaxNativeAddress, M_COUNT };
+static const int member_offset[M_COUNT] = {
+    0x00, 0x01, 0x03, 0x10, 0x30, 0x70, 0x04, 0x05, 0x06, 0x08, 0x100, 0x0C,
+    0x0E0, 0x0E4, 0x0E5, 0x0E6, 0x0E8, 0x0EC, 0x0ED, 0x0F0 };
+#define PART_TABLE 0x200   /* 4 entries of 16 bytes: boot, type, pad[2], start u32, count u32, pad[4] */
+#define RECORD_LEN 0x300
+
+int GetDeviceDetailMemberOffset(int member) { return member >= 0 && member < M_COUNT ? member_offset[member] : 0; }
+int GetDeviceMemberOffset(int member) { return GetDeviceDetailMemberOffset(member); }
+
+static void fill_record(int index, uint8_t *b)
+{
+    char v[200];
+    part_t p[4];
+    int n = partitions(index, p);
+    memset(b, 0, RECORD_LEN);
+    b[member_offset[M_DiskNumber]] = (uint8_t)index;
+    b[2] = (uint8_t)index;   /* OS index */
+    b[member_offset[M_Removable]] = (uint8_t)kv_int(index, "info", "removable", 0);
+    b[member_offset[M_InterfaceType]] = (uint8_t)kv_int(index, "info", "bus", 11); /* 11 = SATA */
+    snprintf((char *)b + member_offset[M_VendorId], 32, "%s", kv_get(index, "info", "vendor", v, sizeof v) ? v : "EzImage");
+    snprintf((char *)b + member_offset[M_ProductId], 64, "%s", kv_get(index, "info", "product", v, sizeof v) ? v : "Image Disk");
+    if (!kv_get(index, "info", "serial", v, sizeof v)) snprintf(v, sizeof v, "IMG%08X", disk_signature(index));
+    snprintf((char *)b + member_offset[M_SerialNo], 64, "%s", v);
+    for (int i = 0; i < n; i++) if (part_letter(index, p[i].slot)) { b[member_offset[M_DriveLetter]] = part_letter(index, p[i].slot); break; }
+    b[member_offset[M_TotalPartitions]] = (uint8_t)n;
+    b[member_offset[M_PartitionStyle]] = n ? 0 : 2;   /* 0 MBR, 2 RAW */
+    put32(b + member_offset[M_DiskSignature], disk_signature(index));
+    device_path(index, (char *)b + member_offset[M_DeviceGuid], 200);
+    put32(b + member_offset[M_BytesPerSector], SECTOR);
+    put32(b + member_offset[M_CylinderBoundary], 63);
+    for (int i = 0; i < n; i++) if (p[i].boot == 0x80) b[member_offset[M_BootableDisk]] = 1;
+    b[member_offset[M_DD4Device]] = side_exists(index, "dock");
+    put32(b + member_offset[M_PortId], (uint32_t)index);
+    b[member_offset[M_48Bit]] = 1;
+    put64(b + member_offset[M_MaxNativeAddress], disk_size(index) / SECTOR);
+    for (int i = 0; i < n; i++) {
+        uint8_t *e = b + PART_TABLE + 16 * i;
+        e[0] = p[i].boot; e[1] = p[i].type; put32(e + 4, p[i].start); put32(e + 8, p[i].count);
+    }
+}
+
+static int present(int index) { return !side_exists(index, "dock") || kv_int(index, "dock", "present", 1); }
+
+/* Device paths in 260-byte slots. A call with too small a buffer only reports the size needed. */
+int GetStorageDevicesGuids(uint8_t *buf, int64_t *count, uint64_t bufsize, uint64_t *needed)
+{
+    char names[MAXDISKS][256];
+    int n = list_images(names), k = 0, idx[MAXDISKS];
+    for (int i = 0; i < n; i++) if (present(i)) idx[k++] = i;
+    if (count) *count = k;
+    if (needed) *needed = (uint64_t)k * SLOT;
+    if (bufsize < (uint64_t)k * SLOT || !buf) return FAILURE;
+    memset(buf, 0, (size_t)k * SLOT);
+    for (int i = 0; i < k; i++) device_path(idx[i], (char *)buf + i * SLOT, SLOT);
+    return SUCCESS;
+}
+
+int GetDeviceDetialInformation(const char *dev, uint8_t *buf)
+{
+    int i = resolve(dev);
+    if (i < 0 || !buf) return FAILURE;
+    fill_record(i, buf);
+    return SUCCESS;
+}
+
+int SetStorageDevicesData(void)
+{
+    char names[MAXDISKS][256];
+    return list_images(names);
+}
+int GetStorageDevicesInfoLength(int device) { (void)device; return RECORD_LEN; }
+int GetDeviceInformation(int device, uint8_t *buf)
+{
+    if (disk_size(device) == 0 || !buf) return FAILURE;
+    fill_record(device, buf);
+    return SUCCESS;
+}
+int GetDeviceGuid(uint8_t device, uint8_t *mem)
+{
+    if (disk_size(device) == 0) return FAILURE;
+    char v[200];
+    snprintf(v, sizeof v, "{%08X-0000-0000-0000-%012X}", disk_signature(device), device);
+    strcpy((char *)mem, v);
+    return SUCCESS;
+}
+int GetDevicePath(uint8_t device, uint8_t *mem)
+{
+    if (disk_size(device) == 0) return FAILURE;
+    device_path(device, (char *)mem, SLOT);
+    return SUCCESS;
+}
+/* Device instance ID as devcon names it (StringBuilder of 257 characters). */
+int GetDiskDriveDeviceID(int index, char *id)
+{
+    char names[MAXDISKS][256];
+    if (index < 0 || index >= list_images(names)) return FAILURE;
+    snprintf(id, 257, "STORAGE\\EZIMAGE\\%s", names[index]);
+    return SUCCESS;
+}
+int GetDiskDriveLetters(int index, uint8_t *drives)
+{
+    part_t p[4];
+    int n = partitions(index, p), k = 0;
+    for (int i = 0; i < n; i++) { char c = part_letter(index, p[i].slot); if (c) drives[k++] = (uint8_t)c; }
+    drives[k] = 0;
+    return SUCCESS;
+}
+uint64_t Get_DiskCapacity(const char *dev) { int i = resolve(dev); return i < 0 ? 0 : disk_size(i) / SECTOR; }
+uint64_t Get_DeviceCapacity(uint8_t device) { return disk_size(device) / SECTOR; }
+int Get_PartitionType(uint8_t device, uint8_t part, int *type)
+{
+    part_t p[4];
+    int n = partitions(device, p);
+    if (part >= n) return FAILURE;
+    *type = p[part].type;
+    return SUCCESS;
+}
+
+/* ---------- device layout ---------- */
+
+/* Header: [0] units, [1] valid partitions, [2..3] first line, [4..5] line width.
+   Line per unit (volume or unallocated space): +0 letter, +1 MBR slot, +2 system ID, +3 boot flag,
+   +6 expandable, +7 movable, +8 logical; 64-bit values at +16 on (VolumeDataType order), serial at
+   +56; symbolic name at +128, device name at +176, volume GUID at +216. */
+#define LAY_START 16
+#define LAY_WIDTH 256
+#define LAY_MAXUNITS 9
+#define TWIPS 9000
+
+static int lay_value_offset(int type)
+{
+    switch (type) {
+    case 1: return 16;  /* StartLba */
+    case 2: return 24;  /* OffsetLba: sectors */
+    case 3: return 32;  /* LayoutWidth: twips */
+    case 4: return 40;  /* Size: bytes */
+    case 5: return 48;  /* Position */
+    case 12: return 64; /* HiddenSectors */
+    case 14: return 72; /* TotalUsedSpace */
+    case 15: return 80; /* TotalFreeSpace */
+    case 16: return 88; /* TotalClusters */
+    case 17: return 96; /* SectorsPerCluster */
+    case 18: return 104;/* BytesPerSector */
+    case 8: return 56;  /* SerialNumber */
+    case 9: return 128; /* SymbolinkName */
+    case 10: return 176;/* DeviceName */
+    case 11: return 216;/* Guid */
+    default: return 112;
+    }
+}
+
+static void lay_unit(uint8_t *b, int u, int index, uint64_t start, uint64_t count, const part_t *p, uint64_t total)
+{
+    uint8_t *l = b + LAY_START + u * LAY_WIDTH;
+    char s[64];
+    memset(l, 0, LAY_WIDTH);
+    put64(l + 16, start);
+    put64(l + 24, count);
+    put64(l + 32, total ? count * TWIPS / total : 0);
+    put64(l + 40, count * SECTOR);
+    put64(l + 48, u);
+    put64(l + 104, SECTOR);
+    if (p) {
+        l[0] = (uint8_t)part_letter(index, p->slot);
+        l[1] = (uint8_t)p->slot;
+        l[2] = p->type;
+        l[3] = p->boot;
+        l[6] = 1; l[7] = 1;
+        put64(l + 64, p->start);
+        put64(l + 72, 0);
+        put64(l + 80, count * SECTOR);
+        put64(l + 88, count / 8);
+        put64(l + 96, 8);
+        put32(l + 56, disk_signature(index) ^ p->start);
+        snprintf(s, sizeof s, "\\\\?\\ezimage#%d#%d", index, p->slot);
+        strcpy((char *)l + 128, s);
+        snprintf(s, sizeof s, "\\Device\\HarddiskVolume%d_%d", index, p->slot);
+        strcpy((char *)l + 176, s);
+        snprintf(s, sizeof s, "\\\\?\\Volume{%08X-%04X-0000-0000-000000000000}\\", disk_signature(index), p->slot);
+        strcpy((char *)l + 216, s);
+    } else {
+        l[2] = 0x20;   /* Unallocated */
+    }
+}
+
+static int build_layout(int index, uint8_t *b)
+{
+    part_t p[4];
+    int n = partitions(index, p), u = 0;
+    uint64_t total = disk_size(index) / SECTOR, at = 63;
+    if (total == 0) return FAILURE;
+    memset(b, 0, LAY_START + LAY_MAXUNITS * LAY_WIDTH);
+    if (n && p[0].start < at) at = p[0].start;
+    for (int i = 0; i < n; i++) {
+        if (p[i].start > at + 2048) lay_unit(b, u++, index, at, p[i].start - at, NULL, total);
+        lay_unit(b, u++, index, p[i].start, p[i].count, &p[i], total);
+        at = (uint64_t)p[i].start + p[i].count;
+    }
+    if (total > at + 2048) lay_unit(b, u++, index, at, total - at, NULL, total);
+    b[0] = (uint8_t)u;
+    b[1] = (uint8_t)n;
+    b[2] = LAY_START; b[3] = 0;
+    b[4] = LAY_WIDTH & 0xFF; b[5] = LAY_WIDTH >> 8;
+    return SUCCESS;
+}
+
+int SetDeviceLayOut_B(const char *dev, uint8_t *layout)
+{
+    int i = resolve(dev);
+    return i < 0 ? FAILURE : build_layout(i, layout);
+}
+int GetDeviceLayOutOffset_A(uint8_t volume, int type)
+{
+    if (type == 13) return 1;   /* TotalValidPatitions */
+    return LAY_START + volume * LAY_WIDTH + lay_value_offset(type);
+}
+uint64_t GetDiskVolumeData_A(const uint8_t *layout, uint8_t volume, int type)
+{
+    if (volume >= layout[0]) return 0;
+    if (type == 0) return layout[LAY_START + volume * LAY_WIDTH + 2];
+    if (type == 13) return layout[1];
+    if (type == 8) return le32(layout + GetDeviceLayOutOffset_A(volume, type));
+    return get64(layout + GetDeviceLayOutOffset_A(volume, type));
+}
+uint32_t GetVolumeSerialNumber_A(uint8_t volume, int type, const uint8_t *layout)
+{
+    (void)type;
+    return volume < layout[0] ? le32(layout + LAY_START + volume * LAY_WIDTH + 56) : 0;
+}
+typedef struct { uint64_t lo, hi; } guid_t;
+/* MBR disks have no GPT partition type: the empty GUID. */
+guid_t GetGptPartionType_B(const uint8_t *layout, uint8_t volume) { (void)layout; (void)volume; guid_t g = {0, 0}; return g; }
+
+/* Layout of disk N by index (008/009 DiskManager): the same record kept per call. */
+static uint8_t last_layout[MAXDISKS][LAY_START + LAY_MAXUNITS * LAY_WIDTH];
+int SetDeviceLayOut(uint8_t device) { return build_layout(device, last_layout[device % MAXDISKS]); }
+uint64_t GetDiskVolumeData(uint8_t device, uint8_t volume, int type)
+{
+    build_layout(device, last_layout[device % MAXDISKS]);
+    return GetDiskVolumeData_A(last_layout[device % MAXDISKS], volume, type);
+}
+
+/* ---------- volumes ---------- */
+
+/* Volume names of a lettered volume: "X:\" or "X:". */
+static int volume_of_letter(const char *vol, int *disk, part_t *out)
+{
+    char names[MAXDISKS][256];
+    int n = list_images(names);
+    if (!vol || !vol[0]) return -1;
+    char c = vol[0];
+    for (int i = 0; i < n; i++) {
+        part_t p[4];
+        int k = partitions(i, p);
+        for (int j = 0; j < k; j++)
+            if ((part_letter(i, p[j].slot) | 0x20) == (c | 0x20)) { *disk = i; *out = p[j]; return 0; }
+    }
+    return -1;
+}
+
+int GeCurrentVolumeDiskSignature(const char *vol, uint32_t *sig)
+{
+    int d; part_t p;
+    if (volume_of_letter(vol, &d, &p)) return FAILURE;
+    *sig = disk_signature(d);
+    return SUCCESS;
+}
+uint32_t GetCurrentVolumeSerialNumber(const char *vol)
+{
+    int d; part_t p;
+    return volume_of_letter(vol, &d, &p) ? 0 : disk_signature(d) ^ p.start;
+}
+int IsVolumeOnCurentDiskDrive(int index, const char *vol)
+{
+    int d; part_t p;
+    return volume_of_letter(vol, &d, &p) == 0 && d == index;
+}
+
+/* Letter commands: 0 assigns DriveLetter to the first unlettered partition of DeviceName, 1 removes it. */
+int DLEdit(uint8_t command, const char *letter, const char *dev)
+{
+    int i = resolve(dev);
+    part_t p[4];
+    char k[16], v[2] = {0, 0}, dir[1100];
+    if (i < 0 || !letter || !letter[0]) return FAILURE;
+    int n = partitions(i, p);
+    v[0] = letter[0] & ~0x20;
+    for (int j = 0; j < n; j++) {
+        char c = part_letter(i, p[j].slot);
+        snprintf(k, sizeof k, "letter%d", p[j].slot);
+        if (command == 0 && !c) {
+            kv_set(i, "info", k, v);
+            snprintf(dir, sizeof dir, "%s/%c:", disks_dir(), v[0]);
+            mkdir(dir, 0755);
+            return SUCCESS;
+        }
+        if (command != 0 && (c & ~0x20) == v[0]) { kv_set(i, "info", k, NULL); return SUCCESS; }
+    }
+    return FAILURE;
+}
+
+/* ---------- sector and file reads and writes ---------- */
+
+int ReadDiskData(const char *dev, uint64_t off, uint8_t *buf, uint32_t size) { int i = resolve(dev); return i < 0 ? FAILURE : rw_disk(i, off, buf, size, 0); }
+int WriteDiskData(const char *dev, uint64_t off, uint8_t *buf, uint32_t size) { int i = resolve(dev); return i < 0 ? FAILURE : rw_disk(i, off, buf, size, 1); }
+int ReadVolumeData(const char *vol, uint64_t off, uint8_t *buf, uint32_t size)
+{
+    int d; part_t p;
+    if (volume_of_letter(vol, &d, &p)) return FAILURE;
+    if (off + size > (uint64_t)p.count * SECTOR) return FAILURE;
+    return rw_disk(d, (uint64_t)p.start * SECTOR + off, buf, size, 0);
+}
+int ReadFileData_A(const char *file, uint64_t off, uint8_t *buf, uint32_t size) { return rw_file(file, off, buf, size, 0); }
+
+/* ---------- partitions ---------- */
+
+static int write_entry(int index, int slot, uint8_t type, uint32_t start, uint32_t count)
+{
+    uint8_t mbr[SECTOR];
+    if (rw_disk(index, 0, mbr, SECTOR, 0)) return FAILURE;
+    if (!(mbr[510] == 0x55 && mbr[511] == 0xAA)) { memset(mbr, 0, SECTOR); mbr[510] = 0x55; mbr[511] = 0xAA; }
+    uint8_t *e = mbr + 446 + 16 * (slot - 1);
+    memset(e, 0, 16);
+    if (type) { e[4] = type; put32(e + 8, start); put32(e + 12, count); e[1] = e[2] = e[3] = e[5] = e[6] = e[7] = 0xFE; }
+    return rw_disk(index, 0, mbr, SECTOR, 1);
+}
+
+/* Creates a partition (offset and size in bytes) in the first free slot; type is the MBR system ID. */
+static int create_partition(int index, uint64_t offset, uint64_t size, int type)
+{
+    uint8_t mbr[SECTOR];
+    part_t p[4];
+    uint64_t total = disk_size(index) / SECTOR, s = offset / SECTOR, c = size / SECTOR;
+    if (total == 0) return FAILURE;
+    if (s == 0) s = 2048;
+    if (c == 0 || s + c > total) c = total - s;
+    int n = partitions(index, p);
+    for (int i = 0; i < n; i++) if (s < (uint64_t)p[i].start + p[i].count && p[i].start < s + c) return FAILURE;
+    if (rw_disk(index, 0, mbr, SECTOR, 0)) return FAILURE;
+    int ok = mbr[510] == 0x55 && mbr[511] == 0xAA;
+    for (int slot = 1; slot <= 4; slot++)
+        if (!ok || mbr[446 + 16 * (slot - 1) + 4] == 0) return write_entry(index, slot, (uint8_t)(type ? type : 7), (uint32_t)s, (uint32_t)c);
+    return FAILURE;
+}
+
+int EZ_CreatePartition(const char *dev, uint64_t offset, uint64_t size, int type)
+{
+    int i = resolve(dev);
+    return i < 0 ? FAILURE : create_partition(i, offset, size, type);
+}
+
+/* Grows the partition with drive letter Volume by SizeToExpend bytes into the free space after it. */
+static int extend(int index, char letter, uint64_t bytes)
+{
+    part_t p[4];
+    int n = partitions(index, p);
+    uint64_t total = disk_size(index) / SECTOR;
+    for (int j = 0; j < n; j++) {
+        if ((part_letter(index, p[j].slot) & ~0x20) != (letter & ~0x20)) continue;
+        uint64_t limit = j + 1 < n ? p[j + 1].start : total;
+        uint64_t c = p[j].count + bytes / SECTOR;
+        if (p[j].start + c > limit) return FAILURE;
+        return write_entry(index, p[j].slot, p[j].type, p[j].start, (uint32_t)c);
+    }
+    return FAILURE;
+}
+int ExtendRequestedVolume(uint8_t device, char volume, uint64_t bytes) { return extend(device, volume, bytes); }
+int ExtendRequestedVolume_A(const char *dev, char volume, uint64_t bytes) { int i = resolve(dev); return i < 0 ? FAILURE : extend(i, volume, bytes); }
+
+/* Copies the MBR partition table of the source disk to the target. */
+int DuplicatePartionInfo(const char *src, const char *dst, uint32_t sbps, uint32_t tbps)
+{
+    int s = resolve(src), t = resolve(dst);
+    uint8_t a[SECTOR], b[SECTOR];
+    (void)sbps; (void)tbps;
+    if (s < 0 || t < 0 || rw_disk(s, 0, a, SECTOR, 0) || rw_disk(t, 0, b, SECTOR, 0)) return FAILURE;
+    memcpy(b + 440, a + 440, 72);
+    return rw_disk(t, 0, b, SECTOR, 1);
+}
+
+int ModifyDiskSignature(const char *dev, uint32_t *sig)
+{
+    int i = resolve(dev);
+    uint8_t mbr[SECTOR];
+    if (i < 0 || rw_disk(i, 0, mbr, SECTOR, 0)) return FAILURE;
+    put32(mbr + 440, *sig);
+    return rw_disk(i, 0, mbr, SECTOR, 1);
+}
+
+int WipBootSector(const char *dev)
+{
+    int i = resolve(dev);
+    uint8_t mbr[SECTOR];
+    if (i < 0 || rw_disk(i, 0, mbr, SECTOR, 0)) return FAILURE;
+    memset(mbr, 0, 440);
+    return rw_disk(i, 0, mbr, SECTOR, 1);
+}
+
+int SetRemovalPolicy(const char *dev, int policy)
+{
+    int i = resolve(dev);
+    if (i < 0) return FAILURE;
+    kv_setint(i, "info", "removalpolicy", policy);
+    return SUCCESS;
+}
+
+/* ---------- disk to disk and file copies ---------- */
+
+#define CHUNK (1 << 20)
+
+/* Copies the source disk onto the target, reporting percent done through cb (may be NULL). */
+static int copy_disk(int s, int t, void (*cb)(int))
+{
+    uint64_t size = disk_size(s), done = 0;
+    if (size == 0 || disk_size(t) < size) return FAILURE;
+    uint8_t *buf = malloc(CHUNK);
+    int rc = SUCCESS;
+    while (done < size && rc == SUCCESS) {
+        uint32_t n = size - done < CHUNK ? (uint32_t)(size - done) : CHUNK;
+        rc = rw_disk(s, done, buf, n, 0);
+        if (rc == SUCCESS) rc = rw_disk(t, done, buf, n, 1);
+        done += n;
+        if (cb) cb((int)(done * 100 / size));
+    }
+    free(buf);
+    return rc;
+}
+
+typedef void (*imaging_cb)(int32_t percent);
+static imaging_cb img_cb;
+static void img_progress(int p) { if (img_cb) img_cb(p); }
+int DuplicateDiskData_A(uint8_t *req, imaging_cb cb, const char *src, const char *dst)
+{
+    (void)req;
+    int s = resolve(src), t = resolve(dst);
+    if (s < 0 || t < 0) return FAILURE;
+    img_cb = cb;
+    return copy_disk(s, t, img_progress);
+}
+int DuplicateDiskData_B(uint8_t *req, imaging_cb cb, const char *src, const char *dst, guid_t g)
+{
+    (void)g;
+    return DuplicateDiskData_A(req, cb, src, dst);
+}
+
+/* ---------- DD4 / DD5 docks ---------- */
+
+/* Dock information record (IsThatDD4Device_A), offsets by DD4DeviceOffsets. */
+static const int dd4_offset[20] = { 0, 1, 2, 3, 4, 6, 8, 10, 12, 16, 48, 96, 128, 129, 130, 131, 132, 133, 136, 168 };
+int GetDD4DeviceOffset_A(int member) { return member >= 0 && member < 20 ? dd4_offset[member] : 0; }
+
+static int dock_of(const char *dev) { int i = resolve(dev); return i >= 0 && side_exists(i, "dock") ? i : -1; }
+
+static void dock_info(int i, uint8_t *b)
+{
+    char v[200];
+    memset(b, 0, 200);
+    b[dd4_offset[0]] = 1;
+    b[dd4_offset[1]] = (uint8_t)kv_int(i, "dock", "protocol", 1);
+    b[dd4_offset[2]] = (uint8_t)kv_int(i, "dock", "type", 13);   /* EzBackupSwap */
+    b[dd4_offset[3]] = 1;
+    uint16_t fw = (uint16_t)kv_int(i, "dock", "firmware", 0x0100);
+    b[dd4_offset[4]] = fw & 0xFF; b[dd4_offset[4] + 1] = fw >> 8;
+    b[dd4_offset[6]] = fw & 0xFF; b[dd4_offset[6] + 1] = fw >> 8;
+    snprintf(v, sizeof v, "DOCK%04d", i);
+    snprintf((char *)b + dd4_offset[9], 32, "%s", v);
+    if (kv_int(i, "dock", "present", 1)) {
+        if (!kv_get(i, "info", "product", v, sizeof v)) strcpy(v, "Image Disk");
+        snprintf((char *)b + dd4_offset[10], 40, "%s", v);
+        if (!kv_get(i, "info", "serial", v, sizeof v)) snprintf(v, sizeof v, "IMG%08X", disk_signature(i));
+        snprintf((char *)b + dd4_offset[11], 20, "%s", v);
+    }
+    b[dd4_offset[12]] = (uint8_t)kv_int(i, "dock", "keylock", 0);
+    b[dd4_offset[13]] = (uint8_t)kv_int(i, "dock", "power", 1);
+    b[dd4_offset[16]] = (uint8_t)kv_int(i, "dock", "securitylevel", 0);
+    b[dd4_offset[17]] = (uint8_t)kv_int(i, "dock", "security", 0);
+}
+
+/* 004 declares (name, info, interface, password), 003 (name, info, volume): both fill info. */
+int IsThatDD4Device_A(const char *dev, uint8_t *info, int a, int b)
+{
+    (void)a; (void)b;
+    int i = dock_of(dev);
+    if (i < 0) return FAILURE;
+    if (info) dock_info(i, info);
+    return SUCCESS;
+}
+int IsThatDD5Device_A(const char *dev, uint8_t *info, int a, int b) { return IsThatDD4Device_A(dev, info, a, b); }
+
+#define CMD_MOUNT 18     /* MIVEZO_MountDisMount: sub 0 load, 1 eject, 2 state */
+#define CMD_SECURITY 20  /* MIVEZO_Security: sub F1 set password, F2 unlock, F6 disable password */
+#define CMD_READBUF 4
+#define CMD_REBOOT 13
+
+/* Runs one dock command on dock i; buf gets the reply (byte 0 state for the mount command). */
+static int dock_command(int i, int code, int sub, const uint8_t *data, uint8_t *buf)
+{
+    char pw[40];
+    switch (code) {
+    case CMD_MOUNT:
+        if (sub == 0) { kv_setint(i, "dock", "present", 1); return SUCCESS; }
+        if (sub == 1) {
+            if (kv_int(i, "dock", "keylock", 0)) return 40;   /* Err_DupliDiskIsBusy: key locked */
+            kv_setint(i, "dock", "present", 0);
+            return SUCCESS;
+        }
+        if (sub == 2) { if (buf) buf[0] = (uint8_t)!kv_int(i, "dock", "present", 1); return SUCCESS; }
+        return 37;   /* Err_UtilitySubCommandNotSupported */
+    case CMD_SECURITY:
+        memset(pw, 0, sizeof pw);
+        if (data) for (int k = 0; k < 32 && data[7 + k]; k++) pw[k] = (char)('0' + data[7 + k] % 10);
+        if (sub == 0xF1) { kv_set(i, "dock", "password", pw); kv_setint(i, "dock", "security", 1); return SUCCESS; }
+        if (sub == 0xF2 || sub == 0xF6) {
+            char cur[40] = "";
+            kv_get(i, "dock", "password", cur, sizeof cur);
+            if (strcmp(cur, pw)) return 35;   /* Err_UtilityCommandError */
+            if (sub == 0xF6) { kv_set(i, "dock", "password", NULL); kv_setint(i, "dock", "security", 0); }
+            else kv_setint(i, "dock", "locked", 0);
+            return SUCCESS;
+        }
+        if (sub == 0xF5) { kv_setint(i, "dock", "locked", 1); return SUCCESS; }
+        return 37;
+    case CMD_READBUF:
+        if (buf) dock_info(i, buf);
+        return SUCCESS;
+    case CMD_REBOOT:
+        kv_setint(i, "dock", "present", 1);
+        return SUCCESS;
+    default:
+        return 36;   /* Err_UtilityCommandNotSupported */
+    }
+}
+
+/* 003/009: CommandPack byte 0 command, byte 1 sub-command. */
+int SendDD4Device_Command(const char *dev, uint8_t *pack, uint8_t *buf)
+{
+    int i = dock_of(dev);
+    return i < 0 ? FAILURE : dock_command(i, pack[0], pack[1], pack, buf);
+}
+int SendSecurityCommand_A(const char *dev, uint8_t *pack, uint8_t *buf) { return SendDD4Device_Command(dev, pack, buf); }
+
+/* 004: a dock by disk index. */
+int SendNew_DD4Command(char volume, uint8_t device, uint8_t code, uint8_t sub, dd4_cb cb, uint8_t *buf)
+{
+    (void)volume;
+    char names[MAXDISKS][256];
+    if (device >= list_images(names) || !side_exists(device, "dock")) return FAILURE;
+    int rc = dock_command(device, code, sub, buf, buf);
+    if (cb) cb(100, 0);
+    return rc;
+}
+
+int DisMountDeviceVolumes(const char *dev) { return resolve(dev) < 0 ? FAILURE : SUCCESS; }
+int SetEzBackupSwapTransferMode(const char *name, uint8_t os, uint8_t mode)
+{
+    (void)os;
+    int i = dock_of(name);
+    if (i < 0) return FAILURE;
+    kv_setint(i, "dock", "protocol", mode);
+    return SUCCESS;
+}
+
+/* Reads an Intel HEX firmware file, reporting progress; on success the dock's firmware level becomes
+   the file's record count checksum-free "version" (its first data word). */
+int FirmWareUpgrade_A(const char *dev, uint8_t *info, progress3_cb cb, const char *file)
+{
+    int i = dock_of(dev);
+    if (i < 0) return FAILURE;
+    FILE *f = fopen(file, "r");
+    if (!f) return 2;
+    char line[600];
+    long total = 0, done = 0, first = -1;
+    while (fgets(line, sizeof line, f)) if (line[0] == ':') total++;
+    rewind(f);
+    while (fgets(line, sizeof line, f)) {
+        if (line[0] != ':') continue;
+        unsigned n, addr, type, sum = 0, b;
+        if (sscanf(line + 1, "%2x%4x%2x", &n, &addr, &type) != 3) { fclose(f); return 44; }
+        for (unsigned k = 0; k < n + 5; k++) { if (sscanf(line + 1 + 2 * k, "%2x", &b) != 1) { fclose(f); return 44; } sum += b; }
+        if (sum & 0xFF) { fclose(f); return 44; }   /* Err_FlashUpgradeFailure */
+        if (type == 0 && first < 0 && n >= 2) { unsigned lo, hi; sscanf(line + 9, "%2x%2x", &lo, &hi); first = lo | hi << 8; }
+        done++;
+        if (cb) cb((uint8_t)(done * 100 / total), 1, (uint8_t)(done & 0xFF));
+    }
+    fclose(f);
+    if (total == 0) return 44;
+    if (first >= 0) kv_setint(i, "dock", "firmware", first);
+    if (info) dock_info(i, info);
+    return SUCCESS;
+}
+
+/* ---------- file duplicate and compare ---------- */
+
+/* Status codes the callers test: 0 done, 5 access denied, 32 file in use, 38 end of file. */
+#define ERR_COMPARE_SIZE 80   /* EzImageStatus.Err_Compare_FileSizeMisMatch */
+#define ERR_COMPARE_DATA 82   /* EzImageStatus.Err_Compare_FileDataFailed */
+typedef void (*percent_cb)(uint8_t percent);
+typedef void (*compare_cb)(uint8_t percent, uint64_t offset, uint8_t v1, uint8_t v2);
+
+static int open_status(void) { return errno == EACCES || errno == EPERM ? 5 : errno == EBUSY || errno == ETXTBSY ? 32 : 2; }
+
+int DuplicateFile(const char *src, const char *dst, percent_cb cb)
+{
+    FILE *in = fopen(src, "rb");
+    if (!in) return open_status();
+    FILE *out = fopen(dst, "wb");
+    if (!out) { int s = open_status(); fclose(in); return s; }
+    struct stat st;
+    fstat(fileno(in), &st);
+    uint8_t *buf = malloc(CHUNK);
+    uint64_t done = 0;
+    size_t n;
+    int rc = SUCCESS;
+    while ((n = fread(buf, 1, CHUNK, in)) > 0) {
+        if (fwrite(buf, 1, n, out) != n) { rc = FAILURE; break; }
+        done += n;
+        if (cb) cb((uint8_t)(done * 100 / st.st_size));
+    }
+    if (rc == SUCCESS && done < (uint64_t)st.st_size) rc = 38;
+    if (st.st_size == 0 && cb) cb(100);
+    free(buf);
+    fclose(in);
+    if (fclose(out) && rc == SUCCESS) rc = FAILURE;
+    return rc;
+}
+int DuplicateFileEx(const char *src, const char *dst) { return DuplicateFile(src, dst, NULL); }
+
+/* Compares two files; counts differing bytes in *diff (bytes past the shorter end count too). */
+static int compare(const char *a, const char *b, compare_cb cb, uint64_t *diff, int stop_at_first)
+{
+    FILE *x = fopen(a, "rb");
+    if (!x) return open_status();
+    FILE *y = fopen(b, "rb");
+    if (!y) { int s = open_status(); fclose(x); return s; }
+    struct stat sa, sb;
+    fstat(fileno(x), &sa);
+    fstat(fileno(y), &sb);
+    uint8_t *p = malloc(CHUNK), *q = malloc(CHUNK);
+    uint64_t done = 0, d = 0, big = sa.st_size > sb.st_size ? sa.st_size : sb.st_size;
+    uint64_t common = sa.st_size < sb.st_size ? sa.st_size : sb.st_size;
+    while (done < common && !(stop_at_first && d)) {
+        size_t n = fread(p, 1, CHUNK, x), m = fread(q, 1, CHUNK, y), k = n < m ? n : m;
+        if (k == 0) break;
+        for (size_t i = 0; i < k; i++)
+            if (p[i] != q[i]) {
+                d++;
+                if (cb) cb((uint8_t)((done + i) * 100 / big), done + i, p[i], q[i]);
+                if (stop_at_first) break;
+            }
+        done += k;
+        if (cb) cb((uint8_t)(done * 100 / big), done, 0, 0);
+    }
+    if (!(stop_at_first && d)) d += big - common;
+    free(p); free(q);
+    fclose(x); fclose(y);
+    if (diff) *diff = d;
+    if (sa.st_size != sb.st_size) return stop_at_first ? 38 : ERR_COMPARE_SIZE;
+    return d ? ERR_COMPARE_DATA : SUCCESS;
+}
+
+/* 0 same bytes, 38 when one file ends before the other, 82 when the data differs. */
+int FileCompare(const char *a, const char *b) { return compare(a, b, NULL, NULL, 1); }
+
+/* With a progress callback and the count of differing bytes: 0 when the sizes agree. */
+int FileCompare_A(compare_cb cb, const char *a, const char *b, uint64_t *diff)
+{
+    int rc = compare(a, b, cb, diff, 0);
+    return rc == ERR_COMPARE_DATA ? SUCCESS : rc;
+}
+int FileCompare_B(compare_cb cb, const char *a, const char *b, uint64_t *diff) { return FileCompare_A(cb, a, b, diff); }

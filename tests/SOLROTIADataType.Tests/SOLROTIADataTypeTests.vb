@@ -230,4 +230,84 @@ Public Class SOLROTIADataTypeTests
         End Using
     End Sub
 
+    ' A folder of image disks for the EzImage stand-in (EZIMAGE_DISKS), made the working directory
+    ' so that a drive letter "X:\" names its folder "X:". Each disk is given as (size in MB,
+    ' partition size in MB or 0 for none, letter or "").
+    Private Shared Function NewDisks(ParamArray disks As Object()()) As String
+        Dim dir As String = NewFolder()
+        Environment.SetEnvironmentVariable("EZIMAGE_DISKS", dir)
+        Environment.CurrentDirectory = dir
+        For i As Integer = 0 To disks.Length - 1
+            Dim img As String = dir & "disk" & i & ".img"
+            Using fs As New FileStream(img, FileMode.Create)
+                fs.SetLength(CLng(disks(i)(0)) * 1048576)
+                If CInt(disks(i)(1)) > 0 Then
+                    Dim mbr(511) As Byte
+                    BitConverter.GetBytes(&H1234500 + i).CopyTo(mbr, 440)
+                    mbr(446 + 4) = 7
+                    BitConverter.GetBytes(2048).CopyTo(mbr, 446 + 8)
+                    BitConverter.GetBytes(CInt(disks(i)(1)) * 2048).CopyTo(mbr, 446 + 12)
+                    mbr(510) = &H55 : mbr(511) = &HAA
+                    fs.Write(mbr, 0, 512)
+                End If
+            End Using
+            If CStr(disks(i)(2)) <> "" Then
+                File.WriteAllText(img & ".info", "letter1=" & CStr(disks(i)(2)) & vbLf)
+                Directory.CreateDirectory(dir & CStr(disks(i)(2)) & ":")
+            End If
+        Next
+        Return dir
+    End Function
+
+    <Fact>
+    Public Sub GetDiskDrives_ListsTheImageDisksWithSizesAndPartitions()
+        NewDisks({8, 4, ""}, {6, 0, ""})
+        Dim disks() As DiskDrive = DiskDrive.GetDiskDrives(Enums.ProductsType.EzMigration, True)
+        Assert.Equal(2, disks.Length)
+        Assert.Equal(8UL * 1048576, CULng(disks(0).Capacity))
+        Assert.Single(disks(0).Partitions)
+        Assert.Equal(6UL * 1048576, CULng(disks(1).Capacity))
+        Assert.Empty(disks(1).Partitions)
+        Assert.Equal("disk1.img", disks(1).SymbolicName.Substring(disks(1).SymbolicName.LastIndexOf("#"c) + 1))
+    End Sub
+
+    <Fact>
+    Public Sub ConfigurationCreate_OnImageDisks_SavesAndLoadsBack()
+        Dim dir As String = NewDisks({8, 4, "E"}, {8, 4, "F"})
+        ProductRegKey().Close()
+        Dim disks() As DiskDrive = DiskDrive.GetDiskDrives(Enums.ProductsType.EzBackup50, True)
+        Assert.Equal("E:\", disks(0).FirstDriveLetter)
+        GlobalModeul.LicenseSystem = New With {.EzBackupBuild = "Standard"}
+        Dim info As New ConfigurationSetting.ConfigurationInfo With {.Source = disks(0), .Backup = disks(1),
+            .BackupMode = GlobalModeul.BackupModes.ImageBackup, .ImageType = Enums.DedicationModes.DedicatedDrive}
+        Dim current As New ConfigurationSetting.CurrentConfigurationInfo
+
+        ConfigurationSetting.Create(info, current)
+        Assert.True(File.Exists(dir & "E:/EzConfiguration.dat"))
+        Assert.True(File.Exists(dir & "F:/EzConfiguration.dat"))
+        Dim loaded As New ConfigurationSetting.CurrentConfigurationInfo
+        ConfigurationSetting.Load(loaded)
+        Assert.True(loaded.IsValid)
+        Assert.Same(disks(0), loaded.SourceDrive)
+        Assert.Same(disks(1), loaded.BackupDrive)
+        Assert.Equal(GlobalModeul.BackupModes.ImageBackup, loaded.BackupMode)
+    End Sub
+
+    <Fact>
+    Public Sub DockCommands_EjectThenLoad()
+        Dim dir As String = NewDisks({4, 0, ""})
+        File.WriteAllText(dir & "disk0.img.dock", "present=1" & vbLf)
+        Dim state(1024) As Byte
+        Const MountDisMount As Byte = Enums.MIVEZO_Commands.MIVEZO_MountDisMount
+        Assert.Equal(0, DupliDisk5.SendNew_DD4Command("E"c, 0, MountDisMount, 1, Nothing, state(0)))
+        DupliDisk5.SendNew_DD4Command("E"c, 0, MountDisMount, 2, Nothing, state(0))
+        Assert.Equal(1, state(0))
+        Assert.Empty(DiskDrive.GetDiskDrives(Enums.ProductsType.EzBackup50, True))
+
+        Assert.Equal(0, DupliDisk5.SendNew_DD4Command("E"c, 0, MountDisMount, 0, Nothing, state(0)))
+        DupliDisk5.SendNew_DD4Command("E"c, 0, MountDisMount, 2, Nothing, state(0))
+        Assert.Equal(0, state(0))
+        Assert.True(Assert.Single(DiskDrive.GetDiskDrives(Enums.ProductsType.EzBackup50, True)).IsDD4Device)
+    End Sub
+
 End Class
