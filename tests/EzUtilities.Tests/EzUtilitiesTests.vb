@@ -101,4 +101,35 @@ Public Class EzUtilitiesTests
         Assert.Equal("HX-1", request.DiscountCode)
     End Sub
 
+    ' Functions > File Duplicator, then Compare: a volume is copied file by file to another, and the
+    ' compare logs the target's missing file and the file whose bytes differ. The volumes are the
+    ' folders "S:/" and "T:/" (a volume root is the path's first three characters).
+    <Fact>
+    Public Sub FileDuplicatorAndCompare_CopyAVolumeAndLogItsDifferences()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "dup-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(root, "S:", "docs"))
+        File.WriteAllText(Path.Combine(root, "S:", "a.txt"), "alpha")
+        File.WriteAllBytes(Path.Combine(root, "S:", "docs", "b.bin"), New Byte() {1, 2, 3, 4})
+        Dim here As String = Directory.GetCurrentDirectory()
+        Directory.SetCurrentDirectory(root)
+        Try
+            Using menu As New EzUtilities.General
+                menu.DuplicateAllFiles("S:/", "T:/")
+                Assert.Equal("alpha", File.ReadAllText(Path.Combine(root, "T:", "a.txt")))
+                Assert.Equal(New Byte() {1, 2, 3, 4}, File.ReadAllBytes(Path.Combine(root, "T:", "docs", "b.bin")))
+
+                File.Delete(Path.Combine(root, "T:", "a.txt"))
+                File.WriteAllBytes(Path.Combine(root, "T:", "docs", "b.bin"), New Byte() {1, 2, 9, 4})
+                File.WriteAllText(EzUtilities.GlobalModule.CompareErrors, "")
+                menu.ComapreAllFiles("S:/", "T:/")
+            End Using
+            Assert.Contains("a.txt", File.ReadAllText(EzUtilities.GlobalModule.TargetMissingFiles))
+            Assert.DoesNotContain("b.bin", File.ReadAllText(EzUtilities.GlobalModule.TargetMissingFiles))
+            Assert.Contains("b.bin", File.ReadAllText(EzUtilities.GlobalModule.CompareErrors))
+            Assert.DoesNotContain("a.txt", File.ReadAllText(EzUtilities.GlobalModule.CompareErrors))
+        Finally
+            Directory.SetCurrentDirectory(here)
+        End Try
+    End Sub
+
 End Class
