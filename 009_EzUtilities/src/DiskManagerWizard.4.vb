@@ -11,8 +11,6 @@ Partial Public Class DiskManagerWizard
     Private Const DISK_IMAGE_NAME As String = "picDisk"
     Private Const DISK_LAYOUT_NAME As String = "pnlLayoutDisk"
 
-    Private Const VOLUME_HEADER_HEIGHT As Int32 = 14
-    Private Const DISK_GROUPBOX_SPACING As Int32 = 20
 
 
 
@@ -583,5 +581,17 @@ Public Sub ClearDiskLayout(ByRef diskLayout As Panel)
 End Sub
 
 #End Region
+
+    ''' <summary>
+    ''' Puts a generated disk box on the disk panel, below the lowest box already there.
+    ''' </summary>
+    Private Sub AddDiskGroupBoxToScreen(ByVal DiskBox As DiskGroupBox)
+        Dim bottom As Integer = grpDisk0.Top
+        For Each ctl As Control In pnlDiskContainer.Controls
+            If TypeOf ctl Is UltraExpandableGroupBox Then bottom = Math.Max(bottom, ctl.Bottom)
+        Next
+        DiskBox.GroupBox.Location = New Point(grpDisk0.Left, bottom + DISK_GROUPBOX_SPACING)
+        pnlDiskContainer.Controls.Add(DiskBox.GroupBox)
+    End Sub
 
 End Class

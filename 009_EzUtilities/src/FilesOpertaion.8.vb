@@ -2,6 +2,7 @@ Imports System.IO
 Imports SOLROTIA.Win32
 Imports SOLROTIA.DataType
 Imports EzUtilities.Utilities
+Imports DiskDrive = SOLROTIA.DataType.DiskDrive
 Imports System.Runtime.InteropServices
 Imports Microsoft.Win32
 Imports EzMsgBox
@@ -650,7 +651,7 @@ Partial Public Class FilesOpertaion
 
         '2. Call Image Disk passing over Source Disk, Target Disk, update status function address
         Try
-            Dim ucb As New DiskImage.ImagingProgressCallback(AddressOf ImagingProgressCallback)
+            Dim ucb As New DiskImage.ImagingProgressCallback(AddressOf DriveCloning_ImagingProgress)
             ' If ImageDrive throws, result keeps its initial value, and the checks below decide
             ' from that value.
             result = DiskImage.ImageDrive(source, target, ucb)
@@ -718,5 +719,10 @@ Partial Public Class FilesOpertaion
 
 #End Region
 
+
+    ''' <summary>Start, while the form duplicates a volume file by file.</summary>
+    Private Sub UBStartVolume_DuplicateFileByFileHandler(ByVal sender As Object, ByVal e As EventArgs)
+        UBStart_VolumeDuplication()
+    End Sub
 
 End Class
