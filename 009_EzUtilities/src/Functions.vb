@@ -28,6 +28,15 @@ Public Class Functions
         Dim result As DialogResult
         Dim X64Bit As Boolean
         X64Bit = AreWeRunningWindows64Bit()
+        FillUtilityMenu(UtilityWizard)
+        result = UtilityWizard.ShowDialog()
+
+        Exit Sub
+    End Sub
+    ''' <summary>
+    ''' Lists the utility editors on a menu form: StartUtilityMenu's, and LicenseInfo's UtilityWizard.
+    ''' </summary>
+    Public Shared Sub FillUtilityMenu(ByVal UtilityWizard As General)
         UtilityWizard.GBUtilityWizard.BringToFront()
         ' Clearing first means the list holds only the entries added below.
         UtilityWizard.LBUtilityFunctions.Items.Clear()
@@ -60,9 +69,6 @@ Public Class Functions
         UtilityWizard.LBUtilityFunctions.SelectedItem = "Snap Merger"
 
         UtilityWizard.GBUtilityWizard.BringToFront()
-        result = UtilityWizard.ShowDialog()
-
-        Exit Sub
     End Sub
 
 End Class
