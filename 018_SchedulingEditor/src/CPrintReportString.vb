@@ -3,7 +3,8 @@ Imports System.Drawing.Printing
 ''' <summary>
 ''' Prints or previews a fixed-width text report: a title, a subtitle, up to four column-header
 ''' lines and the report text, in a monospaced font sized so that CharsPerLine characters fill
-''' the printable width, over as many pages as the text needs.
+''' the printable width, over as many pages as the text needs. Print goes to the default printer;
+''' where no printer is installed the report is previewed instead.
 ''' </summary>
 Public Class CPrintReportString
 
@@ -105,17 +106,12 @@ Public Class CPrintReportString
             If Not String.IsNullOrEmpty(h) Then doc.Headers.Add(h)
         Next
         doc.Lines.AddRange(text.Replace(vbCrLf, vbLf).TrimEnd(ChrW(10)).Split(ChrW(10)))
-        doc.DefaultPageSettings.Landscape = (orientation = PrintOrientation.Landscape)
-        With doc.DefaultPageSettings.Margins
-            .Left += LeftMarginExtender
-            .Right += RightMarginExtender
-            .Top += TopMarginExtender
-            .Bottom += BottomMarginExtender
-        End With
+        ' Page settings come from a printer; with none installed the preview keeps its defaults.
+        If doc.PrinterSettings.IsValid Then doc.DefaultPageSettings.Landscape = (orientation = PrintOrientation.Landscape)
         AddHandler doc.BeginPrint, Sub(s, e) doc.NextLine = 0
         AddHandler doc.PrintPage, AddressOf PrintPage
 
-        If mode = PrintPreview.Print Then
+        If mode = PrintPreview.Print AndAlso doc.PrinterSettings.IsValid Then
             doc.Print()
         Else
             Using dlg As New PrintPreviewDialog
@@ -129,6 +125,8 @@ Public Class CPrintReportString
     Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
         Dim doc As ReportDocument = CType(sender, ReportDocument)
         Dim area As Rectangle = e.MarginBounds
+        area = New Rectangle(area.Left + LeftMarginExtender, area.Top + TopMarginExtender,
+                             area.Width - LeftMarginExtender - RightMarginExtender, area.Height - TopMarginExtender - BottomMarginExtender)
         Dim g As Graphics = e.Graphics
 
         ' A monospaced font whose width for doc.Chars characters fills the printable width.
