@@ -6,13 +6,7 @@ Imports SOLROTIA.DataType.DataTypes.iStorDataTypes
 Partial Public Class EzBackupSwap
     Inherits System.Windows.Forms.Form
 
-    Private FrequencyValues As Infragistics.Win.ValueList
-    Private Days As Infragistics.Win.ValueList
 
-    Friend WithEvents TBDriveRotationInfo As System.Windows.Forms.TextBox
-    Friend WithEvents ugrRotationDrives As Infragistics.Win.UltraWinGrid.UltraGrid
-    Friend WithEvents TBRottionNotes As System.Windows.Forms.TextBox
-    Friend WithEvents SaveRotationListButton As System.Windows.Forms.ToolStripButton
 
 
     Private Sub btnDiskManagerCancle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDiskManagerCancle.Click

@@ -374,7 +374,7 @@ Partial Public Class EzBackupSwap
     Private Sub UltraCalendarScheduler_BeforeDisplayReminderDialog( _
     ByVal sender As Object, _
     ByVal e As Infragistics.Win.UltraWinSchedule.CancelableAppointmentEventArgs _
-)
+) Handles UltraCalendarRotation.BeforeDisplayReminderDialog
         Dim Apt As Appointment = e.Appointment
 
         Dim Words() As String
@@ -396,7 +396,7 @@ Partial Public Class EzBackupSwap
 
     End Sub
 
-    Private Sub ugrRotationDrives_AfterRowActivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ugrRotationDrives_AfterRowActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles ugrRotationDrives.AfterRowActivate
 
         Dim drive As DiskDrive = SwapExplorerBar.Tag
         Dim ugrow As UltraGridRow = ugrRotationDrives.ActiveRow
@@ -479,7 +479,7 @@ Partial Public Class EzBackupSwap
 
     End Function
 
-    Private Sub TBRottionNotes_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TBRottionNotes_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TBRottionNotes.TextChanged
 
         TBRottionNotes.ForeColor = Color.Blue
         Dim AcRow As UltraGridRow = Me.ugrRotationDrives.ActiveRow
@@ -524,7 +524,7 @@ Partial Public Class EzBackupSwap
 
     End Function
 
-    Private Sub ugrRotationDrives_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs)
+    Private Sub ugrRotationDrives_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles ugrRotationDrives.BeforeRowsDeleted
         ' Rows are deleted without the grid's own confirmation prompt.
         e.DisplayPromptMsg = False
     End Sub
@@ -533,11 +533,11 @@ Partial Public Class EzBackupSwap
         ShouldweSaveAnyRotationChanges()
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.Close()
     End Sub
 
-    Private Sub NewRotationButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NewRotationButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewRotationButton.Click
 
         Dim disk As DiskDrive = SwapExplorerBar.Tag
 
@@ -550,7 +550,7 @@ Partial Public Class EzBackupSwap
 
     End Sub
 
-    Private Sub SaveRotationListButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveRotationListButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveRotationListButton.Click
 
         SaveAllRotationDrives()
         SaveRotationListButton.Enabled = False

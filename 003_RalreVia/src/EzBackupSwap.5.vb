@@ -174,16 +174,6 @@ Partial Public Class EzBackupSwap
     Private Sub ToolStrip1_EnabledChanged(ByVal sender As Object, ByVal e As EventArgs)
         SwapExplorerBar.Enabled = ToolStrip1.Enabled
     End Sub
-    ''' <summary>
-    ''' Backgroud Worker used to Start Firmware upgrade
-    ''' </summary>
-    ''' <remarks></remarks>
-    Public WithEvents upgradeFirmware As BackgroundWorker
-    ''' <summary>
-    ''' Downloading files from ftp server
-    ''' </summary>
-    ''' <remarks></remarks>
-    Public WithEvents DownLoadFile As BackgroundWorker
 
     Public Sub StartFirmwareUpgrade(ByVal drive As DiskDrive)
         SetButtonPositions("False", "True", "False", "Firmware Download")
@@ -541,11 +531,6 @@ Partial Public Class EzBackupSwap
     End Function
 
 #Region "Device Worker"
-    ''' <summary>
-    ''' Thread use to Scound Bus For Disk Drive
-    ''' </summary>
-    ''' <remarks></remarks>
-    Private WithEvents DevConWorker As BackgroundWorker
     ''' <summary>
     ''' Methode used to start Drive Rotation
     ''' </summary>

@@ -9,9 +9,6 @@ Imports EzMsgBox.frmEzbMsgBox
 Partial Public Class EzBackupSwap
     Inherits System.Windows.Forms.Form
 
-    Public drivesList() As DiskDrive
-    Private UserPassword As String
-    Public AllowFormClsing As Boolean
 
 #Region "BackWork To Connect and Disconnect"
     ''' <summary>
@@ -43,19 +40,6 @@ Partial Public Class EzBackupSwap
 #End Region
 
 #Region "Main Wizard"
-    Friend WithEvents PanelSecuritySetting As System.Windows.Forms.Panel
-    Friend WithEvents TBSecurityDescription As System.Windows.Forms.TextBox
-    Friend WithEvents TBUserPassword As System.Windows.Forms.TextBox
-    Friend WithEvents TBRetypeUserPassword As System.Windows.Forms.TextBox
-    Friend WithEvents LbRotation_Disconnect As System.Windows.Forms.Label
-    Friend WithEvents PanelSecurityPassword As System.Windows.Forms.Panel
-    Friend WithEvents PanelSecurityOptions As System.Windows.Forms.Panel
-    Friend WithEvents osSecurityOptions As Infragistics.Win.UltraWinEditors.UltraOptionSet
-    Friend WithEvents InvalidRetypeUserPassword As System.Windows.Forms.Label
-    Friend WithEvents InvalidUserPassword As System.Windows.Forms.Label
-    Friend WithEvents ToolStripEjectDrive As System.Windows.Forms.ToolStripButton
-    Friend WithEvents TBRotationSteps As System.Windows.Forms.TextBox
-    Friend WithEvents ToolStripLoadDrive As System.Windows.Forms.ToolStripButton
 
 
     Private Structure FirmwareVersionInfo
