@@ -142,7 +142,7 @@ Partial Public Class EzBackupSwap
         CurrentGroup = e.Group.Key
     End Sub
     Private Sub LoadRalreViaDrives()
-        drivesList = DiskDrive.GetDiskDrives(False)
+        drivesList = DiskDrive.GetDiskDrives(Enums.ProductsType.EzBackup50, False)
         SwapExplorerBar.Tag = Nothing
         ' When more than one dock is present, the Tag ends up holding the last one in the list.
         For Each drive As DiskDrive In drivesList

@@ -46,7 +46,7 @@ Partial Public Class EzBackupSwap
         End Select
 
     End Sub
-    Private Sub ugrRotationDrives_AfterCellListCloseUp(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs)
+    Private Sub ugrRotationDrives_AfterCellListCloseUp(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles ugrRotationDrives.AfterCellListCloseUp
         Dim ActiveRow = ugrRotationDrives.ActiveRow
         If ActiveRow Is Nothing Then Exit Sub
 
@@ -73,7 +73,7 @@ Partial Public Class EzBackupSwap
                 End Select
         End Select
     End Sub
-    Private Sub ugrRotationDrives_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs)
+    Private Sub ugrRotationDrives_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles ugrRotationDrives.CellChange
         Dim ActiveRow = ugrRotationDrives.ActiveRow
         If ActiveRow Is Nothing Then Exit Sub
         Dim aRow As Infragistics.Win.UltraWinGrid.UltraGridRow = e.Cell.Row
@@ -86,7 +86,7 @@ Partial Public Class EzBackupSwap
         SaveRotationListButton.Tag += 1
 
     End Sub
-    Private Sub ugrRotationDrives_ClickCell(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.ClickCellEventArgs)
+    Private Sub ugrRotationDrives_ClickCell(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.ClickCellEventArgs) Handles ugrRotationDrives.ClickCell
         Dim aPoint As Point = ugrRotationDrives.PointToClient(Windows.Forms.Control.MousePosition)
         Dim ActiveRow = ugrRotationDrives.ActiveRow
 
@@ -121,7 +121,7 @@ Partial Public Class EzBackupSwap
                 End If
         End Select
     End Sub
-    Private Sub ugrRotationDrives_DoubleClickRow(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.DoubleClickRowEventArgs)
+    Private Sub ugrRotationDrives_DoubleClickRow(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.DoubleClickRowEventArgs) Handles ugrRotationDrives.DoubleClickRow
         Dim drive As SOLROTIA.DataType.DiskDrive = CType(SwapExplorerBar.Tag, SOLROTIA.DataType.DiskDrive)
         Dim aRow = e.Row
         ' Only the empty add row, index -1, adds a rotation. Double-clicking existing rows does
@@ -227,7 +227,7 @@ Partial Public Class EzBackupSwap
     ''' DateControl and TimeControl are shared globals, so these settings reach every grid using
     ''' them. MinDate is fixed at the moment the layout is built.
     ''' </summary>
-    Private Sub ugrRotationDrives_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs)
+    Private Sub ugrRotationDrives_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles ugrRotationDrives.InitializeLayout
 
 
         Globals.DateControl.SpinWrap = True

@@ -61,19 +61,19 @@ Partial Public Class EzBackupSwap
         If Not IsRotationDriveCapacityIsSufficent(drive) Then
             Select Case CurrentEzBackupInfo_A.BackupMode
 
-                Case BackupModes.ImageBackup
+                Case GlobalModeul.BackupModes.ImageBackup
 
                     frmEzbMsgBox.ShowEzbMsgBox( _
                     String.Format("Your EzBackup configuration set for Image Backup mode.{0} The new rotation drive capacity should be at equal to or larger then your source drive", ControlChars.NewLine), _
                     frmEzbMsgBox.EzbMsgBoxButtons.OK, "Rotation Editor", Me)
 
-                Case BackupModes.Incremental
+                Case GlobalModeul.BackupModes.Incremental
 
                     frmEzbMsgBox.ShowEzbMsgBox( _
                                        String.Format("Your EzBackup configuration set for Incremental mode.{0} The new rotation drive capacity should be at least 15% larger then your source drive", ControlChars.NewLine), _
                                        frmEzbMsgBox.EzbMsgBoxButtons.OK, "Rotation Editor", Me)
 
-                Case BackupModes.Mirroring
+                Case GlobalModeul.BackupModes.Mirroring
 
                     frmEzbMsgBox.ShowEzbMsgBox( _
                                        String.Format("Your EzBackup configuration set for mirroring mode.{0} The new rotation drive capacity should be at equal to or larger then your source drive", ControlChars.NewLine), _
@@ -145,7 +145,7 @@ Partial Public Class EzBackupSwap
 
         Select Case CurrentEzBackupInfo_A.BackupMode
 
-            Case BackupModes.ImageBackup
+            Case GlobalModeul.BackupModes.ImageBackup
 
                 If drive.Capacity_MB >= NewDriveCapacity Then
                     Return True
@@ -153,7 +153,7 @@ Partial Public Class EzBackupSwap
                     Return False
                 End If
 
-            Case BackupModes.Mirroring
+            Case GlobalModeul.BackupModes.Mirroring
 
                 If drive.Capacity_MB >= NewDriveCapacity Then
                     Return True
@@ -161,7 +161,7 @@ Partial Public Class EzBackupSwap
                     Return False
                 End If
 
-            Case BackupModes.Incremental
+            Case GlobalModeul.BackupModes.Incremental
 
                 NewDriveCapacity = source.Capacity_MB + IncrementalCapacity
 
@@ -171,7 +171,7 @@ Partial Public Class EzBackupSwap
                     Return False
                 End If
 
-            Case BackupModes.SmartIncremental
+            Case GlobalModeul.BackupModes.SmartIncremental
                 Return True
         End Select
 

@@ -35,7 +35,7 @@ Partial Public Class EzBackupSwap
         End While
         For TryCount = 0 To 4
             Thread.Sleep(100)
-            drivesList = DiskDrive.GetDiskDrives(True)
+            drivesList = DiskDrive.GetDiskDrives(Enums.ProductsType.EzBackup50, True)
             For Each drive1 As DiskDrive In drivesList
                 If drive1.PortId = PortNumber AndAlso drive1.IsDD4Device Then
                     SwapExplorerBar.Tag = drive1
@@ -66,7 +66,7 @@ Partial Public Class EzBackupSwap
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub SwapWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub SwapWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SwapWorker.DoWork
         Dim drive1 As DiskDrive
 
         drive1 = SwapExplorerBar.Tag
@@ -99,7 +99,7 @@ Partial Public Class EzBackupSwap
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub EzSwapCommandWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub EzSwapCommandWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles EzSwapCommandWorker.DoWork
 
         Dim returnCode As Integer
 
@@ -108,15 +108,96 @@ Partial Public Class EzBackupSwap
         returnCode = SendDD4Device_Command(Command, CommandPack(0), Buffer(0))
         e.Result = returnCode
     End Sub
-    Public Sub EzSwapCommandWorker_Completed(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
+    Public Sub EzSwapCommandWorker_Completed(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles EzSwapCommandWorker.RunWorkerCompleted
         SwapStatus = e.Result
+    End Sub
+    ''' <summary>
+    ''' Sends one dock command through EzSwapCommandWorker (CommandPack: command, sub-command, device
+    ''' type) and answers as the callers read it: "Eject" and "Load" are True when the dock took the
+    ''' command; "Is Mounted", "Is KeyLock Closed" and "Is Power Good" (the dock's LED is lit) are True
+    ''' when so; "Is Ejected" is True while the eject is not yet done and "Is Drive Detected" while the
+    ''' tray holds no drive, as EjectProcess, LoadProcess and IsMounted wait on them.
+    ''' </summary>
+    Public Function EzBackupSwapCommand(ByVal drive As DiskDrive, ByVal Command As String) As Boolean
+        Array.Clear(CommandPack, 0, CommandPack.Length)
+        Array.Clear(Buffer, 0, Buffer.Length)
+        CommandPack(2) = drive.DD4DeviceInformation.DD4DeviceType
+        Select Case Command
+            Case "Load", "Loder"
+                CommandPack(0) = MIVEZO_Commands.MIVEZO_MountDisMount
+                CommandPack(1) = 0
+            Case "Eject"
+                CommandPack(0) = MIVEZO_Commands.MIVEZO_MountDisMount
+                CommandPack(1) = 1
+            Case "Is Mounted", "Is Ejected"
+                CommandPack(0) = MIVEZO_Commands.MIVEZO_MountDisMount
+                CommandPack(1) = 2
+            Case Else
+                CommandPack(0) = MIVEZO_Commands.MIVEZO_ReadBuffers
+                CommandPack(1) = MIVEZO_ReadBuffers_Sub.Configuration
+        End Select
+        EzSwapCommandWorker.RunWorkerAsync(drive.SymbolicName)
+        While EzSwapCommandWorker.IsBusy
+            Thread.Sleep(10)
+            Application.DoEvents()
+        End While
+        If SwapStatus <> 0 Then Return Command = "Is Ejected" OrElse Command = "Is Drive Detected"
+        Select Case Command
+            Case "Is Mounted", "Is Ejected"
+                Return Buffer(0) = 0
+            Case "Is KeyLock Closed"
+                Return Buffer(GetDD4DeviceOffset_A(DD4DeviceOffsets._KeyLockPosition)) = KeyLock.Locked
+            Case "Is Drive Detected"
+                Return Buffer(GetDD4DeviceOffset_A(DD4DeviceOffsets._DriveModelNumber)) = 0
+            Case "Is Power Good"
+                Return Buffer(GetDD4DeviceOffset_A(DD4DeviceOffsets._LedColor)) <> SwapLedValues.none
+        End Select
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Reads the dock's state once and shows it (drive, key lock, LED).
+    ''' </summary>
+    Private Sub MonitorDriveReplacment(ByVal drive As DiskDrive)
+        If drive Is Nothing Then Exit Sub
+        Dim Connection As Byte = If(EzBackupSwapCommand(drive, "Is Mounted"), SwapDriveConnection.Loaded, SwapDriveConnection.Ejected)
+        EzBackupSwapCommand(drive, "Is Power Good")
+        If SwapStatus <> 0 Then Exit Sub
+        DisplaySwapValues(0, Buffer(GetDD4DeviceOffset_A(DD4DeviceOffsets._KeyLockPosition)), Connection, Buffer(GetDD4DeviceOffset_A(DD4DeviceOffsets._LedColor)))
+    End Sub
+
+    ''' <summary>
+    ''' Downgrade: flashes an older upgrade file that the user picks on a local volume.
+    ''' </summary>
+    Private Sub DowngradeFirmware_Click(ByVal sender As Object, ByVal e As EventArgs)
+        RbUpgradeFromLocalVolume.Checked = True
+        StartFirmwareUpgrade(SwapExplorerBar.Tag)
+    End Sub
+
+    ''' <summary>
+    ''' Flashes the .hex file of e.Argument into the dock; progress is shown on the form's thread and
+    ''' e.Result holds the engine's return code.
+    ''' </summary>
+    Private Sub upgradeFirmware_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles upgradeFirmware.DoWork
+        Dim drive As DiskDrive = SwapExplorerBar.Tag
+        Dim DD4Information(1024) As Byte
+        Dim Progress As New FlashUpgardeProgress(Sub(Percent, Phase, Value)
+                                                     If Not upgradeFirmware.CancellationPending Then Me.Invoke(New FlashUpgardeProgress(AddressOf UpdateFirmwareUpgradeProgress), Percent, Phase, Value)
+                                                 End Sub)
+        If upgradeFirmware.CancellationPending Then
+            e.Cancel = True
+            Exit Sub
+        End If
+        e.Result = FirmWareUpgrade_A(drive.SymbolicName, DD4Information(0), Progress, CStr(e.Argument))
+        GC.KeepAlive(Progress)
+        e.Cancel = upgradeFirmware.CancellationPending
     End Sub
     ''' <summary>
     ''' Event Handler Use to Eject Drive
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub ToolStripEjectDrive_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripEjectDrive_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripEjectDrive.Click
         Dim ret As System.Windows.Forms.DialogResult
         Dim drive As DiskDrive
         ToolStrip1.Enabled = False
@@ -132,7 +213,7 @@ Partial Public Class EzBackupSwap
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub HelpToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HelpToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles HelpToolStripButton.Click
         Dim MyNameSpace As String = "Home Screen"
         Dim resourcemanager As New System.Resources.ResourceManager(GetType(EzBackupSwap))
         Dim help As New HelpTopic
@@ -144,7 +225,7 @@ Partial Public Class EzBackupSwap
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub ToolStripLoadDrive_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripLoadDrive_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripLoadDrive.Click
         Dim drive As DiskDrive
 
         ToolStrip1.Enabled = False
@@ -171,7 +252,7 @@ Partial Public Class EzBackupSwap
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub ToolStrip1_EnabledChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStrip1_EnabledChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStrip1.EnabledChanged
         SwapExplorerBar.Enabled = ToolStrip1.Enabled
     End Sub
 
@@ -400,7 +481,7 @@ Partial Public Class EzBackupSwap
         Dim dataArr() As String = ByTmp.Split("@")
         Dim LocalPath As String = dataArr(0)
         Dim RemotePaht As String = dataArr(1)
-        Dim Result As ReturnCodes
+        Dim Result As GlobalModeul.ReturnCodes
 
         Result = CInt(FTPSupport.FTP_Download(LocalPath, RemotePaht, CurrentFtpConnection))
         e.Result = Result
@@ -415,7 +496,7 @@ Partial Public Class EzBackupSwap
 
 
         Else
-            If e.Result = ReturnCodes.Sucess Then
+            If e.Result = GlobalModeul.ReturnCodes.Sucess Then
                 Dim ret As System.Windows.Forms.DialogResult
                 ret = EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox(String.Format("Firmware upgrade completed successfully.{0}The system must be shoutdown to complete the upgrade.{0}Would you like to shutdown now?", vbCrLf), EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.YesNo, "Firmware Upgrade", Me)
                 If ret = DialogResult.Yes Then

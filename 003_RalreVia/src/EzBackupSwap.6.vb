@@ -429,7 +429,7 @@ Partial Public Class EzBackupSwap
         Return 0
     End Function
 
-    Private Sub ToolStripEjectDrive_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripEjectDrive_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripEjectDrive.EnabledChanged
         ' Keeps the Load button enabled exactly when Eject is disabled.
         ToolStripLoadDrive.Enabled = Not ToolStripEjectDrive.Enabled
     End Sub
@@ -507,7 +507,7 @@ Partial Public Class EzBackupSwap
     End Sub
 
 
-    Private Sub osSecurityOptions_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub osSecurityOptions_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles osSecurityOptions.ValueChanged
         Dim drive As DiskDrive = DirectCast(SwapExplorerBar.Tag, DiskDrive)
         If drive.DD4DeviceInformation.Security.SecuritySupport = False Then osSecurityOptions.CheckedIndex = -1
 
@@ -555,7 +555,7 @@ Partial Public Class EzBackupSwap
         End Select
     End Sub
 
-    Private Sub TBRetypeUserPassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TBRetypeUserPassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBRetypeUserPassword.TextChanged
         InvalidRetypeUserPassword.Visible = True
         Me.SetButtonPositions(True, False, False, "Password Setting")
 
@@ -566,14 +566,14 @@ Partial Public Class EzBackupSwap
         End If
     End Sub
 
-    Private Sub TBUserPassword_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TBUserPassword_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBUserPassword.LostFocus
         ' Focus is pulled back until at least 8 characters are entered, so the user cannot leave
         ' the field with a shorter password.
         If TBUserPassword.TextLength < 8 Then
             TBUserPassword.Focus()
         End If
     End Sub
-    Private Sub TBUserPassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TBUserPassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBUserPassword.TextChanged
         If TBUserPassword.TextLength < 8 Then
             InvalidUserPassword.Visible = True
             Me.SetButtonPositions(True, False, False, "Password Setting")
@@ -654,7 +654,7 @@ Partial Public Class EzBackupSwap
             inputBuffer(i + 7) = 0
         Next
         For i As Integer = 0 To TBUserPassword.Text.Length - 1
-            inputBuffer(i + 7) = Convert.ToByte(TBUserPassword.Text.Substring(i, 1))
+            inputBuffer(i + 7) = Convert.ToByte(TBUserPassword.Text.Chars(i))
         Next
 
 
@@ -697,7 +697,7 @@ Partial Public Class EzBackupSwap
             Case 0
                 ShowEzbMsgBox(suucessMessage, 0, "Security Guard", Me)
                 '//////////////Update the driveslist
-                Me.drivesList = DiskDrive.GetDiskDrives(True)
+                Me.drivesList = DiskDrive.GetDiskDrives(Enums.ProductsType.EzBackup50, True)
 
                 ' Tag is swapped to the freshly read object with the same SymbolicName so later
                 ' reads see the new security state. If no match is found, the old object stays in

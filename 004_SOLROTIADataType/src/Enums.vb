@@ -808,6 +808,20 @@ Public Class Enums
         ''' The explicit 15 leaves 7 to 14 unnamed. Solid_Red is 6.
         ''' </summary>
         Solid_Green_FixedMode = 15
+        Fast_Blinking
+        Slow_Blinking
+        Rotation_Solid_Red_Yellow_Green
+        Rotation_Solid_Yellow_red_Green
+    End Enum
+
+    Public Enum SwapDriveConnection
+        Ejected
+        Loaded
+    End Enum
+
+    Public Enum SwapkeyLockCloseOpen
+        Open
+        Close
     End Enum
 
 #End Region

@@ -11,6 +11,7 @@ Public Module GlobalModeul
         FAILURE = 1
         Cancled = 2
         C_OK = SUCCESS
+        Sucess = SUCCESS
     End Enum
 
     Public Enum BackupModes
@@ -33,6 +34,8 @@ Public Module GlobalModeul
         ExactCopy_Sync
         Synchronization
         ImageCloudBackup
+        Incremental
+        SmartIncremental
     End Enum
 
     <Serializable()> Public Class ApplicationList
