@@ -1011,6 +1011,7 @@ Public Class DiskDrive
                     End If
             End Select
 
+            IsThatDD4Device(NewDisk)
             LoadDrivesRotation(NewDisk)
             ' Add the Disk to the Disk list
             SystemDisks.Add(NewDisk)
