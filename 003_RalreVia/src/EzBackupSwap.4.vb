@@ -448,7 +448,7 @@ Partial Public Class EzBackupSwap
         For i As Integer = 0 To drive.DeviceLayOut.Units - 1
             vol.DevicePath = drive.DeviceLayOut.SymbolicName(i)
             vol.DriveLetter = drive.DeviceLayOut.DriveLetter(i)
-            vol.Format = drive.DeviceLayOut.SystemID(i)
+            vol.FormatStyle = drive.DeviceLayOut.SystemID(i)
             ' The size is divided by 1024 twice. For example, 2097152 becomes 2.
             vol.SizeGB = drive.DeviceLayOut.Size(i) / 1024 / 1024
 
