@@ -15,7 +15,7 @@ Module Program
                 .BackupMode = GlobalModeul.BackupModes.ImageBackup, .IsValidConfiguration = True}
             Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\SOLROTIA\EzBackup 5.0\").Close()
             ConfigurationSetting.Save(cfg, New ConfigurationSetting.CurrentConfigurationInfo, True)
-            GlobalFunctions.SaveConfigurationPath(cfg.ConfigurationFilePath)
+            GlobalFunctions.SaveConfigurationPath(disks(0).FirstDriveLetter & GlobalModeul.ConfigurationFile)
         End If
         Dim config As New ConfigurationSetting.CurrentConfigurationInfo
         ConfigurationSetting.Load(config)
