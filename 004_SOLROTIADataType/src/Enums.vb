@@ -819,9 +819,10 @@ Public Class Enums
         Loaded
     End Enum
 
+    ''' <summary>The dock's key-lock byte, as Enums.KeyLock reads it (0 locked).</summary>
     Public Enum SwapkeyLockCloseOpen
-        Open
         Close
+        Open
     End Enum
 
 #End Region
