@@ -1443,6 +1443,15 @@ Namespace Infragistics.Win.UltraWinGrid
             If e.RowIndex >= 0 AndAlso e.RowIndex < RowList.Count Then RaiseEvent DoubleClickRow(Me, New DoubleClickRowEventArgs(RowList(e.RowIndex)))
         End Sub
 
+        ''' <summary>With ShowEmptyRows, the area below the rows holds empty rows: a double-click there raises
+        ''' DoubleClickRow for an empty row, whose Index is -1.</summary>
+        Protected Overrides Sub OnMouseDoubleClick(e As MouseEventArgs)
+            MyBase.OnMouseDoubleClick(e)
+            If DisplayLayout.EmptyRowSettings.ShowEmptyRows AndAlso HitTest(e.X, e.Y).Type = DataGridViewHitTestType.None Then
+                RaiseEvent DoubleClickRow(Me, New DoubleClickRowEventArgs(New UltraGridRow(Me, Nothing) With {.Index_ = -1}))
+            End If
+        End Sub
+
         Protected Overrides Sub OnCellMouseEnter(e As DataGridViewCellEventArgs)
             MyBase.OnCellMouseEnter(e)
             Dim el As UIElement = ElementOf(e.RowIndex, e.ColumnIndex)

@@ -120,6 +120,11 @@ Public Class RalreViaTests
         End If
     End Sub
 
+    ' The user's double-click on the grid's empty rows, below its last row.
+    Shared Sub DoubleClickEmptyRow(grid As UltraGrid)
+        GetType(Control).GetMethod("OnMouseDoubleClick", All).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 2, 20, grid.Height - 4, 0)})
+    End Sub
+
     Private Function Saw(text As String) As Boolean
         Return Shown.Any(Function(s) s.Contains(text))
     End Function
@@ -149,13 +154,15 @@ Public Class RalreViaTests
     Public Sub RotationEditor_SavesTheDocksDrive_RefusesItTwice_AndDeletes()
         Dim f = Open("Rotation Editor")
         Dim grid As UltraGrid = Mem(f, "ugrRotationDrives")
-        CType(Mem(f, "NewRotationButton"), ToolStripItem).PerformClick()
+        DoubleClickEmptyRow(grid)
         Dim row As UltraGridRow = grid.Rows(0)
         row.Cells("Frequency").Value = "Weekly"
         row.Cells("Week Day").Value = "Monday"
         row.Cells("Time").Value = New Date(2030, 1, 7, 9, 0, 0)
         CType(Mem(f, "TBRottionNotes"), TextBox).Text = "Monday drive"
-        CType(Mem(f, "SaveRotationListButton"), ToolStripItem).PerformClick()
+        Dim number As Integer = CType(grid, DataGridView).Columns.Cast(Of DataGridViewColumn).First(Function(c) CType(c.Tag, UltraGridColumn).Key = "#").Index
+        GetType(DataGridView).GetMethod("OnCellClick", All).Invoke(grid, {New DataGridViewCellEventArgs(number, 0)})
+        Assert.True(Saw("Would you like to save current rotation?"))
 
         Dim saved As New List(Of DT.DayDriveRotation)
         DiskDrive.LoadRotationList(saved)
@@ -165,7 +172,7 @@ Public Class RalreViaTests
         Assert.True(r.IsValid)
         Assert.Equal(CType(Bar(f).Tag, DiskDrive).DD4DeviceInformation.DriveSerialNimber, r.SerialNumber)
 
-        CType(Mem(f, "NewRotationButton"), ToolStripItem).PerformClick()
+        DoubleClickEmptyRow(grid)
         Assert.True(Saw("Current Drive has been designated for Monday"))
         Assert.Equal(1, grid.Rows.Count)
 
