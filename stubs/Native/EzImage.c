@@ -10,7 +10,8 @@
      disk folder (Mono reads "X:\name" as the relative path "X:/name").
    - A disk with a file "<image>.dock" sits in a DD4/DD5 dock: that file holds the dock state
      (present, keylock, power, security, password, firmware) that the dock commands read and
-     change. An ejected drive (present=0) is not enumerated.
+     change. An ejected drive (present=0) is not enumerated, nor is a disk that the devcon
+     stand-in removed or disabled ("removed=1", "disabled=1" in its .info).
    Only the entry points the suite's callers declare and its jobs reach are here. */
 #include <stdint.h>
 #include <stdio.h>
@@ -323,7 +324,12 @@ static void fill_record(int index, uint8_t *b)
     }
 }
 
-static int present(int index) { return !side_exists(index, "dock") || kv_int(index, "dock", "present", 1); }
+/* A disk is on the system unless its dock holds no drive, or devcon removed or disabled it. */
+static int present(int index)
+{
+    if (kv_int(index, "info", "removed", 0) || kv_int(index, "info", "disabled", 0)) return 0;
+    return !side_exists(index, "dock") || kv_int(index, "dock", "present", 1);
+}
 
 /* Device paths in 260-byte slots. A call with too small a buffer only reports the size needed. */
 int GetStorageDevicesGuids(uint8_t *buf, int64_t *count, uint64_t bufsize, uint64_t *needed)

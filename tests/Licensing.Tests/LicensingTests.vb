@@ -115,4 +115,23 @@ Public Class LicensingTests
         Assert.Contains(Directory.GetFiles(Path.Combine(Data, "received"), "*-XmlLicenseService-Register.xml"), Function(f) File.ReadAllText(f).Contains("470021"))
     End Sub
 
+    ' Online activation goes to the licence vendor's library (SKCA32 stand-in), which cannot reach
+    ' its server: the copy stays not activated. Message boxes shown meanwhile are closed here.
+    <Fact>
+    Public Sub OnlineActivation_IsRefusedAndStaysNotActivated()
+        Dim closer As New Timer With {.Interval = 200}
+        AddHandler closer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If f.GetType().Name = "MessageBoxForm" Then f.Close()
+                Next
+            End Sub
+        closer.Start()
+        Dim licence As Lic.LicenseSystem = StartLicensing()
+        Assert.Equal(Lic.LicensingScheme.SoftwareKey, licence.Scheme)
+        Assert.Equal(Lic.ActivationStatus.CannotReachSever, licence.ShowActivationDialog(Nothing))
+        closer.Stop()
+        Assert.False(licence.IsActivated)
+    End Sub
+
 End Class
