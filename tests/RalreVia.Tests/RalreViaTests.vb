@@ -22,6 +22,8 @@ Public Class RalreViaTests
 
     Shared Sub New()
         Environment.SetEnvironmentVariable("EZIMAGE_DISKS", Disks)
+        Dim tools As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(RalreViaTests).Assembly.Location), "../../../../../stubs/Tools"))
+        Environment.SetEnvironmentVariable("PATH", tools & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
     End Sub
 
     Sub New()
@@ -281,11 +283,12 @@ Public Class RalreViaTests
     End Sub
 
     <Fact>
-    Public Sub NoDock_OffersARescan_AndShowsNoPanel()
-        SetDock("present", "0")
+    Public Sub NoDock_OffersARescanThroughDevCon_ThatBringsTheDockBack()
+        File.WriteAllLines(Path.Combine(Disks, "disk1.img.info"), {"removed=1"})
         Dim f = Open("Properties")
         Assert.True(Saw("Would You like to scan for a EzBackup Swap drive?"))
         Assert.False(f.Visible)
+        Assert.True(Open("Properties").Visible)
     End Sub
 
     ' Rules of the rotation editor: capacity against the backup mode, and reminder conflicts.
