@@ -10,7 +10,8 @@
      disk folder (Mono reads "X:\name" as the relative path "X:/name").
    - A disk with a file "<image>.dock" sits in a DD4/DD5 dock: that file holds the dock state
      (present, keylock, power, security, password, firmware) that the dock commands read and
-     change. An ejected drive (present=0) is not enumerated, nor is a disk that the devcon
+     change (security: bit 0 supported, bit 1 a password is set; password: its bytes in hex). An
+     ejected drive (present=0) is not enumerated, nor is a disk that the devcon
      stand-in removed or disabled ("removed=1", "disabled=1" in its .info).
    Only the entry points the suite's callers declare and its jobs reach are here. */
 #include <stdint.h>
@@ -741,6 +742,13 @@ int GetDD4DeviceOffset_A(int member) { return member >= 0 && member < 20 ? dd4_o
 
 static int dock_of(const char *dev) { int i = resolve(dev); return i >= 0 && side_exists(i, "dock") ? i : -1; }
 
+/* An ATA identify string: space padded, each pair of characters stored swapped. */
+static void ata_string(uint8_t *dst, size_t len, const char *src)
+{
+    size_t n = strlen(src);
+    for (size_t k = 0; k + 1 < len; k++) dst[k ^ 1] = k < n ? (uint8_t)src[k] : ' ';
+}
+
 static void dock_info(int i, uint8_t *b)
 {
     char v[200];
@@ -756,14 +764,17 @@ static void dock_info(int i, uint8_t *b)
     snprintf((char *)b + dd4_offset[9], 32, "%s", v);
     if (kv_int(i, "dock", "present", 1)) {
         if (!kv_get(i, "info", "product", v, sizeof v)) strcpy(v, "Image Disk");
-        snprintf((char *)b + dd4_offset[10], 40, "%s", v);
+        ata_string(b + dd4_offset[10], 40, v);
         if (!kv_get(i, "info", "serial", v, sizeof v)) snprintf(v, sizeof v, "IMG%08X", disk_signature(i));
-        snprintf((char *)b + dd4_offset[11], 20, "%s", v);
+        ata_string(b + dd4_offset[11], 20, v);
     }
     b[dd4_offset[12]] = (uint8_t)kv_int(i, "dock", "keylock", 0);
     b[dd4_offset[13]] = (uint8_t)kv_int(i, "dock", "power", 1);
     b[dd4_offset[16]] = (uint8_t)kv_int(i, "dock", "securitylevel", 0);
     b[dd4_offset[17]] = (uint8_t)kv_int(i, "dock", "security", 0);
+    /* The user password as it was set (kept as hex in the state file). */
+    if (kv_get(i, "dock", "password", v, sizeof v))
+        for (unsigned k = 0, x; k < 32 && sscanf(v + 2 * k, "%2x", &x) == 1; k++) b[dd4_offset[19] + k] = (uint8_t)x;
 }
 
 /* 004 declares (name, info, interface, password), 003 (name, info, volume): both fill info. */
@@ -785,7 +796,7 @@ int IsThatDD5Device_A(const char *dev, uint8_t *info, int a, int b) { return IsT
 /* Runs one dock command on dock i; buf gets the reply (byte 0 state for the mount command). */
 static int dock_command(int i, int code, int sub, const uint8_t *data, uint8_t *buf)
 {
-    char pw[40];
+    char pw[72];
     switch (code) {
     case CMD_MOUNT:
         if (sub == 0) { kv_setint(i, "dock", "present", 1); return SUCCESS; }
@@ -798,13 +809,13 @@ static int dock_command(int i, int code, int sub, const uint8_t *data, uint8_t *
         return 37;   /* Err_UtilitySubCommandNotSupported */
     case CMD_SECURITY:
         memset(pw, 0, sizeof pw);
-        if (data) for (int k = 0; k < 32 && data[7 + k]; k++) pw[k] = (char)('0' + data[7 + k] % 10);
-        if (sub == 0xF1) { kv_set(i, "dock", "password", pw); kv_setint(i, "dock", "security", 1); return SUCCESS; }
+        if (data) for (int k = 0; k < 32 && data[7 + k]; k++) sprintf(pw + 2 * k, "%02X", data[7 + k]);
+        if (sub == 0xF1) { kv_set(i, "dock", "password", pw); kv_setint(i, "dock", "security", 3); return SUCCESS; }
         if (sub == 0xF2 || sub == 0xF6) {
-            char cur[40] = "";
+            char cur[72] = "";
             kv_get(i, "dock", "password", cur, sizeof cur);
             if (strcmp(cur, pw)) return 35;   /* Err_UtilityCommandError */
-            if (sub == 0xF6) { kv_set(i, "dock", "password", NULL); kv_setint(i, "dock", "security", 0); }
+            if (sub == 0xF6) { kv_set(i, "dock", "password", NULL); kv_setint(i, "dock", "security", 1); }
             else kv_setint(i, "dock", "locked", 0);
             return SUCCESS;
         }
@@ -856,7 +867,10 @@ int FirmWareUpgrade_A(const char *dev, uint8_t *info, progress3_cb cb, const cha
 {
     int i = dock_of(dev);
     if (i < 0) return FAILURE;
-    FILE *f = fopen(file, "r");
+    char path[1024];
+    snprintf(path, sizeof path, "%s", file);
+    for (char *p = path; *p; p++) if (*p == '\\') *p = '/';   /* a Windows path, as MONO_IOMAP reads it */
+    FILE *f = fopen(path, "r");
     if (!f) return 2;
     char line[600];
     long total = 0, done = 0, first = -1;

@@ -201,7 +201,7 @@ Public Class RalreViaTests
     End Sub
 
     <Fact>
-    Public Sub SecurityGuard_MarksShortAndDifferingPasswords_AndSetsTheDrivePassword()
+    Public Sub SecurityGuard_MarksShortAndDifferingPasswords_SetsAndRemovesTheDrivePassword()
         Dim f = Open("Security Guard")
         Dim nextButton As Button = Mem(f, "btnDiskManagerNext")
         Dim password As TextBox = Mem(f, "TBUserPassword"), retype As TextBox = Mem(f, "TBRetypeUserPassword")
@@ -219,7 +219,16 @@ Public Class RalreViaTests
 
         nextButton.PerformClick()
         Assert.True(Saw("Data Security key succesfully set"))
-        Assert.NotEmpty(DockState("password"))
+        Assert.Equal("5365637265742D707731", DockState("password"))
+
+        Bar(f).ActiveGroup = Bar(f).Groups("Security Guard")
+        Assert.Equal("Disable Password", CType(Mem(f, "osSecurityOptions"), Infragistics.Win.UltraWinEditors.UltraOptionSet).Value)
+        nextButton.PerformClick()
+        password.Text = "Secret-pw1"
+        retype.Text = "Secret-pw1"
+        nextButton.PerformClick()
+        Assert.True(Saw("Data Security key succesfully removed"))
+        Assert.Equal("1", DockState("security"))
     End Sub
 
     <Fact>
@@ -248,7 +257,7 @@ Public Class RalreViaTests
         Assert.Equal(&H205, CInt(DockState("firmware")))
     End Sub
 
-    <Fact(Skip:="The EzImage stand-in opens the firmware path as given; the download path is a Windows path (backslashes)")>
+    <Fact>
     Public Sub FirmwareUpgrade_DownloadsTheNamedFileFromTheFtpSite()
         Directory.CreateDirectory(FtpSite)
         File.WriteAllLines(FtpSite & "SWapTxt.txt", {"Version", "2.0.6", "File", "SWap_206_U.hex", "Size", "50", "Date", "12/01/2026"})
