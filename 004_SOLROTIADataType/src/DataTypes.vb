@@ -147,10 +147,11 @@ Public Class DataTypes
         Hex
         Sector
         VolumeData
-        DiskDrive
-        File
-        HDS_FILE
-        Volume
+        ' The names the compare and duplicate views use for the same three sources.
+        DiskDrive = DiskData
+        File = FileData
+        HDS_FILE = FileData
+        Volume = VolumeData
     End Enum
 
     Public Enum ViewTypes

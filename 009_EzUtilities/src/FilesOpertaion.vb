@@ -221,7 +221,7 @@ Partial Public Class FilesOpertaion
     ''' <summary>
     ''' MaxColumns starts at 0 until it is set.
     ''' </summary>
-    Public MaxColumns As Integer
+    Public MaxColumns As Integer = 16
     ''' <summary>
     ''' Declared without a size, so each buffer is Nothing until an array is assigned, and indexing
     ''' or reading Length before then throws NullReferenceException.

@@ -197,7 +197,7 @@ Partial Public Class HexEditor
     ''' </summary>
     Public Offset As Integer
     Public Columns As Integer
-    Public MaxColumns As Integer
+    Public MaxColumns As Integer = 16
     Public Length As Integer
     Public DataToView As String
     Public AsciiData As String

@@ -132,4 +132,44 @@ Public Class EzUtilitiesTests
         End Try
     End Sub
 
+    ' Hex editor on a file: Next shows the file's second 512-byte block (offset labels and bytes),
+    ' and a bookmark set on a byte is kept in the bookmarks file and given back to the file's view.
+    <Fact>
+    Public Sub HexEditor_PagesAFileAndKeepsItsBookmarks()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "hex-" & Guid.NewGuid().ToString("N"), "data.bin")
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        IO.File.WriteAllBytes(file, Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 256)).ToArray())
+        Using hex As New EzUtilities.HexEditor
+            Dim view As DT.VolumeInformation = Nothing
+            view.DataType = DT.ViewDataTypes.FileData
+            view.SymbolicName = file
+            view.DataSize = 512 : view.DataSizeToView = 512 : view.MaxCapacity = 2048 : view.MaxColumns = 16
+            view.OffsetDisplayMode = DT.DisplayType.HexaDecimalBased
+            view.ugr = CType(Friendly(hex, "ugrHexEditor"), Infragistics.Win.UltraWinGrid.UltraGrid)
+            view.BookMarkListBox = CType(Friendly(hex, "LBBookMarks"), ListBox)
+            view.BookMarks = New List(Of DT.Bookmark)
+            view.SerachRequest = New List(Of DT.Hex_Serach)
+            view.Form = hex
+            EzUtilities.HexEditor.ViewInfo = view
+            hex.DiskDataBuffer = New Byte(511) {}
+            GetType(EzUtilities.HexEditor).GetMethod("File_ButtonGoToNext_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(hex, New Object() {Nothing, EventArgs.Empty})
+
+            Dim rows = CType(Friendly(hex, "UDSHexDataMain"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Rows
+            Assert.Equal(32, rows.Count)
+            Assert.Equal("0x0000000200", rows(0)("Offset"))
+            Assert.Equal(((512 + 17) * 7 Mod 256).ToString("X2"), rows(1)("1"))
+
+            Registry.LocalMachine.CreateSubKey("Software\SOLROTIA\HexEditor").SetValue("InstallDir", Path.GetDirectoryName(file) & Path.DirectorySeparatorChar)
+            Dim mark As New DT.Bookmark With {.offset = 530, .value = CUInt((530 * 7) Mod 256)}
+            view = EzUtilities.HexEditor.ViewInfo
+            view.PendingBookmark = mark
+            hex.Add_BookMark_Click(New ToolStripMenuItem With {.Tag = view}, EventArgs.Empty)
+            hex.Save_BookMark_Click(Nothing, EventArgs.Empty)
+        End Using
+        Dim reopened As New DT.VolumeInformation With {.SymbolicName = file}
+        Dim marks As New DT.HexBookMarks
+        EzUtilities.GlobalModule.LoadHexEdittorBookMarks(reopened, marks)
+        Assert.Equal(530UL, Assert.Single(reopened.BookMarks).offset)
+    End Sub
+
 End Class
