@@ -551,7 +551,7 @@ Partial Public Class General
         MsgBox("Files Compareed OK")
     End Sub
 
-    Private Sub ListBoxFailedFiles_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListBoxFailedFiles_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBoxFailedFiles.SelectedIndexChanged
         Dim FileName As String
 
         Dim ToolTip1 As New ToolTip()
@@ -562,7 +562,7 @@ Partial Public Class General
 
     End Sub
 
-    Private Sub GBFileDuplicator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GBFileDuplicator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GBFileDuplicator.Click
         OpenFileDialog1.CheckFileExists = True
         OpenFileDialog1.CheckPathExists = True
         OpenFileDialog1.FileName = ""
@@ -575,7 +575,7 @@ Partial Public Class General
 
     End Sub
 
-    Private Sub CBFileToDuplicate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CBFileToDuplicate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBFileToDuplicate.SelectedIndexChanged
         CbNewFileName.Items.Clear()
         CbNewFileName.Items.Add(CBFileToDuplicate.Text & "_")
         CbNewFileName.SelectedIndex = 0
@@ -621,7 +621,7 @@ Partial Public Class General
 
     End Sub
 
-    Private Sub CBFilePath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CBFilePath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBFilePath.Click
         Dim tr As StreamReader
 
         Dim TargetFileName As String
@@ -665,7 +665,7 @@ Partial Public Class General
 
     End Sub
 
-    Private Sub UBSyncronizeFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UBSyncronizeFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBSyncronizeFiles.Click
         Dim NewFile As String
         Dim OldFile As String
         Dim TargetVol As String
