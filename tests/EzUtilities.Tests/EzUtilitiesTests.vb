@@ -52,6 +52,11 @@ Public Class EzUtilitiesTests
 
     <Theory>
     <InlineData("Jornaling/Exclude Files", "Journaling")>
+    <InlineData("Signature Wizard", "Signature")>
+    <InlineData("Partition Tools Wizard", "DiskManagerWizard")>
+    <InlineData("Statistic Editor", "Statistics")>
+    <InlineData("MIVEZO Support", "DD4Support")>
+    <InlineData("Scheduling Editor", "Scheduling_Manager")>
     <InlineData("EzWatch Wizard", "Watch")>
     <InlineData("Oem License Control", "OemManger")>
     <InlineData("Coupon Editor", "Coupons")>
