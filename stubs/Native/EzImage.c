@@ -423,7 +423,7 @@ static int lay_value_offset(int type)
     case 1: return 16;  /* StartLba */
     case 2: return 24;  /* OffsetLba: sectors */
     case 3: return 32;  /* LayoutWidth: twips */
-    case 4: return 40;  /* Size: bytes */
+    case 4: return 40;  /* Size: sectors */
     case 5: return 48;  /* Position */
     case 12: return 64; /* HiddenSectors */
     case 14: return 72; /* TotalUsedSpace */
@@ -447,7 +447,7 @@ static void lay_unit(uint8_t *b, int u, int index, uint64_t start, uint64_t coun
     put64(l + 16, start);
     put64(l + 24, count);
     put64(l + 32, total ? count * TWIPS / total : 0);
-    put64(l + 40, count * SECTOR);
+    put64(l + 40, count);
     put64(l + 48, u);
     put64(l + 104, SECTOR);
     if (p) {
@@ -958,3 +958,289 @@ int FileCompare_A(compare_cb cb, const char *a, const char *b, uint64_t *diff)
     return rc == ERR_COMPARE_DATA ? SUCCESS : rc;
 }
 int FileCompare_B(compare_cb cb, const char *a, const char *b, uint64_t *diff) { return FileCompare_A(cb, a, b, diff); }
+
+/* ---------- disk map (008/009 DiskManager): volume records and the rearranged ("temporary") layout ---------- */
+
+/* Volume record: [0] letter, [1] system ID, [2] boot flag, [3] MBR slot, [4] can create (free space),
+   [5] can expand, [6] can move, [7] in an extended partition. */
+static void volume_record(const uint8_t *lay, uint8_t volume, uint8_t *buf)
+{
+    const uint8_t *l = lay + LAY_START + volume * LAY_WIDTH;
+    memset(buf, 0, 16);
+    if (volume >= lay[0]) return;
+    int free_after = volume + 1 < lay[0] && lay[LAY_START + (volume + 1) * LAY_WIDTH + 2] == 0x20;
+    int free_before = volume > 0 && lay[LAY_START + (volume - 1) * LAY_WIDTH + 2] == 0x20;
+    buf[0] = l[0]; buf[1] = l[2]; buf[2] = l[3]; buf[3] = l[1];
+    buf[4] = l[2] == 0x20;
+    buf[5] = l[2] != 0x20 && free_after;
+    buf[6] = l[2] != 0x20 && (free_after || free_before);
+    buf[7] = 0;
+}
+
+int GetVolumesDataInfo(uint8_t device, uint8_t volume, uint8_t *buf)
+{
+    if (build_layout(device, last_layout[device % MAXDISKS])) return FAILURE;
+    volume_record(last_layout[device % MAXDISKS], volume, buf);
+    return SUCCESS;
+}
+
+/* Which free space a volume may take: LayoutWidth asks "free space to the right", Size "to the left". */
+uint8_t GetDiskVolumeAllowedFeatures(uint8_t device, uint8_t volume, int type)
+{
+    uint8_t rec[16];
+    if (GetVolumesDataInfo(device, volume, rec)) return 0;
+    const uint8_t *lay = last_layout[device % MAXDISKS];
+    if (type == 3) return rec[5];
+    if (type == 4) return volume > 0 && lay[LAY_START + (volume - 1) * LAY_WIDTH + 2] == 0x20 && rec[1] != 0x20;
+    return 0;
+}
+
+/* Sectors a volume could grow by with percent of the free space after it. */
+static int64_t extra_size(const uint8_t *lay, uint8_t volume, uint8_t percent)
+{
+    if (volume + 1 >= lay[0] || lay[LAY_START + (volume + 1) * LAY_WIDTH + 2] != 0x20) return 0;
+    return (int64_t)(get64(lay + LAY_START + (volume + 1) * LAY_WIDTH + 24) * percent / 100);
+}
+int64_t GetExtraSizeValue(uint8_t device, uint8_t volume, uint8_t percent)
+{
+    if (build_layout(device, last_layout[device % MAXDISKS])) return 0;
+    return extra_size(last_layout[device % MAXDISKS], volume, percent);
+}
+
+/* The rearranged layout: one pending move of a volume into free space, not yet done on the disk. */
+static uint8_t temp_layout[LAY_START + LAY_MAXUNITS * LAY_WIDTH];
+static int temp_device = -1, temp_slot, temp_volume;
+static uint32_t temp_start;
+
+static int plan_move(int device, uint8_t src, uint8_t dst, uint8_t percent, int64_t at)
+{
+    uint8_t lay[sizeof temp_layout];
+    if (build_layout(device, lay) || src >= lay[0] || dst >= lay[0]) return 0;
+    const uint8_t *s = lay + LAY_START + src * LAY_WIDTH, *d = lay + LAY_START + dst * LAY_WIDTH;
+    if (s[2] == 0x20) return 0;
+    uint64_t count = get64(s + 24), fs = get64(d + 16), fc = get64(d + 24), start;
+    if (d[2] != 0x20 && dst != src) return 0;
+    /* the free unit plus the volume's own place when they touch */
+    uint64_t lo = fs, hi = fs + fc;
+    if (get64(s + 16) + count == fs || dst == src) lo = get64(s + 16) < lo ? get64(s + 16) : lo;
+    if (fs + fc == get64(s + 16)) hi = get64(s + 16) + count;
+    if (hi - lo < count) return 0;
+    start = at >= 0 ? (uint64_t)at : lo + (hi - lo - count) * percent / 100;
+    start = start / 2048 * 2048;
+    if (start < lo) start += 2048;
+    if (start < lo || start + count > hi) return 0;
+    temp_device = device; temp_slot = s[1]; temp_start = (uint32_t)start;
+    /* the layout as it will be after the move */
+    part_t p[4];
+    int n = partitions(device, p), u = 0;
+    uint64_t total = disk_size(device) / SECTOR, pos = 63;
+    for (int i = 0; i < n; i++) if (p[i].slot == temp_slot) p[i].start = temp_start;
+    for (int i = 1; i < n; i++) for (int j = i; j > 0 && p[j].start < p[j - 1].start; j--) { part_t t = p[j]; p[j] = p[j - 1]; p[j - 1] = t; }
+    memset(temp_layout, 0, sizeof temp_layout);
+    if (n && p[0].start < pos) pos = p[0].start;
+    for (int i = 0; i < n; i++) {
+        if (p[i].start > pos + 2048) lay_unit(temp_layout, u++, device, pos, p[i].start - pos, NULL, total);
+        if (p[i].slot == temp_slot) temp_volume = u;
+        lay_unit(temp_layout, u++, device, p[i].start, p[i].count, &p[i], total);
+        pos = (uint64_t)p[i].start + p[i].count;
+    }
+    if (total > pos + 2048) lay_unit(temp_layout, u++, device, pos, total - pos, NULL, total);
+    temp_layout[0] = (uint8_t)u; temp_layout[1] = (uint8_t)n; temp_layout[2] = LAY_START; temp_layout[4] = LAY_WIDTH & 0xFF; temp_layout[5] = LAY_WIDTH >> 8;
+    return u;
+}
+
+int MovePartition_LayOut(uint8_t device, uint8_t src, uint8_t dst, uint8_t percent) { return plan_move(device, src, dst, percent, -1); }
+int MovePartition_LayOut_A(uint8_t device, uint8_t src, uint8_t dst, uint8_t percent, uint32_t bps) { (void)bps; return plan_move(device, src, dst, percent, -1); }
+int MovePartition_LayOut_B(const char *dev, uint8_t *layout, uint8_t src, uint8_t dst, uint8_t percent, uint32_t bps)
+{
+    (void)bps;
+    int i = resolve(dev), u = i < 0 ? 0 : plan_move(i, src, dst, percent, -1);
+    if (u && layout) memcpy(layout, temp_layout, sizeof temp_layout);
+    return u;
+}
+int Move_Partition_LayOut_Left(uint8_t device, uint8_t volume, uint64_t target)
+{
+    uint8_t lay[sizeof temp_layout];
+    if (build_layout(device, lay) || volume == 0) return 0;
+    return plan_move(device, volume, volume - 1, 0, (int64_t)target);
+}
+uint8_t Get_NewVolumeIndex(void) { return (uint8_t)temp_volume; }
+uint8_t Get_NewVolumeIndex_B(const uint8_t *layout) { (void)layout; return (uint8_t)temp_volume; }
+uint64_t Get_DiskVolumeData(uint8_t device, uint8_t volume, int type)
+{
+    return (int)device == temp_device ? GetDiskVolumeData_A(temp_layout, volume, type) : GetDiskVolumeData(device, volume, type);
+}
+uint64_t Get_DiskVolumeData_B(const uint8_t *layout, uint8_t volume, int type) { return GetDiskVolumeData_A(layout, volume, type); }
+int Get_VolumesDataInfo(uint8_t device, uint8_t volume, uint8_t *buf)
+{
+    if ((int)device != temp_device) return GetVolumesDataInfo(device, volume, buf);
+    volume_record(temp_layout, volume, buf);
+    return SUCCESS;
+}
+int Get_VolumesDataInfo_B(const uint8_t *layout, uint8_t volume, uint8_t *buf) { volume_record(layout, volume, buf); return SUCCESS; }
+int64_t Get_ExtraSizeValue(uint8_t device, uint8_t volume, uint8_t percent)
+{
+    return (int)device == temp_device ? extra_size(temp_layout, volume, percent) : GetExtraSizeValue(device, volume, percent);
+}
+
+static volatile int cancel_requested;
+int CancelBackup_Restore(void) { cancel_requested = 1; return SUCCESS; }
+
+typedef void (*move_cb)(uint8_t phase, uint8_t volume, uint8_t percent, int32_t counter);
+
+/* Moves the planned volume's sectors to their new start (copying in the safe direction), then
+   points its MBR entry there. */
+static int do_move(int device, move_cb cb)
+{
+    part_t p[4];
+    int n = partitions(device, p), k = -1;
+    for (int i = 0; i < n; i++) if (p[i].slot == temp_slot) k = i;
+    if (k < 0 || device != temp_device) return FAILURE;
+    uint64_t from = p[k].start, to = temp_start, count = p[k].count, chunk = CHUNK / SECTOR, done = 0;
+    uint8_t *buf = malloc(CHUNK);
+    int rc = SUCCESS;
+    cancel_requested = 0;
+    while (done < count && rc == SUCCESS) {
+        uint64_t c = count - done < chunk ? count - done : chunk;
+        uint64_t off = to > from ? count - done - c : done;
+        rc = rw_disk(device, (from + off) * SECTOR, buf, (uint32_t)(c * SECTOR), 0);
+        if (rc == SUCCESS) rc = rw_disk(device, (to + off) * SECTOR, buf, (uint32_t)(c * SECTOR), 1);
+        done += c;
+        if (cb) cb(1, (uint8_t)temp_volume, (uint8_t)(done * 100 / count), (int32_t)done);
+        if (cancel_requested) rc = 7;   /* EzImageStatus.AbortedByUser */
+    }
+    free(buf);
+    if (rc == SUCCESS) rc = write_entry(device, temp_slot, p[k].type, (uint32_t)to, (uint32_t)count);
+    if (rc == SUCCESS) temp_device = -1;
+    return rc;
+}
+
+/* Command record: [0] volume, [1] device, [2] partition, [3] command (5 = move volume), [5] application. */
+int Partition_Tools(const uint8_t *cmd, move_cb cb, uint8_t *buf)
+{
+    (void)buf;
+    return cmd[3] == 5 ? do_move(cmd[1], cb) : 34;   /* EzImageStatus.Err_NotIplementedYet */
+}
+int Partition_Tools_B(const char *dev, const uint8_t *cmd, uint64_t location, move_cb cb, uint8_t *buf)
+{
+    (void)buf;
+    int i = resolve(dev);
+    if (i < 0) return FAILURE;
+    if (location && i == temp_device) temp_start = (uint32_t)location;
+    return cmd[3] == 5 ? do_move(i, cb) : 34;
+}
+
+/* Creates a partition at StartingOffset/Length (bytes) on the disk; the caller's VolumeInfo is left as given. */
+int Partition_Tools_A(const char *dev, const char *vol, uint64_t offset, uint64_t length, void *info)
+{
+    (void)vol; (void)info;
+    int i = resolve(dev);
+    return i < 0 ? FAILURE : create_partition(i, offset, length, 7);
+}
+
+typedef void (*migrate_cb)(uint8_t percent, uint8_t partition, uint8_t total);
+static migrate_cb mig_cb;
+static void mig_progress(int p) { if (mig_cb) mig_cb((uint8_t)p, 0, 1); }
+/* Copies disk source onto disk destination (008/009 MigrateDisk). */
+int DuplicateDiskData(migrate_cb cb, uint8_t src, uint8_t dst, uint8_t type, uint8_t percent)
+{
+    (void)type; (void)percent;
+    mig_cb = cb;
+    return copy_disk(src, dst, mig_progress);
+}
+
+int DisMountDevice(uint8_t device) { return disk_size(device) ? SUCCESS : FAILURE; }
+int ReIntilizeRemovableDevice(uint8_t device) { return disk_size(device) ? SUCCESS : FAILURE; }
+int SimulateUserData(const char *file, uint8_t enabled) { (void)file; return enabled ? FAILURE : SUCCESS; }
+int DumpDebugData(uint8_t *buf, uint32_t size) { if (buf && size) buf[0] = 0; return SUCCESS; }
+
+/* Writes the disk's layout as text. */
+int DumpDriveVolumesData(const char *file, uint8_t device)
+{
+    uint8_t lay[sizeof temp_layout];
+    if (build_layout(device, lay)) return FAILURE;
+    FILE *f = fopen(file, "w");
+    if (!f) return FAILURE;
+    fprintf(f, "Disk %d: %llu sectors, %d units\n", device, (unsigned long long)(disk_size(device) / SECTOR), lay[0]);
+    for (int u = 0; u < lay[0]; u++) {
+        const uint8_t *l = lay + LAY_START + u * LAY_WIDTH;
+        fprintf(f, "%d: letter %c type %02X start %llu sectors %llu\n", u, l[0] ? l[0] : '-', l[2],
+                (unsigned long long)get64(l + 16), (unsigned long long)get64(l + 24));
+    }
+    fclose(f);
+    return SUCCESS;
+}
+
+static int unit_string(uint8_t device, uint8_t volume, int off, uint8_t *out, int16_t len)
+{
+    uint8_t lay[sizeof temp_layout];
+    if (build_layout(device, lay) || volume >= lay[0] || len <= 0) return FAILURE;
+    snprintf((char *)out, len, "%s", (const char *)lay + LAY_START + volume * LAY_WIDTH + off);
+    return SUCCESS;
+}
+int GetVolumeDeviceName(uint8_t device, uint8_t volume, uint8_t *out, int16_t len) { return unit_string(device, volume, 176, out, len); }
+int GetVolumeSymbolicName(uint8_t device, uint8_t volume, uint8_t *out, int16_t len) { return unit_string(device, volume, 128, out, len); }
+
+/* Boot sector: erase it, or hide the disk from booting by saving the sector and clearing its signature. */
+int EraseDeviceBootSector_A(const char *dev, uint32_t bps)
+{
+    uint8_t z[SECTOR] = {0};
+    int i = resolve(dev);
+    (void)bps;
+    return i < 0 ? FAILURE : rw_disk(i, 0, z, SECTOR, 1);
+}
+int DisableEzMigrationTargetDevice_A(const char *dev, uint32_t bps, uint8_t *saved)
+{
+    uint8_t mbr[SECTOR];
+    int i = resolve(dev);
+    (void)bps;
+    if (i < 0 || rw_disk(i, 0, mbr, SECTOR, 0)) return FAILURE;
+    if (saved) memcpy(saved, mbr, SECTOR);
+    mbr[510] = mbr[511] = 0;
+    return rw_disk(i, 0, mbr, SECTOR, 1);
+}
+int EnableEzMigrationTargetDevice(const char *dev, uint32_t bps, uint8_t *saved)
+{
+    int i = resolve(dev);
+    (void)bps;
+    if (i < 0 || !saved || saved[510] != 0x55 || saved[511] != 0xAA) return FAILURE;
+    return rw_disk(i, 0, saved, SECTOR, 1);
+}
+/* GPT disks are not made here: every image disk is MBR. */
+int ModifyGPTDiskId(const char *dev, uint32_t *id) { (void)dev; (void)id; return FAILURE; }
+
+/* ---------- more dock entry points ---------- */
+
+int GetSwapDeviceMemberOffset_A(uint8_t member) { return GetDD4DeviceOffset_A(member); }
+
+/* 004 DD5 command buffer: byte 5 command code, byte 6 sub-command; status byte 0 gets the result. */
+int SendNew_DD5Command(const char *dev, uint8_t *cmd, uint8_t *status, dd4_cb cb)
+{
+    int i = dock_of(dev);
+    if (i < 0) return FAILURE;
+    int rc = dock_command(i, cmd[5], cmd[6], cmd, status + 1);
+    if (status) status[0] = (uint8_t)rc;
+    if (cb) cb(100, 0);
+    return rc;
+}
+
+/* The dock's EzTouch button: pressed once when the dock file says "eztouch=1". */
+static int eztouch(int i)
+{
+    if (i < 0 || !side_exists(i, "dock") || !kv_int(i, "dock", "eztouch", 0)) return 0;
+    kv_set(i, "dock", "eztouch", NULL);
+    return 1;
+}
+int IsEzTouchPressed(int id, int device) { (void)id; return eztouch(device); }
+int IsEzTouchPressed_A(int id, const char *dev) { (void)id; return eztouch(resolve(dev)); }
+
+/* ---------- EzWatch file marks and virtual disks ---------- */
+#include <sys/xattr.h>
+
+/* EzWatch's mark on a file is an extended attribute here. 0 when the file carries it. */
+int SetEzWatchExtentedAtribute(const char *file) { return setxattr(file, "user.ezwatch", "1", 1, 0) ? FAILURE : SUCCESS; }
+int ReadEzWatchExtentedAtribute(const char *file) { char v[4]; return getxattr(file, "user.ezwatch", v, sizeof v) > 0 ? SUCCESS : FAILURE; }
+
+/* No virtual disk is mounted by this stand-in. */
+int UnMountVhd(const char *letter) { (void)letter; return FAILURE; }
+int Get_Vhd_Snap_FileProgressStatus(void *path, int *status) { (void)path; if (status) *status = 0; return FAILURE; }
