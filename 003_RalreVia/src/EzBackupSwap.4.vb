@@ -61,19 +61,19 @@ Partial Public Class EzBackupSwap
         If Not IsRotationDriveCapacityIsSufficent(drive) Then
             Select Case CurrentEzBackupInfo_A.BackupMode
 
-                Case BackupModes.ImageBackup
+                Case GlobalModeul.BackupModes.ImageBackup
 
                     frmEzbMsgBox.ShowEzbMsgBox( _
                     String.Format("Your EzBackup configuration set for Image Backup mode.{0} The new rotation drive capacity should be at equal to or larger then your source drive", ControlChars.NewLine), _
                     frmEzbMsgBox.EzbMsgBoxButtons.OK, "Rotation Editor", Me)
 
-                Case BackupModes.Incremental
+                Case GlobalModeul.BackupModes.Incremental
 
                     frmEzbMsgBox.ShowEzbMsgBox( _
                                        String.Format("Your EzBackup configuration set for Incremental mode.{0} The new rotation drive capacity should be at least 15% larger then your source drive", ControlChars.NewLine), _
                                        frmEzbMsgBox.EzbMsgBoxButtons.OK, "Rotation Editor", Me)
 
-                Case BackupModes.Mirroring
+                Case GlobalModeul.BackupModes.Mirroring
 
                     frmEzbMsgBox.ShowEzbMsgBox( _
                                        String.Format("Your EzBackup configuration set for mirroring mode.{0} The new rotation drive capacity should be at equal to or larger then your source drive", ControlChars.NewLine), _
@@ -145,7 +145,7 @@ Partial Public Class EzBackupSwap
 
         Select Case CurrentEzBackupInfo_A.BackupMode
 
-            Case BackupModes.ImageBackup
+            Case GlobalModeul.BackupModes.ImageBackup
 
                 If drive.Capacity_MB >= NewDriveCapacity Then
                     Return True
@@ -153,7 +153,7 @@ Partial Public Class EzBackupSwap
                     Return False
                 End If
 
-            Case BackupModes.Mirroring
+            Case GlobalModeul.BackupModes.Mirroring
 
                 If drive.Capacity_MB >= NewDriveCapacity Then
                     Return True
@@ -161,7 +161,7 @@ Partial Public Class EzBackupSwap
                     Return False
                 End If
 
-            Case BackupModes.Incremental
+            Case GlobalModeul.BackupModes.Incremental
 
                 NewDriveCapacity = source.Capacity_MB + IncrementalCapacity
 
@@ -171,7 +171,7 @@ Partial Public Class EzBackupSwap
                     Return False
                 End If
 
-            Case BackupModes.SmartIncremental
+            Case GlobalModeul.BackupModes.SmartIncremental
                 Return True
         End Select
 
@@ -374,7 +374,7 @@ Partial Public Class EzBackupSwap
     Private Sub UltraCalendarScheduler_BeforeDisplayReminderDialog( _
     ByVal sender As Object, _
     ByVal e As Infragistics.Win.UltraWinSchedule.CancelableAppointmentEventArgs _
-)
+) Handles UltraCalendarRotation.BeforeDisplayReminderDialog
         Dim Apt As Appointment = e.Appointment
 
         Dim Words() As String
@@ -396,7 +396,7 @@ Partial Public Class EzBackupSwap
 
     End Sub
 
-    Private Sub ugrRotationDrives_AfterRowActivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ugrRotationDrives_AfterRowActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles ugrRotationDrives.AfterRowActivate
 
         Dim drive As DiskDrive = SwapExplorerBar.Tag
         Dim ugrow As UltraGridRow = ugrRotationDrives.ActiveRow
@@ -448,7 +448,7 @@ Partial Public Class EzBackupSwap
         For i As Integer = 0 To drive.DeviceLayOut.Units - 1
             vol.DevicePath = drive.DeviceLayOut.SymbolicName(i)
             vol.DriveLetter = drive.DeviceLayOut.DriveLetter(i)
-            vol.Format = drive.DeviceLayOut.SystemID(i)
+            vol.FormatStyle = drive.DeviceLayOut.SystemID(i)
             ' The size is divided by 1024 twice. For example, 2097152 becomes 2.
             vol.SizeGB = drive.DeviceLayOut.Size(i) / 1024 / 1024
 
@@ -479,7 +479,7 @@ Partial Public Class EzBackupSwap
 
     End Function
 
-    Private Sub TBRottionNotes_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TBRottionNotes_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TBRottionNotes.TextChanged
 
         TBRottionNotes.ForeColor = Color.Blue
         Dim AcRow As UltraGridRow = Me.ugrRotationDrives.ActiveRow
@@ -524,7 +524,7 @@ Partial Public Class EzBackupSwap
 
     End Function
 
-    Private Sub ugrRotationDrives_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs)
+    Private Sub ugrRotationDrives_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles ugrRotationDrives.BeforeRowsDeleted
         ' Rows are deleted without the grid's own confirmation prompt.
         e.DisplayPromptMsg = False
     End Sub
@@ -533,11 +533,11 @@ Partial Public Class EzBackupSwap
         ShouldweSaveAnyRotationChanges()
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.Close()
     End Sub
 
-    Private Sub NewRotationButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NewRotationButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewRotationButton.Click
 
         Dim disk As DiskDrive = SwapExplorerBar.Tag
 
@@ -550,7 +550,7 @@ Partial Public Class EzBackupSwap
 
     End Sub
 
-    Private Sub SaveRotationListButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveRotationListButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveRotationListButton.Click
 
         SaveAllRotationDrives()
         SaveRotationListButton.Enabled = False
