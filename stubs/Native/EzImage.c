@@ -1241,6 +1241,117 @@ int IsEzTouchPressed_A(int id, const char *dev) { (void)id; return eztouch(resol
 int SetEzWatchExtentedAtribute(const char *file) { return setxattr(file, "user.ezwatch", "1", 1, 0) ? FAILURE : SUCCESS; }
 int ReadEzWatchExtentedAtribute(const char *file) { char v[4]; return getxattr(file, "user.ezwatch", v, sizeof v) > 0 ? SUCCESS : FAILURE; }
 
-/* No virtual disk is mounted by this stand-in. */
-int UnMountVhd(const char *letter) { (void)letter; return FAILURE; }
+/* ---------- virtual disks (VHD) ---------- */
+
+/* A mounted fixed VHD file becomes a disk: a link "vhd-<file name>.img" to it in the disk folder
+   (its data is the raw disk; the 512-byte footer at the end is past its partitions), with
+   "vhdfile=<path>" in its .info. */
+#define ERR_INVALID_VHD 54   /* EzImageStatus.Err_InvalidVhdFileFormat */
+
+static int is_fixed_vhd(const char *file)
+{
+    uint8_t f[SECTOR];
+    struct stat st;
+    if (stat(file, &st) || st.st_size < 2 * SECTOR) return 0;
+    if (rw_file(file, (uint64_t)st.st_size - SECTOR, f, SECTOR, 0)) return 0;
+    return memcmp(f, "conectix", 8) == 0 && f[60] == 0 && f[61] == 0 && f[62] == 0 && f[63] == 2;
+}
+
+/* Gives the first partition of disk i a drive letter (the one asked for, else the first free from D). */
+static char give_letter(int i, char want)
+{
+    part_t p[4];
+    char names[MAXDISKS][256], k[16], v[2] = {0, 0}, dir[1100];
+    int n = partitions(i, p), disks = list_images(names);
+    if (n == 0) return 0;
+    if (part_letter(i, p[0].slot)) return part_letter(i, p[0].slot);
+    for (char c = want ? (char)(want & ~0x20) : 'D'; c <= 'Z'; c++) {
+        int used = 0;
+        for (int d = 0; d < disks && !used; d++) for (int s = 1; s <= 4; s++) if ((part_letter(d, s) & ~0x20) == c) used = 1;
+        if (used) { if (want) return 0; continue; }
+        v[0] = c;
+        snprintf(k, sizeof k, "letter%d", p[0].slot);
+        kv_set(i, "info", k, v);
+        snprintf(dir, sizeof dir, "%s/%c:", disks_dir(), c);
+        mkdir(dir, 0755);
+        return c;
+    }
+    return 0;
+}
+
+/* Links the VHD file into the disk folder; returns its disk index or -1. */
+static int attach_vhd(const char *file)
+{
+    char link[1100], names[MAXDISKS][256], abs[1024];
+    const char *base = strrchr(file, '/');
+    base = base ? base + 1 : file;
+    if (!disks_dir() || !is_fixed_vhd(file) || !realpath(file, abs)) return -1;
+    snprintf(link, sizeof link, "%s/vhd-%s.img", disks_dir(), base);
+    if (symlink(abs, link) && errno != EEXIST) return -1;
+    int n = list_images(names);
+    snprintf(link, sizeof link, "vhd-%s.img", base);
+    for (int i = 0; i < n; i++) if (strcmp(names[i], link) == 0) { kv_set(i, "info", "vhdfile", abs); return i; }
+    return -1;
+}
+
+static int vhd_of_letter(char c)
+{
+    char names[MAXDISKS][256];
+    int n = list_images(names);
+    for (int i = 0; i < n; i++) {
+        if (strncmp(names[i], "vhd-", 4)) continue;
+        for (int s = 1; s <= 4; s++) if (c && (part_letter(i, s) & ~0x20) == (c & ~0x20)) return i;
+    }
+    return -1;
+}
+
+int MountVhd(const char *file, char letter)
+{
+    int i = attach_vhd(file);
+    if (i < 0) return ERR_INVALID_VHD;
+    return give_letter(i, letter) ? SUCCESS : FAILURE;
+}
+
+int UnMountVhd(const char *letter)
+{
+    int i = vhd_of_letter(letter ? letter[0] : 0);
+    char f[1024], info[1100];
+    if (i < 0) return FAILURE;
+    disk_file(i, f, sizeof f);
+    snprintf(info, sizeof info, "%s.info", f);
+    unlink(info);
+    return unlink(f) ? FAILURE : SUCCESS;
+}
+
+/* 0 when the letter is a volume of a VHD mounted here; Path gets the VHD file. */
+int IsThatVolumeMountedByEzMount(char letter, char *path)
+{
+    int i = vhd_of_letter(letter);
+    char v[1024];
+    if (i < 0 || !kv_get(i, "info", "vhdfile", v, sizeof v)) return FAILURE;
+    if (path) snprintf(path, 261, "%s", v);
+    return SUCCESS;
+}
+
+/* The drive letter of an attached virtual disk's first volume, given one as Windows would. */
+int GetVirtualDiskDriveLetter(const char *dev, char *letter)
+{
+    int i = resolve(dev);
+    char c = i < 0 ? 0 : give_letter(i, 0);
+    if (!c) return FAILURE;
+    *letter = c;
+    return SUCCESS;
+}
+
+/* For the virtdisk stand-in: attach and detach by file. */
+int EzImageAttachVhd(const char *file) { return attach_vhd(file); }
+int EzImageDetachDisk(int index)
+{
+    char f[1024], info[1100];
+    if (disk_file(index, f, sizeof f)) return FAILURE;
+    snprintf(info, sizeof info, "%s.info", f);
+    unlink(info);
+    return unlink(f) ? FAILURE : SUCCESS;
+}
+
 int Get_Vhd_Snap_FileProgressStatus(void *path, int *status) { (void)path; if (status) *status = 0; return FAILURE; }
