@@ -1355,3 +1355,81 @@ int EzImageDetachDisk(int index)
 }
 
 int Get_Vhd_Snap_FileProgressStatus(void *path, int *status) { (void)path; if (status) *status = 0; return FAILURE; }
+
+/* ---------- DD5 flash image files (009 CreateDD5Image) and disk bitmaps (009 DiskImage) ---------- */
+
+/* Flash info record: one 32-bit address per eFlashMember. */
+int GetDupliDiskFlashInfoMemberOffset(uint8_t member) { return member * 4; }
+
+/* A new flash image of size bytes, erased (all 0xFF). */
+int ResetDD5ImageFile(const char *file, uint32_t size)
+{
+    FILE *f = fopen(file, "wb");
+    if (!f) return open_status();
+    uint8_t buf[4096];
+    memset(buf, 0xFF, sizeof buf);
+    for (uint32_t done = 0; done < size; ) {
+        uint32_t n = size - done < sizeof buf ? size - done : (uint32_t)sizeof buf;
+        if (fwrite(buf, 1, n, f) != n) { fclose(f); return FAILURE; }
+        done += n;
+    }
+    return fclose(f) ? FAILURE : SUCCESS;
+}
+
+/* Writes the source file's bytes into the image at offset. */
+int MerageDD5ImageFile(const char *src, const char *dst, uint64_t offset)
+{
+    FILE *in = fopen(src, "rb");
+    if (!in) return open_status();
+    uint8_t *buf = malloc(CHUNK);
+    size_t n;
+    int rc = SUCCESS;
+    while (rc == SUCCESS && (n = fread(buf, 1, CHUNK, in)) > 0) {
+        FILE *out = fopen(dst, "r+b");
+        if (!out) { rc = open_status(); break; }
+        if (fseeko(out, (off_t)offset, SEEK_SET) || fwrite(buf, 1, n, out) != n) rc = FAILURE;
+        fclose(out);
+        offset += n;
+    }
+    free(buf);
+    fclose(in);
+    return rc;
+}
+
+/* Records the three image sizes in the configuration file as "name=value" lines. */
+int SetConfigurationFilesizes(const char *file, uint32_t uboot, uint32_t uimage, uint32_t rootfs)
+{
+    char line[512], tmp[1100];
+    snprintf(tmp, sizeof tmp, "%s.new", file);
+    FILE *in = fopen(file, "r"), *out = fopen(tmp, "w");
+    if (!out) { if (in) fclose(in); return open_status(); }
+    if (in) {
+        while (fgets(line, sizeof line, in))
+            if (strncmp(line, "uboot_size=", 11) && strncmp(line, "uimage_size=", 12) && strncmp(line, "rootfs_size=", 12)) fputs(line, out);
+        fclose(in);
+    }
+    fprintf(out, "uboot_size=0x%x\nuimage_size=0x%x\nrootfs_size=0x%x\n", uboot, uimage, rootfs);
+    fclose(out);
+    return rename(tmp, file) ? FAILURE : SUCCESS;
+}
+
+/* One bit per 4 KiB block of the disk, set when the block holds data (any non-zero byte). */
+int BitMapDump_B(const char *dev, const char *bitmap)
+{
+    int i = resolve(dev);
+    if (i < 0) return FAILURE;
+    FILE *out = fopen(bitmap, "wb");
+    if (!out) return open_status();
+    uint64_t size = disk_size(i), blocks = size / 4096;
+    uint8_t blk[4096], bits = 0;
+    int rc = SUCCESS;
+    for (uint64_t b = 0; b < blocks && rc == SUCCESS; b++) {
+        rc = rw_disk(i, b * 4096, blk, sizeof blk, 0);
+        int used = 0;
+        for (size_t k = 0; k < sizeof blk && !used; k++) used = blk[k] != 0;
+        if (used) bits |= (uint8_t)(1 << (b & 7));
+        if ((b & 7) == 7 || b + 1 == blocks) { fputc(bits, out); bits = 0; }
+    }
+    fclose(out);
+    return rc;
+}
