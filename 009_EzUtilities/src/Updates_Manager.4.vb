@@ -353,8 +353,24 @@ Partial Public Class Updates_Manager
 
 
     End Sub
+    ''' <summary>
+    ''' Uploads the upgrade file named in CBupgradeFile (a path, or a name in UpgradePath) to the
+    ''' updates site's Upgrades folder.
+    ''' </summary>
     Private Sub Uploadeupgrade()
-
+        Dim upgradeFile As String = CBupgradeFile.Text
+        If Not File.Exists(upgradeFile) Then upgradeFile = UpgradePath & CBupgradeFile.Text
+        If Not File.Exists(upgradeFile) Then
+            MsgBox("Select the upgrade file to upload.")
+            Exit Sub
+        End If
+        LblUpdateFile.Text = upgradeFile
+        UpLoadFile.RunWorkerAsync(String.Format("{0}@Upgrades/{1}", upgradeFile, Path.GetFileName(upgradeFile)))
+        While (UpLoadFile.IsBusy)
+            Application.DoEvents()
+        End While
+        LblUpdateFile.Visible = False
+        ActivityIndicator.Enabled = False
     End Sub
     Public Shared Sub DeleteFiles_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles DeleteFiles.DoWork
         Dim LastModifyFilesPath As String = e.Argument
@@ -390,7 +406,7 @@ Partial Public Class Updates_Manager
             CollectFiles(subdirectory, FilesToUpLoad)
         Next
     End Sub
-    Private Sub UTreeFilesToUploads_AfterExpand(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinTree.NodeEventArgs)
+    Private Sub UTreeFilesToUploads_AfterExpand(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinTree.NodeEventArgs) Handles UTreeFilesToUploads.AfterExpand
         Tree_AfterExpand(sender, e)
     End Sub
 
@@ -401,7 +417,7 @@ Partial Public Class Updates_Manager
 
     End Sub
 
-    Private Sub UTreeFTPUpdates_AfterExpand(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinTree.NodeEventArgs)
+    Private Sub UTreeFTPUpdates_AfterExpand(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinTree.NodeEventArgs) Handles UTreeFTPUpdates.AfterExpand
         Tree_AfterExpand(sender, e)
     End Sub
 

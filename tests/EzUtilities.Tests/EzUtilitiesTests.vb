@@ -177,4 +177,35 @@ Public Class EzUtilitiesTests
         Assert.Equal(530UL, Assert.Single(reopened.BookMarks).offset)
     End Sub
 
+    ' Updates Wizard, New release: the updates root lists its versions, the next version is named
+    ' after the newest, and Build compares the new build with that release (a changed size, a file
+    ' the release lacks).
+    <Fact>
+    Public Sub UpdatesWizard_BuildComparesTheNewBuildWithTheLastRelease()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "upd-" & Guid.NewGuid().ToString("N")) & "/"
+        Dim released As String = root & "updates/Versions/5.0.7/Released Files/EzBackup 5.0/"
+        Dim build As String = root & "build/EzBackup 5.0/"
+        Directory.CreateDirectory(released) : Directory.CreateDirectory(build)
+        File.WriteAllText(root & "updates/Versions/5.0.7/Setup.exe", "setup")
+        For Each f In {released & "same.cfg", build & "same.cfg", released & "grown.cfg"}
+            File.WriteAllText(f, "v1")
+        Next
+        File.WriteAllText(build & "grown.cfg", "v1 and more")
+        File.WriteAllText(build & "added.cfg", "new")
+        Using wizard As New EzUtilities.Updates_Manager
+            wizard.UpdatesPath = root & "updates/"
+            wizard.LocalUpdatePath = root & "build/EzBackup 5.0"
+            wizard.Show()
+            Assert.Contains(root & "updates/", CType(Friendly(wizard, "CBUpdatesPath"), ComboBox).Items.Cast(Of String)())
+            GetType(EzUtilities.Updates_Manager).GetMethod("NewToolStripMenuItem_Click_1", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {Nothing, EventArgs.Empty})
+            Assert.Equal("5.0.8", CType(Friendly(wizard, "CBNextVersion"), ComboBox).Text)
+            Assert.Equal("5.0.7", CType(Friendly(wizard, "CBPriviousVersions"), ComboBox).Text)
+            GetType(EzUtilities.Updates_Manager).GetMethod("btnBuild_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {Nothing, EventArgs.Empty})
+            Dim report As String = CType(Friendly(wizard, "TBProcess"), TextBox).Text.Replace("\", "/").Replace("//", "/")
+            Assert.Contains("Size -> " & build & "grown.cfg", report)
+            Assert.Contains("Missing File -> " & build & "added.cfg", report)
+            Assert.DoesNotContain("same.cfg", report)
+        End Using
+    End Sub
+
 End Class
