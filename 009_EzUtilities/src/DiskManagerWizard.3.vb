@@ -416,13 +416,13 @@ Partial Public Class DiskManagerWizard
         Next
     End Sub
 
-    Private Sub RBAssignDriveLetter_CursorChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RBAssignDriveLetter_CursorChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBAssignDriveLetter.CheckedChanged
         If RBAssignDriveLetter.Checked Then
             CBAvalibleDriveLetters.Enabled = True
         End If
     End Sub
 
-    Private Sub RBDoNotAssignDriveLetter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RBDoNotAssignDriveLetter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBDoNotAssignDriveLetter.CheckedChanged
         CBAvalibleDriveLetters.Enabled = False
     End Sub
 

@@ -325,7 +325,7 @@ Partial Public Class FilesOpertaion
 
 #Region "Friend Subs"
 
-    Private Sub CBSourceVolume_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CBSourceVolume_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBSourceVolume.SelectedValueChanged
         ' Start stays off while source and backup name the same volume. The comparison is exact
         ' text.
         If (CBSourceVolume.Text = CBBackupVolume.Text) Then
@@ -351,7 +351,7 @@ Partial Public Class FilesOpertaion
         FillVolumeInformation(LBVolume_1_Info, CBSourceVolume.Text)
     End Sub
 
-    Private Sub CBBackupVolume_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CBBackupVolume_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBBackupVolume.SelectedValueChanged
         If (CBSourceVolume.Text = CBBackupVolume.Text) Then
             UBStart.Enabled = False
         Else
@@ -402,7 +402,7 @@ Partial Public Class FilesOpertaion
         control.Items.Add(String.Format("Free Bytes:{0}{1}", vbTab, disk.DeviceLayOut.TotalFreeSpace(indx)))
     End Sub
 
-    Private Sub CBFilesType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CBFilesType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBFilesType.SelectedIndexChanged
         Dim SR As StreamReader = Nothing, fileName As String, Task As CompareTask = CType(CBFilesType.Tag, CompareTask)
         fileName = ""
         ' Each case must match the CBFilesType item text exactly, including "HiddeFile". Any other

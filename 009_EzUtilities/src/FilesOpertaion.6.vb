@@ -185,7 +185,7 @@ Partial Public Class FilesOpertaion
 
 #Region "Not equal"
 
-    Private Sub File_ButtonGoToStart_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub File_ButtonGoToStart_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File_ButtonGoToStart.Click
 
         ViewInfo1.Offset = 0
         ViewInfo2.Offset = 0
@@ -205,7 +205,7 @@ Partial Public Class FilesOpertaion
 
     End Sub
 
-    Private Sub File_ButtonGoToPrevious_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub File_ButtonGoToPrevious_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File_ButtonGoToPrevious.Click
 
         'Current val
         If ViewInfo1.Offset = 0 Then Exit Sub
@@ -231,7 +231,7 @@ Partial Public Class FilesOpertaion
 
     End Sub
 
-    Private Sub File_ButtonGoToNext_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub File_ButtonGoToNext_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File_ButtonGoToNext.Click
 
         'Checking that Offset in (Offset + maximum number of columns)
         'in dataLen to make sure that it has a new 
@@ -258,7 +258,7 @@ Partial Public Class FilesOpertaion
 
     End Sub
 
-    Private Sub File_ButtonGoToLast_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub File_ButtonGoToLast_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File_ButtonGoToLast.Click
 
 
         ' The last block starts at a whole multiple of DataSize. Example: MaxCapacity 5000,
@@ -344,7 +344,7 @@ Partial Public Class FilesOpertaion
 
 #Region "Form Events"
 
-    Private Sub FilesOpertaion_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FilesOpertaion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.LBFile1BookMarks.ContextMenuStrip = New System.Windows.Forms.ContextMenuStrip
         Me.LBFile1BookMarks.ContextMenuStrip.Items.Clear()
@@ -520,7 +520,7 @@ Partial Public Class FilesOpertaion
     End Sub
 
 
-    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
         FindValue(ViewInfo2, 0)
     End Sub
 
@@ -528,7 +528,7 @@ Partial Public Class FilesOpertaion
 
 #Region "Shift File Offset Views Types"
 
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
         ' With no rows there is nothing to reformat.
         If ViewInfo1.ugr.Rows.Count = 0 Then Exit Sub
         ' ViewOffsetIn receives the base shown now, before the button text is toggled below.
@@ -547,7 +547,7 @@ Partial Public Class FilesOpertaion
 
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         If ViewInfo2.ugr.Rows.Count = 0 Then Exit Sub
 
         ViewOffsetIn(ViewInfo2, File2ShowIn_Hex_vs_Decimal.Text)
@@ -569,27 +569,27 @@ Partial Public Class FilesOpertaion
 #Region "Shift File Data  Views Types"
 
 
-    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
         ViewInBytes(ViewInfo1)
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         ViewInBytes(ViewInfo2)
     End Sub
 
-    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
         ViewInWords(ViewInfo1)
     End Sub
 
-    Private Sub ToolStripButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click
         ViewInLongs(ViewInfo1)
     End Sub
 
-    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         ViewInQuads(ViewInfo1)
     End Sub
 
-    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         ViewInWords(ViewInfo2)
     End Sub
 
@@ -713,7 +713,7 @@ Partial Public Class FilesOpertaion
 
 #Region "Moving through Compate locations"
 
-    Private Sub File_ButtonGoToFirst_NotEqual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub File_ButtonGoToFirst_NotEqual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File_ButtonGoToFirst_NotEqual.Click
         If RecentCompare.Tag Is Nothing Then Exit Sub
 
         Dim CompareLogs As ComapreResults = CType(RecentCompare.Tag, ComapreResults)

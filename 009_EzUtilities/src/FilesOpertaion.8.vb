@@ -158,10 +158,10 @@ Partial Public Class FilesOpertaion
     End Sub
 #End Region
 #Region "Next Btn Arrow Click"
-    Private Sub ToolStripSplitButton11_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripSplitButton11_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripSplitButton11.Click
         GlobalModule.GoToAddressRequest(ViewInfo1)
     End Sub
-    Private Sub ToolStripSplitButton12_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripSplitButton12_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripSplitButton12.Click
         GlobalModule.GoToAddressRequest(ViewInfo2)
     End Sub
 #End Region ' for UGR1
@@ -169,7 +169,7 @@ Partial Public Class FilesOpertaion
 
 #Region "Exit Hex Editor"
 
-    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
     End Sub
 

@@ -313,7 +313,7 @@ Partial Public Class HexEditor
 
 #Region " Device Selection and Viewing  "
 
-    Private Sub HexEditor_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HexEditor_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         'Overriding  ContextMenuStrip properites
         LBBookMarks.ContextMenuStrip = New ContextMenuStrip
@@ -828,7 +828,7 @@ exitLoop:
 
     End Function
 
-    Private Sub PhysicalToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PhysicalToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PhysicalToolStripMenuItem.Click
 
         'no need to check with second hard-disk blocks because of second harddisk might be splitted in to 1 partition on 2 drive letters.
 
@@ -868,7 +868,7 @@ exitLoop:
 
     End Sub
 
-    Private Sub LogicalToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LogicalToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LogicalToolStripMenuItem.Click
 
         CBDevices.Items.Clear()
         For Each drive As DiskDrive In drivesList

@@ -19,14 +19,14 @@ Partial Public Class HexEditor
     ''' Copies the active row's and cell's own colors into the active appearances so highlighting
     ''' isn't masked. Both an active row and an active cell must exist.
     ''' </summary>
-    Private Sub ugrHexEditor_AfterSelectChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.AfterSelectChangeEventArgs)
+    Private Sub ugrHexEditor_AfterSelectChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.AfterSelectChangeEventArgs) Handles ugrHexEditor.AfterSelectChange
         Me.ugrHexEditor.DisplayLayout.Override.ActiveRowAppearance.BackColor = Me.ugrHexEditor.ActiveRow.Appearance.BackColor
         Me.ugrHexEditor.DisplayLayout.Override.ActiveCellAppearance.BackColor = Me.ugrHexEditor.ActiveCell.Appearance.BackColor
         Me.ugrHexEditor.DisplayLayout.Override.ActiveRowAppearance.ForeColor = Me.ugrHexEditor.ActiveRow.Appearance.ForeColor
         Me.ugrHexEditor.DisplayLayout.Override.ActiveCellAppearance.ForeColor = Me.ugrHexEditor.ActiveCell.Appearance.ForeColor
     End Sub
 
-    Private Sub ugrHexEditor_ClickCell(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.ClickCellEventArgs)
+    Private Sub ugrHexEditor_ClickCell(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.ClickCellEventArgs) Handles ugrHexEditor.ClickCell
         Dim MyC As Infragistics.Win.UltraWinGrid.UltraGridCell
         sender.GetType()
         Dim mouseLocation As Point = ugrHexEditor.PointToClient(MousePosition)
@@ -78,7 +78,7 @@ Partial Public Class HexEditor
 
     End Sub
 
-    Private Sub ugrHexEditor_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs)
+    Private Sub ugrHexEditor_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles ugrHexEditor.InitializeLayout
         Me.ugrHexEditor.ContextMenuStrip = New Windows.Forms.ContextMenuStrip
         Me.ugrHexEditor.ContextMenuStrip.Items.Clear()
         ' A placeholder item so the strip has content. The Opening handler replaces all items each
@@ -430,7 +430,7 @@ Partial Public Class HexEditor
     ''' The button text names the base to switch to. ViewOffsetIn gets the current text before it
     ''' toggles: "10" switches to decimal and the text becomes "16". An empty grid does nothing.
     ''' </summary>
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         If ViewInfo.ugr.Rows.Count = 0 Then Exit Sub
         ViewOffsetIn(ViewInfo, Me.ToolStripButton1.Text)
         Select Case Me.ToolStripButton1.Text

@@ -14,10 +14,10 @@ Partial Public Class HexEditor
     Private WithEvents LblOffsetSeprator As System.Windows.Forms.Label
 
 #End Region
-    Private Sub ToolViewBytes_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolViewBytes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolViewBytes.Click
         ViewInBytes(ViewInfo)
     End Sub
-    Private Sub ToolViewWords_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolViewWords_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolViewWords.Click
         ViewInWords(ViewInfo)
     End Sub
     Public Sub DisplayLineSeparator()
@@ -54,10 +54,10 @@ Partial Public Class HexEditor
         Me.LblOffsetSeprator.BringToFront()
     End Sub
 
-    Private Sub ToolViewLongs_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolViewLongs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolViewLongs.Click
         ViewInLongs(ViewInfo)
     End Sub
-    Private Sub ToolViewQuads_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolViewQuads_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolViewQuads.Click
         ViewInQuads(ViewInfo)
     End Sub
     Private Sub Main_ButtonGoToPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Main_ButtonGoToPrevious.Click
@@ -94,7 +94,7 @@ Partial Public Class HexEditor
         ViewInfo.Block = CULng(ViewInfo.Offset / ViewInfo.DataSize)
         GoTo_a_Block(ViewInfo)
     End Sub
-    Private Sub ClusterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClusterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClusterToolStripMenuItem.Click
         ' ViewType is set before the reload so the structure passed to ViewDeviceData carries the
         ' new mode; the two check marks are kept mutually exclusive.
         ViewInfo.ViewType = SOLROTIA.DataType.DataTypes.ViewTypes.View_as_Cluster
@@ -103,7 +103,7 @@ Partial Public Class HexEditor
 
         ViewDeviceData(ViewInfo, CType(DriveToolStripMenuItem.Tag, DiskDrive))
     End Sub
-    Private Sub SectorToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SectorToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SectorToolStripMenuItem.Click
         ViewInfo.ViewType = SOLROTIA.DataType.DataTypes.ViewTypes.View_as_Sector
         ClusterToolStripMenuItem.Checked = False
         SectorToolStripMenuItem.Checked = True
@@ -334,7 +334,7 @@ Partial Public Class HexEditor
 
     End Sub
 
-    Private Sub ValueToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ValueToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ValueToolStripMenuItem.Click
         FindValue(ViewInfo, 0)
     End Sub
     Private Sub FindString()
@@ -413,7 +413,7 @@ Partial Public Class HexEditor
         FindValue(ViewInfo, 0)
     End Sub
 
-    Private Sub StringToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub StringToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles StringToolStripMenuItem.Click
         FindString()
     End Sub
 

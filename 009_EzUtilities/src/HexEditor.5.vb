@@ -105,7 +105,7 @@ Partial Public Class HexEditor
     End Sub
 
 
-    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
 
         Me.Close()
     End Sub
@@ -234,7 +234,7 @@ Partial Public Class HexEditor
         FileOp.FileOpertion("Files Compare")
     End Sub
 
-    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
 
         OpenFileDialog1.CheckFileExists = True
         OpenFileDialog1.CheckPathExists = True
@@ -325,7 +325,7 @@ Partial Public Class HexEditor
         ShowHelpTapic()
     End Sub
 
-    Private Sub ByteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ByteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ByteToolStripMenuItem.Click
         UnCheckAllDropMenues()
         ByteToolStripMenuItem.Checked = True
         Me.ToolViewBytes_Click(sender, e)
@@ -362,7 +362,7 @@ Partial Public Class HexEditor
     ''' The button text names the mode it switches to: "C" while sectors are shown, "S" while
     ''' clusters are shown.
     ''' </summary>
-    Private Sub ToolStripSectorvsCluster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripSectorvsCluster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripSectorvsCluster.Click
         Select Case ToolStripSectorvsCluster.Text
             Case "C"
                 SectorToolStripMenuItem.Checked = False
@@ -381,7 +381,7 @@ Partial Public Class HexEditor
 
     End Sub
 
-    Private Sub ToolStripSectorvsCluster_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripSectorvsCluster_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripSectorvsCluster.TextChanged
         Select Case ToolStripSectorvsCluster.Text
             Case "C"
                 ToolStripSectorvsCluster.ToolTipText = "View Clusters"
@@ -400,7 +400,7 @@ Partial Public Class HexEditor
 
     End Sub
 
-    Private Sub ugrHexEditor_InitializeLogicalPrintPage(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinGrid.CancelableLogicalPrintPageEventArgs)
+    Private Sub ugrHexEditor_InitializeLogicalPrintPage(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinGrid.CancelableLogicalPrintPageEventArgs) Handles ugrHexEditor.InitializeLogicalPrintPage
 
 
     End Sub

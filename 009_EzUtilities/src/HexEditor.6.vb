@@ -175,7 +175,7 @@ Partial Public Class HexEditor
 
     End Sub
 
-    Private Sub ugrHexEditor_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ugrHexEditor_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ugrHexEditor.MouseMove
         ' Selected cells are coloured only while a checksum block is being picked. Otherwise the
         ' mouse moves over the grid without effect.
         If CheckSumBlock = True Then
@@ -201,7 +201,7 @@ Partial Public Class HexEditor
         End If
 
     End Sub
-    Private Sub ugrHexEditor_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ugrHexEditor_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ugrHexEditor.MouseUp
         If CheckSumBlock = True Then
             Try
 
@@ -222,7 +222,7 @@ Partial Public Class HexEditor
             CheckSumBlock = False
         End If
     End Sub
-    Private Sub ugrHexEditor_SelectionDrag(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub ugrHexEditor_SelectionDrag(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ugrHexEditor.SelectionDrag
 
     End Sub
 

@@ -237,7 +237,7 @@ Partial Public Class HexEditor
     ''' The ArrayList is Nothing until created. Items come back as Object and need a cast before
     ''' use.
     ''' </summary>
-    Private controlarray As System.Collections.ArrayList
+    Private controlarray As New System.Collections.ArrayList
     Public CheckSumBlock As Boolean
 
 #End Region

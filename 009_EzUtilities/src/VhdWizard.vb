@@ -649,7 +649,7 @@ Partial Public Class VhdWizard
 	''' Columns are hidden by index, so the data source's column order in the Image Backups band
 	''' matters. That band is not expandable, so Snapshots rows stay out of view.
 	''' </summary>
-	Private Sub ugrdImageSnapHistory_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs)
+	Private Sub ugrdImageSnapHistory_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles ugrdImageSnapHistory.InitializeLayout
 		e.Layout.Bands(0).Columns(0).MinWidth = 100
 		For i As Integer = 1 To e.Layout.Bands.Count
 			If e.Layout.Bands(i - 1).Key = HistoryGridBands.ImageBackups Then

@@ -208,4 +208,15 @@ Public Class EzUtilitiesTests
         End Using
     End Sub
 
+    ' The Editors menu opens its tools.
+    <Theory>
+    <InlineData("HexEditorToolStripMenuItem_Click", "HexEditor")>
+    <InlineData("DiskManagerToolStripMenuItem_Click", "DiskManagerWizard")>
+    Public Sub EditorsMenu_OpensItsTool(handler As String, tool As String)
+        Using menu As New EzUtilities.General
+            Dim opened As List(Of String) = FormsOpenedBy(Sub() GetType(EzUtilities.General).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu, New Object() {Nothing, EventArgs.Empty}))
+            Assert.Contains(tool, opened)
+        End Using
+    End Sub
+
 End Class
