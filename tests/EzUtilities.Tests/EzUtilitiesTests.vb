@@ -219,4 +219,29 @@ Public Class EzUtilitiesTests
         End Using
     End Sub
 
+    ' Journaling: each snapshot folder ("date time") of the journaling folder is a restore point
+    ' on the calendar, which spans the first to the last.
+    <Fact>
+    Public Sub Journaling_ShowsTheSnapshotFoldersOnTheCalendar()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "jr" & Guid.NewGuid().ToString("N"))
+        For Each snapshot In {"2013-05-04 10-30-00", "2013-05-06 08-00-00", "notes"}
+            Directory.CreateDirectory(Path.Combine(folder, snapshot))
+        Next
+        Dim settings As Object = GetType(EzUtilities.Journaling).Assembly.GetType("EzUtilities.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Dim previous As Object = settings("JournalingFolder")
+        settings("JournalingFolder") = folder
+        Try
+            Using journal As New EzUtilities.Journaling
+                journal.Show()
+                Assert.Equal({New Date(2013, 5, 4, 10, 30, 0), New Date(2013, 5, 6, 8, 0, 0)}, journal.RestorePoints.Select(Function(p) p.RestoreDate).OrderBy(Function(d) d))
+                Dim calendar = CType(Friendly(journal, "UCalendarRestoerPointInfo"), Infragistics.Win.UltraWinSchedule.UltraCalendarInfo)
+                Assert.Equal(2, calendar.Appointments.Count)
+                Assert.Equal(New Date(2013, 5, 4, 10, 30, 0), calendar.MinDate)
+                Assert.Equal(New Date(2013, 5, 6, 8, 0, 0), calendar.MaxDate)
+            End Using
+        Finally
+            settings("JournalingFolder") = previous
+        End Try
+    End Sub
+
 End Class
