@@ -57,6 +57,7 @@ Public Class EzUtilitiesTests
     <InlineData("Statistic Editor", "Statistics")>
     <InlineData("MIVEZO Support", "DD4Support")>
     <InlineData("Scheduling Editor", "Scheduling_Manager")>
+    <InlineData("VHD Support", "VhdWizard")>
     <InlineData("EzWatch Wizard", "Watch")>
     <InlineData("Oem License Control", "OemManger")>
     <InlineData("Coupon Editor", "Coupons")>
