@@ -33,7 +33,7 @@ Public Class EzUtilitiesTests
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) Not before.Contains(x)).ToList()
                     seen(f) = If(seen.ContainsKey(f), seen(f), 0) + 1
-                    If seen(f) = 5 Then opened.Add(f.GetType().Name) : before.Add(f) : f.Close()
+                    If seen(f) = 5 Then opened.Add(If(f.GetType().Name = "MessageBoxForm", CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)), f.GetType().Name)) : before.Add(f) : f.Close()
                 Next
             End Sub
         t.Start()
@@ -243,6 +243,39 @@ Public Class EzUtilitiesTests
         Finally
             settings("JournalingFolder") = previous
         End Try
+    End Sub
+
+    Private Shared Function Texts(nodes As Infragistics.Win.UltraWinTree.UltraTreeNodesCollection) As IEnumerable(Of String)
+        Return nodes.Cast(Of Infragistics.Win.UltraWinTree.UltraTreeNode)().SelectMany(Function(n) {n.Text}.Concat(Texts(n.Nodes)))
+    End Function
+
+    ' Configuration Editor: a configuration file saved by 004 is shown as a tree of its settings
+    ' beside a tree of their values.
+    <Fact>
+    Public Sub ConfigurationEditor_ShowsAConfigurationFileAsATree()
+        Dim folders = {"src", "bak"}.Select(Function(n) Path.Combine(Path.GetTempPath(), "cfg" & Guid.NewGuid().ToString("N"), n) & Path.DirectorySeparatorChar).ToArray()
+        Dim src As New SOLROTIA.DataType.DiskDrive(0, folders(0), "Physical") With {.SymbolicName = "\\?\src"}
+        Dim bak As New SOLROTIA.DataType.DiskDrive(1, folders(1), "Physical") With {.SymbolicName = "\\?\bak"}
+        For Each f In folders
+            Directory.CreateDirectory(f)
+        Next
+        Dim config As New SOLROTIA.DataType.ConfigurationSetting.EzConfiguration With {.SourceDrive = src, .BackupDrive = bak, .Version = "5.0.7", .User = "ann",
+            .BackupMode = SOLROTIA.DataType.GlobalModeul.BackupModes.FileBackup, .ImageType = SOLROTIA.DataType.Enums.DedicationModes.DedicatedDrive, .IsValidConfiguration = True}
+        SOLROTIA.DataType.ConfigurationSetting.Save(config, New SOLROTIA.DataType.ConfigurationSetting.CurrentConfigurationInfo, True)
+        Dim file As String = src.FirstDriveLetter & SOLROTIA.DataType.GlobalModeul.ConfigurationFile
+        Using editor As New EzUtilities.Configuration
+            editor.Show()
+            Dim files As ComboBox = CType(Friendly(editor, "CBConfigurationFilesList"), ComboBox)
+            files.Items.Add(file)
+            Dim boxes As List(Of String) = FormsOpenedBy(Sub() files.SelectedItem = file)
+            Assert.Empty(boxes)
+            Dim names As List(Of String) = Texts(CType(Friendly(editor, "UTConfiguration"), Infragistics.Win.UltraWinTree.UltraTree).Nodes).ToList()
+            Dim values As List(Of String) = Texts(CType(Friendly(editor, "UTConfigurationValues"), Infragistics.Win.UltraWinTree.UltraTree).Nodes).ToList()
+            Assert.Contains(file, names)
+            Assert.Contains("Version", names)
+            Assert.Contains("5.0.7", values)
+            Assert.Contains("ann", values)
+        End Using
     End Sub
 
 End Class
