@@ -278,4 +278,24 @@ Public Class EzUtilitiesTests
         End Using
     End Sub
 
+    ' Statistic Editor: every user's statistics file of the folder is listed by its user ID, with
+    ' the user's details and backups.
+    <Fact>
+    Public Sub StatisticEditor_ListsTheUsersStatisticsFiles()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "st" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim backup As New LogsWizard.WebServices.EzBackupUsers.Detail With {.Time = New Date(2013, 5, 5, 10, 0, 0), .Type = "Image", .SourceID = "S1", .TargetID = "T1", .Count = 3}
+        Dim record As New LogsWizard.WebServices.EzBackupUsers.Statistic With {.UserName = "Ann Lee", .UserEmail = "ann@example.com", .InstallTime = "2013-05-04", .Details = {backup}}
+        Using fs As New FileStream(Path.Combine(folder, "U17_statistics.dat"), FileMode.Create)
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, record)
+        End Using
+        Using editor As New EzUtilities.Statistics
+            Assert.Contains("Statistics", FormsOpenedBy(Sub() editor.ViewAllRecord(folder & Path.DirectorySeparatorChar)))
+            Assert.Equal({"U17"}, CType(Friendly(editor, "CBUserID"), ComboBox).Items.Cast(Of String)())
+            Assert.Equal("Ann Lee", CType(Friendly(editor, "TBUserName"), TextBox).Text)
+            Dim rows = CType(Friendly(editor, "UDSStatistics"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Rows
+            Assert.Equal("Image", Assert.Single(rows)("Backup Type"))
+        End Using
+    End Sub
+
 End Class
