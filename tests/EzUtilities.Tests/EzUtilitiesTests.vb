@@ -298,4 +298,35 @@ Public Class EzUtilitiesTests
         End Using
     End Sub
 
+    ' Oem License Control, first start: with no OEM matrix yet, each OEM gets its builds under both
+    ' licence schemes, every build with the features of the setup folder's list and the generic
+    ' coupons, and the matrix is saved.
+    <Fact>
+    Public Sub OemLicenseControl_BuildsAndSavesTheDefaultOemMatrix()
+        Dim setup As String = Path.Combine(Path.GetTempPath(), "oem" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(setup & "Oem")
+        File.WriteAllLines(setup & "Oem/FeaturesList.txt", {"Image Backup", "File Backup"})
+        Dim settings As Object = GetType(EzUtilities.OemManger).Assembly.GetType("EzUtilities.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Dim previous As Object = settings("OemSetupFolder")
+        settings("OemSetupFolder") = setup
+        File.Delete(EzUtilities.GlobalModule.AllowedFeatursList)
+        Try
+            Using editor As New EzUtilities.OemManger
+                editor.Show()
+                Assert.Equal({"SOLROTIA", "DorteRen"}, CType(Friendly(editor, "CBOemName"), ComboBox).Items.Cast(Of String)())
+            End Using
+            Dim saved As List(Of DT.OemAccount)
+            Using fs As New FileStream(EzUtilities.GlobalModule.AllowedFeatursList, FileMode.Open)
+                saved = CType(New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs), List(Of DT.OemAccount))
+            End Using
+            Assert.Equal({8, 8, 3, 3}, saved.SelectMany(Function(o) o.License_Type).Select(Function(l) l.BuildType.Count))
+            Dim first As DT.OemSubAccount = saved(0).License_Type(0).BuildType(0)
+            Assert.Equal("Advanced", first.Build)
+            Assert.Equal({"Image Backup", "File Backup"}, first.Features.Select(Function(f) f.Name))
+            Assert.NotEmpty(first.Coupon)
+        Finally
+            settings("OemSetupFolder") = previous
+        End Try
+    End Sub
+
 End Class
