@@ -329,4 +329,50 @@ Public Class EzUtilitiesTests
         End Try
     End Sub
 
+    ' Runs act; when a form of the named type shows, answer is run on it once.
+    Private Shared Sub Answering(formType As String, answer As Action(Of Form), act As Action)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If f.GetType().Name = formType AndAlso f.Visible Then t.Stop() : answer(f)
+                Next
+            End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    ' Hex editor, Find Value: a byte value is searched through the whole file; every place it
+    ' occurs is kept as the view's newest search.
+    <Fact>
+    Public Sub HexEditor_FindValueListsEveryOccurrence()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "hx" & Guid.NewGuid().ToString("N") & ".bin")
+        Dim data(99999) As Byte
+        For Each at In {5, 4096, 70000}
+            data(at) = &H7E
+        Next
+        IO.File.WriteAllBytes(file, data)
+        Using hex As New EzUtilities.HexEditor
+            Dim view As DT.VolumeInformation = Nothing
+            view.DataType = DT.ViewDataTypes.FileData
+            view.SymbolicName = file
+            view.DataSize = 512 : view.DataSizeToView = 512 : view.MaxCapacity = CULng(data.Length)
+            view.SerachRequest = New List(Of DT.Hex_Serach)
+            EzUtilities.HexEditor.ViewInfo = view
+            Answering("HexEditor_Functions",
+                Sub(f)
+                    CType(Friendly(f, "NudValueToFind"), NumericUpDown).Value = &H7E
+                    CType(Friendly(f, "UosUnSignedNumberType"), Infragistics.Win.UltraWinEditors.UltraOptionSet).CheckedIndex = 0
+                    f.DialogResult = DialogResult.OK
+                End Sub,
+                Sub() GetType(EzUtilities.HexEditor).GetMethod("ValueToolStripMenuItem_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(hex, New Object() {Nothing, EventArgs.Empty}))
+        End Using
+        Dim search As DT.Hex_Serach = Assert.Single(EzUtilities.HexEditor.ViewInfo.SerachRequest)
+        Assert.Equal({5UL, 4096UL, 70000UL}, search.Items.Select(Function(i) i.offset))
+    End Sub
+
 End Class
