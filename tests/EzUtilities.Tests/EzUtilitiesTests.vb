@@ -65,7 +65,6 @@ Public Class EzUtilitiesTests
     <InlineData("Updates Wizard", "Updates_Manager")>
     <InlineData("Passthru", "PassTru")>
     <InlineData("Request Feature", "FeatureRequest")>
-    <InlineData("Bar Mithva", "BarMithvaBoy")>
     <InlineData("Snap Merger", "SnapFileAnalyzer")>
     <InlineData("Vista Boot Record Wizard", "")>
     <InlineData("Swap Supports", "")>
@@ -373,6 +372,28 @@ Public Class EzUtilitiesTests
         End Using
         Dim search As DT.Hex_Serach = Assert.Single(EzUtilities.HexEditor.ViewInfo.SerachRequest)
         Assert.Equal({5UL, 4096UL, 70000UL}, search.Items.Select(Function(i) i.offset))
+    End Sub
+
+    ' Bar Mithva: the error logs of the duplicate and compare tools, the first shown at once.
+    <Fact>
+    Public Sub BarMithva_ShowsTheErrorLogs()
+        IO.File.WriteAllText(EzUtilities.GlobalModule.DuplicationErrors, "Dupliaction Failed ->(2)S:/a.txt")
+        Dim shown As String = Nothing, logs As String() = Nothing
+        Using menu As New EzUtilities.General
+            Dim list As ListBox = CType(Friendly(menu, "LBUtilityFunctions"), ListBox)
+            list.Items.Add("Bar Mithva")
+            list.SelectedItem = "Bar Mithva"
+            Answering("BarMithvaBoy",
+                Sub(f)
+                    logs = f.Controls.OfType(Of ComboBox)().Single().Items.Cast(Of String)().ToArray()
+                    shown = f.Controls.OfType(Of TextBox)().Single().Text
+                    f.Close()
+                End Sub,
+                Sub() GetType(EzUtilities.General).GetMethod("ButtonSelectUtilityFunction_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu, New Object() {Nothing, EventArgs.Empty}))
+        End Using
+        Assert.Equal(EzUtilities.GlobalModule.DuplicationErrors, logs(0))
+        Assert.Contains(EzUtilities.GlobalModule.CompareErrors, logs)
+        Assert.Equal("Dupliaction Failed ->(2)S:/a.txt", shown)
     End Sub
 
 End Class
