@@ -396,4 +396,21 @@ Public Class EzUtilitiesTests
         Assert.Equal("Dupliaction Failed ->(2)S:/a.txt", shown)
     End Sub
 
+    ' Updates Wizard, loader in upgrade mode: Start uploads the chosen upgrade file to the updates
+    ' FTP site's Upgrades folder.
+    <Fact>
+    Public Sub UpdatesWizard_StartUploadsTheUpgradeFile()
+        Dim name As String = "EzBackup_Upgrade_" & Guid.NewGuid().ToString("N") & ".exe"
+        Dim upgrade As String = Path.Combine(Path.GetTempPath(), name)
+        IO.File.WriteAllText(upgrade, "upgrade 5.0.8")
+        Using wizard As New EzUtilities.Updates_Manager
+            wizard.Show()
+            Dim files As ComboBox = CType(Friendly(wizard, "CBupgradeFile"), ComboBox)
+            files.Enabled = True
+            files.Text = upgrade
+            GetType(EzUtilities.Updates_Manager).GetMethod("BtnStart_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {Nothing, EventArgs.Empty})
+        End Using
+        Assert.Equal("upgrade 5.0.8", IO.File.ReadAllText(Path.Combine(Data, "ftp", "Upgrades", name)))
+    End Sub
+
 End Class
