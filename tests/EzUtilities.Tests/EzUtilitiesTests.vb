@@ -33,7 +33,7 @@ Public Class EzUtilitiesTests
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) Not before.Contains(x)).ToList()
                     seen(f) = If(seen.ContainsKey(f), seen(f), 0) + 1
-                    If seen(f) = 5 Then opened.Add(f.GetType().Name) : before.Add(f) : f.Close()
+                    If seen(f) = 5 Then opened.Add(If(f.GetType().Name = "MessageBoxForm", CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)), f.GetType().Name)) : before.Add(f) : f.Close()
                 Next
             End Sub
         t.Start()
@@ -57,6 +57,7 @@ Public Class EzUtilitiesTests
     <InlineData("Statistic Editor", "Statistics")>
     <InlineData("MIVEZO Support", "DD4Support")>
     <InlineData("Scheduling Editor", "Scheduling_Manager")>
+    <InlineData("VHD Support", "VhdWizard")>
     <InlineData("EzWatch Wizard", "Watch")>
     <InlineData("Oem License Control", "OemManger")>
     <InlineData("Coupon Editor", "Coupons")>
@@ -64,7 +65,6 @@ Public Class EzUtilitiesTests
     <InlineData("Updates Wizard", "Updates_Manager")>
     <InlineData("Passthru", "PassTru")>
     <InlineData("Request Feature", "FeatureRequest")>
-    <InlineData("Bar Mithva", "BarMithvaBoy")>
     <InlineData("Snap Merger", "SnapFileAnalyzer")>
     <InlineData("Vista Boot Record Wizard", "")>
     <InlineData("Swap Supports", "")>
@@ -175,6 +175,242 @@ Public Class EzUtilitiesTests
         Dim marks As New DT.HexBookMarks
         EzUtilities.GlobalModule.LoadHexEdittorBookMarks(reopened, marks)
         Assert.Equal(530UL, Assert.Single(reopened.BookMarks).offset)
+    End Sub
+
+    ' Updates Wizard, New release: the updates root lists its versions, the next version is named
+    ' after the newest, and Build compares the new build with that release (a changed size, a file
+    ' the release lacks).
+    <Fact>
+    Public Sub UpdatesWizard_BuildComparesTheNewBuildWithTheLastRelease()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "upd-" & Guid.NewGuid().ToString("N")) & "/"
+        Dim released As String = root & "updates/Versions/5.0.7/Released Files/EzBackup 5.0/"
+        Dim build As String = root & "build/EzBackup 5.0/"
+        Directory.CreateDirectory(released) : Directory.CreateDirectory(build)
+        File.WriteAllText(root & "updates/Versions/5.0.7/Setup.exe", "setup")
+        For Each f In {released & "same.cfg", build & "same.cfg", released & "grown.cfg"}
+            File.WriteAllText(f, "v1")
+        Next
+        File.WriteAllText(build & "grown.cfg", "v1 and more")
+        File.WriteAllText(build & "added.cfg", "new")
+        Using wizard As New EzUtilities.Updates_Manager
+            wizard.UpdatesPath = root & "updates/"
+            wizard.LocalUpdatePath = root & "build/EzBackup 5.0"
+            wizard.Show()
+            Assert.Contains(root & "updates/", CType(Friendly(wizard, "CBUpdatesPath"), ComboBox).Items.Cast(Of String)())
+            GetType(EzUtilities.Updates_Manager).GetMethod("NewToolStripMenuItem_Click_1", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {Nothing, EventArgs.Empty})
+            Assert.Equal("5.0.8", CType(Friendly(wizard, "CBNextVersion"), ComboBox).Text)
+            Assert.Equal("5.0.7", CType(Friendly(wizard, "CBPriviousVersions"), ComboBox).Text)
+            GetType(EzUtilities.Updates_Manager).GetMethod("btnBuild_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {Nothing, EventArgs.Empty})
+            Dim report As String = CType(Friendly(wizard, "TBProcess"), TextBox).Text.Replace("\", "/").Replace("//", "/")
+            Assert.Contains("Size -> " & build & "grown.cfg", report)
+            Assert.Contains("Missing File -> " & build & "added.cfg", report)
+            Assert.DoesNotContain("same.cfg", report)
+        End Using
+    End Sub
+
+    ' The Editors menu opens its tools.
+    <Theory>
+    <InlineData("HexEditorToolStripMenuItem_Click", "HexEditor")>
+    <InlineData("DiskManagerToolStripMenuItem_Click", "DiskManagerWizard")>
+    Public Sub EditorsMenu_OpensItsTool(handler As String, tool As String)
+        Using menu As New EzUtilities.General
+            Dim opened As List(Of String) = FormsOpenedBy(Sub() GetType(EzUtilities.General).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu, New Object() {Nothing, EventArgs.Empty}))
+            Assert.Contains(tool, opened)
+        End Using
+    End Sub
+
+    ' Journaling: each snapshot folder ("date time") of the journaling folder is a restore point
+    ' on the calendar, which spans the first to the last.
+    <Fact>
+    Public Sub Journaling_ShowsTheSnapshotFoldersOnTheCalendar()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "jr" & Guid.NewGuid().ToString("N"))
+        For Each snapshot In {"2013-05-04 10-30-00", "2013-05-06 08-00-00", "notes"}
+            Directory.CreateDirectory(Path.Combine(folder, snapshot))
+        Next
+        Dim settings As Object = GetType(EzUtilities.Journaling).Assembly.GetType("EzUtilities.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Dim previous As Object = settings("JournalingFolder")
+        settings("JournalingFolder") = folder
+        Try
+            Using journal As New EzUtilities.Journaling
+                journal.Show()
+                Assert.Equal({New Date(2013, 5, 4, 10, 30, 0), New Date(2013, 5, 6, 8, 0, 0)}, journal.RestorePoints.Select(Function(p) p.RestoreDate).OrderBy(Function(d) d))
+                Dim calendar = CType(Friendly(journal, "UCalendarRestoerPointInfo"), Infragistics.Win.UltraWinSchedule.UltraCalendarInfo)
+                Assert.Equal(2, calendar.Appointments.Count)
+                Assert.Equal(New Date(2013, 5, 4, 10, 30, 0), calendar.MinDate)
+                Assert.Equal(New Date(2013, 5, 6, 8, 0, 0), calendar.MaxDate)
+            End Using
+        Finally
+            settings("JournalingFolder") = previous
+        End Try
+    End Sub
+
+    Private Shared Function Texts(nodes As Infragistics.Win.UltraWinTree.UltraTreeNodesCollection) As IEnumerable(Of String)
+        Return nodes.Cast(Of Infragistics.Win.UltraWinTree.UltraTreeNode)().SelectMany(Function(n) {n.Text}.Concat(Texts(n.Nodes)))
+    End Function
+
+    ' Configuration Editor: a configuration file saved by 004 is shown as a tree of its settings
+    ' beside a tree of their values.
+    <Fact>
+    Public Sub ConfigurationEditor_ShowsAConfigurationFileAsATree()
+        Dim folders = {"src", "bak"}.Select(Function(n) Path.Combine(Path.GetTempPath(), "cfg" & Guid.NewGuid().ToString("N"), n) & Path.DirectorySeparatorChar).ToArray()
+        Dim src As New SOLROTIA.DataType.DiskDrive(0, folders(0), "Physical") With {.SymbolicName = "\\?\src"}
+        Dim bak As New SOLROTIA.DataType.DiskDrive(1, folders(1), "Physical") With {.SymbolicName = "\\?\bak"}
+        For Each f In folders
+            Directory.CreateDirectory(f)
+        Next
+        Dim config As New SOLROTIA.DataType.ConfigurationSetting.EzConfiguration With {.SourceDrive = src, .BackupDrive = bak, .Version = "5.0.7", .User = "ann",
+            .BackupMode = SOLROTIA.DataType.GlobalModeul.BackupModes.FileBackup, .ImageType = SOLROTIA.DataType.Enums.DedicationModes.DedicatedDrive, .IsValidConfiguration = True}
+        SOLROTIA.DataType.ConfigurationSetting.Save(config, New SOLROTIA.DataType.ConfigurationSetting.CurrentConfigurationInfo, True)
+        Dim file As String = src.FirstDriveLetter & SOLROTIA.DataType.GlobalModeul.ConfigurationFile
+        Using editor As New EzUtilities.Configuration
+            editor.Show()
+            Dim files As ComboBox = CType(Friendly(editor, "CBConfigurationFilesList"), ComboBox)
+            files.Items.Add(file)
+            Dim boxes As List(Of String) = FormsOpenedBy(Sub() files.SelectedItem = file)
+            Assert.Empty(boxes)
+            Dim names As List(Of String) = Texts(CType(Friendly(editor, "UTConfiguration"), Infragistics.Win.UltraWinTree.UltraTree).Nodes).ToList()
+            Dim values As List(Of String) = Texts(CType(Friendly(editor, "UTConfigurationValues"), Infragistics.Win.UltraWinTree.UltraTree).Nodes).ToList()
+            Assert.Contains(file, names)
+            Assert.Contains("Version", names)
+            Assert.Contains("5.0.7", values)
+            Assert.Contains("ann", values)
+        End Using
+    End Sub
+
+    ' Statistic Editor: every user's statistics file of the folder is listed by its user ID, with
+    ' the user's details and backups.
+    <Fact>
+    Public Sub StatisticEditor_ListsTheUsersStatisticsFiles()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "st" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim backup As New LogsWizard.WebServices.EzBackupUsers.Detail With {.Time = New Date(2013, 5, 5, 10, 0, 0), .Type = "Image", .SourceID = "S1", .TargetID = "T1", .Count = 3}
+        Dim record As New LogsWizard.WebServices.EzBackupUsers.Statistic With {.UserName = "Ann Lee", .UserEmail = "ann@example.com", .InstallTime = "2013-05-04", .Details = {backup}}
+        Using fs As New FileStream(Path.Combine(folder, "U17_statistics.dat"), FileMode.Create)
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, record)
+        End Using
+        Using editor As New EzUtilities.Statistics
+            Assert.Contains("Statistics", FormsOpenedBy(Sub() editor.ViewAllRecord(folder & Path.DirectorySeparatorChar)))
+            Assert.Equal({"U17"}, CType(Friendly(editor, "CBUserID"), ComboBox).Items.Cast(Of String)())
+            Assert.Equal("Ann Lee", CType(Friendly(editor, "TBUserName"), TextBox).Text)
+            Dim rows = CType(Friendly(editor, "UDSStatistics"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Rows
+            Assert.Equal("Image", Assert.Single(rows)("Backup Type"))
+        End Using
+    End Sub
+
+    ' Oem License Control, first start: with no OEM matrix yet, each OEM gets its builds under both
+    ' licence schemes, every build with the features of the setup folder's list and the generic
+    ' coupons, and the matrix is saved.
+    <Fact>
+    Public Sub OemLicenseControl_BuildsAndSavesTheDefaultOemMatrix()
+        Dim setup As String = Path.Combine(Path.GetTempPath(), "oem" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(setup & "Oem")
+        File.WriteAllLines(setup & "Oem/FeaturesList.txt", {"Image Backup", "File Backup"})
+        Dim settings As Object = GetType(EzUtilities.OemManger).Assembly.GetType("EzUtilities.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Dim previous As Object = settings("OemSetupFolder")
+        settings("OemSetupFolder") = setup
+        File.Delete(EzUtilities.GlobalModule.AllowedFeatursList)
+        Try
+            Using editor As New EzUtilities.OemManger
+                editor.Show()
+                Assert.Equal({"SOLROTIA", "DorteRen"}, CType(Friendly(editor, "CBOemName"), ComboBox).Items.Cast(Of String)())
+            End Using
+            Dim saved As List(Of DT.OemAccount)
+            Using fs As New FileStream(EzUtilities.GlobalModule.AllowedFeatursList, FileMode.Open)
+                saved = CType(New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs), List(Of DT.OemAccount))
+            End Using
+            Assert.Equal({8, 8, 3, 3}, saved.SelectMany(Function(o) o.License_Type).Select(Function(l) l.BuildType.Count))
+            Dim first As DT.OemSubAccount = saved(0).License_Type(0).BuildType(0)
+            Assert.Equal("Advanced", first.Build)
+            Assert.Equal({"Image Backup", "File Backup"}, first.Features.Select(Function(f) f.Name))
+            Assert.NotEmpty(first.Coupon)
+        Finally
+            settings("OemSetupFolder") = previous
+        End Try
+    End Sub
+
+    ' Runs act; when a form of the named type shows, answer is run on it once.
+    Private Shared Sub Answering(formType As String, answer As Action(Of Form), act As Action)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If f.GetType().Name = formType AndAlso f.Visible Then t.Stop() : answer(f)
+                Next
+            End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    ' Hex editor, Find Value: a byte value is searched through the whole file; every place it
+    ' occurs is kept as the view's newest search.
+    <Fact>
+    Public Sub HexEditor_FindValueListsEveryOccurrence()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "hx" & Guid.NewGuid().ToString("N") & ".bin")
+        Dim data(99999) As Byte
+        For Each at In {5, 4096, 70000}
+            data(at) = &H7E
+        Next
+        IO.File.WriteAllBytes(file, data)
+        Using hex As New EzUtilities.HexEditor
+            Dim view As DT.VolumeInformation = Nothing
+            view.DataType = DT.ViewDataTypes.FileData
+            view.SymbolicName = file
+            view.DataSize = 512 : view.DataSizeToView = 512 : view.MaxCapacity = CULng(data.Length)
+            view.SerachRequest = New List(Of DT.Hex_Serach)
+            EzUtilities.HexEditor.ViewInfo = view
+            Answering("HexEditor_Functions",
+                Sub(f)
+                    CType(Friendly(f, "NudValueToFind"), NumericUpDown).Value = &H7E
+                    CType(Friendly(f, "UosUnSignedNumberType"), Infragistics.Win.UltraWinEditors.UltraOptionSet).CheckedIndex = 0
+                    f.DialogResult = DialogResult.OK
+                End Sub,
+                Sub() GetType(EzUtilities.HexEditor).GetMethod("ValueToolStripMenuItem_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(hex, New Object() {Nothing, EventArgs.Empty}))
+        End Using
+        Dim search As DT.Hex_Serach = Assert.Single(EzUtilities.HexEditor.ViewInfo.SerachRequest)
+        Assert.Equal({5UL, 4096UL, 70000UL}, search.Items.Select(Function(i) i.offset))
+    End Sub
+
+    ' Bar Mithva: the error logs of the duplicate and compare tools, the first shown at once.
+    <Fact>
+    Public Sub BarMithva_ShowsTheErrorLogs()
+        IO.File.WriteAllText(EzUtilities.GlobalModule.DuplicationErrors, "Dupliaction Failed ->(2)S:/a.txt")
+        Dim shown As String = Nothing, logs As String() = Nothing
+        Using menu As New EzUtilities.General
+            Dim list As ListBox = CType(Friendly(menu, "LBUtilityFunctions"), ListBox)
+            list.Items.Add("Bar Mithva")
+            list.SelectedItem = "Bar Mithva"
+            Answering("BarMithvaBoy",
+                Sub(f)
+                    logs = f.Controls.OfType(Of ComboBox)().Single().Items.Cast(Of String)().ToArray()
+                    shown = f.Controls.OfType(Of TextBox)().Single().Text
+                    f.Close()
+                End Sub,
+                Sub() GetType(EzUtilities.General).GetMethod("ButtonSelectUtilityFunction_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu, New Object() {Nothing, EventArgs.Empty}))
+        End Using
+        Assert.Equal(EzUtilities.GlobalModule.DuplicationErrors, logs(0))
+        Assert.Contains(EzUtilities.GlobalModule.CompareErrors, logs)
+        Assert.Equal("Dupliaction Failed ->(2)S:/a.txt", shown)
+    End Sub
+
+    ' Updates Wizard, loader in upgrade mode: Start uploads the chosen upgrade file to the updates
+    ' FTP site's Upgrades folder.
+    <Fact>
+    Public Sub UpdatesWizard_StartUploadsTheUpgradeFile()
+        Dim name As String = "EzBackup_Upgrade_" & Guid.NewGuid().ToString("N") & ".exe"
+        Dim upgrade As String = Path.Combine(Path.GetTempPath(), name)
+        IO.File.WriteAllText(upgrade, "upgrade 5.0.8")
+        Using wizard As New EzUtilities.Updates_Manager
+            wizard.Show()
+            Dim files As ComboBox = CType(Friendly(wizard, "CBupgradeFile"), ComboBox)
+            files.Enabled = True
+            files.Text = upgrade
+            GetType(EzUtilities.Updates_Manager).GetMethod("BtnStart_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {Nothing, EventArgs.Empty})
+        End Using
+        Assert.Equal("upgrade 5.0.8", IO.File.ReadAllText(Path.Combine(Data, "ftp", "Upgrades", name)))
     End Sub
 
 End Class
