@@ -1161,8 +1161,8 @@ Public Class Enums
     Public Enum DedicationModes
         DedicatedDrive
         SharedDrive
-        Dedicated
-        [Shared]
+        Dedicated = DedicatedDrive
+        [Shared] = SharedDrive
     End Enum
 
     Public Enum DataIdenticalModes
