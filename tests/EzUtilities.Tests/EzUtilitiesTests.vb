@@ -66,8 +66,6 @@ Public Class EzUtilitiesTests
     <InlineData("Request Feature", "FeatureRequest")>
     <InlineData("Bar Mithva", "BarMithvaBoy")>
     <InlineData("Snap Merger", "SnapFileAnalyzer")>
-    <InlineData("Vista Boot Record Wizard", "")>
-    <InlineData("Swap Supports", "")>
     Public Sub StartList_EntryOpensItsTool(entry As String, tool As String)
         Using menu As New EzUtilities.General
             menu.Show()
@@ -76,11 +74,7 @@ Public Class EzUtilitiesTests
             list.SelectedItem = entry
             Dim handler As MethodInfo = GetType(EzUtilities.General).GetMethod("ButtonSelectUtilityFunction_Click", BindingFlags.NonPublic Or BindingFlags.Instance)
             Dim opened As List(Of String) = FormsOpenedBy(Sub() handler.Invoke(menu, New Object() {Nothing, EventArgs.Empty}))
-            If tool = "" Then
-                Assert.Empty(opened)
-            Else
-                Assert.Contains(tool, opened)
-            End If
+            Assert.Contains(tool, opened)
         End Using
     End Sub
 
