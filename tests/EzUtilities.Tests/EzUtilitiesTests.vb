@@ -78,8 +78,9 @@ Public Class EzUtilitiesTests
         End Using
     End Sub
 
-    ' Coupon Editor, Verify: the OEM matrix's build, licence type and category are asked of the
-    ' coupon service, which answers with the matching coupon.
+    ' Coupon Editor, Verify: the coupon service is asked for the coupon of the build, licence type and
+    ' category shown (Verify makes nothing of the answer, so the request is what can be seen). The
+    ' service's address is pointed at a relay here that keeps the request and passes it to the stand-in.
     <Fact>
     Public Sub CouponEditor_VerifyAsksTheCouponService()
         Dim build As New DT.OemSubAccount With {.Build = "Hex_Editor", .Coupon = New List(Of DT.CouponDetails) From {New DT.CouponDetails With {.Category = "Bundle", .Code = "HX-1"}}}
@@ -88,16 +89,43 @@ Public Class EzUtilitiesTests
         Using fs As New FileStream(EzUtilities.GlobalModule.AllowedFeatursList, FileMode.Create)
             Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, oems)
         End Using
-        File.WriteAllText(Path.Combine(Data, "Coupons.xml"), "<Coupons><Coupon><EzBackupBuild>Hex_Editor</EzBackupBuild><Catagory>Bundle</Catagory><DiscountCode>HX-1</DiscountCode></Coupon></Coupons>")
-        Using editor As New EzUtilities.Coupons
-            editor.Show()
-            Assert.Equal("Bundle", CType(Friendly(editor, "CBCtagory"), ComboBox).Text)
-            GetType(EzUtilities.Coupons).GetMethod("BtnVerify_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(editor, New Object() {Nothing, EventArgs.Empty})
-        End Using
-        ' What Verify sends, and the service's answer it receives.
-        Dim request As New EzUtilities.WebServices.CouponsManager.RequestCoupon With {.EzBackupBuild = "Hex_Editor", .Catagory = "Bundle"}
-        Assert.True(New EzUtilities.WebServices.CouponsManager.CouponsManager().QueryCoupon(request))
-        Assert.Equal("HX-1", request.DiscountCode)
+        Dim settings As System.Configuration.SettingsBase = CType(GetType(EzUtilities.General).Assembly.GetType("EzUtilities.My.MySettings").GetProperty("Default").GetValue(Nothing), System.Configuration.SettingsBase)
+        Const Key As String = "EzMigration_WebServices_CouponsManager_CouponsManager"
+        Dim service As String = CStr(settings(Key))
+        Dim port As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        port.Start()
+        Dim relay As New Net.HttpListener
+        relay.Prefixes.Add(String.Format("http://127.0.0.1:{0}/", CType(port.LocalEndpoint, Net.IPEndPoint).Port))
+        port.Stop()
+        relay.Start()
+        Dim sent As XElement = Nothing
+        relay.BeginGetContext(
+            Sub(ar)
+                Dim ctx As Net.HttpListenerContext = relay.EndGetContext(ar)
+                Dim body As Byte() = New BinaryReader(ctx.Request.InputStream).ReadBytes(CInt(ctx.Request.ContentLength64))
+                sent = XElement.Load(New MemoryStream(body))
+                Using wc As New Net.WebClient
+                    wc.Headers("Content-Type") = ctx.Request.ContentType
+                    wc.Headers("SOAPAction") = ctx.Request.Headers("SOAPAction")
+                    Dim answer As Byte() = wc.UploadData(service, body)
+                    ctx.Response.ContentType = wc.ResponseHeaders("Content-Type")
+                    ctx.Response.OutputStream.Write(answer, 0, answer.Length)
+                End Using
+                ctx.Response.Close()
+            End Sub, Nothing)
+        settings(Key) = relay.Prefixes.Single() & "CouponsManager.asmx"
+        Try
+            Using editor As New EzUtilities.Coupons
+                editor.Show()
+                GetType(EzUtilities.Coupons).GetMethod("BtnVerify_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(editor, New Object() {Nothing, EventArgs.Empty})
+            End Using
+        Finally
+            settings(Key) = service
+            relay.Close()
+        End Try
+        Assert.NotNull(sent)
+        Dim asked As XElement = sent.Descendants().Single(Function(x) x.Name.LocalName = "RequestCoupon")
+        Assert.Equal(New String() {"Hex_Editor", "SoftwareKey", "Bundle"}, {"EzBackupBuild", "LicenseType", "Catagory"}.Select(Function(n) asked.Elements().Single(Function(x) x.Name.LocalName = n).Value))
     End Sub
 
     ' Functions > File Duplicator, then Compare: a volume is copied file by file to another, and the
