@@ -142,12 +142,12 @@ Public Class DataTypes
         Ascii
         BitMaps
         CompletePartition
-        DiskData
         FileDescriptor
         Hex
         Sector
-        VolumeData
-        ' The names the compare and duplicate views use for the same three sources.
+        ' The names the hex editor, compare and duplicate views use for the same three sources.
+        DiskData = PhysicalDisk
+        VolumeData = LogicalVolume
         DiskDrive = DiskData
         File = FileData
         HDS_FILE = FileData
@@ -1012,8 +1012,8 @@ Public Class DataTypes
         Hex = TypeHex
         HexaDecimal = TypeHex
         HexaDecimalBased = TypeHex
-        Offset_as_Decimal
-        Offset_as_Hex
+        Offset_as_Decimal = TypeDecimal
+        Offset_as_Hex = TypeHex
         Sectors
     End Enum
 

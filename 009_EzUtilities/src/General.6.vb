@@ -436,6 +436,7 @@ Partial Public Class General
 
     Private Sub HexEditorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HexEditorToolStripMenuItem.Click
         Dim HexEditor As New HexEditor
+        HexEditor.StandAloneApplication = True
         HexEditor.Show()
 
     End Sub

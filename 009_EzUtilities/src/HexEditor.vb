@@ -213,10 +213,9 @@ Partial Public Class HexEditor
     ''' <summary>
     ''' The native reads take the buffer as ByRef Byte, so callers pass DiskDataBuffer(0) and the
     ''' native side gets only a pointer to that element plus the size argument. The array must hold
-    ''' at least size bytes at every call. It is Nothing until allocated, so indexing it before then
-    ''' throws.
+    ''' at least size bytes at every call, so it holds the largest view size (8192 bytes).
     ''' </summary>
-    Public DiskDataBuffer() As Byte
+    Public DiskDataBuffer(8191) As Byte
     ''' <summary>
     ''' ULong cannot go negative. Stepping back one 512-byte block from offset 0 computes 0 - 512,
     ''' which throws OverflowException under default checking rather than giving -512.

@@ -40,7 +40,7 @@ Public Class EzMessages
         Me.TBMessageBody.Text = MyMessage.Boddy
         ' Setting Rtf replaces the plain text assigned just above, so the formatted body is what
         ' shows.
-        Me.TBMessageBody.Rtf = MyMessage.Rtf
+        Me.TBMessageBody.Rtf = If(MyMessage.Rtf, "")
         Me.MessageLink.Visible = MyMessage.Link.Visble
         Me.MessageLink.Text = MyMessage.Link.text
         Me.MessageLink.Tag = MyMessage.Link.Url

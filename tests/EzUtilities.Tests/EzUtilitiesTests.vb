@@ -18,13 +18,13 @@ Public Class EzUtilitiesTests
         combo.SelectedItem = text
     End Sub
 
-    Private Shared Function Friendly(target As Object, name As String) As Object
+    Friend Shared Function Friendly(target As Object, name As String) As Object
         Return target.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(target)
     End Function
 
     ' Runs act; every form it opens, modal or not, is recorded by type name and closed (a few ticks
     ' after it appears, so a dialog is in its modal loop by then).
-    Private Shared Function FormsOpenedBy(act As Action) As List(Of String)
+    Friend Shared Function FormsOpenedBy(act As Action) As List(Of String)
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim seen As New Dictionary(Of Form, Integer)
         Dim opened As New List(Of String)
@@ -329,7 +329,7 @@ Public Class EzUtilitiesTests
     End Sub
 
     ' Runs act; when a form of the named type shows, answer is run on it once.
-    Private Shared Sub Answering(formType As String, answer As Action(Of Form), act As Action)
+    Friend Shared Sub Answering(formType As String, answer As Action(Of Form), act As Action)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick,
             Sub()
