@@ -10,13 +10,14 @@ Public Class CreateDD5Image
     Public ProductionFiles As New Infragistics.Win.ValueList
 
     ''' <summary>
-    ''' Paths are passed to the native library as ANSI strings.
+    ''' Paths are passed to the native library as ANSI strings, by value (Mono has no marshalling for a
+    ''' VB ByRef string, and the library only reads them).
     ''' </summary>
-    Public Declare Ansi Function ResetDD5ImageFile Lib "EzImage.dll" (ByRef TargetFilePath As String, ByVal size As UInt32) As Integer
+    Public Declare Ansi Function ResetDD5ImageFile Lib "EzImage.dll" (ByVal TargetFilePath As String, ByVal size As UInt32) As Integer
 
-    Public Declare Ansi Function MerageDD5ImageFile Lib "EzImage.dll" (ByRef SourceFileName As String, ByRef TargetFileName As String, ByVal offset As UInt64) As Integer
+    Public Declare Ansi Function MerageDD5ImageFile Lib "EzImage.dll" (ByVal SourceFileName As String, ByVal TargetFileName As String, ByVal offset As UInt64) As Integer
 
-    Public Declare Ansi Function SetConfigurationFilesizes Lib "EzImage.dll" (ByRef configurationFileName As String, ByVal uboot_size As UInt32, ByVal uimage_size As UInt32, ByVal rootfs_size As UInt32) As Integer
+    Public Declare Ansi Function SetConfigurationFilesizes Lib "EzImage.dll" (ByVal configurationFileName As String, ByVal uboot_size As UInt32, ByVal uimage_size As UInt32, ByVal rootfs_size As UInt32) As Integer
 
 
     Public Sub GenerateFiles(ByRef buffer() As Byte)

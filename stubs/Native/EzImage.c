@@ -1447,3 +1447,26 @@ int BitMapDump_B(const char *dev, const char *bitmap)
     fclose(out);
     return rc;
 }
+
+/* 009 Disk_Properties: the partition count and disk signature, and entry `partition` (in disk order)
+   as a 28-byte PARTITION_INFORMATION: offset u64, size u64, hidden sectors, number, type, boot,
+   recognized, rewrite. */
+int GetDriveLayOutInformation(const char *dev, uint32_t *count, uint32_t *signature, uint32_t partition, uint8_t *buf)
+{
+    part_t p[4];
+    int i = resolve(dev);
+    if (i < 0) return FAILURE;
+    int n = partitions(i, p);
+    *count = (uint32_t)n;
+    *signature = disk_signature(i);
+    if (partition >= (uint32_t)n) return SUCCESS;
+    memset(buf, 0, 28);
+    put64(buf, (uint64_t)p[partition].start * SECTOR);
+    put64(buf + 8, (uint64_t)p[partition].count * SECTOR);
+    put32(buf + 16, p[partition].start);
+    put32(buf + 20, (uint32_t)p[partition].slot);
+    buf[24] = p[partition].type;
+    buf[25] = p[partition].boot == 0x80;
+    buf[26] = 1;
+    return SUCCESS;
+}

@@ -5,7 +5,7 @@ Imports Xunit
 ' The Utility program's jobs as its start list and menus run them (009's General form).
 Public Class EzUtilitiesTests
 
-    Const Data As String = "/tmp/suite-servers"
+    Friend Const Data As String = "/tmp/suite-servers"
 
     Shared Sub New()
         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)

@@ -3,6 +3,9 @@ Imports DT = SOLROTIA.DataType.DataTypes
 Imports Xunit
 Imports T = EzUtilities.Tests.EzUtilitiesTests
 
+' The tests share the working directory, EZIMAGE_DISKS and the hex editor's view.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' The Utility program's hex editor, DD5 image, properties, Test-menu and service entries, as 009's
 ' General form and its tools run them.
 Public Class ToolsMenuTests
@@ -91,6 +94,7 @@ Public Class ToolsMenuTests
         image(510) = &H55 : image(511) = &HAA : image(512 + 17) = &H3C
         IO.File.WriteAllBytes(Path.Combine(disks, "disk0.img"), image)
         Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
+        EzUtilities.HexEditor.ViewInfo = Nothing
         Using menu As New EzUtilities.General
             Click(menu, "HexEditorToolStripMenuItem_Click")
             Using hex As EzUtilities.HexEditor = Application.OpenForms.OfType(Of EzUtilities.HexEditor)().Single()
@@ -102,6 +106,125 @@ Public Class ToolsMenuTests
                 Assert.Equal("3C", rows(1)("1"))
             End Using
         End Using
+    End Sub
+
+    ' A start-list entry picked and Start pressed on the General form.
+    Private Shared Function Pick(entry As String) As List(Of String)
+        Using menu As New EzUtilities.General
+            menu.Show()
+            Dim list As ListBox = CType(T.Friendly(menu, "LBUtilityFunctions"), ListBox)
+            list.Items.Add(entry)
+            list.SelectedItem = entry
+            Return T.FormsOpenedBy(Sub() Click(menu, "ButtonSelectUtilityFunction_Click"))
+        End Using
+    End Function
+
+    <Theory>
+    <InlineData("Messages Wizard", "EzMessages")>
+    <InlineData("MsgBox", "frmEzbMsgBox")>
+    Public Sub StartList_ShowsTheMessage(entry As String, form As String)
+        Assert.Contains(form, Pick(entry))
+    End Sub
+
+    ' Background Backup: the saved schedules are loaded (a timed one gets its reminder) and the tray icon shows.
+    <Fact>
+    Public Sub BackgroundBackup_LoadsTheSchedulesAndShowsTheTrayIcon()
+        Dim file As String = SOLROTIA.DataType.GlobalModeul.AppPath & "EzBackupScheulesList.dat"
+        Dim schedule As New DT.Schedule With {.ID = Guid.NewGuid().ToString(), .Valid = True, .IsEnabled = True, .Type = "File Backup", .Frequency = "Daily", .NextRun = Now.AddDays(1)}
+        Using fs As New FileStream(file, FileMode.Create)
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, New List(Of DT.Schedule) From {schedule})
+        End Using
+        Try
+            Assert.Empty(Pick("Background Backup"))
+            Assert.Contains(schedule.ID, BackgroundBackup.FormService.Schedules.Select(Function(x) x.ID))
+            Dim tray = CType(GetType(BackgroundBackup.FormService).Assembly.GetType("BackgroundBackup.Scheduler").GetProperty("mNotify", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static).GetValue(Nothing), NotifyIcon)
+            Assert.True(tray.Visible)
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    ' DD5 Image > Creat: the U-Boot, uImage and rootfs build outputs are merged into a 16 MB image
+    ' erased to FF, each at its slot. The builder's share keeps them under
+    ' "C:\Users\builder\Desktop\Share\OutputFiles\", which Mono reads as a file name in the working directory.
+    <Fact>
+    Public Sub DD5Image_CreateMergesTheBuildOutputsAtTheirSlots()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "dd5" & Guid.NewGuid().ToString("N"))
+        Dim share As String = Path.Combine(root, "C:\Users\builder\Desktop\Share\OutputFiles\")
+        Directory.CreateDirectory(root)
+        ' Written under plain names, then given their Windows names (Mono's file classes would turn the backslashes into folders).
+        For Each part In {"u-boot-duplidisk5_200rd_flash.bin", "uImage", "dupli_rootfs_Mix"}
+            IO.File.WriteAllBytes(Path.Combine(root, part), Enumerable.Repeat(CByte(Array.IndexOf({"u-boot-duplidisk5_200rd_flash.bin", "uImage", "dupli_rootfs_Mix"}, part) + 1), 3).ToArray())
+            Process.Start("mv", String.Format("""{0}"" ""{1}""", Path.Combine(root, part), share & part)).WaitForExit()
+        Next
+        Dim image As String = Path.Combine(root, "dd5.img")
+        Dim here As String = Directory.GetCurrentDirectory()
+        Directory.SetCurrentDirectory(root)
+        Try
+            Using menu As New EzUtilities.General
+                T.Answering("CreateDD5Image",
+                    Sub(f)
+                        For Each box In {"CBUbootFile", "CBUimageFile", "CBRootFsFile"}
+                            CType(T.Friendly(f, box), ComboBox).Text = box
+                        Next
+                        CType(T.Friendly(f, "CBDestinationFile"), ComboBox).Text = image
+                        Click(f, "UBCreateImage_Click")
+                        f.Close()
+                    End Sub,
+                    Sub() Click(menu, "CreatToolStripMenuItem_Click"))
+            End Using
+        Finally
+            Directory.SetCurrentDirectory(here)
+        End Try
+        Dim data As Byte() = IO.File.ReadAllBytes(image)
+        Assert.Equal(&H1000000, data.Length)
+        Assert.Equal(New Byte() {1, 1, 1, &HFF}, data.Take(4))
+        Assert.Equal(New Byte() {2, 2, 2, &HFF}, data.Skip(&H100000).Take(4))
+        Assert.Equal(New Byte() {3, 3, 3, &HFF}, data.Skip(&H400000).Take(4))
+    End Sub
+
+    ' Partition Tools, Properties of a disk: its signature and each partition's offset, size and type.
+    <Fact>
+    Public Sub DiskProperties_ShowTheDisksPartitionTable()
+        Dim disks As String = Path.Combine(Path.GetTempPath(), "dp" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(disks)
+        Dim image(2097151) As Byte
+        BitConverter.GetBytes(&H1234567).CopyTo(image, 440)
+        image(446) = &H80 : image(446 + 4) = 7
+        BitConverter.GetBytes(2048).CopyTo(image, 446 + 8)
+        BitConverter.GetBytes(1024).CopyTo(image, 446 + 12)
+        image(510) = &H55 : image(511) = &HAA
+        IO.File.WriteAllBytes(Path.Combine(disks, "disk0.img"), image)
+        Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
+        Dim disk As SOLROTIA.DataType.DiskDrive = SOLROTIA.DataType.DiskDrive.GetDiskDrives(EzUtilities.AppType, True)(0)
+        Dim signature As String = Nothing, table As String() = Nothing
+        Using wizard As New EzUtilities.DiskManagerWizard
+            T.Answering("Disk_Properties",
+                Sub(f)
+                    signature = CType(T.Friendly(f, "Disk_Signature"), Control).Text
+                    table = CType(T.Friendly(f, "LBPartitions"), ListBox).Items.Cast(Of String)().ToArray()
+                    f.Close()
+                End Sub,
+                Sub() wizard.ShowDiskProperties(New ToolStripMenuItem With {.Tag = disk}, EventArgs.Empty))
+        End Using
+        Assert.Equal(CStr(&H1234567), signature)
+        Assert.Contains("Starting Offset  -  0:100000", table)
+        Assert.Contains("Partition Size   -  0:80000", table)
+        Assert.Contains("Partition Type   -  7", table)
+        Assert.Contains("Boot Indicator   -  True", table)
+    End Sub
+
+    ' Test > Notification > Activation: the notice reaches the EzBackupUsers service (016's WebSupport),
+    ' with the licence the host program sets up.
+    <Fact>
+    Public Sub TestMenu_NotificationReachesTheUsersService()
+        Dim start As Date = Now.AddSeconds(-1)
+        Licensing.LincenseInfo.IndentifyLicenseSchem(SOLROTIA.DataType.Enums.ProductsType.EzBackup, SOLROTIA.DataType.DupliDisk5.Duplication_ProductsLine.None)
+        Using menu As New EzUtilities.General
+            Click(menu, "ActivationToolStripMenuItem_Click")
+        End Using
+        Dim users = Directory.GetFiles(Path.Combine(EzUtilitiesTests.Data, "users"), "*.xml").Where(Function(f) IO.File.GetLastWriteTime(f) >= start)
+        Assert.Contains(users, Function(f) IO.File.ReadAllText(f).Contains("<Notification Type=""Activation"""))
     End Sub
 
 End Class
