@@ -126,22 +126,49 @@ Public Class ToolsMenuTests
         Assert.Contains(form, Pick(entry))
     End Sub
 
+    Private Shared Function SaveSchedule(type As String) As DT.Schedule
+        Dim schedule As New DT.Schedule With {.ID = Guid.NewGuid().ToString(), .Valid = True, .IsEnabled = True, .Type = type, .Frequency = "Daily", .NextRun = Now.AddDays(1)}
+        Using fs As New FileStream(SOLROTIA.DataType.GlobalModeul.AppPath & "EzBackupScheulesList.dat", FileMode.Create)
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, New List(Of DT.Schedule) From {schedule})
+        End Using
+        Return schedule
+    End Function
+
     ' Background Backup: the saved schedules are loaded (a timed one gets its reminder) and the tray icon shows.
     <Fact>
     Public Sub BackgroundBackup_LoadsTheSchedulesAndShowsTheTrayIcon()
-        Dim file As String = SOLROTIA.DataType.GlobalModeul.AppPath & "EzBackupScheulesList.dat"
-        Dim schedule As New DT.Schedule With {.ID = Guid.NewGuid().ToString(), .Valid = True, .IsEnabled = True, .Type = "File Backup", .Frequency = "Daily", .NextRun = Now.AddDays(1)}
-        Using fs As New FileStream(file, FileMode.Create)
-            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, New List(Of DT.Schedule) From {schedule})
-        End Using
+        Dim schedule As DT.Schedule = SaveSchedule("File Backup")
         Try
             Assert.Empty(Pick("Background Backup"))
             Assert.Contains(schedule.ID, BackgroundBackup.FormService.Schedules.Select(Function(x) x.ID))
             Dim tray = CType(GetType(BackgroundBackup.FormService).Assembly.GetType("BackgroundBackup.Scheduler").GetProperty("mNotify", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static).GetValue(Nothing), NotifyIcon)
             Assert.True(tray.Visible)
         Finally
-            IO.File.Delete(file)
+            IO.File.Delete(SOLROTIA.DataType.GlobalModeul.AppPath & "EzBackupScheulesList.dat")
         End Try
+    End Sub
+
+    ' Scheduling Editor: it loads the configuration itself and lists the saved schedules.
+    <Fact>
+    Public Sub SchedulingEditor_ListsTheSavedSchedules()
+        SaveSchedule("Exact Copy")
+        Dim types As String() = Nothing
+        Try
+            Using menu As New EzUtilities.General
+                Dim list As ListBox = CType(T.Friendly(menu, "LBUtilityFunctions"), ListBox)
+                list.Items.Add("Scheduling Editor")
+                list.SelectedItem = "Scheduling Editor"
+                T.Answering("Scheduling_Manager",
+                    Sub(f)
+                        types = CType(T.Friendly(f, "UDScheduls"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Rows.Cast(Of Infragistics.Win.UltraWinDataSource.UltraDataRow)().Select(Function(r) CStr(r("Backup Type"))).ToArray()
+                        f.Close()
+                    End Sub,
+                    Sub() Click(menu, "ButtonSelectUtilityFunction_Click"))
+            End Using
+        Finally
+            IO.File.Delete(SOLROTIA.DataType.GlobalModeul.AppPath & "EzBackupScheulesList.dat")
+        End Try
+        Assert.Equal({"Exact Copy"}, types)
     End Sub
 
     ' DD5 Image > Creat: the U-Boot, uImage and rootfs build outputs are merged into a 16 MB image
