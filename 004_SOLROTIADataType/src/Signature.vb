@@ -764,7 +764,7 @@ Partial Public Class Signature
             End If
             ' DriveInfo throws ArgumentException for a value it does not accept as a drive name,
             ' and this call sits outside the Try.
-            Dim targetDrive As New System.IO.DriveInfo(drive_volume)
+            Dim targetDrive As New System.IO.DriveInfo(IO.Path.GetPathRoot(IO.Path.GetFullPath(drive_volume)))
             If Not (targetDrive.DriveType = IO.DriveType.Network) Then
                 ' Opening a read-only or hidden file with FileMode.Create throws
                 ' UnauthorizedAccessException. The attributes are therefore removed before the
@@ -785,7 +785,7 @@ Partial Public Class Signature
                 WriteToLog("Error occurred writing " & sig_file_path & " to drive: " & ex.Message & " at " & CStr(Now))
                 Return GlobalModeul.ReturnCodes.FAILURE
             End Try
-            targetDrive = New System.IO.DriveInfo(drive_volume)
+            targetDrive = New System.IO.DriveInfo(IO.Path.GetPathRoot(IO.Path.GetFullPath(drive_volume)))
             If Not (targetDrive.DriveType = IO.DriveType.Network) Then
                 LockSignatureFile(sig_file_path)
             End If
@@ -833,7 +833,7 @@ Partial Public Class Signature
             Else
                 Return FAILURE
             End If
-            Dim targetDrive As New System.IO.DriveInfo(drive_volume)
+            Dim targetDrive As New System.IO.DriveInfo(IO.Path.GetPathRoot(IO.Path.GetFullPath(drive_volume)))
             If Not (targetDrive.DriveType = IO.DriveType.Network) Then
                 UnlockSignatureFile(sig_file_path)
             End If
@@ -851,7 +851,7 @@ Partial Public Class Signature
             End Try
             ' The attributes removed before reading are restored afterwards, even when the read
             ' failed.
-            targetDrive = New System.IO.DriveInfo(drive_volume)
+            targetDrive = New System.IO.DriveInfo(IO.Path.GetPathRoot(IO.Path.GetFullPath(drive_volume)))
             If Not (targetDrive.DriveType = IO.DriveType.Network) Then
                 LockSignatureFile(sig_file_path)
             End If

@@ -350,6 +350,9 @@ Public Class Signature
                 sig.IncrementalBackupVolume_SerialNumber = FSys.GetDrive(VolumeName).SerialNumber
 
                 sig.WriteToDrive(drive.DriveLetter)
+                ' The drive list is cached (004), so the drive carries the new signature for the
+                ' views below.
+                drive.Sig = sig
                 Exit For
             End If
         Next

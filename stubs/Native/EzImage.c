@@ -678,6 +678,15 @@ int ModifyDiskSignature(const char *dev, uint32_t *sig)
     return rw_disk(i, 0, mbr, SECTOR, 1);
 }
 
+/* 009 Signature's Modify: disk N gets a new MBR disk signature (the next step of an LCG from the old one). */
+int ChageDiskSignature(int index)
+{
+    uint8_t mbr[SECTOR];
+    if (rw_disk(index, 0, mbr, SECTOR, 0)) return FAILURE;
+    put32(mbr + 440, le32(mbr + 440) * 1664525u + 1013904223u);
+    return rw_disk(index, 0, mbr, SECTOR, 1);
+}
+
 int WipBootSector(const char *dev)
 {
     int i = resolve(dev);

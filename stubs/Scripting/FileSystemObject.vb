@@ -3,6 +3,7 @@
 ' System.IO.DriveInfo and FileInfo; the volume serial number and a network drive's share come
 ' from the system (kernel32/mpr on Windows, statvfs and /proc/mounts elsewhere).
 Imports System.IO
+Imports System.Linq
 Imports System.Runtime.InteropServices
 
 Namespace Scripting
@@ -19,7 +20,10 @@ Namespace Scripting
     Public Class FileSystemObject
         ''' <summary>The drive of a letter ("C", "C:", "C:\") or, off Windows, of any path on it.</summary>
         Public Function GetDrive(ByVal driveSpec As String) As Drive
-            Return New Drive(New DriveInfo(driveSpec))
+            If Path.DirectorySeparatorChar = "\"c Then Return New Drive(New DriveInfo(driveSpec))
+            ' Mono's DriveInfo takes only a mount point: the one holding the path is taken.
+            Dim full As String = Path.GetFullPath(driveSpec)
+            Return New Drive(DriveInfo.GetDrives().Where(Function(d) full.StartsWith(d.Name)).OrderBy(Function(d) d.Name.Length).Last())
         End Function
 
         Public Function FileExists(ByVal fileSpec As String) As Boolean
