@@ -1264,6 +1264,195 @@ int IsEzTouchPressed_A(int id, const char *dev) { (void)id; return eztouch(resol
 int SetEzWatchExtentedAtribute(const char *file) { return setxattr(file, "user.ezwatch", "1", 1, 0) ? FAILURE : SUCCESS; }
 int ReadEzWatchExtentedAtribute(const char *file) { char v[4]; return getxattr(file, "user.ezwatch", v, sizeof v) > 0 ? SUCCESS : FAILURE; }
 
-/* No virtual disk is mounted by this stand-in. */
-int UnMountVhd(const char *letter) { (void)letter; return FAILURE; }
+/* ---------- virtual disks (VHD) ---------- */
+
+/* A mounted fixed VHD file becomes a disk: a link "vhd-<file name>.img" to it in the disk folder
+   (its data is the raw disk; the 512-byte footer at the end is past its partitions), with
+   "vhdfile=<path>" in its .info. */
+#define ERR_INVALID_VHD 54   /* EzImageStatus.Err_InvalidVhdFileFormat */
+
+static int is_fixed_vhd(const char *file)
+{
+    uint8_t f[SECTOR];
+    struct stat st;
+    if (stat(file, &st) || st.st_size < 2 * SECTOR) return 0;
+    if (rw_file(file, (uint64_t)st.st_size - SECTOR, f, SECTOR, 0)) return 0;
+    return memcmp(f, "conectix", 8) == 0 && f[60] == 0 && f[61] == 0 && f[62] == 0 && f[63] == 2;
+}
+
+/* Gives the first partition of disk i a drive letter (the one asked for, else the first free from D). */
+static char give_letter(int i, char want)
+{
+    part_t p[4];
+    char names[MAXDISKS][256], k[16], v[2] = {0, 0}, dir[1100];
+    int n = partitions(i, p), disks = list_images(names);
+    if (n == 0) return 0;
+    if (part_letter(i, p[0].slot)) return part_letter(i, p[0].slot);
+    for (char c = want ? (char)(want & ~0x20) : 'D'; c <= 'Z'; c++) {
+        int used = 0;
+        for (int d = 0; d < disks && !used; d++) for (int s = 1; s <= 4; s++) if ((part_letter(d, s) & ~0x20) == c) used = 1;
+        if (used) { if (want) return 0; continue; }
+        v[0] = c;
+        snprintf(k, sizeof k, "letter%d", p[0].slot);
+        kv_set(i, "info", k, v);
+        snprintf(dir, sizeof dir, "%s/%c:", disks_dir(), c);
+        mkdir(dir, 0755);
+        return c;
+    }
+    return 0;
+}
+
+/* Links the VHD file into the disk folder; returns its disk index or -1. */
+static int attach_vhd(const char *file)
+{
+    char link[1100], names[MAXDISKS][256], abs[1024];
+    const char *base = strrchr(file, '/');
+    base = base ? base + 1 : file;
+    if (!disks_dir() || !is_fixed_vhd(file) || !realpath(file, abs)) return -1;
+    snprintf(link, sizeof link, "%s/vhd-%s.img", disks_dir(), base);
+    if (symlink(abs, link) && errno != EEXIST) return -1;
+    int n = list_images(names);
+    snprintf(link, sizeof link, "vhd-%s.img", base);
+    for (int i = 0; i < n; i++) if (strcmp(names[i], link) == 0) { kv_set(i, "info", "vhdfile", abs); return i; }
+    return -1;
+}
+
+static int vhd_of_letter(char c)
+{
+    char names[MAXDISKS][256];
+    int n = list_images(names);
+    for (int i = 0; i < n; i++) {
+        if (strncmp(names[i], "vhd-", 4)) continue;
+        for (int s = 1; s <= 4; s++) if (c && (part_letter(i, s) & ~0x20) == (c & ~0x20)) return i;
+    }
+    return -1;
+}
+
+int MountVhd(const char *file, char letter)
+{
+    int i = attach_vhd(file);
+    if (i < 0) return ERR_INVALID_VHD;
+    return give_letter(i, letter) ? SUCCESS : FAILURE;
+}
+
+int UnMountVhd(const char *letter)
+{
+    int i = vhd_of_letter(letter ? letter[0] : 0);
+    char f[1024], info[1100];
+    if (i < 0) return FAILURE;
+    disk_file(i, f, sizeof f);
+    snprintf(info, sizeof info, "%s.info", f);
+    unlink(info);
+    return unlink(f) ? FAILURE : SUCCESS;
+}
+
+/* 0 when the letter is a volume of a VHD mounted here; Path gets the VHD file. */
+int IsThatVolumeMountedByEzMount(char letter, char *path)
+{
+    int i = vhd_of_letter(letter);
+    char v[1024];
+    if (i < 0 || !kv_get(i, "info", "vhdfile", v, sizeof v)) return FAILURE;
+    if (path) snprintf(path, 261, "%s", v);
+    return SUCCESS;
+}
+
+/* The drive letter of an attached virtual disk's first volume, given one as Windows would. */
+int GetVirtualDiskDriveLetter(const char *dev, char *letter)
+{
+    int i = resolve(dev);
+    char c = i < 0 ? 0 : give_letter(i, 0);
+    if (!c) return FAILURE;
+    *letter = c;
+    return SUCCESS;
+}
+
+/* For the virtdisk stand-in: attach and detach by file. */
+int EzImageAttachVhd(const char *file) { return attach_vhd(file); }
+int EzImageDetachDisk(int index)
+{
+    char f[1024], info[1100];
+    if (disk_file(index, f, sizeof f)) return FAILURE;
+    snprintf(info, sizeof info, "%s.info", f);
+    unlink(info);
+    return unlink(f) ? FAILURE : SUCCESS;
+}
+
 int Get_Vhd_Snap_FileProgressStatus(void *path, int *status) { (void)path; if (status) *status = 0; return FAILURE; }
+
+/* ---------- DD5 flash image files (009 CreateDD5Image) and disk bitmaps (009 DiskImage) ---------- */
+
+/* Flash info record: one 32-bit address per eFlashMember. */
+int GetDupliDiskFlashInfoMemberOffset(uint8_t member) { return member * 4; }
+
+/* A new flash image of size bytes, erased (all 0xFF). */
+int ResetDD5ImageFile(const char *file, uint32_t size)
+{
+    FILE *f = fopen(file, "wb");
+    if (!f) return open_status();
+    uint8_t buf[4096];
+    memset(buf, 0xFF, sizeof buf);
+    for (uint32_t done = 0; done < size; ) {
+        uint32_t n = size - done < sizeof buf ? size - done : (uint32_t)sizeof buf;
+        if (fwrite(buf, 1, n, f) != n) { fclose(f); return FAILURE; }
+        done += n;
+    }
+    return fclose(f) ? FAILURE : SUCCESS;
+}
+
+/* Writes the source file's bytes into the image at offset. */
+int MerageDD5ImageFile(const char *src, const char *dst, uint64_t offset)
+{
+    FILE *in = fopen(src, "rb");
+    if (!in) return open_status();
+    uint8_t *buf = malloc(CHUNK);
+    size_t n;
+    int rc = SUCCESS;
+    while (rc == SUCCESS && (n = fread(buf, 1, CHUNK, in)) > 0) {
+        FILE *out = fopen(dst, "r+b");
+        if (!out) { rc = open_status(); break; }
+        if (fseeko(out, (off_t)offset, SEEK_SET) || fwrite(buf, 1, n, out) != n) rc = FAILURE;
+        fclose(out);
+        offset += n;
+    }
+    free(buf);
+    fclose(in);
+    return rc;
+}
+
+/* Records the three image sizes in the configuration file as "name=value" lines. */
+int SetConfigurationFilesizes(const char *file, uint32_t uboot, uint32_t uimage, uint32_t rootfs)
+{
+    char line[512], tmp[1100];
+    snprintf(tmp, sizeof tmp, "%s.new", file);
+    FILE *in = fopen(file, "r"), *out = fopen(tmp, "w");
+    if (!out) { if (in) fclose(in); return open_status(); }
+    if (in) {
+        while (fgets(line, sizeof line, in))
+            if (strncmp(line, "uboot_size=", 11) && strncmp(line, "uimage_size=", 12) && strncmp(line, "rootfs_size=", 12)) fputs(line, out);
+        fclose(in);
+    }
+    fprintf(out, "uboot_size=0x%x\nuimage_size=0x%x\nrootfs_size=0x%x\n", uboot, uimage, rootfs);
+    fclose(out);
+    return rename(tmp, file) ? FAILURE : SUCCESS;
+}
+
+/* One bit per 4 KiB block of the disk, set when the block holds data (any non-zero byte). */
+int BitMapDump_B(const char *dev, const char *bitmap)
+{
+    int i = resolve(dev);
+    if (i < 0) return FAILURE;
+    FILE *out = fopen(bitmap, "wb");
+    if (!out) return open_status();
+    uint64_t size = disk_size(i), blocks = size / 4096;
+    uint8_t blk[4096], bits = 0;
+    int rc = SUCCESS;
+    for (uint64_t b = 0; b < blocks && rc == SUCCESS; b++) {
+        rc = rw_disk(i, b * 4096, blk, sizeof blk, 0);
+        int used = 0;
+        for (size_t k = 0; k < sizeof blk && !used; k++) used = blk[k] != 0;
+        if (used) bits |= (uint8_t)(1 << (b & 7));
+        if ((b & 7) == 7 || b + 1 == blocks) { fputc(bits, out); bits = 0; }
+    }
+    fclose(out);
+    return rc;
+}
