@@ -85,7 +85,7 @@ Partial Public Class DiskManagerWizard
         Dim VolumeCommand As New VolumeCommandStruc
         ' Takes only the first character of DriveLetter, so the volume must have a drive letter;
         ' an empty string makes Substring throw.
-        VolumeCommand.DriveLetter = volume.DriveLetter.Substring(0, 1)
+        VolumeCommand.DriveLetter = AscW(volume.DriveLetter.Substring(0, 1))
         VolumeCommand.CommandCode = 2
 
 

@@ -290,6 +290,7 @@ Partial Public Class DiskManagerWizard
             volume.CanExpand = disk.DeviceLayOut.Expabdable(x)
             volume.CanFormat = disk.DeviceLayOut.Format_(x)
             volume.CanMove = disk.DeviceLayOut.MoveAble(x)
+            volume.DevicePath = disk.SymbolicName
             volume.DeviceName = disk.DeviceLayOut.DeviceName(x)
             volume.SymbolicName = disk.DeviceLayOut.SymbolicName(x)
             volume.DriveLetter = disk.DeviceLayOut.DriveLetter(x)

@@ -143,7 +143,7 @@ Partial Public Class DiskManagerWizard
                         volumeLabel.ContextMenuStrip.Items.Add("Extened Partition", Nothing, AddressOf ExtenedPartitionWizard).Tag = volume
                     End If
                 Case "Unallocated"
-
+                    volumeLabel.ContextMenuStrip.Items.Add("New Partition", Nothing, AddressOf NewPartitionWizard).Tag = volume
                 Case "FAT32"
                     volumeLabel.ContextMenuStrip.Items.Add("Properties", Nothing, AddressOf ViewVolumeProperty).Tag = volume
                 Case "Unknown"
@@ -155,6 +155,11 @@ Partial Public Class DiskManagerWizard
                 Case Else
 
             End Select
+            If volume.PartionFormat = "NTFS" OrElse volume.PartionFormat = "FAT32" Then
+                volumeLabel.ContextMenuStrip.Items.Add("Format", Nothing, AddressOf FormatPartitionWizard).Tag = volume
+                volumeLabel.ContextMenuStrip.Items.Add("Delete Partition", Nothing, AddressOf DeletePartitionWizard).Tag = volume
+                volumeLabel.ContextMenuStrip.Items.Add("Change Drive Letter", Nothing, AddressOf CallDriveLetterEditor).Tag = volume
+            End If
 
             AddHandler volumeLabel.ContextMenuStrip.Opening, AddressOf SelectedVolume_Openning
 

@@ -36,7 +36,7 @@ Partial Public Class General
             Case "Partition Tools Wizard"
 
                 Dim Ds As New DiskManagerWizard
-                Ds.Show()
+                Ds.ShowDiskManager(True, ButtonSelectUtilityFunction)
 
             Case "Jornaling/Exclude Files"
                 Dim Jor As New Journaling

@@ -567,16 +567,20 @@ int IsVolumeOnCurentDiskDrive(int index, const char *vol)
     return volume_of_letter(vol, &d, &p) == 0 && d == index;
 }
 
-/* Letter commands: 0 assigns DriveLetter to the first unlettered partition of DeviceName, 1 removes it. */
+/* Letter commands: 0 assigns DriveLetter to the first unlettered partition of DeviceName (a disk, or one
+   volume "\\Device\\HarddiskVolume<disk>_<slot>"), 1 removes it. */
 int DLEdit(uint8_t command, const char *letter, const char *dev)
 {
-    int i = resolve(dev);
+    int i = resolve(dev), only = 0;
+    const char *hv = dev ? strstr(dev, "HarddiskVolume") : NULL;
     part_t p[4];
     char k[16], v[2] = {0, 0}, dir[1100];
+    if (hv && sscanf(hv + 14, "%d_%d", &i, &only) != 2) i = -1;
     if (i < 0 || !letter || !letter[0]) return FAILURE;
     int n = partitions(i, p);
     v[0] = letter[0] & ~0x20;
     for (int j = 0; j < n; j++) {
+        if (only && p[j].slot != only) continue;
         char c = part_letter(i, p[j].slot);
         snprintf(k, sizeof k, "letter%d", p[j].slot);
         if (command == 0 && !c) {
@@ -1153,12 +1157,68 @@ int Partition_Tools_B(const char *dev, const uint8_t *cmd, uint64_t location, mo
     return cmd[3] == 5 ? do_move(i, cb) : 34;
 }
 
-/* Creates a partition at StartingOffset/Length (bytes) on the disk; the caller's VolumeInfo is left as given. */
-int Partition_Tools_A(const char *dev, const char *vol, uint64_t offset, uint64_t length, void *info)
+/* 009's volume command (VolumeCommandStruc, passed by value): DriveLetter, CommandCode (0 create, 2 delete,
+   3 extend), SubCommandCode, PartitionType (004 PartitionFormat, the MBR system ID), StartingOffset, PartitionLength. */
+typedef struct { uint8_t letter, code, sub, type; uint64_t start, length; } vcmd_t;
+
+/* The MBR slot of a volume path "\\?\ezimage#<disk>#<slot>" (0 when it names none). */
+static int volume_slot(const char *vol, int *disk)
 {
-    (void)vol; (void)info;
+    const char *p = vol ? strstr(vol, "ezimage#") : NULL;
+    int d, s;
+    if (!p || sscanf(p + 8, "%d#%d", &d, &s) != 2) return 0;
+    *disk = d;
+    return s;
+}
+
+/* A new partition of length bytes at offset when that space is free, else in the first free gap that holds it. */
+static int create_in_gap(int index, uint64_t offset, uint64_t length, int type)
+{
+    part_t p[4];
+    int n = partitions(index, p);
+    uint64_t at = 2048, total = disk_size(index) / SECTOR, c = length / SECTOR;
+    if (offset && create_partition(index, offset, length, type) == SUCCESS) return SUCCESS;
+    for (int i = 0; i <= n; i++) {
+        uint64_t end = i < n ? p[i].start : total;
+        if (end > at && end - at >= c) return create_partition(index, at * SECTOR, length, type);
+        if (i < n) at = (uint64_t)p[i].start + p[i].count;
+    }
+    return FAILURE;
+}
+
+/* Create (length in bytes), delete (the volume's letter goes too) or extend (PartitionLength in MB) a partition. */
+int Partition_Tools_A(const char *dev, const char *vol, uint64_t offset, uint64_t length, vcmd_t cmd)
+{
+    int i = resolve(dev), d = i, slot = volume_slot(vol, &d);
+    part_t p[4];
+    char k[16];
+    if (cmd.code == 0) return i < 0 ? FAILURE : create_in_gap(i, offset, length, cmd.type ? cmd.type : 7);
+    if (!slot) return FAILURE;
+    int n = partitions(d, p);
+    for (int j = 0; j < n; j++) {
+        if (p[j].slot != slot) continue;
+        if (cmd.code == 2) {
+            snprintf(k, sizeof k, "letter%d", slot);
+            kv_set(d, "info", k, NULL);
+            return write_entry(d, slot, 0, 0, 0);
+        }
+        if (cmd.code == 3) {
+            uint64_t limit = j + 1 < n ? p[j + 1].start : disk_size(d) / SECTOR, c = p[j].count + cmd.length * 2048;
+            return p[j].start + c > limit ? FAILURE : write_entry(d, slot, p[j].type, p[j].start, (uint32_t)c);
+        }
+    }
+    return 34;   /* EzImageStatus.Err_NotIplementedYet */
+}
+
+/* Host protected area: SetHPALBA/CreateHPA hide the disk from LBA on ("hpa=" in its .info), RemoveHPA shows it all. */
+typedef struct { int32_t command; uint64_t lba; } hpa_t;
+int HostProtectArrea(const char *dev, hpa_t *cmd, uint64_t lba)
+{
     int i = resolve(dev);
-    return i < 0 ? FAILURE : create_partition(i, offset, length, 7);
+    if (i < 0 || !cmd) return FAILURE;
+    if (cmd->command == 0) kv_set(i, "info", "hpa", NULL);
+    else kv_setint(i, "info", "hpa", (long)lba);
+    return SUCCESS;
 }
 
 typedef void (*migrate_cb)(uint8_t percent, uint8_t partition, uint8_t total);

@@ -34,6 +34,8 @@ Public Class DiskToolsTests
                 Directory.CreateDirectory(dir & CStr(disks(i)(2)) & ":")
             End If
         Next
+        ' The disks changed: 004's cached drive list is read again, as on a device arrival.
+        SOLROTIA.DataType.DiskDrive.GetDiskDrives(SOLROTIA.DataType.Enums.ProductsType.All, True)
         Return dir
     End Function
 
@@ -44,6 +46,37 @@ Public Class DiskToolsTests
     Private Shared Sub Click(target As Object, handler As String)
         target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, New Object() {Nothing, EventArgs.Empty})
     End Sub
+
+    ' Runs act while every form it opens (message boxes too) is closed a few ticks after it appears.
+    Private Shared Sub ClosingDialogs(act As Action)
+        Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim seen As New Dictionary(Of Form, Integer)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) Not before.Contains(x)).ToList()
+                    seen(f) = If(seen.ContainsKey(f), seen(f), 0) + 1
+                    If seen(f) = 5 Then before.Add(f) : f.Close()
+                Next
+            End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    ' The MBR entries of a disk image: (type, start sector, sectors) per slot.
+    Private Shared Function Slots(img As String) As Tuple(Of Integer, Integer, Integer)()
+        Dim mbr As Byte() = File.ReadAllBytes(img).Take(512).ToArray()
+        Return Enumerable.Range(0, 4).Select(Function(i) Tuple.Create(CInt(mbr(446 + 16 * i + 4)), BitConverter.ToInt32(mbr, 446 + 16 * i + 8), BitConverter.ToInt32(mbr, 446 + 16 * i + 12))).ToArray()
+    End Function
+
+    ' The volume labels of the wizard's disk map.
+    Private Shared Function VolumeLabels(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) If(TypeOf x.Tag Is EzUtilities.Utilities.Volume, {x}, VolumeLabels(x)))
+    End Function
 
     ' Signature Wizard, Recovery: the backup volume holding incremental files but no signature gets
     ' a recovered one, which the signature list then shows.
@@ -62,6 +95,33 @@ Public Class DiskToolsTests
             Assert.Equal("F:\", CType(Friendly(wizard, "CBSignaturesList"), ComboBox).Text)
             Assert.Contains("Recovered Signature", CType(Friendly(wizard, "TBGeneral"), TextBox).Text)
         End Using
+    End Sub
+
+    ' Partition Tools Wizard: the map shows the disk's partition and free space; New Partition on the
+    ' free space walks the wizard to Finish and the disk gets an NTFS partition after the first;
+    ' deleting the first volume clears its MBR entry and its drive letter.
+    <Fact>
+    Public Sub PartitionTools_CreatesAndDeletesPartitions()
+        Dim dir As String = NewDisks({16, 8, "E"})
+        Using wizard As New EzUtilities.DiskManagerWizard
+            wizard.ShowDiskManager(True, New Button)
+            Dim labels = VolumeLabels(wizard).ToList()
+            Dim free = labels.Single(Function(l) CType(l.Tag, EzUtilities.Utilities.Volume).PartionFormat = "Unallocated")
+            Dim e = labels.Single(Function(l) CType(l.Tag, EzUtilities.Utilities.Volume).DriveLetter = "E:\")
+            Assert.Contains("Delete Partition", e.ContextMenuStrip.Items.Cast(Of ToolStripItem)().Select(Function(i) i.Text))
+            free.ContextMenuStrip.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "New Partition").PerformClick()
+            For n As Integer = 1 To 5
+                Click(wizard, "btnDiskManagerNext_Click")
+            Next
+            ClosingDialogs(Sub() Click(wizard, "btnDiskManagerNext_Click"))
+            Dim made = Slots(dir & "disk0.img")
+            Assert.Equal(7, made(1).Item1)
+            Assert.True(made(1).Item2 >= 2048 + 8 * 2048)
+
+            wizard.DeleteRequestedPartition(CType(e.Tag, EzUtilities.Utilities.Volume))
+        End Using
+        Assert.Equal(0, Slots(dir & "disk0.img")(0).Item1)
+        Assert.DoesNotContain("letter1=", File.ReadAllText(dir & "disk0.img.info"))
     End Sub
 
 End Class

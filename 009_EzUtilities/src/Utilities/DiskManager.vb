@@ -34,7 +34,7 @@ Namespace Utilities
         ''' The root of the system directory without its separator. For example,
         ''' "C:\Windows\system32" gives "C:". The layout builders compare "letter:" against this.
         ''' </summary>
-        Private Shared ReadOnly SYSTEM_VOLUME As String = Path.GetPathRoot(Environment.SystemDirectory).Replace(Path.DirectorySeparatorChar, "")
+        Private Shared ReadOnly SYSTEM_VOLUME As String = Path.GetPathRoot(Path.GetFullPath(Environment.SystemDirectory & "\..")).Replace(Path.DirectorySeparatorChar, "")
 
         ' Characters that must never be written into a generated script
         Private Shared ReadOnly UNSAFE_SCRIPT_CHARACTERS As Char() = {ControlChars.Cr, ControlChars.Lf, "&"c, "|"c, "<"c, ">"c, "^"c, """"c, "%"c}
