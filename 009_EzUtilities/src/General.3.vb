@@ -36,7 +36,8 @@ Partial Public Class General
             Case "Partition Tools Wizard"
 
                 Dim Ds As New DiskManagerWizard
-                Ds.ShowDiskManager(True, ButtonSelectUtilityFunction)
+                Ds.ShowCurrentDiskProperties = True
+                Ds.Show()
 
             Case "Jornaling/Exclude Files"
                 Dim Jor As New Journaling
