@@ -1307,6 +1307,35 @@ int SendNew_DD5Command(const char *dev, uint8_t *cmd, uint8_t *status, dd4_cb cb
     return rc;
 }
 
+/* 009 MIVEZO Support's EzMount commands name the DD5 unit ("DupliDisk-5") and its backup volume by letter: the dock
+   disk holding that letter. Command 1 mounts the backup device, 2 dismounts it, 0 runs dock command sub (sub2). */
+static int dd5_dock(char volume)
+{
+    char v[2] = {volume, 0};
+    int d; part_t p;
+    return volume_of_letter(v, &d, &p) == 0 && side_exists(d, "dock") ? d : -1;
+}
+int DD5BackupDeviceControl(const char *dev, char volume, uint8_t device, uint8_t command, uint8_t sub, uint8_t sub2, uint8_t *status)
+{
+    (void)dev; (void)device;
+    int i = dd5_dock(volume), rc;
+    uint8_t buf[SECTOR];
+    if (i < 0) rc = FAILURE;
+    else if (command == 1) rc = dock_command(i, CMD_MOUNT, 0, NULL, buf);
+    else if (command == 2) rc = dock_command(i, CMD_MOUNT, 1, NULL, buf);
+    else rc = dock_command(i, sub, sub2, NULL, buf);
+    if (status) *status = (uint8_t)rc;
+    return rc;
+}
+/* Command 5 uploads a device descriptor: one sector from Buffer written at Lba of the backup device. */
+int DD5BackupDeviceRdWRData(const char *dev, char volume, uint8_t type, uint8_t command, uint32_t lba, uint16_t sectors, uint8_t mode, uint8_t *buf)
+{
+    (void)dev; (void)type; (void)mode; (void)sectors;
+    int i = dd5_dock(volume);
+    if (i < 0 || !buf) return FAILURE;
+    return command == 5 ? rw_disk(i, (uint64_t)lba * SECTOR, buf, SECTOR, 1) : 36;
+}
+
 /* The dock's EzTouch button: pressed once when the dock file says "eztouch=1". */
 static int eztouch(int i)
 {

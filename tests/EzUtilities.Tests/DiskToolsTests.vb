@@ -124,4 +124,22 @@ Public Class DiskToolsTests
         Assert.DoesNotContain("letter1=", File.ReadAllText(dir & "disk0.img.info"))
     End Sub
 
+    ' MIVEZO Support, EzMount protocol: Dis Mount and Mount Backup Device reach the DD5 unit of the
+    ' backup volume E: (a disk in a dock), which ejects and loads its drive.
+    <Fact>
+    Public Sub MivezoSupport_DismountsAndMountsTheBackupDevice()
+        Dim dir As String = NewDisks({16, 8, "E"})
+        File.WriteAllText(dir & "disk0.img.dock", "present=1" & vbLf & "keylock=0" & vbLf)
+        Using tool As New EzUtilities.DD4Support
+            tool.ExecuteCommand()
+            Dim utility = CType(Friendly(tool, "CBUtilityCommand"), ComboBox)
+            utility.SelectedItem = "Dis Mount Backup Device"
+            Click(tool, "SendCommand_Click")
+            Assert.Contains("present=0", File.ReadAllText(dir & "disk0.img.dock"))
+            utility.SelectedItem = "Mount Backup Device"
+            Click(tool, "SendCommand_Click")
+            Assert.Contains("present=1", File.ReadAllText(dir & "disk0.img.dock"))
+        End Using
+    End Sub
+
 End Class
