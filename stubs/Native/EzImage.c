@@ -1336,6 +1336,30 @@ int DD5BackupDeviceRdWRData(const char *dev, char volume, uint8_t type, uint8_t 
     return command == 5 ? rw_disk(i, (uint64_t)lba * SECTOR, buf, SECTOR, 1) : 36;
 }
 
+/* ATA pass-through (009 Passthru). Task registers: feature, count, sector, cylinder low/high, head, command, ...
+   IDENTIFY DEVICE (ECh) fills the 512-byte buffer from the disk (serial, firmware, model, LBA28 and LBA48
+   sizes); SLEEP and STANDBY IMMEDIATE are accepted; any other command is aborted. */
+int SATA_ATA_PassThru(const char *dev, const uint8_t *regs, uint8_t *buf)
+{
+    int i = resolve(dev);
+    char v[200];
+    if (i < 0 || !regs || !buf) return FAILURE;
+    if (regs[6] == 0xE6 || regs[6] == 0xE0) return SUCCESS;
+    if (regs[6] != 0xEC) return 36;   /* Err_UtilityCommandNotSupported */
+    uint64_t sectors = disk_size(i) / SECTOR;
+    memset(buf, 0, SECTOR);
+    buf[0] = 0x40;                                      /* word 0: fixed drive */
+    if (!kv_get(i, "info", "serial", v, sizeof v)) snprintf(v, sizeof v, "IMG%08X", disk_signature(i));
+    ata_string(buf + 20, 21, v);                        /* words 10-19 */
+    ata_string(buf + 46, 9, "5.0.0.1");                 /* words 23-26 */
+    ata_string(buf + 54, 41, kv_get(i, "info", "product", v, sizeof v) ? v : "Image Disk");   /* words 27-46 */
+    buf[99] = 0x02;                                     /* word 49: LBA */
+    put32(buf + 120, sectors > 0x0FFFFFFF ? 0x0FFFFFFF : (uint32_t)sectors);   /* words 60-61 */
+    buf[167] = 0x04;                                    /* word 83: 48-bit addresses */
+    put64(buf + 200, sectors);                          /* words 100-103 */
+    return SUCCESS;
+}
+
 /* The dock's EzTouch button: pressed once when the dock file says "eztouch=1". */
 static int eztouch(int i)
 {

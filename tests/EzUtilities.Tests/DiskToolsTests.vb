@@ -142,4 +142,20 @@ Public Class DiskToolsTests
         End Using
     End Sub
 
+    ' Passthru, ATA Identify Device: the drive's identify data, decoded (model and serial number).
+    <Fact>
+    Public Sub Passthru_IdentifiesTheDrive()
+        Dim dir As String = NewDisks({16, 8, "E"})
+        File.AppendAllText(dir & "disk0.img.info", "product=Test Model 1" & vbLf & "serial=SN-42" & vbLf)
+        SOLROTIA.DataType.DiskDrive.GetDiskDrives(SOLROTIA.DataType.Enums.ProductsType.All, True)
+        Using tool As New EzUtilities.PassTru
+            tool.Show()
+            Assert.Equal("Identify Device", CType(Friendly(tool, "CBCommands"), ComboBox).Text)
+            Click(tool, "SendCommand_Click")
+            Dim lines = CType(Friendly(tool, "LBInformation"), ListBox).Items.Cast(Of String)()
+            Assert.Contains(lines, Function(l) l.StartsWith("Model Number") AndAlso l.Contains("Test Model 1"))
+            Assert.Contains(lines, Function(l) l.Contains("SN-42"))
+        End Using
+    End Sub
+
 End Class
