@@ -1479,6 +1479,16 @@ int GetVirtualDiskDriveLetter(const char *dev, char *letter)
     return SUCCESS;
 }
 
+/* The volume a restore point's image was taken of: an image file is named by its volume's letter
+   ("C.vhd", snapshots "C_1.snp"), which is what Letter gets. */
+int Get_VhdFileSourceVolume(const char *catalog, const char *vhd, char *letter)
+{
+    (void)catalog;
+    if (!vhd || !letter || !((vhd[0] | 0x20) >= 'a' && (vhd[0] | 0x20) <= 'z')) return FAILURE;
+    *letter = (char)(vhd[0] & ~0x20);
+    return SUCCESS;
+}
+
 /* For the virtdisk stand-in: attach and detach by file. */
 int EzImageAttachVhd(const char *file) { return attach_vhd(file); }
 int EzImageDetachDisk(int index)

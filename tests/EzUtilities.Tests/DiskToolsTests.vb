@@ -158,4 +158,34 @@ Public Class DiskToolsTests
         End Using
     End Sub
 
+    ' VHD Support: the restore point of the registry's last image path lists its image C.vhd (a fixed
+    ' VHD of one partition) as volume C:; mounting it gives its volume the next free letter and
+    ' unmounting takes the disk away again.
+    <Fact>
+    Public Sub VhdSupport_ListsMountsAndUnmountsAnImage()
+        Dim dir As String = NewDisks({16, 8, "E"})
+        Dim point As String = dir & "imgs/Images/User1/2026-12-15 10-00-00"
+        Directory.CreateDirectory(point)
+        Dim vhd(8 * 1048576 + 511) As Byte
+        vhd(446 + 4) = 7
+        BitConverter.GetBytes(2048).CopyTo(vhd, 446 + 8)
+        BitConverter.GetBytes(4096).CopyTo(vhd, 446 + 12)
+        vhd(510) = &H55 : vhd(511) = &HAA
+        Text.Encoding.ASCII.GetBytes("conectix").CopyTo(vhd, 8 * 1048576)
+        vhd(8 * 1048576 + 63) = 2
+        File.WriteAllBytes(point & "/C.vhd", vhd)
+        Registry.LocalMachine.CreateSubKey("Software\SOLROTIA\EzBackup\VHD").SetValue("Last.Image.Backup.Path", point)
+        Using wizard As New EzUtilities.VhdWizard
+            wizard.Show()
+            Assert.Equal(1, wizard.RestorePoints.TotalDevices)
+            Assert.Equal("C", wizard.RestorePoints.Devices(0).UserID(0).UserRestorePoints(0).Volume(0).Volume)
+            Dim mounted As String = Nothing
+            ClosingDialogs(Sub() mounted = wizard.MountCurrentVHDFile(point & "/C.vhd"))
+            Assert.Equal("D:\", mounted)
+            Assert.Contains("letter1=D", File.ReadAllText(dir & "vhd-C.vhd.img.info"))
+            wizard.DisMountCurrentVHDFile(point & "/C.vhd")
+            Assert.False(File.Exists(dir & "vhd-C.vhd.img"))
+        End Using
+    End Sub
+
 End Class
