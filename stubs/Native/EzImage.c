@@ -1579,3 +1579,87 @@ int BitMapDump_B(const char *dev, const char *bitmap)
     fclose(out);
     return rc;
 }
+
+/* ---------- snapshot files (009 Snap Merger) ---------- */
+
+/* A snapshot ".snp" holds an image's changed sectors as a dynamic VHD: a copy of the footer at 0, the
+   dynamic header ("cxsparse") where the footer's data offset points (big-endian: table offset at 16,
+   table entries at 28, block size at 32), the block allocation table (big-endian sector offsets,
+   FFFFFFFF unused), and per allocated block a sector bitmap (set bit, high bit first: sector changed)
+   padded to whole sectors, then the block's sectors. Merging copies the changed sectors into the fixed
+   VHD's data at the same place. */
+static uint32_t be32(const uint8_t *p) { return (uint32_t)p[0] << 24 | p[1] << 16 | p[2] << 8 | p[3]; }
+static uint64_t be64(const uint8_t *p) { return (uint64_t)be32(p) << 32 | be32(p + 4); }
+typedef struct { uint64_t table; uint32_t entries, block, bitmap; } snap_t;
+
+static int snap_open(const char *file, snap_t *s, uint8_t *hdr)
+{
+    uint8_t f[SECTOR];
+    if (!file || rw_file(file, 0, f, SECTOR, 0) || memcmp(f, "conectix", 8)) return FAILURE;
+    if (rw_file(file, be64(f + 16), hdr, 1024, 0) || memcmp(hdr, "cxsparse", 8)) return FAILURE;
+    s->table = be64(hdr + 16); s->entries = be32(hdr + 28); s->block = be32(hdr + 32);
+    s->bitmap = (s->block / SECTOR / 8 + SECTOR - 1) / SECTOR * SECTOR;
+    return s->block ? SUCCESS : FAILURE;
+}
+static uint32_t snap_entry(const char *file, const snap_t *s, uint32_t index)
+{
+    uint8_t b[4];
+    return index >= s->entries || rw_file(file, s->table + 4ull * index, b, 4, 0) ? 0xFFFFFFFFu : be32(b);
+}
+
+/* Offsets in the dynamic header of its fields (VHD_DynamicBuffer); for Footer the caller reads the table's entry count. */
+int GetVhdDynamicDiskOffset(int type)
+{
+    static const int off[18] = {0, 8, 16, 24, 28, 32, 36, 40, 56, 64, 576, 600, 624, 648, 672, 696, 720, 744};
+    return type == 18 ? 28 : type >= 0 && type < 18 ? off[type] : 0;
+}
+
+/* VhdDataType: 0 footer, 1 and 8 (HeaderFooter) the dynamic header, 6 the table (entries in host order),
+   7 sectors of the file at byte offset lba (blocks of them, at least one). */
+int GetVhdFileSpecificData(int type, int64_t lba, int blocks, uint8_t *buf, const char *file)
+{
+    snap_t s;
+    uint8_t hdr[1024];
+    if (!buf || snap_open(file, &s, hdr)) return FAILURE;
+    switch (type) {
+    case 0: return rw_file(file, 0, buf, SECTOR, 0);
+    case 1: case 8: memcpy(buf, hdr, 1024); return SUCCESS;
+    case 6: for (uint32_t k = 0; k < s.entries; k++) put32(buf + 4 * k, snap_entry(file, &s, k)); return SUCCESS;
+    case 7: return rw_file(file, (uint64_t)lba, buf, (uint32_t)(blocks > 0 ? blocks : 1) * SECTOR, 0);
+    default: return 34;
+    }
+}
+
+/* Changed sectors of block index (merge: copied into the VHD when vhd is given); returns their count or -1. */
+static int snap_block(const char *vhd, const char *snp, uint32_t index)
+{
+    snap_t s;
+    uint8_t hdr[1024], *map, sec[SECTOR];
+    uint32_t e;
+    int n = 0;
+    if (snap_open(snp, &s, hdr)) return -1;
+    if ((e = snap_entry(snp, &s, index)) == 0xFFFFFFFFu) return 0;
+    map = malloc(s.bitmap);
+    if (rw_file(snp, (uint64_t)e * SECTOR, map, s.bitmap, 0)) { free(map); return -1; }
+    for (uint32_t k = 0; k < s.block / SECTOR; k++) {
+        if (!(map[k / 8] & (0x80 >> (k % 8)))) continue;
+        n++;
+        if (vhd && (rw_file(snp, (uint64_t)e * SECTOR + s.bitmap + (uint64_t)k * SECTOR, sec, SECTOR, 0) ||
+                    rw_file(vhd, (uint64_t)index * s.block + (uint64_t)k * SECTOR, sec, SECTOR, 1))) { n = -1; break; }
+    }
+    free(map);
+    return n;
+}
+int GetTotalModifiedBlocks(const char *vhd, const char *snp, uint32_t index) { (void)vhd; return snap_block(NULL, snp, index); }
+int Merge_Vhd_Snap_One_BlockOfData(const char *vhd, const char *snp, uint32_t index)
+{
+    return is_fixed_vhd(vhd) && snap_block(vhd, snp, index) >= 0 ? SUCCESS : FAILURE;
+}
+int Merge_Vhd_Snap_All_BlockOfData(const char *vhd, const char *snp)
+{
+    snap_t s;
+    uint8_t hdr[1024];
+    if (!is_fixed_vhd(vhd) || snap_open(snp, &s, hdr)) return FAILURE;
+    for (uint32_t k = 0; k < s.entries; k++) if (snap_block(vhd, snp, k) < 0) return FAILURE;
+    return SUCCESS;
+}

@@ -188,4 +188,43 @@ Public Class DiskToolsTests
         End Using
     End Sub
 
+    ' Snap Merger: the snapshot C.snp (a dynamic VHD of 2 MB blocks, block 1 with sectors 0 and 5
+    ' changed) lists its one used block with 2 modified sectors, and Merge writes them into C.vhd.
+    <Fact>
+    Public Sub SnapMerger_ListsModifiedBlocksAndMerges()
+        Dim dir As String = NewDisks({16, 8, "E"})
+        Dim vhd(4 * 1048576 + 511) As Byte
+        Text.Encoding.ASCII.GetBytes("conectix").CopyTo(vhd, 4 * 1048576)
+        vhd(4 * 1048576 + 63) = 2
+        File.WriteAllBytes(dir & "C.vhd", vhd)
+        Dim be = Sub(buf As Byte(), at As Integer, v As Long, n As Integer)
+                     For k As Integer = 0 To n - 1
+                         buf(at + k) = CByte((v >> (8 * (n - 1 - k))) And 255)
+                     Next
+                 End Sub
+        Dim snp(2048 + 512 + 2 * 1048576 + 511) As Byte
+        Text.Encoding.ASCII.GetBytes("conectix").CopyTo(snp, 0)
+        be(snp, 16, 512, 8)
+        Text.Encoding.ASCII.GetBytes("cxsparse").CopyTo(snp, 512)
+        be(snp, 512 + 16, 1536, 8) : be(snp, 512 + 28, 2, 4) : be(snp, 512 + 32, 2 * 1048576, 4)
+        be(snp, 1536, &HFFFFFFFFL, 4) : be(snp, 1540, 4, 4)
+        snp(2048) = &H84
+        snp(2560) = &HAB : snp(2560 + 5 * 512) = &HCD
+        File.WriteAllBytes(dir & "C.snp", snp)
+        Using merger As New EzUtilities.SnapFileAnalyzer
+            merger.Show()
+            CType(Friendly(merger, "CBSnapFile"), ComboBox).Text = dir & "C.snp"
+            ClosingDialogs(Sub() Click(merger, "CBSnapFile_Click"))
+            Assert.Equal(dir & "C.vhd", CType(Friendly(merger, "CBVhdFile"), ComboBox).Text)
+            Dim row = Assert.Single(CType(Friendly(merger, "UDSSnapData"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Rows.Cast(Of Infragistics.Win.UltraWinDataSource.UltraDataRow)())
+            Assert.Equal(1, CInt(row("BAT")))
+            Assert.Equal("2(0)", row("Modified Blocks"))
+            ClosingDialogs(Sub() Click(merger, "MergeToolStripMenuItem_Click"))
+        End Using
+        Dim merged As Byte() = File.ReadAllBytes(dir & "C.vhd")
+        Assert.Equal(&HAB, merged(2 * 1048576))
+        Assert.Equal(&HCD, merged(2 * 1048576 + 5 * 512))
+        Assert.Equal(0, merged(2 * 1048576 + 512))
+    End Sub
+
 End Class
