@@ -1,0 +1,230 @@
+Imports System.Reflection
+Imports Xunit
+
+' The test classes share the working directory and the disk folder (EZIMAGE_DISKS): one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' The Utility program's disk tools (Signature, Partition Tools, MIVEZO, Passthru, VHD, Snap Merger)
+' on image-file disks of the EzImage stand-in.
+Public Class DiskToolsTests
+
+    ' A folder of image disks, made the working directory so that "X:\" is its folder "X:". Each
+    ' disk: (size MB, partition MB or 0, letter or "").
+    Private Shared Function NewDisks(ParamArray disks As Object()()) As String
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "disktools-" & Guid.NewGuid().ToString("N")) & "/"
+        Directory.CreateDirectory(dir)
+        Environment.SetEnvironmentVariable("EZIMAGE_DISKS", dir)
+        Environment.CurrentDirectory = dir
+        For i As Integer = 0 To disks.Length - 1
+            Dim img As String = dir & "disk" & i & ".img"
+            Using fs As New FileStream(img, FileMode.Create)
+                fs.SetLength(CLng(disks(i)(0)) * 1048576)
+                Dim mbr(511) As Byte
+                BitConverter.GetBytes(&H1234500 + i).CopyTo(mbr, 440)
+                If CInt(disks(i)(1)) > 0 Then
+                    mbr(446 + 4) = 7
+                    BitConverter.GetBytes(2048).CopyTo(mbr, 446 + 8)
+                    BitConverter.GetBytes(CInt(disks(i)(1)) * 2048).CopyTo(mbr, 446 + 12)
+                End If
+                mbr(510) = &H55 : mbr(511) = &HAA
+                fs.Write(mbr, 0, 512)
+            End Using
+            If CStr(disks(i)(2)) <> "" Then
+                File.WriteAllText(img & ".info", "letter1=" & CStr(disks(i)(2)) & vbLf & "fs1=NTFS" & vbLf)
+                Directory.CreateDirectory(dir & CStr(disks(i)(2)) & ":")
+            End If
+        Next
+        ' The disks changed: 004's cached drive list is read again, as on a device arrival.
+        SOLROTIA.DataType.DiskDrive.GetDiskDrives(SOLROTIA.DataType.Enums.ProductsType.All, True)
+        Return dir
+    End Function
+
+    Private Shared Function Friendly(target As Object, name As String) As Object
+        Return target.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(target)
+    End Function
+
+    Private Shared Sub Click(target As Object, handler As String)
+        target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, New Object() {Nothing, EventArgs.Empty})
+    End Sub
+
+    ' Runs act while every form it opens (message boxes too) is closed a few ticks after it appears.
+    Private Shared Sub ClosingDialogs(act As Action)
+        Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim seen As New Dictionary(Of Form, Integer)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) Not before.Contains(x)).ToList()
+                    seen(f) = If(seen.ContainsKey(f), seen(f), 0) + 1
+                    If seen(f) = 5 Then before.Add(f) : f.Close()
+                Next
+            End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    ' The MBR entries of a disk image: (type, start sector, sectors) per slot.
+    Private Shared Function Slots(img As String) As Tuple(Of Integer, Integer, Integer)()
+        Dim mbr As Byte() = File.ReadAllBytes(img).Take(512).ToArray()
+        Return Enumerable.Range(0, 4).Select(Function(i) Tuple.Create(CInt(mbr(446 + 16 * i + 4)), BitConverter.ToInt32(mbr, 446 + 16 * i + 8), BitConverter.ToInt32(mbr, 446 + 16 * i + 12))).ToArray()
+    End Function
+
+    ' The volume labels of the wizard's disk map.
+    Private Shared Function VolumeLabels(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) If(TypeOf x.Tag Is EzUtilities.Utilities.Volume, {x}, VolumeLabels(x)))
+    End Function
+
+    ' Signature Wizard, Recovery: the backup volume holding incremental files but no signature gets
+    ' a recovered one, which the signature list then shows.
+    <Fact>
+    Public Sub SignatureWizard_RecoversABackupVolumesSignature()
+        Dim dir As String = NewDisks({16, 8, "E"}, {16, 8, "F"})
+        Directory.CreateDirectory("F:\EzBackup_Incremental_Backup_Files")
+        Using wizard As New EzUtilities.Signature
+            wizard.Show()
+            Assert.Empty(CType(Friendly(wizard, "CBSignaturesList"), ComboBox).Items)
+            Click(wizard, "RecoveyToolStripMenuItem_Click")
+            Assert.Equal("F:\", CType(Friendly(wizard, "CBVolumesList"), ComboBox).Text)
+            Click(wizard, "RecoverSignature_Click")
+            Assert.Contains("Recovered Signature", CType(Friendly(wizard, "TBRecoveryGeneral"), TextBox).Text)
+            Click(wizard, "SignaturesToolStripMenuItem_Click")
+            Assert.Equal("F:\", CType(Friendly(wizard, "CBSignaturesList"), ComboBox).Text)
+            Assert.Contains("Recovered Signature", CType(Friendly(wizard, "TBGeneral"), TextBox).Text)
+        End Using
+    End Sub
+
+    ' Partition Tools Wizard: the map shows the disk's partition and free space; New Partition on the
+    ' free space walks the wizard to Finish and the disk gets an NTFS partition after the first;
+    ' deleting the first volume clears its MBR entry and its drive letter.
+    <Fact>
+    Public Sub PartitionTools_CreatesAndDeletesPartitions()
+        Dim dir As String = NewDisks({16, 8, "E"})
+        Using wizard As New EzUtilities.DiskManagerWizard
+            wizard.ShowDiskManager(True, New Button)
+            Dim labels = VolumeLabels(wizard).ToList()
+            Dim free = labels.Single(Function(l) CType(l.Tag, EzUtilities.Utilities.Volume).PartionFormat = "Unallocated")
+            Dim e = labels.Single(Function(l) CType(l.Tag, EzUtilities.Utilities.Volume).DriveLetter = "E:\")
+            Assert.Contains("Delete Partition", e.ContextMenuStrip.Items.Cast(Of ToolStripItem)().Select(Function(i) i.Text))
+            free.ContextMenuStrip.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "New Partition").PerformClick()
+            For n As Integer = 1 To 5
+                Click(wizard, "btnDiskManagerNext_Click")
+            Next
+            ClosingDialogs(Sub() Click(wizard, "btnDiskManagerNext_Click"))
+            Dim made = Slots(dir & "disk0.img")
+            Assert.Equal(7, made(1).Item1)
+            Assert.True(made(1).Item2 >= 2048 + 8 * 2048)
+
+            wizard.DeleteRequestedPartition(CType(e.Tag, EzUtilities.Utilities.Volume))
+        End Using
+        Assert.Equal(0, Slots(dir & "disk0.img")(0).Item1)
+        Assert.DoesNotContain("letter1=", File.ReadAllText(dir & "disk0.img.info"))
+    End Sub
+
+    ' MIVEZO Support, EzMount protocol: Dis Mount and Mount Backup Device reach the DD5 unit of the
+    ' backup volume E: (a disk in a dock), which ejects and loads its drive.
+    <Fact>
+    Public Sub MivezoSupport_DismountsAndMountsTheBackupDevice()
+        Dim dir As String = NewDisks({16, 8, "E"})
+        File.WriteAllText(dir & "disk0.img.dock", "present=1" & vbLf & "keylock=0" & vbLf)
+        Using tool As New EzUtilities.DD4Support
+            tool.ExecuteCommand()
+            Dim utility = CType(Friendly(tool, "CBUtilityCommand"), ComboBox)
+            utility.SelectedItem = "Dis Mount Backup Device"
+            Click(tool, "SendCommand_Click")
+            Assert.Contains("present=0", File.ReadAllText(dir & "disk0.img.dock"))
+            utility.SelectedItem = "Mount Backup Device"
+            Click(tool, "SendCommand_Click")
+            Assert.Contains("present=1", File.ReadAllText(dir & "disk0.img.dock"))
+        End Using
+    End Sub
+
+    ' Passthru, ATA Identify Device: the drive's identify data, decoded (model and serial number).
+    <Fact>
+    Public Sub Passthru_IdentifiesTheDrive()
+        Dim dir As String = NewDisks({16, 8, "E"})
+        File.AppendAllText(dir & "disk0.img.info", "product=Test Model 1" & vbLf & "serial=SN-42" & vbLf)
+        SOLROTIA.DataType.DiskDrive.GetDiskDrives(SOLROTIA.DataType.Enums.ProductsType.All, True)
+        Using tool As New EzUtilities.PassTru
+            tool.Show()
+            Assert.Equal("Identify Device", CType(Friendly(tool, "CBCommands"), ComboBox).Text)
+            Click(tool, "SendCommand_Click")
+            Dim lines = CType(Friendly(tool, "LBInformation"), ListBox).Items.Cast(Of String)()
+            Assert.Contains(lines, Function(l) l.StartsWith("Model Number") AndAlso l.Contains("Test Model 1"))
+            Assert.Contains(lines, Function(l) l.Contains("SN-42"))
+        End Using
+    End Sub
+
+    ' VHD Support: the restore point of the registry's last image path lists its image C.vhd (a fixed
+    ' VHD of one partition) as volume C:; mounting it gives its volume the next free letter and
+    ' unmounting takes the disk away again.
+    <Fact>
+    Public Sub VhdSupport_ListsMountsAndUnmountsAnImage()
+        Dim dir As String = NewDisks({16, 8, "E"})
+        Dim point As String = dir & "imgs/Images/User1/2026-12-15 10-00-00"
+        Directory.CreateDirectory(point)
+        Dim vhd(8 * 1048576 + 511) As Byte
+        vhd(446 + 4) = 7
+        BitConverter.GetBytes(2048).CopyTo(vhd, 446 + 8)
+        BitConverter.GetBytes(4096).CopyTo(vhd, 446 + 12)
+        vhd(510) = &H55 : vhd(511) = &HAA
+        Text.Encoding.ASCII.GetBytes("conectix").CopyTo(vhd, 8 * 1048576)
+        vhd(8 * 1048576 + 63) = 2
+        File.WriteAllBytes(point & "/C.vhd", vhd)
+        Registry.LocalMachine.CreateSubKey("Software\SOLROTIA\EzBackup\VHD").SetValue("Last.Image.Backup.Path", point)
+        Using wizard As New EzUtilities.VhdWizard
+            wizard.Show()
+            Assert.Equal(1, wizard.RestorePoints.TotalDevices)
+            Assert.Equal("C", wizard.RestorePoints.Devices(0).UserID(0).UserRestorePoints(0).Volume(0).Volume)
+            Dim mounted As String = Nothing
+            ClosingDialogs(Sub() mounted = wizard.MountCurrentVHDFile(point & "/C.vhd"))
+            Assert.Equal("D:\", mounted)
+            Assert.Contains("letter1=D", File.ReadAllText(dir & "vhd-C.vhd.img.info"))
+            wizard.DisMountCurrentVHDFile(point & "/C.vhd")
+            Assert.False(File.Exists(dir & "vhd-C.vhd.img"))
+        End Using
+    End Sub
+
+    ' Snap Merger: the snapshot C.snp (a dynamic VHD of 2 MB blocks, block 1 with sectors 0 and 5
+    ' changed) lists its one used block with 2 modified sectors, and Merge writes them into C.vhd.
+    <Fact>
+    Public Sub SnapMerger_ListsModifiedBlocksAndMerges()
+        Dim dir As String = NewDisks({16, 8, "E"})
+        Dim vhd(4 * 1048576 + 511) As Byte
+        Text.Encoding.ASCII.GetBytes("conectix").CopyTo(vhd, 4 * 1048576)
+        vhd(4 * 1048576 + 63) = 2
+        File.WriteAllBytes(dir & "C.vhd", vhd)
+        Dim be = Sub(buf As Byte(), at As Integer, v As Long, n As Integer)
+                     For k As Integer = 0 To n - 1
+                         buf(at + k) = CByte((v >> (8 * (n - 1 - k))) And 255)
+                     Next
+                 End Sub
+        Dim snp(2048 + 512 + 2 * 1048576 + 511) As Byte
+        Text.Encoding.ASCII.GetBytes("conectix").CopyTo(snp, 0)
+        be(snp, 16, 512, 8)
+        Text.Encoding.ASCII.GetBytes("cxsparse").CopyTo(snp, 512)
+        be(snp, 512 + 16, 1536, 8) : be(snp, 512 + 28, 2, 4) : be(snp, 512 + 32, 2 * 1048576, 4)
+        be(snp, 1536, &HFFFFFFFFL, 4) : be(snp, 1540, 4, 4)
+        snp(2048) = &H84
+        snp(2560) = &HAB : snp(2560 + 5 * 512) = &HCD
+        File.WriteAllBytes(dir & "C.snp", snp)
+        Using merger As New EzUtilities.SnapFileAnalyzer
+            merger.Show()
+            CType(Friendly(merger, "CBSnapFile"), ComboBox).Text = dir & "C.snp"
+            ClosingDialogs(Sub() Click(merger, "CBSnapFile_Click"))
+            Assert.Equal(dir & "C.vhd", CType(Friendly(merger, "CBVhdFile"), ComboBox).Text)
+            Dim row = Assert.Single(CType(Friendly(merger, "UDSSnapData"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Rows.Cast(Of Infragistics.Win.UltraWinDataSource.UltraDataRow)())
+            Assert.Equal(1, CInt(row("BAT")))
+            Assert.Equal("2(0)", row("Modified Blocks"))
+            ClosingDialogs(Sub() Click(merger, "MergeToolStripMenuItem_Click"))
+        End Using
+        Dim merged As Byte() = File.ReadAllBytes(dir & "C.vhd")
+        Assert.Equal(&HAB, merged(2 * 1048576))
+        Assert.Equal(&HCD, merged(2 * 1048576 + 5 * 512))
+        Assert.Equal(0, merged(2 * 1048576 + 512))
+    End Sub
+
+End Class
