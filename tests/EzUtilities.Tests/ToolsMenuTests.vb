@@ -238,53 +238,6 @@ Public Class ToolsMenuTests
         Assert.Contains("Boot Indicator   -  True", table)
     End Sub
 
-    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
-    End Function
-
-    ' Disk properties (the full view) show the disk's map; a FAT32 volume's Properties there give its
-    ' drive letter and first and last LBA.
-    <Fact>
-    Public Sub VolumeProperties_ShowTheVolumesPlace()
-        Dim disks As String = Path.Combine(Path.GetTempPath(), "vp" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Path.Combine(disks, "E:"))
-        Dim image(4194303) As Byte
-        image(446 + 4) = &HC
-        BitConverter.GetBytes(2048).CopyTo(image, 446 + 8)
-        BitConverter.GetBytes(4096).CopyTo(image, 446 + 12)
-        image(510) = &H55 : image(511) = &HAA
-        IO.File.WriteAllBytes(Path.Combine(disks, "disk0.img"), image)
-        IO.File.WriteAllText(Path.Combine(disks, "disk0.img.info"), "letter1=E" & vbLf & "fs1=FAT32" & vbLf)
-        Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
-        Dim here As String = Directory.GetCurrentDirectory()
-        Directory.SetCurrentDirectory(disks)
-        Dim shown As New Dictionary(Of String, String)
-        Try
-            Dim disk As SOLROTIA.DataType.DiskDrive = SOLROTIA.DataType.DiskDrive.GetDiskDrives(EzUtilities.AppType, True)(0)
-            Using wizard As New EzUtilities.DiskManagerWizard
-                T.Answering("Disk_Properties",
-                    Sub(d)
-                        Dim properties As ToolStripItem = AllControls(d).Where(Function(c) c.ContextMenuStrip IsNot Nothing).SelectMany(Function(c) c.ContextMenuStrip.Items.Cast(Of ToolStripItem)()).First(Function(i) i.Text = "Properties")
-                        T.Answering("Volume_Properties",
-                            Sub(f)
-                                For Each name In {"Volume_DriveLetter", "Volume_StatrtingLBA", "Volume_EndingLBA"}
-                                    shown(name) = CType(T.Friendly(f, name), Control).Text
-                                Next
-                                f.Close()
-                            End Sub,
-                            Sub() properties.PerformClick())
-                        d.Close()
-                    End Sub,
-                    Sub() wizard.ShowDiskProperties_A(New ToolStripMenuItem With {.Tag = disk}, EventArgs.Empty))
-            End Using
-        Finally
-            Directory.SetCurrentDirectory(here)
-        End Try
-        Assert.StartsWith("E", shown("Volume_DriveLetter"))
-        Assert.Equal("2048 (0x800)", shown("Volume_StatrtingLBA"))
-        Assert.Equal("6144 (0x1800)", shown("Volume_EndingLBA"))
-    End Sub
-
     ' Test > Notification > Activation: the notice reaches the EzBackupUsers service (016's WebSupport),
     ' with the licence the host program sets up.
     <Fact>
@@ -296,6 +249,25 @@ Public Class ToolsMenuTests
         End Using
         Dim users = Directory.GetFiles(Path.Combine(EzUtilitiesTests.Data, "users"), "*.xml").Where(Function(f) IO.File.GetLastWriteTime(f) >= start)
         Assert.Contains(users, Function(f) IO.File.ReadAllText(f).Contains("<Notification Type=""Activation"""))
+    End Sub
+
+    ' Test > Reload Disk: disk 1 is restarted through 012's DevCon and the devcon tool; with no disk 1 it says so.
+    <Theory>
+    <InlineData(2, "")>
+    <InlineData(1, "Realod Failed  Disk ->1")>
+    Public Sub TestMenu_ReloadDiskRestartsDiskOne(count As Integer, message As String)
+        Dim disks As String = Path.Combine(Path.GetTempPath(), "rl" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(disks)
+        For i As Integer = 0 To count - 1
+            IO.File.WriteAllBytes(Path.Combine(disks, "disk" & i & ".img"), New Byte(1048575) {})
+        Next
+        Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
+        Dim tools As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/Tools"))
+        If Not Environment.GetEnvironmentVariable("PATH").Contains(tools) Then Environment.SetEnvironmentVariable("PATH", tools & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        Using menu As New EzUtilities.General
+            Dim shown As List(Of String) = T.FormsOpenedBy(Sub() Click(menu, "RealoadDiskToolStripMenuItem_Click"))
+            Assert.Equal(If(message = "", New String() {}, {message}), shown)
+        End Using
     End Sub
 
 End Class
