@@ -262,7 +262,7 @@ Public Class ToolsMenuTests
             IO.File.WriteAllBytes(Path.Combine(disks, "disk" & i & ".img"), New Byte(1048575) {})
         Next
         Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
-        Dim tools As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/Tools"))
+        Dim tools As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(ToolsMenuTests).Assembly.Location), "../../../../../stubs/Tools"))
         If Not Environment.GetEnvironmentVariable("PATH").Contains(tools) Then Environment.SetEnvironmentVariable("PATH", tools & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
         Using menu As New EzUtilities.General
             Dim shown As List(Of String) = T.FormsOpenedBy(Sub() Click(menu, "RealoadDiskToolStripMenuItem_Click"))
