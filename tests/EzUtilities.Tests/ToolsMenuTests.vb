@@ -207,6 +207,23 @@ Public Class ToolsMenuTests
         Assert.Equal(New Byte() {3, 3, 3, &HFF}, data.Skip(&H400000).Take(4))
     End Sub
 
+    ' DD5 Image > Show Drives List Structure: the first disk's fields and values as a tree.
+    <Fact>
+    Public Sub DrivesListStructure_ShowsTheFirstDisksFields()
+        Dim disks As String = Path.Combine(Path.GetTempPath(), "ds" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(disks)
+        IO.File.WriteAllBytes(Path.Combine(disks, "disk0.img"), New Byte(1048575) {})
+        Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
+        Using menu As New EzUtilities.General
+            Click(menu, "ShwoDrivesListStructureToolStripMenuItem_Click")
+            Using view As EzUtilities.Structures = Application.OpenForms.OfType(Of EzUtilities.Structures)().Single()
+                Dim tree = CType(T.Friendly(view, "UTBuffer_ID"), Infragistics.Win.UltraWinTree.UltraTree)
+                Dim symbolic = tree.Nodes.Cast(Of Infragistics.Win.UltraWinTree.UltraTreeNode)().Single(Function(n) n.Text = "SymbolicName")
+                Assert.Contains("disk0.img", symbolic.Nodes(0).Text)
+            End Using
+        End Using
+    End Sub
+
     ' Partition Tools, Properties of a disk: its signature and each partition's offset, size and type.
     <Fact>
     Public Sub DiskProperties_ShowTheDisksPartitionTable()
