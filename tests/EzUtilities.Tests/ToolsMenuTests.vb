@@ -131,6 +131,27 @@ Public Class ToolsMenuTests
         Return schedule
     End Function
 
+    ' Request Feature: the licence's features are offered for request, for the current user.
+    <Fact>
+    Public Sub RequestFeature_OffersTheLicenceFeatures()
+        Dim features As String() = Nothing, user As String = Nothing
+        Using menu As New EzUtilities.General
+            Dim list As ListBox = CType(T.Friendly(menu, "LBUtilityFunctions"), ListBox)
+            list.Items.Add("Request Feature")
+            list.SelectedItem = "Request Feature"
+            T.Answering("FeatureRequest",
+                Sub(f)
+                    features = f.Controls.OfType(Of CheckedListBox)().Single().Items.Cast(Of String)().ToArray()
+                    user = f.Controls.OfType(Of TextBox)().First().Text
+                    f.Close()
+                End Sub,
+                Sub() Click(menu, "ButtonSelectUtilityFunction_Click"))
+        End Using
+        Assert.Contains("DeticatedBackup", features)
+        Assert.Contains("FileBackupOption", features)
+        Assert.Equal(Environment.UserName, user)
+    End Sub
+
     ' Background Backup: the saved schedules are loaded (a timed one gets its reminder) and the tray icon shows.
     <Fact>
     Public Sub BackgroundBackup_LoadsTheSchedulesAndShowsTheTrayIcon()
