@@ -1054,6 +1054,8 @@ Namespace Infragistics.Win.UltraWinGrid
             _rowList = Nothing
             SyncColumns()
             If raiseLayout AndAlso _dataSource IsNot Nothing Then RaiseEvent InitializeLayout(Me, New InitializeLayoutEventArgs(DisplayLayout))
+            ' The handler may have moved columns (Header.VisiblePosition).
+            SyncColumns()
         End Sub
 
         ''' <summary>Columns added to or removed from the data source show at once in band 0.</summary>
