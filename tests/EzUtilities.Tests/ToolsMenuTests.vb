@@ -276,6 +276,51 @@ Public Class ToolsMenuTests
         Assert.Contains("Boot Indicator   -  True", table)
     End Sub
 
+    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    ' Partition Tools Wizard, a FAT32 volume's Properties: its drive letter and size.
+    <Fact>
+    Public Sub VolumeProperties_ShowTheVolumesPlace()
+        Dim disks As String = Path.Combine(Path.GetTempPath(), "vp" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(disks, "E:"))
+        Dim image(4194303) As Byte
+        image(446 + 4) = &HC
+        BitConverter.GetBytes(2048).CopyTo(image, 446 + 8)
+        BitConverter.GetBytes(4096).CopyTo(image, 446 + 12)
+        image(510) = &H55 : image(511) = &HAA
+        IO.File.WriteAllBytes(Path.Combine(disks, "disk0.img"), image)
+        IO.File.WriteAllText(Path.Combine(disks, "disk0.img.info"), "letter1=E" & vbLf & "fs1=FAT32" & vbLf)
+        Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
+        Dim here As String = Directory.GetCurrentDirectory()
+        Directory.SetCurrentDirectory(disks)
+        Dim shown As New Dictionary(Of String, String)
+        Try
+            Using menu As New EzUtilities.General
+                Dim list As ListBox = CType(T.Friendly(menu, "LBUtilityFunctions"), ListBox)
+                list.Items.Add("Partition Tools Wizard")
+                list.SelectedItem = "Partition Tools Wizard"
+                Click(menu, "ButtonSelectUtilityFunction_Click")
+                Using wizard As EzUtilities.DiskManagerWizard = Application.OpenForms.OfType(Of EzUtilities.DiskManagerWizard)().Single()
+                    Dim properties As ToolStripItem = AllControls(wizard).Where(Function(c) c.ContextMenuStrip IsNot Nothing).SelectMany(Function(c) c.ContextMenuStrip.Items.Cast(Of ToolStripItem)()).First(Function(i) i.Text = "Properties")
+                    T.Answering("Volume_Properties",
+                        Sub(f)
+                            For Each name In {"Volume_DriveLetter", "Volume_CapacityInBytes"}
+                                shown(name) = CType(T.Friendly(f, name), Control).Text
+                            Next
+                            f.Close()
+                        End Sub,
+                        Sub() properties.PerformClick())
+                End Using
+            End Using
+        Finally
+            Directory.SetCurrentDirectory(here)
+        End Try
+        Assert.Equal("E:\", shown("Volume_DriveLetter"))
+        Assert.Equal(FormatNumber(4096 * 512, 0), shown("Volume_CapacityInBytes"))
+    End Sub
+
     ' Test > Notification > Activation: the notice reaches the EzBackupUsers service (016's WebSupport),
     ' with the licence the host program sets up.
     <Fact>
