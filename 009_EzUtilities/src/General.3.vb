@@ -36,6 +36,7 @@ Partial Public Class General
             Case "Partition Tools Wizard"
 
                 Dim Ds As New DiskManagerWizard
+                Ds.ShowCurrentDiskProperties = True
                 Ds.Show()
 
             Case "Jornaling/Exclude Files"

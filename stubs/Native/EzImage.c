@@ -567,16 +567,20 @@ int IsVolumeOnCurentDiskDrive(int index, const char *vol)
     return volume_of_letter(vol, &d, &p) == 0 && d == index;
 }
 
-/* Letter commands: 0 assigns DriveLetter to the first unlettered partition of DeviceName, 1 removes it. */
+/* Letter commands: 0 assigns DriveLetter to the first unlettered partition of DeviceName (a disk, or one
+   volume "\\Device\\HarddiskVolume<disk>_<slot>"), 1 removes it. */
 int DLEdit(uint8_t command, const char *letter, const char *dev)
 {
-    int i = resolve(dev);
+    int i = resolve(dev), only = 0;
+    const char *hv = dev ? strstr(dev, "HarddiskVolume") : NULL;
     part_t p[4];
     char k[16], v[2] = {0, 0}, dir[1100];
+    if (hv && sscanf(hv + 14, "%d_%d", &i, &only) != 2) i = -1;
     if (i < 0 || !letter || !letter[0]) return FAILURE;
     int n = partitions(i, p);
     v[0] = letter[0] & ~0x20;
     for (int j = 0; j < n; j++) {
+        if (only && p[j].slot != only) continue;
         char c = part_letter(i, p[j].slot);
         snprintf(k, sizeof k, "letter%d", p[j].slot);
         if (command == 0 && !c) {
@@ -676,6 +680,15 @@ int ModifyDiskSignature(const char *dev, uint32_t *sig)
     if (i < 0 || rw_disk(i, 0, mbr, SECTOR, 0)) return FAILURE;
     put32(mbr + 440, *sig);
     return rw_disk(i, 0, mbr, SECTOR, 1);
+}
+
+/* 009 Signature's Modify: disk N gets a new MBR disk signature (the next step of an LCG from the old one). */
+int ChageDiskSignature(int index)
+{
+    uint8_t mbr[SECTOR];
+    if (rw_disk(index, 0, mbr, SECTOR, 0)) return FAILURE;
+    put32(mbr + 440, le32(mbr + 440) * 1664525u + 1013904223u);
+    return rw_disk(index, 0, mbr, SECTOR, 1);
 }
 
 int WipBootSector(const char *dev)
@@ -1144,12 +1157,68 @@ int Partition_Tools_B(const char *dev, const uint8_t *cmd, uint64_t location, mo
     return cmd[3] == 5 ? do_move(i, cb) : 34;
 }
 
-/* Creates a partition at StartingOffset/Length (bytes) on the disk; the caller's VolumeInfo is left as given. */
-int Partition_Tools_A(const char *dev, const char *vol, uint64_t offset, uint64_t length, void *info)
+/* 009's volume command (VolumeCommandStruc, passed by value): DriveLetter, CommandCode (0 create, 2 delete,
+   3 extend), SubCommandCode, PartitionType (004 PartitionFormat, the MBR system ID), StartingOffset, PartitionLength. */
+typedef struct { uint8_t letter, code, sub, type; uint64_t start, length; } vcmd_t;
+
+/* The MBR slot of a volume path "\\?\ezimage#<disk>#<slot>" (0 when it names none). */
+static int volume_slot(const char *vol, int *disk)
 {
-    (void)vol; (void)info;
+    const char *p = vol ? strstr(vol, "ezimage#") : NULL;
+    int d, s;
+    if (!p || sscanf(p + 8, "%d#%d", &d, &s) != 2) return 0;
+    *disk = d;
+    return s;
+}
+
+/* A new partition of length bytes at offset when that space is free, else in the first free gap that holds it. */
+static int create_in_gap(int index, uint64_t offset, uint64_t length, int type)
+{
+    part_t p[4];
+    int n = partitions(index, p);
+    uint64_t at = 2048, total = disk_size(index) / SECTOR, c = length / SECTOR;
+    if (offset && create_partition(index, offset, length, type) == SUCCESS) return SUCCESS;
+    for (int i = 0; i <= n; i++) {
+        uint64_t end = i < n ? p[i].start : total;
+        if (end > at && end - at >= c) return create_partition(index, at * SECTOR, length, type);
+        if (i < n) at = (uint64_t)p[i].start + p[i].count;
+    }
+    return FAILURE;
+}
+
+/* Create (length in bytes), delete (the volume's letter goes too) or extend (PartitionLength in MB) a partition. */
+int Partition_Tools_A(const char *dev, const char *vol, uint64_t offset, uint64_t length, vcmd_t cmd)
+{
+    int i = resolve(dev), d = i, slot = volume_slot(vol, &d);
+    part_t p[4];
+    char k[16];
+    if (cmd.code == 0) return i < 0 ? FAILURE : create_in_gap(i, offset, length, cmd.type ? cmd.type : 7);
+    if (!slot) return FAILURE;
+    int n = partitions(d, p);
+    for (int j = 0; j < n; j++) {
+        if (p[j].slot != slot) continue;
+        if (cmd.code == 2) {
+            snprintf(k, sizeof k, "letter%d", slot);
+            kv_set(d, "info", k, NULL);
+            return write_entry(d, slot, 0, 0, 0);
+        }
+        if (cmd.code == 3) {
+            uint64_t limit = j + 1 < n ? p[j + 1].start : disk_size(d) / SECTOR, c = p[j].count + cmd.length * 2048;
+            return p[j].start + c > limit ? FAILURE : write_entry(d, slot, p[j].type, p[j].start, (uint32_t)c);
+        }
+    }
+    return 34;   /* EzImageStatus.Err_NotIplementedYet */
+}
+
+/* Host protected area: SetHPALBA/CreateHPA hide the disk from LBA on ("hpa=" in its .info), RemoveHPA shows it all. */
+typedef struct { int32_t command; uint64_t lba; } hpa_t;
+int HostProtectArrea(const char *dev, hpa_t *cmd, uint64_t lba)
+{
     int i = resolve(dev);
-    return i < 0 ? FAILURE : create_partition(i, offset, length, 7);
+    if (i < 0 || !cmd) return FAILURE;
+    if (cmd->command == 0) kv_set(i, "info", "hpa", NULL);
+    else kv_setint(i, "info", "hpa", (long)lba);
+    return SUCCESS;
 }
 
 typedef void (*migrate_cb)(uint8_t percent, uint8_t partition, uint8_t total);
@@ -1236,6 +1305,59 @@ int SendNew_DD5Command(const char *dev, uint8_t *cmd, uint8_t *status, dd4_cb cb
     if (status) status[0] = (uint8_t)rc;
     if (cb) cb(100, 0);
     return rc;
+}
+
+/* 009 MIVEZO Support's EzMount commands name the DD5 unit ("DupliDisk-5") and its backup volume by letter: the dock
+   disk holding that letter. Command 1 mounts the backup device, 2 dismounts it, 0 runs dock command sub (sub2). */
+static int dd5_dock(char volume)
+{
+    char v[2] = {volume, 0};
+    int d; part_t p;
+    return volume_of_letter(v, &d, &p) == 0 && side_exists(d, "dock") ? d : -1;
+}
+int DD5BackupDeviceControl(const char *dev, char volume, uint8_t device, uint8_t command, uint8_t sub, uint8_t sub2, uint8_t *status)
+{
+    (void)dev; (void)device;
+    int i = dd5_dock(volume), rc;
+    uint8_t buf[SECTOR];
+    if (i < 0) rc = FAILURE;
+    else if (command == 1) rc = dock_command(i, CMD_MOUNT, 0, NULL, buf);
+    else if (command == 2) rc = dock_command(i, CMD_MOUNT, 1, NULL, buf);
+    else rc = dock_command(i, sub, sub2, NULL, buf);
+    if (status) *status = (uint8_t)rc;
+    return rc;
+}
+/* Command 5 uploads a device descriptor: one sector from Buffer written at Lba of the backup device. */
+int DD5BackupDeviceRdWRData(const char *dev, char volume, uint8_t type, uint8_t command, uint32_t lba, uint16_t sectors, uint8_t mode, uint8_t *buf)
+{
+    (void)dev; (void)type; (void)mode; (void)sectors;
+    int i = dd5_dock(volume);
+    if (i < 0 || !buf) return FAILURE;
+    return command == 5 ? rw_disk(i, (uint64_t)lba * SECTOR, buf, SECTOR, 1) : 36;
+}
+
+/* ATA pass-through (009 Passthru). Task registers: feature, count, sector, cylinder low/high, head, command, ...
+   IDENTIFY DEVICE (ECh) fills the 512-byte buffer from the disk (serial, firmware, model, LBA28 and LBA48
+   sizes); SLEEP and STANDBY IMMEDIATE are accepted; any other command is aborted. */
+int SATA_ATA_PassThru(const char *dev, const uint8_t *regs, uint8_t *buf)
+{
+    int i = resolve(dev);
+    char v[200];
+    if (i < 0 || !regs || !buf) return FAILURE;
+    if (regs[6] == 0xE6 || regs[6] == 0xE0) return SUCCESS;
+    if (regs[6] != 0xEC) return 36;   /* Err_UtilityCommandNotSupported */
+    uint64_t sectors = disk_size(i) / SECTOR;
+    memset(buf, 0, SECTOR);
+    buf[0] = 0x40;                                      /* word 0: fixed drive */
+    if (!kv_get(i, "info", "serial", v, sizeof v)) snprintf(v, sizeof v, "IMG%08X", disk_signature(i));
+    ata_string(buf + 20, 21, v);                        /* words 10-19 */
+    ata_string(buf + 46, 9, "5.0.0.1");                 /* words 23-26 */
+    ata_string(buf + 54, 41, kv_get(i, "info", "product", v, sizeof v) ? v : "Image Disk");   /* words 27-46 */
+    buf[99] = 0x02;                                     /* word 49: LBA */
+    put32(buf + 120, sectors > 0x0FFFFFFF ? 0x0FFFFFFF : (uint32_t)sectors);   /* words 60-61 */
+    buf[167] = 0x04;                                    /* word 83: 48-bit addresses */
+    put64(buf + 200, sectors);                          /* words 100-103 */
+    return SUCCESS;
 }
 
 /* The dock's EzTouch button: pressed once when the dock file says "eztouch=1". */
@@ -1357,6 +1479,16 @@ int GetVirtualDiskDriveLetter(const char *dev, char *letter)
     return SUCCESS;
 }
 
+/* The volume a restore point's image was taken of: an image file is named by its volume's letter
+   ("C.vhd", snapshots "C_1.snp"), which is what Letter gets. */
+int Get_VhdFileSourceVolume(const char *catalog, const char *vhd, char *letter)
+{
+    (void)catalog;
+    if (!vhd || !letter || !((vhd[0] | 0x20) >= 'a' && (vhd[0] | 0x20) <= 'z')) return FAILURE;
+    *letter = (char)(vhd[0] & ~0x20);
+    return SUCCESS;
+}
+
 /* For the virtdisk stand-in: attach and detach by file. */
 int EzImageAttachVhd(const char *file) { return attach_vhd(file); }
 int EzImageDetachDisk(int index)
@@ -1446,4 +1578,111 @@ int BitMapDump_B(const char *dev, const char *bitmap)
     }
     fclose(out);
     return rc;
+}
+
+/* 009 Disk_Properties: the partition count and disk signature, and entry `partition` (in disk order)
+   as a 28-byte PARTITION_INFORMATION: offset u64, size u64, hidden sectors, number, type, boot,
+   recognized, rewrite. */
+int GetDriveLayOutInformation(const char *dev, uint32_t *count, uint32_t *signature, uint32_t partition, uint8_t *buf)
+{
+    part_t p[4];
+    int i = resolve(dev);
+    if (i < 0) return FAILURE;
+    int n = partitions(i, p);
+    *count = (uint32_t)n;
+    *signature = disk_signature(i);
+    if (partition >= (uint32_t)n) return SUCCESS;
+    memset(buf, 0, 28);
+    put64(buf, (uint64_t)p[partition].start * SECTOR);
+    put64(buf + 8, (uint64_t)p[partition].count * SECTOR);
+    put32(buf + 16, p[partition].start);
+    put32(buf + 20, (uint32_t)p[partition].slot);
+    buf[24] = p[partition].type;
+    buf[25] = p[partition].boot == 0x80;
+    buf[26] = 1;
+    return SUCCESS;
+}
+
+/* ---------- snapshot files (009 Snap Merger) ---------- */
+
+/* A snapshot ".snp" holds an image's changed sectors as a dynamic VHD: a copy of the footer at 0, the
+   dynamic header ("cxsparse") where the footer's data offset points (big-endian: table offset at 16,
+   table entries at 28, block size at 32), the block allocation table (big-endian sector offsets,
+   FFFFFFFF unused), and per allocated block a sector bitmap (set bit, high bit first: sector changed)
+   padded to whole sectors, then the block's sectors. Merging copies the changed sectors into the fixed
+   VHD's data at the same place. */
+static uint32_t be32(const uint8_t *p) { return (uint32_t)p[0] << 24 | p[1] << 16 | p[2] << 8 | p[3]; }
+static uint64_t be64(const uint8_t *p) { return (uint64_t)be32(p) << 32 | be32(p + 4); }
+typedef struct { uint64_t table; uint32_t entries, block, bitmap; } snap_t;
+
+static int snap_open(const char *file, snap_t *s, uint8_t *hdr)
+{
+    uint8_t f[SECTOR];
+    if (!file || rw_file(file, 0, f, SECTOR, 0) || memcmp(f, "conectix", 8)) return FAILURE;
+    if (rw_file(file, be64(f + 16), hdr, 1024, 0) || memcmp(hdr, "cxsparse", 8)) return FAILURE;
+    s->table = be64(hdr + 16); s->entries = be32(hdr + 28); s->block = be32(hdr + 32);
+    s->bitmap = (s->block / SECTOR / 8 + SECTOR - 1) / SECTOR * SECTOR;
+    return s->block ? SUCCESS : FAILURE;
+}
+static uint32_t snap_entry(const char *file, const snap_t *s, uint32_t index)
+{
+    uint8_t b[4];
+    return index >= s->entries || rw_file(file, s->table + 4ull * index, b, 4, 0) ? 0xFFFFFFFFu : be32(b);
+}
+
+/* Offsets in the dynamic header of its fields (VHD_DynamicBuffer); for Footer the caller reads the table's entry count. */
+int GetVhdDynamicDiskOffset(int type)
+{
+    static const int off[18] = {0, 8, 16, 24, 28, 32, 36, 40, 56, 64, 576, 600, 624, 648, 672, 696, 720, 744};
+    return type == 18 ? 28 : type >= 0 && type < 18 ? off[type] : 0;
+}
+
+/* VhdDataType: 0 footer, 1 and 8 (HeaderFooter) the dynamic header, 6 the table (entries in host order),
+   7 sectors of the file at byte offset lba (blocks of them, at least one). */
+int GetVhdFileSpecificData(int type, int64_t lba, int blocks, uint8_t *buf, const char *file)
+{
+    snap_t s;
+    uint8_t hdr[1024];
+    if (!buf || snap_open(file, &s, hdr)) return FAILURE;
+    switch (type) {
+    case 0: return rw_file(file, 0, buf, SECTOR, 0);
+    case 1: case 8: memcpy(buf, hdr, 1024); return SUCCESS;
+    case 6: for (uint32_t k = 0; k < s.entries; k++) put32(buf + 4 * k, snap_entry(file, &s, k)); return SUCCESS;
+    case 7: return rw_file(file, (uint64_t)lba, buf, (uint32_t)(blocks > 0 ? blocks : 1) * SECTOR, 0);
+    default: return 34;
+    }
+}
+
+/* Changed sectors of block index (merge: copied into the VHD when vhd is given); returns their count or -1. */
+static int snap_block(const char *vhd, const char *snp, uint32_t index)
+{
+    snap_t s;
+    uint8_t hdr[1024], *map, sec[SECTOR];
+    uint32_t e;
+    int n = 0;
+    if (snap_open(snp, &s, hdr)) return -1;
+    if ((e = snap_entry(snp, &s, index)) == 0xFFFFFFFFu) return 0;
+    map = malloc(s.bitmap);
+    if (rw_file(snp, (uint64_t)e * SECTOR, map, s.bitmap, 0)) { free(map); return -1; }
+    for (uint32_t k = 0; k < s.block / SECTOR; k++) {
+        if (!(map[k / 8] & (0x80 >> (k % 8)))) continue;
+        n++;
+        if (vhd && (rw_file(snp, (uint64_t)e * SECTOR + s.bitmap + (uint64_t)k * SECTOR, sec, SECTOR, 0) ||
+                    rw_file(vhd, (uint64_t)index * s.block + (uint64_t)k * SECTOR, sec, SECTOR, 1))) { n = -1; break; }
+    }
+    free(map);
+    return n;
+}
+int GetTotalModifiedBlocks(const char *vhd, const char *snp, uint32_t index) { (void)vhd; return snap_block(NULL, snp, index); }
+int Merge_Vhd_Snap_One_BlockOfData(const char *vhd, const char *snp, uint32_t index)
+{
+    return is_fixed_vhd(vhd) && snap_block(vhd, snp, index) >= 0 ? SUCCESS : FAILURE;
+}
+int Merge_Vhd_Snap_All_BlockOfData(const char *vhd, const char *snp)
+{
+    snap_t s;
+    uint8_t hdr[1024];
+    if (!is_fixed_vhd(vhd) || snap_open(snp, &s, hdr)) return FAILURE;
+    for (uint32_t k = 0; k < s.entries; k++) if (snap_block(vhd, snp, k) < 0) return FAILURE;
+    return SUCCESS;
 }

@@ -5,7 +5,7 @@ Imports Xunit
 ' The Utility program's jobs as its start list and menus run them (009's General form).
 Public Class EzUtilitiesTests
 
-    Const Data As String = "/tmp/suite-servers"
+    Friend Const Data As String = "/tmp/suite-servers"
 
     Shared Sub New()
         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
@@ -18,13 +18,13 @@ Public Class EzUtilitiesTests
         combo.SelectedItem = text
     End Sub
 
-    Private Shared Function Friendly(target As Object, name As String) As Object
+    Friend Shared Function Friendly(target As Object, name As String) As Object
         Return target.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(target)
     End Function
 
     ' Runs act; every form it opens, modal or not, is recorded by type name and closed (a few ticks
     ' after it appears, so a dialog is in its modal loop by then).
-    Private Shared Function FormsOpenedBy(act As Action) As List(Of String)
+    Friend Shared Function FormsOpenedBy(act As Action) As List(Of String)
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim seen As New Dictionary(Of Form, Integer)
         Dim opened As New List(Of String)
@@ -351,7 +351,7 @@ Public Class EzUtilitiesTests
     End Sub
 
     ' Runs act; when a form of the named type shows, answer is run on it once.
-    Private Shared Sub Answering(formType As String, answer As Action(Of Form), act As Action)
+    Friend Shared Sub Answering(formType As String, answer As Action(Of Form), act As Action)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick,
             Sub()
