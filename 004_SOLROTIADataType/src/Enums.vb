@@ -838,6 +838,8 @@ Public Class Enums
         BestRemoval = QuickRemoval
         PerformanceRemoval = Performance
         Removal = QuickRemoval
+        quick_removal = QuickRemoval
+        better_performance = Performance
     End Enum
 
 #End Region
@@ -991,6 +993,8 @@ Public Class Enums
         Primary
         RecoveryWizard1
         SafeZone
+        EzGood_OEM
+        EzMig = EzMigration
     End Enum
 
 

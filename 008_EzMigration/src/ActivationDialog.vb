@@ -18,6 +18,10 @@ Public Class ActivationDialog
         dlg.Close()
         Return result
     End Function
+    ''' <summary>Asks again for this run's licence, over the main window.</summary>
+    Public Shared Function ShowActivationDialog() As Licensing.Licensing.ActivationStatus
+        Return ShowActivationDialog(MainWindow, LicenseSystem)
+    End Function
     ''' <summary>
     ''' Hides Form.ShowDialog and returns the shared status instead of a DialogResult. The form has
     ''' no control box, so only the click handlers close it, and each sets the status first, except
@@ -35,7 +39,7 @@ Public Class ActivationDialog
         Try
             ResisterRunningDemo()
             Me.SendToBack()
-            System.Diagnostics.Process.Start("IExplore", Tutorial)
+            System.Diagnostics.Process.Start("IExplore", DirectoryDemo)
         Catch ex As Exception
 
         End Try

@@ -152,7 +152,7 @@ Public Class BCDEdit
         OpenFileDialog1.CheckPathExists = True
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = "All files (*.txt)|*.txt"
-        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Return
+        If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Return
         If OpenFileDialog1.FileName <> "" Then
             CBSourceDevice.Text = OpenFileDialog1.FileName
             If File.Exists(OpenFileDialog1.FileName) Then
@@ -184,7 +184,7 @@ Public Class BCDEdit
         OpenFileDialog1.CheckPathExists = True
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = "All files (*.txt)|*.txt"
-        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Return
+        If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Return
         If OpenFileDialog1.FileName <> "" Then
             CBTargetDevice.Text = OpenFileDialog1.FileName
             If File.Exists(OpenFileDialog1.FileName) Then
@@ -419,7 +419,7 @@ Public Class BCDEdit
         OpenFileDialog1.CheckPathExists = True
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = "All files (*.*)|*.*"
-        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Return
+        If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Return
         Dim p_vol As String = """" + OpenFileDialog1.FileName + """"
 
         ' The output file name comes from the first character of the source combo text.

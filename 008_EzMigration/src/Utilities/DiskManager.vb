@@ -17,8 +17,8 @@ Public Class DiskManager
     Private Shared ReadOnly DISKPART_PATH As String = Path.Combine(Environment.SystemDirectory, "diskpart.exe")
     ' Represents the secondary path to DiskPart for Windows 2000
     Private Shared ReadOnly DISKPART_ALT_PATH As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles), "Resource Kit" & Path.DirectorySeparatorChar & "diskpart.exe")
-    ' Represents the system volume (usually C:\)
-    Private Shared ReadOnly SYSTEM_VOLUME As String = Path.GetPathRoot(Environment.SystemDirectory).Replace(Path.DirectorySeparatorChar, "")
+    ' Represents the system volume (usually C:; empty under Mono, where the system directory is "")
+    Private Shared ReadOnly SYSTEM_VOLUME As String = Path.GetPathRoot(Environment.SystemDirectory & Path.DirectorySeparatorChar).Replace(Path.DirectorySeparatorChar, "")
 
     Public Shared Function GetDisks() As DiskDrive()
         Dim disks As New ArrayList
@@ -1643,7 +1643,7 @@ Public Class DiskManager
 
             'Get device information
             Try
-                GlobalModule.drivesList = DiskDrive.GetDiskDrives(Enums.ProductsType.EzMigrate, True)
+                GlobalModule.drivesList = SOLROTIA.DataType.DiskDrive.GetDiskDrives(Enums.ProductsType.EzMigrate, True)
                 Application.DoEvents()
 
             Catch ex As Exception
@@ -2293,7 +2293,7 @@ Public Class DiskManager
         Return String.Empty
     End Function
     Public Shared Sub reconnectDevice()
-        GlobalModule.drivesList = DiskDrive.GetDiskDrives(Enums.ProductsType.EzMigrate, True)
+        GlobalModule.drivesList = SOLROTIA.DataType.DiskDrive.GetDiskDrives(Enums.ProductsType.EzMigrate, True)
         ' Assumes at least two listed drives, with the second as source and the first as target.
         GlobalModule.SourceDrive = GlobalModule.drivesList(1)
         GlobalModule.targetDrive = GlobalModule.drivesList(0)
