@@ -14,7 +14,7 @@ Partial Public Class MainWindow
 
     Private Const VOLUME_HEADER_HEIGHT As Integer = 14
 
-    Private Sub btnCopyDriveYes_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCopyDriveYes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCopyDriveYes.Click
         PanelCopyDrive_ShowConfirmation(False)
 
         ' Without activation or full demo, the copy only goes ahead if the dialog returns

@@ -328,7 +328,7 @@ Partial Public Class MainWindow
     ''' Runs on the BackgroundWorker thread. The argument is "source@target" as built by the copy
     ''' loop, so the second part is the target drive letter.
     ''' </summary>
-    Private Sub EzFileCopy_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub EzFileCopy_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles EzFileCopy.DoWork
         Dim DriveString = e.Argument.ToString
         Dim splitDrive() = DriveString.Split("@")
         Dim SourceDrive = splitDrive(0)
@@ -402,7 +402,7 @@ Partial Public Class MainWindow
 
     End Function
 
-    Private Sub btnCopyDriveNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCopyDriveNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopyDriveNo.Click
 
         PanelCopyDrive_ShowConfirmation(False)
 
@@ -488,7 +488,7 @@ Partial Public Class MainWindow
 
     End Sub
 
-    Private Sub btnCheckForUpdates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCheckForUpdates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckForUpdates.Click
 
         Dim UpdateForm As New UpdateForm
         ' The form is shown before the check starts, so it is visible while the check runs.
@@ -520,7 +520,7 @@ Partial Public Class MainWindow
 
     End Sub
 
-    Private Sub picSendLogs_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picSendLogs_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picSendLogs.MouseClick
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dim Logs As LogsWizard.Support = New LogsWizard.Support
@@ -529,7 +529,7 @@ Partial Public Class MainWindow
 
     End Sub
 
-    Private Sub cmbVersionComponents_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbVersionComponents_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbVersionComponents.SelectedIndexChanged
 
         lblVersion.Text = (cmbVersionComponents.SelectedValue)
 
@@ -598,7 +598,7 @@ Partial Public Class MainWindow
 
     End Sub
 
-    Private Sub btnPromptToProceedYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPromptToProceedYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPromptToProceedYes.Click
 
         PanelHomeScreen_DisplayPrompt(False)
 
@@ -606,7 +606,7 @@ Partial Public Class MainWindow
 
     End Sub
 
-    Private Sub btnPromptToProceedNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPromptToProceedNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPromptToProceedNo.Click
 
         PanelHomeScreen_DisplayPrompt(False)
 

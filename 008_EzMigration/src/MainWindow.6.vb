@@ -411,6 +411,7 @@ Partial Public Class MainWindow
 
       ' Set the drag handler for all volume labels
       AddHandler hdr.MouseEnter, AddressOf VolumeLabel_MouseEnter
+      AddHandler hdr.MouseClick, AddressOf VolumeLabel_MouseClick
 
       ' Only movable volumes get the drag cursor and MouseDown handler, so a drag can start only
       ' from them. Each build attaches handlers to newly created controls.

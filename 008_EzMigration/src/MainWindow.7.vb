@@ -88,7 +88,7 @@ Partial Public Class MainWindow
 
     End Sub
 
-    Private Sub btnConvertToNTFS_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnConvertToNTFS_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnConvertToNTFS.Click
         ClosePopup()
 
         Dim leftVolume As UltraLabel = DirectCast(pnlPartitionManagerContextMenu.Tag, UltraLabel)

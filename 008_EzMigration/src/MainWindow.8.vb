@@ -134,11 +134,11 @@ Partial Public Class MainWindow
 
 #Region " Panel Manage Partitions Confirmation "
 
-    Private Sub btnManagePartitionsYes_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnManagePartitionsYes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnManagePartitionsYes.Click
         ContinueWithDisManagerRequest()
     End Sub
 
-    Private Sub btnManagePartitionsNo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnManagePartitionsNo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnManagePartitionsNo.Click
         QuitDisManagerRequest()
     End Sub
 
@@ -200,7 +200,7 @@ Partial Public Class MainWindow
 #Region " Panel Edit Partitions "
 
 #Region " Explorer Bar "
-    Private Sub btnCreateNewPartition_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnCreateNewPartition_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCreateNewPartition.Click
         Dim l As Volume = CType(sender.Tag, Volume)
         Dim wizard As New DiskManagerWizard
         DiskManagerWizard.CreateNewPartition(l)
@@ -211,7 +211,7 @@ Partial Public Class MainWindow
 
 #Region " Context Menu "
 
-    Private Sub BtnMoveVolumeToTheLeft_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BtnMoveVolumeToTheLeft_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnMoveVolumeToTheLeft.Click
         ClosePopup()
         pnlPartitionManagerContextMenu.Enabled = False
         Dim contextVolume As UltraLabel = CType(pnlPartitionManagerContextMenu.Tag, UltraLabel)
@@ -285,7 +285,7 @@ Partial Public Class MainWindow
         DisableNonActiveDiskGroupBoxes(GetDiskForVolumeLabel(contextVolume).DiskIndex)
         FocusNavButton(NavButtons.Cancel)
     End Sub
-    Private Sub BtnMoveVolumeToTheRight_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BtnMoveVolumeToTheRight_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnMoveVolumeToTheRight.Click
         ClosePopup()
         pnlPartitionManagerContextMenu.Enabled = False
 
@@ -501,7 +501,7 @@ Partial Public Class MainWindow
         pnlConfirmCancel.Show()
     End Sub
 
-    Private Sub btnCancelYes_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnCancelYes_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancelYes.Click
         pnlConfirmCancel.Hide()
         ProgressPercent = 0
         DisableNavButton(NavButtons.Cancel)
@@ -517,7 +517,7 @@ Partial Public Class MainWindow
 
 
     End Sub
-    Private Sub btnCancelNo_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnCancelNo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancelNo.Click
         pnlConfirmCancel.Hide()
     End Sub
 

@@ -177,6 +177,7 @@ Namespace Infragistics.Win.UltraWinExplorerBar
 
         Public Event SelectedGroupChanging As EventHandler(Of CancelableGroupEventArgs)
         Public Event ActiveGroupChanged As EventHandler(Of GroupEventArgs)
+        Public Event GroupClick As EventHandler(Of GroupEventArgs)
 
         Public Sub New()
             Groups = New GroupsCollection(Me)
@@ -184,6 +185,7 @@ Namespace Infragistics.Win.UltraWinExplorerBar
 
         ''' <summary>A click on a header: SelectedGroupChanging may cancel it.</summary>
         Friend Sub SelectGroup(group As UltraExplorerBarGroup)
+            RaiseEvent GroupClick(Me, New GroupEventArgs(group))
             If group Is _selected Then
                 ActiveGroup = group
                 Return

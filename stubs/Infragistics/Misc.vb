@@ -256,13 +256,38 @@ Namespace Infragistics.Win.Misc
     End Class
 
     ''' <summary>Shows a control as a pop-up.</summary>
+    ''' <summary>Shows its PopupControl at the mouse pointer, inside the control's parent, until Close.</summary>
     Public Class UltraPopupControlContainer
         Inherits Component
+
+        Public Property PopupControl As Control
 
         Public Sub New()
         End Sub
         Public Sub New(container As IContainer)
             container.Add(Me)
+        End Sub
+
+        Public ReadOnly Property IsDisplayed As Boolean
+            Get
+                Return PopupControl IsNot Nothing AndAlso PopupControl.Visible
+            End Get
+        End Property
+
+        Public Sub Show()
+            If PopupControl Is Nothing Then Return
+            If PopupControl.Parent IsNot Nothing Then
+                Dim p As Point = PopupControl.Parent.PointToClient(Cursor.Position)
+                p.X = Math.Max(0, Math.Min(p.X, PopupControl.Parent.ClientSize.Width - PopupControl.Width))
+                p.Y = Math.Max(0, Math.Min(p.Y, PopupControl.Parent.ClientSize.Height - PopupControl.Height))
+                PopupControl.Location = p
+            End If
+            PopupControl.Visible = True
+            PopupControl.BringToFront()
+        End Sub
+
+        Public Sub Close()
+            If PopupControl IsNot Nothing Then PopupControl.Visible = False
         End Sub
     End Class
 
