@@ -32,6 +32,7 @@ Partial Public Class MainWindow
         FormSize = Me.Size
         LoadPanel(PanelHomeScreen)
         InitializeEzMigration()
+        MessageQueueTimer.Start()
     End Sub
 
     Private Sub UnhandledExceptionHandler(ByVal sender As Object, ByVal e As UnhandledExceptionEventArgs)

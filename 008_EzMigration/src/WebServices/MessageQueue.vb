@@ -1,8 +1,9 @@
 Namespace WebServices
 
     ''' <summary>
-    ''' Asks the message service for today's EzMigration messages every time the main window's
-    ''' message timer ticks, and shows each message it has not shown yet as a corner toast.
+    ''' Asks the message service for today's EzMigration messages at start-up and then every time
+    ''' the main window's message timer ticks, and shows each message it has not shown yet as a
+    ''' corner toast.
     ''' </summary>
     Public Class MessageQueue
         Private Const PRODUCT_NAME As String = "EzMigration"
@@ -12,7 +13,6 @@ Namespace WebServices
 
         Public Shared Sub StartCheckingForMessages()
             CheckForMessages()
-            MainWindow.MessageQueueTimer.Start()
         End Sub
 
         ''' <summary>Sends one request at a time; the answer arrives on the calling (UI) thread.</summary>

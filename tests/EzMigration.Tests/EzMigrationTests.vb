@@ -1,0 +1,252 @@
+Imports EzMigration.Utilities
+Imports Infragistics.Win.Misc
+Imports Xunit
+
+' Runs 008's jobs through its own forms as the program starts them, answering the dialogs the way
+' a user would. The licence stand-in answers as an unactivated trial throughout.
+Public Class EzMigrationTests
+    Implements IDisposable
+    Const Key As String = "Software\SOLROTIA\EzMigration"
+    Const All As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
+    ReadOnly Clicked As New List(Of String)
+    Private Answers As New Queue(Of String)
+    WithEvents DialogTimer As New Timer With {.Interval = 200}
+
+    ' Mono keeps HKLM in files: this test domain gets a store of its own, so the keys below
+    ' meet no other test's.
+    Shared Sub New()
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", IO.Path.Combine(IO.Path.GetTempPath(), "EzMigration.Tests.registry"))
+    End Sub
+
+    ' The keys the installer leaves: the program's key with its folder and preferences, and a
+    ' registration that was already submitted.
+    Sub New()
+        Dim k As RegistryKey = Registry.LocalMachine.CreateSubKey(Key)
+        k.SetValue("INSTALLDIR", Application.StartupPath & IO.Path.DirectorySeparatorChar)
+        k.CreateSubKey("Preferences").Close()
+        Dim r As RegistryKey = k.CreateSubKey("EzRegistration")
+        r.SetValue("Submit", "Yes")
+        r.Close()
+        k.Close()
+        DialogTimer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DialogTimer.Dispose()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Close()
+        Next
+        Registry.LocalMachine.DeleteSubKeyTree(Key, False)
+    End Sub
+
+    ' Calls a member of any access; Integer arguments become the enum a parameter asks for.
+    Shared Function Inv(o As Object, name As String, ParamArray args() As Object) As Object
+        Dim m As MethodInfo = o.GetType.GetMethod(name, All)
+        Dim ps() As ParameterInfo = m.GetParameters()
+        For i As Integer = 0 To args.Length - 1
+            Dim pt As Type = If(ps(i).ParameterType.IsByRef, ps(i).ParameterType.GetElementType(), ps(i).ParameterType)
+            If pt.IsEnum AndAlso TypeOf args(i) Is Integer Then args(i) = [Enum].ToObject(pt, args(i))
+        Next
+        Return m.Invoke(o, args)
+    End Function
+
+    Shared Function Mem(o As Object, name As String) As Object
+        Dim f As FieldInfo = o.GetType.GetField(name, All)
+        If f IsNot Nothing Then Return f.GetValue(o)
+        Return o.GetType.GetProperty(name, All).GetValue(o)
+    End Function
+
+    Shared Sub SetMem(o As Object, name As String, value As Object)
+        o.GetType.GetField(name, All).SetValue(o, value)
+    End Sub
+
+    Shared Function Ctl(Of T As Control)(f As Control, name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    ' Presses the next answer's button on whichever of the program's dialogs is open.
+    Private Sub DialogTimer_Tick(sender As Object, e As EventArgs) Handles DialogTimer.Tick
+        If Answers.Count = 0 Then Return
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Visible AndAlso (TypeOf f Is ActivationDialog OrElse TypeOf f Is TechSupportForm) Then
+                Dim answer As String = Answers.Dequeue()
+                If answer.Contains("=") Then
+                    For Each field As String In answer.Split(";"c)
+                        Ctl(Of Control)(f, field.Split("="c)(0)).Text = field.Split("="c)(1)
+                    Next
+                    answer = Answers.Dequeue()
+                End If
+                Clicked.Add(f.GetType.Name & "." & answer)
+                Ctl(Of Button)(f, answer).PerformClick()
+                Return
+            End If
+        Next
+    End Sub
+
+    ' Starts the main window as My.Application does (Load runs the start-up) and answers the
+    ' activation dialog with the given buttons.
+    Private Function Start(ParamArray buttons() As String) As MainWindow
+        For Each b As String In buttons
+            Answers.Enqueue(b)
+        Next
+        Dim w As New MainWindow
+        w.Show()
+        Application.DoEvents()
+        Return w
+    End Function
+
+    Private Shared Function NavStates(w As MainWindow) As String
+        Return String.Join(",", {"btnBack", "btnCancel", "btnForward"}.Select(Function(n) Ctl(Of Control)(w, n).Enabled.ToString()))
+    End Function
+
+#Region "Jobs"
+    <Fact>
+    Public Sub StartUp_UnactivatedTrial_RefusesTheLicence_DemoGoesOnToTheHomeScreen()
+        Dim w As MainWindow = Start("btnEnterLicense", "btnDemo")
+
+        Assert.Equal({"ActivationDialog.btnEnterLicense", "ActivationDialog.btnDemo"}, Clicked)
+        Assert.False(GlobalModule.LicenseSystem.IsActivated)
+        Assert.Equal("Yes", Registry.LocalMachine.OpenSubKey(Key).GetValue("Activation Attempt"))
+        Assert.Same(Ctl(Of Panel)(w, "PanelHomeScreen"), Mem(w, "_CurrentPanel"))
+        Assert.Equal("False,False,False", NavStates(w))
+    End Sub
+
+    <Fact>
+    Public Sub StartUp_WithoutRegistration_AsksForIt_AndRecordsTheRegistration()
+        Registry.LocalMachine.OpenSubKey(Key, True).DeleteSubKeyTree("EzRegistration")
+        Start("txtFirstName=Ann;txtLastName=Lee;txtEmailAddress=ann@example.com", "btnOK", "btnDemo")
+
+        Assert.Equal({"TechSupportForm.btnOK", "ActivationDialog.btnDemo"}, Clicked)
+        Dim r As RegistryKey = Registry.LocalMachine.OpenSubKey(Key & "\EzRegistration")
+        Assert.Equal("Ann Lee", r.GetValue("Name"))
+        Assert.Equal("ann@example.com", r.GetValue("Email"))
+    End Sub
+
+    <Fact>
+    Public Sub Progress_CancelAsksFirst_YesStopsTheCopy()
+        Dim w As MainWindow = Start("btnDemo")
+        Inv(w, "StartProgressMonitor", 1, True)
+        Assert.Same(Ctl(Of Panel)(w, "PanelProgress"), Mem(w, "_CurrentPanel"))
+        Assert.Equal("False,True,False", NavStates(w))
+        Assert.False(Ctl(Of Control)(w, "ebExplorer").Enabled)
+
+        Ctl(Of Button)(w, "btnCancel").PerformClick()
+        Assert.True(Ctl(Of Panel)(w, "pnlConfirmCancel").Visible)
+        Ctl(Of Button)(w, "btnCancelYes").PerformClick()
+
+        Assert.False(Ctl(Of Panel)(w, "pnlConfirmCancel").Visible)
+        Assert.True(CBool(Mem(w, "_OperationCancelled")))
+        Assert.True(GlobalModule.CancelImageRequest)
+        Assert.Equal("False,False,False", NavStates(w))
+    End Sub
+
+    <Fact>
+    Public Sub ExplorerBar_OverviewGroup_ReturnsToTheHomeScreen()
+        Dim w As MainWindow = Start("btnDemo")
+        Inv(w, "StartProgressMonitor", 1, False)
+        Inv(w, "StopProgressMonitor")
+        Ctl(Of Control)(w, "ebExplorer").Controls.OfType(Of Button).First(Function(b) b.Text = "Overview").PerformClick()
+        Assert.Same(Ctl(Of Panel)(w, "PanelHomeScreen"), Mem(w, "_CurrentPanel"))
+        Assert.True(Ctl(Of Panel)(w, "PanelHomeScreen").Visible)
+        Assert.False(Ctl(Of Panel)(w, "PanelProgress").Visible)
+    End Sub
+#End Region
+
+#Region "Registration checks"
+    <Theory>
+    <InlineData("Ann", "Lee", "ann@example.com", True)>
+    <InlineData("Ann", "Lee", "", False)>
+    <InlineData("Ann", "Lee", "ann@example", False)>
+    <InlineData("", "Lee", "ann@example.com", False)>
+    Public Sub Registration_OkOnlyWithBothNamesAndAValidEmail(first As String, last As String, email As String, ok As Boolean)
+        Dim f As New TechSupportForm
+        Ctl(Of Control)(f, "txtFirstName").Text = first
+        Ctl(Of Control)(f, "txtLastName").Text = last
+        Ctl(Of Control)(f, "txtEmailAddress").Text = "x"
+        Ctl(Of Control)(f, "txtEmailAddress").Text = email
+        Assert.Equal(ok, Ctl(Of Control)(f, "btnOK").Enabled)
+        Assert.Equal(ok, CBool(Inv(f, "IsFormValidated")))
+        Assert.Equal(If(ok, "Ann Lee", " "), GlobalModule.ResisteredUserName)
+    End Sub
+#End Region
+
+#Region "Disk map rules"
+    ' A volume label as the disk map builds it: label in a layout panel in a container in the disk's
+    ' group box, whose Tag is the disk.
+    Private Shared Function VolumeLabel(disk As DiskDrive, v As Volume, Optional width As Integer = 100) As UltraLabel
+        Dim box As New UltraExpandableGroupBox With {.Tag = disk}
+        Dim container As New UltraExpandableGroupBoxPanel
+        Dim layout As New Panel With {.Width = 1000}
+        Dim lbl As New UltraLabel With {.Tag = v, .Width = width, .Name = "lblVolume" & v.VolumeID}
+        box.Controls.Add(container)
+        container.Controls.Add(layout)
+        layout.Controls.Add(lbl)
+        Return lbl
+    End Function
+
+    Private Shared Function Vol(id As Integer, format As String, sizeGB As Double, Optional extendedGB As Double = 0) As Volume
+        Return New Volume With {.VolumeID = id, .Format = format, .SizeGB = sizeGB, .SizeMB = sizeGB * 1024,
+                                .InExtendedPartition = extendedGB > 0, .ExtendedVolumeSizeGB = extendedGB, .DriveLetter = ""}
+    End Function
+
+    <Theory>
+    <InlineData("NTFS", 10, "Unallocated ", 20, 0, True)>
+    <InlineData("NTFS", 10, "Unallocated ", 10, 0, False)>
+    <InlineData("NTFS", 10, "NTFS", 20, 0, False)>
+    <InlineData("NTFS", 10, "Unallocated", 20, 0, False)>
+    <InlineData("NTFS", 10, "Unallocated ", 20, 30, False)>
+    Public Sub VolumeDrop_OnlyOntoLargerUnallocatedSpaceOfTheSameDisk(srcFormat As String, srcGB As Double, dstFormat As String, dstGB As Double, srcExtendedGB As Double, accepted As Boolean)
+        Dim w As New MainWindow
+        Dim disk As New DiskDrive With {.DiskIndex = 0}
+        Dim src As UltraLabel = VolumeLabel(disk, Vol(0, srcFormat, srcGB, srcExtendedGB))
+        Dim dst As UltraLabel = VolumeLabel(disk, Vol(1, dstFormat, dstGB))
+        Assert.Equal(accepted, CBool(Inv(w, "CanAcceptVolumeDrop", src, dst)))
+    End Sub
+
+    <Fact>
+    Public Sub VolumeDrop_NeverOntoItselfOrAnotherDisk()
+        Dim w As New MainWindow
+        Dim space As Volume = Vol(1, "Unallocated ", 20)
+        Dim src As UltraLabel = VolumeLabel(New DiskDrive With {.DiskIndex = 0}, Vol(1, "NTFS", 10))
+        Assert.False(CBool(Inv(w, "CanAcceptVolumeDrop", src, VolumeLabel(New DiskDrive With {.DiskIndex = 0}, space))))
+        space.VolumeID = 2
+        Assert.False(CBool(Inv(w, "CanAcceptVolumeDrop", src, VolumeLabel(New DiskDrive With {.DiskIndex = 1}, space))))
+    End Sub
+
+    ' Expanding by the slider: the left volume gains what the right one loses, in pixels and in
+    ' whole 8 MB steps of the right volume's sectors; at the slider's end the pending addition is 0.
+    <Fact>
+    Public Sub Expand_SliderMovesSizeFromTheRightVolume_InWhole8MBSteps()
+        Dim w As New MainWindow
+        Dim disk As New DiskDrive With {.DiskIndex = 0, .GUID = "{disk-0}"}
+        Dim native As New SOLROTIA.DataType.DiskDrive With {.Guid = "{disk-0}", .BytesPerSector = 512}
+        native.m_DeviceLayout = New SOLROTIA.DataType.DeviceLayOut
+        native.m_DeviceLayout.m_UnitInfo = New SOLROTIA.DataType.DeviceLayOut.UnitLayOut(1) {}
+        native.DeviceLayOut.Size(1) = 2097152UL
+        GlobalModule.drivesList = {native}
+        Dim left As UltraLabel = VolumeLabel(disk, Vol(0, "NTFS", 2), 200)
+        Dim right As UltraLabel = VolumeLabel(disk, Vol(1, "Unallocated ", 1), 300)
+        right.Parent.Controls.Remove(right)
+        left.Parent.Controls.Add(right)
+        SetMem(w, "_LeftVolumeLabel", left)
+        SetMem(w, "_RightVolumeLabel", right)
+        SetMem(w, "_LeftVolumeBaseWidth", 200)
+        SetMem(w, "_RightVolumeBaseWidth", 300)
+        Dim slider As TrackBar = Ctl(Of TrackBar)(w, "tbPartitionExpander")
+        slider.Tag = "Expend Partition"
+
+        slider.Value = 40
+        Assert.Equal(320, left.Width)
+        Assert.Equal(180, right.Width)
+        Assert.Equal(408L, CLng(Mem(w, "volumeSizeAdditionMB")))
+        Assert.Equal(408.0, CDbl(Mem(w, "_VolumeSizeAdditionMB")))
+        Assert.StartsWith("2.40 GB", left.Text)
+
+        slider.Value = slider.Maximum
+        Assert.Equal(0, right.Width)
+        Assert.Equal(1024L, CLng(Mem(w, "volumeSizeAdditionMB")))
+        Assert.Equal(0.0, CDbl(Mem(w, "_VolumeSizeAdditionMB")))
+    End Sub
+#End Region
+
+End Class
