@@ -122,6 +122,26 @@ Public Class EzMigrationTests
         Assert.Equal("ann@example.com", r.GetValue("Email"))
     End Sub
 
+    ' After a copy that needs a reboot the program is set to start again with 0; started so, it
+    ' takes that entry away and asks whether to manage the target's partitions now.
+    <Fact>
+    Public Sub CommandLine0_AfterTheReboot_AsksToManagePartitions()
+        Dim w As MainWindow = Start("btnDemo")
+        Const runOnce As String = "Software\Microsoft\Windows\CurrentVersion\RunOnce"
+        Inv(w, "PromptAtStartup", True)
+        Assert.EndsWith(""" 0", CStr(Registry.LocalMachine.OpenSubKey(runOnce).GetValue("EzMigration")))
+
+        Inv(w, "ProcessArgument", 0)
+        Assert.Null(Registry.LocalMachine.OpenSubKey(runOnce).GetValue("EzMigration"))
+        Assert.True(Ctl(Of Panel)(w, "pnlPromptToProceed").Visible)
+        Assert.False(Ctl(Of Panel)(w, "pnlMainMenuItems").Visible)
+        Assert.Contains("manage the partitions", Ctl(Of Control)(w, "lblPromptToProceed").Text)
+
+        Ctl(Of Button)(w, "btnPromptToProceedNo").PerformClick()
+        Assert.False(Ctl(Of Panel)(w, "pnlPromptToProceed").Visible)
+        Assert.True(Ctl(Of Panel)(w, "pnlMainMenuItems").Visible)
+    End Sub
+
     <Fact>
     Public Sub Progress_CancelAsksFirst_YesStopsTheCopy()
         Dim w As MainWindow = Start("btnDemo")
