@@ -7,6 +7,8 @@ Imports Xunit
 Public Class EzMigrationTests
     Implements IDisposable
     Const Key As String = "Software\SOLROTIA\EzMigration"
+    ' Where the stand-in servers keep what they hand out and what they are sent.
+    Const ServerData As String = "/tmp/suite-servers"
     Const All As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
     ReadOnly Clicked As New List(Of String)
     Private Answers As New Queue(Of String)
@@ -140,6 +142,48 @@ Public Class EzMigrationTests
         Ctl(Of Button)(w, "btnPromptToProceedNo").PerformClick()
         Assert.False(Ctl(Of Panel)(w, "pnlPromptToProceed").Visible)
         Assert.True(Ctl(Of Panel)(w, "pnlMainMenuItems").Visible)
+    End Sub
+
+    ' A message the message service holds for today shows as a corner toast once the program
+    ' has started.
+    <Fact>
+    Public Sub MessageQueue_TodaysMessageShowsAsAToast()
+        Dim id As Integer = New Random().Next(1000, 100000)
+        Dim messages As String = IO.Path.Combine(ServerData, "Messages.xml")
+        Call <Messages><Message Product="EzMigration" Date=<%= Date.Today.ToString("yyyy-MM-dd") %>>
+                 <ID><%= id %></ID><Title>New version</Title><Body>Version 3.1 is out.</Body><URL>http://127.0.0.1:8765/</URL>
+             </Message></Messages>.Save(messages)
+        Try
+            Start("btnDemo")
+            Dim deadline As Date = Now.AddSeconds(20)
+            Do Until Application.OpenForms.OfType(Of EzMessageQueueForm).Any() OrElse Now > deadline
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            Loop
+            Dim toast As EzMessageQueueForm = Application.OpenForms.OfType(Of EzMessageQueueForm).First()
+            Assert.Equal("New version", Ctl(Of Control)(toast, "lblHeader").Text)
+            Assert.Equal("Version 3.1 is out.", Ctl(Of Control)(toast, "lblBody").Text)
+        Finally
+            IO.File.Delete(messages)
+        End Try
+    End Sub
+
+    ' The uninstall survey (its caller is the uninstaller, outside the repo) sends the answers to
+    ' the survey service.
+    <Fact>
+    Public Sub UninstallSurvey_SendsTheAnswersToTheSurveyService()
+        Dim f As New UnInstall_Survey
+        f.LicenseSystem = Licensing.LincenseInfo.IndentifyLicenseSchem(SOLROTIA.DataType.Enums.ProductsType.EzMigration, Nothing)
+        Dim answer As String = "Too slow " & Guid.NewGuid().ToString("N")
+        Ctl(Of CheckBox)(f, "CBOpertion").Checked = True
+        Ctl(Of Control)(f, "textBAneser3").Text = answer
+        Inv(f, "SendSurvey")
+
+        Dim sent As String = IO.Directory.GetFiles(IO.Path.Combine(ServerData, "received"), "*-EzSurvey-EmailSurveyResults.xml").
+            Select(Function(p) IO.File.ReadAllText(p)).FirstOrDefault(Function(x) x.Contains(answer))
+        Assert.NotNull(sent)
+        Assert.True(f.LicenseSystem.Survey)
+        Assert.Equal("Operation" & vbCrLf & answer, f.LicenseSystem.SurveyInfo)
     End Sub
 
     <Fact>
