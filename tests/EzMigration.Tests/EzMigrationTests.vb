@@ -186,6 +186,27 @@ Public Class EzMigrationTests
         Assert.Equal("Operation" & vbCrLf & answer, f.LicenseSystem.SurveyInfo)
     End Sub
 
+    ' Help's Check for Updates sends the installed versions to the update service (006) and lists
+    ' the components of the newer version it offers.
+    <Fact>
+    Public Sub Help_CheckForUpdates_ListsTheComponentsOnOffer()
+        Dim product As String = "EzMigrationTest" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim offered As String = IO.Path.Combine(ServerData, "ftp", product)
+        IO.Directory.CreateDirectory(IO.Path.Combine(offered, "3.1.0.0", "Program"))
+        IO.File.WriteAllText(IO.Path.Combine(offered, "3.1.0.0", "Program", "EzMigration.exe"), "new program")
+        Call <VersionInformation xmlns="http://updates.example/webservices/EzUpdate"><Product Name=<%= product %> LatestVersion="3.0.0.0">
+                 <Versions><Version Number="3.0.0.0"><Components><Component Name="Program" Version="3.0.0.0"/></Components></Version></Versions>
+             </Product></VersionInformation>.Save(IO.Path.Combine(GlobalModule.ApplicationDataPath, "CurrentVersionInformation.xml"))
+        Try
+            Dim w As MainWindow = Start("btnDemo")
+            Inv(w, "btnCheckForUpdates_Click", w, EventArgs.Empty)
+            Dim f As UpdateForm = Application.OpenForms.OfType(Of UpdateForm).First()
+            Assert.Equal("Program (3.1.0.0)", Ctl(Of Control)(f, "lblUpdate0").Text)
+        Finally
+            IO.Directory.Delete(offered, True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Progress_CancelAsksFirst_YesStopsTheCopy()
         Dim w As MainWindow = Start("btnDemo")
