@@ -1003,7 +1003,8 @@ Public Class Enums
         RecoveryWizard1
         SafeZone
         All
-        EzGood_OEM
+        ' 008's name for its own product (its logs and disk lists)
+        EzGood_OEM = EzMigration
         EzMig = EzMigration
     End Enum
 
