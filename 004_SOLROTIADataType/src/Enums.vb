@@ -862,6 +862,8 @@ Public Class Enums
         BestRemoval = QuickRemoval
         PerformanceRemoval = Performance
         Removal = QuickRemoval
+        quick_removal = QuickRemoval
+        better_performance = Performance
     End Enum
 
 #End Region
@@ -1016,6 +1018,9 @@ Public Class Enums
         RecoveryWizard1
         SafeZone
         All
+        ' 008's name for its own product (its logs and disk lists)
+        EzGood_OEM = EzMigration
+        EzMig = EzMigration
     End Enum
 
 
