@@ -66,8 +66,15 @@ Public Class EzMigrationTests
         Return CType(f.Controls.Find(name, True)(0), T)
     End Function
 
-    ' Presses the next answer's button on whichever of the program's dialogs is open.
+    ' Closes message boxes with their first button, and presses the next answer's button on
+    ' whichever of the program's dialogs is open.
     Private Sub DialogTimer_Tick(sender As Object, e As EventArgs) Handles DialogTimer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name = "MessageBoxForm" Then
+                f.Controls.OfType(Of Button).First().PerformClick()
+                Return
+            End If
+        Next
         If Answers.Count = 0 Then Return
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Visible AndAlso (TypeOf f Is ActivationDialog OrElse TypeOf f Is TechSupportForm) Then
@@ -79,7 +86,8 @@ Public Class EzMigrationTests
                     answer = Answers.Dequeue()
                 End If
                 Clicked.Add(f.GetType.Name & "." & answer)
-                Ctl(Of Button)(f, answer).PerformClick()
+                ' Pressed once this tick is over, so the timer goes on answering the dialogs it opens.
+                f.BeginInvoke(New Action(AddressOf Ctl(Of Button)(f, answer).PerformClick))
                 Return
             End If
         Next
@@ -205,6 +213,51 @@ Public Class EzMigrationTests
         Finally
             IO.Directory.Delete(offered, True)
         End Try
+    End Sub
+
+    ' Copy Drive over two image disks of the EzImage stand-in: a tile dropped on each slot, Next
+    ' asks first, and in demo the licence check sends Yes back home without copying.
+    <Fact>
+    Public Sub CopyDrive_DropBothDisks_NextAsks_DemoLicenceCheckStopsTheCopy()
+        Dim disks As String = IO.Path.Combine(IO.Path.GetTempPath(), "EzMigration.Tests.disks")
+        If IO.Directory.Exists(disks) Then IO.Directory.Delete(disks, True)
+        IO.Directory.CreateDirectory(disks)
+        Dim source(8 * 1048576 - 1) As Byte
+        Text.Encoding.ASCII.GetBytes("EZMIGRATION SOURCE").CopyTo(source, 65536)
+        ' One NTFS partition in the MBR: sectors 2048 to 6143.
+        source(&H1BE + 4) = 7
+        BitConverter.GetBytes(2048).CopyTo(source, &H1BE + 8)
+        BitConverter.GetBytes(4096).CopyTo(source, &H1BE + 12)
+        source(510) = &H55
+        source(511) = &HAA
+        IO.File.WriteAllBytes(IO.Path.Combine(disks, "disk0.img"), source)
+        IO.File.WriteAllBytes(IO.Path.Combine(disks, "disk1.img"), New Byte(16 * 1048576 - 1) {})
+        Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
+        Dim copied As Func(Of String) = Function() Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(IO.Path.Combine(disks, "disk1.img")), 65536, 18)
+
+        Dim w As MainWindow = Start("btnDemo")
+        Inv(w, "LoadPanel", Ctl(Of Panel)(w, "PanelCopyDrive"))
+        Dim tiles As List(Of Control) = Ctl(Of Control)(w, "pnlDiskDrives").Controls.Cast(Of Control).ToList()
+        Assert.Equal(2, tiles.Count)
+        Dim slots() As String = {"btnSourceDisk", "btnDestinationDisk"}
+        For i As Integer = 0 To 1
+            Dim dragged As Control = CType(Mem(w, "_DragControlCopy"), Control)
+            dragged.Tag = tiles(i)
+            dragged.Location = New Point(-10000, -10000)
+            Inv(w, "DiskSlot_MouseEnter", Ctl(Of Control)(w, slots(i)), EventArgs.Empty)
+            Assert.Same(tiles(i).Tag, Ctl(Of Control)(w, slots(i)).Tag)
+        Next
+        Assert.Equal("True,False,True", NavStates(w))
+
+        Ctl(Of Button)(w, "btnForward").PerformClick()
+        Assert.True(Ctl(Of Panel)(w, "pnlCopyDriveConfirmation").Visible)
+        Answers.Enqueue("BtnFullDemo")
+        Answers.Enqueue("Button1")
+        Ctl(Of Button)(w, "btnCopyDriveYes").PerformClick()
+        Assert.Same(Ctl(Of Panel)(w, "PanelHomeScreen"), Mem(w, "_CurrentPanel"))
+        Assert.True(GlobalModule.LicenseSystem.AllowFullDemo)
+        Assert.Equal(New String(ChrW(0), 18), copied())
+
     End Sub
 
     <Fact>
