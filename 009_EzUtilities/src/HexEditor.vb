@@ -197,7 +197,7 @@ Partial Public Class HexEditor
     ''' </summary>
     Public Offset As Integer
     Public Columns As Integer
-    Public MaxColumns As Integer
+    Public MaxColumns As Integer = 16
     Public Length As Integer
     Public DataToView As String
     Public AsciiData As String
@@ -237,7 +237,7 @@ Partial Public Class HexEditor
     ''' The ArrayList is Nothing until created. Items come back as Object and need a cast before
     ''' use.
     ''' </summary>
-    Private controlarray As System.Collections.ArrayList
+    Private controlarray As New System.Collections.ArrayList
     Public CheckSumBlock As Boolean
 
 #End Region
