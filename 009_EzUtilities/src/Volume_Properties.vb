@@ -32,15 +32,15 @@ Public Class Volume_Properties
         Volume_Capacity.Text = Format(Volume.SizeGB, "##,##0.00") & " GB"
 
         Volume_StatrtingOffset.Text = Volume.offset & String.Format(" (0x{0})", Format(Volume.offset, "X"))
-        ' The end is offset + size. For example, offset 1048576 plus size 1048576 gives 2097152
-        ' (0x200000).
-        Volume_EndingOffset.Text = Volume.offset + Volume.size & String.Format(" (0x{0})", Format(Volume.offset + Volume.size, "X"))
+        ' The end is offset + size in bytes (size is in 512-byte sectors). For example, offset
+        ' 1048576 plus 2048 sectors gives 2097152 (0x200000).
+        Volume_EndingOffset.Text = Volume.offset + Volume.size * 512UL & String.Format(" (0x{0})", Format(Volume.offset + Volume.size * 512UL, "X"))
         'show starting and ending lba
         Dim endinglba As ULong
         ' Sectors are taken as 512 bytes, e.g. offset 1048576 gives LBA 2048. "/" yields a Double,
         ' which is rounded when stored in the ULong.
         Dim startinglba As ULong = Volume.offset / 512
-        endinglba = (Volume.offset + Volume.size) / 512
+        endinglba = (Volume.offset + Volume.size * 512UL) / 512
 
         Volume_StatrtingLBA.Text = startinglba & String.Format(" (0x{0})", Format(startinglba, "X"))
         Volume_EndingLBA.Text = endinglba & String.Format(" (0x{0})", Format(endinglba, "X"))

@@ -422,7 +422,7 @@ static int lay_value_offset(int type)
 {
     switch (type) {
     case 1: return 16;  /* StartLba */
-    case 2: return 24;  /* OffsetLba: sectors */
+    case 2: return 24;  /* OffsetLba: the start in bytes */
     case 3: return 32;  /* LayoutWidth: twips */
     case 4: return 40;  /* Size: sectors */
     case 5: return 48;  /* Position */
@@ -446,7 +446,7 @@ static void lay_unit(uint8_t *b, int u, int index, uint64_t start, uint64_t coun
     char s[64];
     memset(l, 0, LAY_WIDTH);
     put64(l + 16, start);
-    put64(l + 24, count);
+    put64(l + 24, start * SECTOR);
     put64(l + 32, total ? count * TWIPS / total : 0);
     put64(l + 40, count);
     put64(l + 48, u);
@@ -641,7 +641,7 @@ static int create_partition(int index, uint64_t offset, uint64_t size, int type)
 int EZ_CreatePartition(const char *dev, uint64_t offset, uint64_t size, int type)
 {
     int i = resolve(dev);
-    return i < 0 ? FAILURE : create_partition(i, offset, size, type);
+    return i < 0 ? FAILURE : create_partition(i, offset, size * SECTOR, type);   /* size in sectors */
 }
 
 /* Grows the partition with drive letter Volume by SizeToExpend bytes into the free space after it. */

@@ -280,7 +280,7 @@ Public Class ToolsMenuTests
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
-    ' Partition Tools Wizard, a FAT32 volume's Properties: its drive letter and size.
+    ' Partition Tools Wizard, a FAT32 volume's Properties: its drive letter, size and place on the disk.
     <Fact>
     Public Sub VolumeProperties_ShowTheVolumesPlace()
         Dim disks As String = Path.Combine(Path.GetTempPath(), "vp" & Guid.NewGuid().ToString("N"))
@@ -306,7 +306,7 @@ Public Class ToolsMenuTests
                     Dim properties As ToolStripItem = AllControls(wizard).Where(Function(c) c.ContextMenuStrip IsNot Nothing).SelectMany(Function(c) c.ContextMenuStrip.Items.Cast(Of ToolStripItem)()).First(Function(i) i.Text = "Properties")
                     T.Answering("Volume_Properties",
                         Sub(f)
-                            For Each name In {"Volume_DriveLetter", "Volume_CapacityInBytes"}
+                            For Each name In {"Volume_DriveLetter", "Volume_CapacityInBytes", "Volume_StatrtingOffset", "Volume_EndingOffset"}
                                 shown(name) = CType(T.Friendly(f, name), Control).Text
                             Next
                             f.Close()
@@ -319,6 +319,8 @@ Public Class ToolsMenuTests
         End Try
         Assert.Equal("E:\", shown("Volume_DriveLetter"))
         Assert.Equal(FormatNumber(4096 * 512, 0), shown("Volume_CapacityInBytes"))
+        Assert.Equal("1048576 (0x100000)", shown("Volume_StatrtingOffset"))
+        Assert.Equal("3145728 (0x300000)", shown("Volume_EndingOffset"))
     End Sub
 
     ' Test > Notification > Activation: the notice reaches the EzBackupUsers service (016's WebSupport),
