@@ -228,7 +228,7 @@ Public Module DiskPart
     Private Function RunDiskPart(ByVal scriptFile As String, ByRef Result As String) As Boolean
 
         Dim diskpart As New Process
-        Dim DiskpartLocation As String = "C:\Windows\System32\diskpart.exe"
+        Dim DiskpartLocation As String = Path.Combine(Environment.SystemDirectory, "diskpart.exe")
         Dim OSVersion As Version = Environment.OSVersion.Version
         ' The other locations are used only for the version numbers listed; in every other case
         ' the default path is kept.

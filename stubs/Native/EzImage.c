@@ -712,8 +712,9 @@ int SetRemovalPolicy(const char *dev, int policy)
 
 #define CHUNK (1 << 20)
 
-/* Copies the source disk onto the target, reporting percent done through cb (may be NULL). */
-static int copy_disk(int s, int t, void (*cb)(int))
+/* Copies the source disk onto the target, reporting percent done through cb (may be NULL);
+   a nonzero answer from cb stops the copy with 7 (EzImageStatus.AbortedByUser). */
+static int copy_disk(int s, int t, int (*cb)(int))
 {
     uint64_t size = disk_size(s), done = 0;
     if (size == 0 || disk_size(t) < size) return FAILURE;
@@ -724,21 +725,30 @@ static int copy_disk(int s, int t, void (*cb)(int))
         rc = rw_disk(s, done, buf, n, 0);
         if (rc == SUCCESS) rc = rw_disk(t, done, buf, n, 1);
         done += n;
-        if (cb) cb((int)(done * 100 / size));
+        if (cb && cb((int)(done * 100 / size)) && rc == SUCCESS) rc = 7;
     }
     free(buf);
     return rc;
 }
 
-typedef void (*imaging_cb)(int32_t percent);
+/* 008/009 ImagingProgressCallback: percent, volume, request type, phase, image type, cancel (set
+   nonzero by the caller to stop). Reported as request byte 0's type, phase 16 (RequestPhase.Transfer),
+   image type 2 (ImageType.Image), volume 0. */
+typedef void (*imaging_cb)(uint8_t percent, uint8_t volume, uint8_t type, uint8_t phase, uint8_t image, uint8_t *cancel);
 static imaging_cb img_cb;
-static void img_progress(int p) { if (img_cb) img_cb(p); }
+static uint8_t img_type;
+static int img_progress(int p)
+{
+    uint8_t cancel = 0;
+    if (img_cb) img_cb((uint8_t)p, 0, img_type, 16, 2, &cancel);
+    return cancel;
+}
 int DuplicateDiskData_A(uint8_t *req, imaging_cb cb, const char *src, const char *dst)
 {
-    (void)req;
     int s = resolve(src), t = resolve(dst);
     if (s < 0 || t < 0) return FAILURE;
     img_cb = cb;
+    img_type = req ? req[0] : 0;
     return copy_disk(s, t, img_progress);
 }
 int DuplicateDiskData_B(uint8_t *req, imaging_cb cb, const char *src, const char *dst, guid_t g)
@@ -1223,7 +1233,7 @@ int HostProtectArrea(const char *dev, hpa_t *cmd, uint64_t lba)
 
 typedef void (*migrate_cb)(uint8_t percent, uint8_t partition, uint8_t total);
 static migrate_cb mig_cb;
-static void mig_progress(int p) { if (mig_cb) mig_cb((uint8_t)p, 0, 1); }
+static int mig_progress(int p) { if (mig_cb) mig_cb((uint8_t)p, 0, 1); return 0; }
 /* Copies disk source onto disk destination (008/009 MigrateDisk). */
 int DuplicateDiskData(migrate_cb cb, uint8_t src, uint8_t dst, uint8_t type, uint8_t percent)
 {
