@@ -215,10 +215,9 @@ Public Class EzMigrationTests
         End Try
     End Sub
 
-    ' Copy Drive over two image disks of the EzImage stand-in: a tile dropped on each slot, Next
-    ' asks first, and in demo the licence check sends Yes back home without copying.
-    <Fact>
-    Public Sub CopyDrive_DropBothDisks_NextAsks_DemoLicenceCheckStopsTheCopy()
+    ' Two image disks for the EzImage stand-in: an 8 MB source with one NTFS partition and a mark
+    ' at 64 KB, and an empty 16 MB target. Returns what the target holds at the mark.
+    Private Shared Function MakeDisks() As Func(Of String)
         Dim disks As String = IO.Path.Combine(IO.Path.GetTempPath(), "EzMigration.Tests.disks")
         If IO.Directory.Exists(disks) Then IO.Directory.Delete(disks, True)
         IO.Directory.CreateDirectory(disks)
@@ -233,8 +232,14 @@ Public Class EzMigrationTests
         IO.File.WriteAllBytes(IO.Path.Combine(disks, "disk0.img"), source)
         IO.File.WriteAllBytes(IO.Path.Combine(disks, "disk1.img"), New Byte(16 * 1048576 - 1) {})
         Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
-        Dim copied As Func(Of String) = Function() Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(IO.Path.Combine(disks, "disk1.img")), 65536, 18)
+        Return Function() Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(IO.Path.Combine(disks, "disk1.img")), 65536, 18)
+    End Function
 
+    ' Copy Drive over two image disks of the EzImage stand-in: a tile dropped on each slot, Next
+    ' asks first, and in demo the licence check sends Yes back home without copying.
+    <Fact>
+    Public Sub CopyDrive_DropBothDisks_NextAsks_DemoLicenceCheckStopsTheCopy()
+        Dim copied As Func(Of String) = MakeDisks()
         Dim w As MainWindow = Start("btnDemo")
         Inv(w, "LoadPanel", Ctl(Of Panel)(w, "PanelCopyDrive"))
         Dim tiles As List(Of Control) = Ctl(Of Control)(w, "pnlDiskDrives").Controls.Cast(Of Control).ToList()
@@ -258,6 +263,20 @@ Public Class EzMigrationTests
         Assert.True(GlobalModule.LicenseSystem.AllowFullDemo)
         Assert.Equal(New String(ChrW(0), 18), copied())
 
+    End Sub
+
+    ' The copy itself: the engine copies the source disk onto the target, reporting through the
+    ' window's imaging callback up to 100 percent.
+    <Fact>
+    Public Sub CopyDrive_CloneDrive_TargetHoldsTheSourceSectors()
+        Dim copied As Func(Of String) = MakeDisks()
+        Dim w As MainWindow = Start("btnDemo")
+        Inv(w, "LoadPanel", Ctl(Of Panel)(w, "PanelCopyDrive"))
+        GlobalModule.SourceDrive = GlobalModule.drivesList(0)
+        GlobalModule.targetDrive = GlobalModule.drivesList(1)
+        Assert.Equal(0, Inv(w, "CloneDrive"))
+        Assert.Equal("EZMIGRATION SOURCE", copied())
+        Assert.Equal(100, Mem(w, "ProgressPercent"))
     End Sub
 
     <Fact>
