@@ -93,8 +93,9 @@ Public Class ToolsMenuTests
         Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
         EzUtilities.HexEditor.ViewInfo = Nothing
         Using menu As New EzUtilities.General
+            Dim before = Application.OpenForms.OfType(Of EzUtilities.HexEditor)().ToList()
             Click(menu, "HexEditorToolStripMenuItem_Click")
-            Using hex As EzUtilities.HexEditor = Application.OpenForms.OfType(Of EzUtilities.HexEditor)().Single()
+            Using hex As EzUtilities.HexEditor = Application.OpenForms.OfType(Of EzUtilities.HexEditor)().Except(before).Single()
                 Dim rows = CType(T.Friendly(hex, "UDSHexDataMain"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Rows
                 Assert.Equal("55", rows(31)("14"))
                 Assert.Equal("AA", rows(31)("15"))
@@ -236,8 +237,9 @@ Public Class ToolsMenuTests
         IO.File.WriteAllBytes(Path.Combine(disks, "disk0.img"), New Byte(1048575) {})
         Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
         Using menu As New EzUtilities.General
+            Dim before = Application.OpenForms.OfType(Of EzUtilities.Structures)().ToList()
             Click(menu, "ShwoDrivesListStructureToolStripMenuItem_Click")
-            Using view As EzUtilities.Structures = Application.OpenForms.OfType(Of EzUtilities.Structures)().Single()
+            Using view As EzUtilities.Structures = Application.OpenForms.OfType(Of EzUtilities.Structures)().Except(before).Single()
                 Dim tree = CType(T.Friendly(view, "UTBuffer_ID"), Infragistics.Win.UltraWinTree.UltraTree)
                 Dim symbolic = tree.Nodes.Cast(Of Infragistics.Win.UltraWinTree.UltraTreeNode)().Single(Function(n) n.Text = "SymbolicName")
                 Assert.Contains("disk0.img", symbolic.Nodes(0).Text)
@@ -301,8 +303,9 @@ Public Class ToolsMenuTests
                 Dim list As ListBox = CType(T.Friendly(menu, "LBUtilityFunctions"), ListBox)
                 list.Items.Add("Partition Tools Wizard")
                 list.SelectedItem = "Partition Tools Wizard"
+                Dim before = Application.OpenForms.OfType(Of EzUtilities.DiskManagerWizard)().ToList()
                 Click(menu, "ButtonSelectUtilityFunction_Click")
-                Using wizard As EzUtilities.DiskManagerWizard = Application.OpenForms.OfType(Of EzUtilities.DiskManagerWizard)().Single()
+                Using wizard As EzUtilities.DiskManagerWizard = Application.OpenForms.OfType(Of EzUtilities.DiskManagerWizard)().Except(before).Single()
                     Dim properties As ToolStripItem = AllControls(wizard).Where(Function(c) c.ContextMenuStrip IsNot Nothing).SelectMany(Function(c) c.ContextMenuStrip.Items.Cast(Of ToolStripItem)()).First(Function(i) i.Text = "Properties")
                     T.Answering("Volume_Properties",
                         Sub(f)
