@@ -33,7 +33,6 @@ Namespace ComponentAce.Compression.ZipForge
                 Dim old As ZipArchiveEntry = _Archive.GetEntry(name)
                 If old IsNot Nothing Then old.Delete()
                 Dim entry As ZipArchiveEntry = _Archive.CreateEntry(name)
-                entry.LastWriteTime = File.GetLastWriteTime(full)
                 Using target As Stream = entry.Open()
                     source.CopyTo(target)
                 End Using
