@@ -1517,6 +1517,32 @@ int Get_Vhd_Snap_FileProgressStatus(void *path, int *status) { (void)path; if (s
 /* Flash info record: one 32-bit address per eFlashMember. */
 int GetDupliDiskFlashInfoMemberOffset(uint8_t member) { return member * 4; }
 
+/* DD5 configuration record: its members in the order of 004's ConfigurationMemberInfo, packed, each
+   of the byte count below. It opens with the 2-byte signature 0x5A 0xA5 that 004 checks; versions,
+   flash addresses and sizes, GPIO registers and the tracking counters are 32-bit; serial number,
+   logging path and model number are text. A member's size is given in bits. */
+static const uint8_t dd5_config_size[] = {
+    2, 1, 1, 1, 1, 1, 16, 4, 4, 4, 4, 4, 4,                 /* Signature .. verstions_firmware_upgrade */
+    24, 1, 1, 2, 2, 1, 1,                                   /* LoggingPath .. BuzzerOnIffailure */
+    1, 1, 1, 1, 2, 1, 1, 1, 1, 1, 1, 1,                     /* HostATASpeed .. DuplicatorType */
+    16, 1, 2, 2, 1, 2, 1, 1, 1, 1, 1, 1, 1, 1,              /* ModelNumber .. Startup_General */
+    1, 1, 1, 1, 1, 1, 1, 2, 1,                              /* ProductCategory .. HostTypes */
+    4, 4, 4, 4, 4, 4, 4, 4, 4, 4, 4,                        /* Flash_Base_Uboot .. Flash_Upgarde_Rootsfs_size */
+    1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1,                  /* debugger_PrintHostRequests .. debugger_BootLocation */
+    4, 4, 4, 4, 4, 4,                                       /* gpp_control_0 .. gpp_blinks_1 */
+    1, 4, 4, 1, 1, 1, 1, 1, 1, 4, 4, 4                      /* tracklastwrites .. gpio_blinks */
+};
+#define DD5_CONFIG_MEMBERS (int)sizeof dd5_config_size
+
+uint8_t GetDupliDiskDD5MemberSize(uint8_t member) { return member < DD5_CONFIG_MEMBERS ? dd5_config_size[member] * 8 : 0; }
+
+int GetDupliDiskDD5ConfigurationMemberOffset(uint8_t member)
+{
+    int offset = 0;
+    for (int i = 0; i < member && i < DD5_CONFIG_MEMBERS; i++) offset += dd5_config_size[i];
+    return offset;
+}
+
 /* A new flash image of size bytes, erased (all 0xFF). */
 int ResetDD5ImageFile(const char *file, uint32_t size)
 {
