@@ -298,7 +298,6 @@ Public Class FTPSupport
 
                     Dim FileTorent As New FileInfo(fl)
                     Dim Ver As New EzBackupUpdates.EzFilesVersions
-                    Ver = Nothing
                     Dim FileVer As FileVersionInfo = FileVersionInfo.GetVersionInfo(fl)
                     Ver.Name = Path.GetFileName(fl)
                     Ver.Version = FileVer.FileVersion

@@ -143,11 +143,39 @@ Public Class UpgradeWizard
 
     End Function
 
+    ''' <summary>
+    ''' Lists in ModifiedFilesList the files of release ver1 ("...\Released Files\", its program under
+    ''' "EzBackup 5.0") that release ver2 lacks or holds in another version, size or last-write date, as
+    ''' the updates compare does. Each file's CurrentFilePath is its folder under ver1's "Modified Files",
+    ''' a subfolder "X" after a separator of its own ("...\Modified Files\\X"): SaveModifiedFilesList
+    ''' takes what follows "...\Modified Files\" as the file's path below the build's "EzBackup 5.0".
+    ''' </summary>
     Public Sub CollectModifiedFile(ByVal ver1 As String, ByVal ver2 As String, ByRef EzUpdatesInfo As EzUpdatesInfo)
         Dim InstalledVer As System.Diagnostics.FileVersionInfo = Nothing
         Try
+            Dim root As String = Path.Combine(ver1, "EzBackup 5.0")
+            EzUpdatesInfo.ModifiedFilesList = New List(Of DataType.DataTypes.EzFilesVersions)
+            For Each fl As String In Directory.GetFiles(root, "*", SearchOption.AllDirectories)
+                Dim relative As String = fl.Substring(root.Length).TrimStart("\"c, "/"c)
+                Dim previous As String = Path.Combine(Path.Combine(ver2, "EzBackup 5.0"), relative)
+                Dim FileInfo As New FileInfo(fl)
+                InstalledVer = FileVersionInfo.GetVersionInfo(fl)
+                If File.Exists(previous) AndAlso FileVersionInfo.GetVersionInfo(previous).FileVersion = InstalledVer.FileVersion _
+                    AndAlso New FileInfo(previous).Length = FileInfo.Length AndAlso File.GetLastWriteTime(previous).Date = FileInfo.LastWriteTime.Date Then Continue For
 
-
+                Dim Ver As New DataType.DataTypes.EzFilesVersions
+                Ver.Name = Path.GetFileName(fl)
+                Ver.Version = InstalledVer.FileVersion
+                Ver.Description = InstalledVer.FileDescription
+                Ver.RelativeInstallPath = Path.GetDirectoryName(fl)
+                Dim folder As String = relative.Substring(0, relative.Length - Ver.Name.Length).TrimEnd("\"c, "/"c)
+                Ver.CurrentFilePath = ver1.Replace("Released", "Modified") & If(folder = "", "", "\" & folder)
+                Ver.LastWriteTime = FileInfo.LastWriteTime
+                Ver.LastWriteTimeUtc = FileInfo.LastWriteTimeUtc
+                Ver.Size = CStr(FileInfo.Length)
+                EzUpdatesInfo.ModifiedFilesList.Add(Ver)
+            Next
+            EzUpdatesInfo.TotalFiles = EzUpdatesInfo.ModifiedFilesList.Count
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
