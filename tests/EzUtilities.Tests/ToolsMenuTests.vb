@@ -229,6 +229,60 @@ Public Class ToolsMenuTests
         Assert.Equal(New Byte() {3, 3, 3, &HFF}, data.Skip(&H400000).Take(4))
     End Sub
 
+    ' DD5 Image > Creat > Go with file type Base: the three build outputs become Intel hex files at
+    ' their flash slots, zipped with the manifest under the builder's share. Under MONO_IOMAP Mono opens
+    ' a backslash name as folders and looks names up as they are, so the outputs stand both ways.
+    <Fact>
+    Public Sub DD5Image_GoZipsTheBaseFilesAsHexFiles()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "dd5" & Guid.NewGuid().ToString("N"))
+        Dim parts As String() = {"u-boot-duplidisk5_200rd_flash.bin", "uImage", "dupli_rootfs_Mix"}
+        Dim share As String = Path.Combine(root, "C:", "Users", "builder", "Desktop", "Share")
+        Directory.CreateDirectory(Path.Combine(share, "OutputFiles"))
+        Directory.CreateDirectory(Path.Combine(share, "DD5_Base_Files"))
+        For Each part In parts
+            IO.File.WriteAllBytes(Path.Combine(share, "OutputFiles", part), New Byte(99) {})
+            IO.File.Copy(Path.Combine(share, "OutputFiles", part), Path.Combine(root, "x"))
+            Process.Start("mv", String.Format("""{0}"" ""{1}""", Path.Combine(root, "x"), Path.Combine(root, "C:\Users\builder\Desktop\Share\OutputFiles\" & part))).WaitForExit()
+        Next
+        Dim here As String = Directory.GetCurrentDirectory()
+        Directory.SetCurrentDirectory(root)
+        Try
+            Using menu As New EzUtilities.General
+                T.Answering("CreateDD5Image", Sub(f)
+                                                  Click(f, "btnForward_Click")
+                                                  f.Close()
+                                              End Sub, Sub() Click(menu, "CreatToolStripMenuItem_Click"))
+            End Using
+        Finally
+            Directory.SetCurrentDirectory(here)
+        End Try
+        Dim zip As String = {Path.Combine(root, "C:\Users\builder\Desktop\Share\DD5_Base_Files\DD5_Base_1.00.0.zip"), Path.Combine(share, "DD5_Base_Files", "DD5_Base_1.00.0.zip")}.First(AddressOf IO.File.Exists)
+        Using archive As New IO.Compression.ZipArchive(IO.File.OpenRead(zip))
+            Assert.Equal({"DupliDisk-5_uboot_base.hex", "DupliDisk-5_uimage_base.hex", "DupliDisk-5_rootfs_base.hex", "DD5_Base_1.00.0.txt"}, archive.Entries.Select(Function(e) e.Name))
+            Using hex As New StreamReader(archive.GetEntry("DupliDisk-5_uimage_base.hex").Open())
+                Assert.Equal(":020000040010EA", hex.ReadLine())
+            End Using
+        End Using
+    End Sub
+
+    ' DD5 Image > Show Structures: the DD5 configuration record's members in order, each starting
+    ' where the one before ends; the signature takes the first two bytes.
+    <Fact>
+    Public Sub DD5Image_ShowStructuresListsTheConfigurationRecord()
+        Using menu As New EzUtilities.General
+            Dim before = Application.OpenForms.OfType(Of EzUtilities.Structures)().ToList()
+            Click(menu, "ShowStructuresToolStripMenuItem_Click")
+            Using view As EzUtilities.Structures = Application.OpenForms.OfType(Of EzUtilities.Structures)().Except(before).Single()
+                Dim rows = CType(T.Friendly(view, "UDStructuresInfo"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Rows
+                Assert.Equal([Enum].GetNames(GetType(SOLROTIA.DataType.DupliDisk5.ConfigurationMemberInfo)), rows.Select(Function(r) CStr(r("Name"))))
+                Assert.Equal({"0", "2"}, {CStr(rows(0)("Offset")), CStr(rows(0)("Size"))})
+                For i As Integer = 1 To rows.Count - 1
+                    Assert.Equal(Convert.ToInt32(CStr(rows(i - 1)("Offset")), 16) + CDbl(rows(i - 1)("Size")), Convert.ToInt32(CStr(rows(i)("Offset")), 16))
+                Next
+            End Using
+        End Using
+    End Sub
+
     ' DD5 Image > Show Drives List Structure: the first disk's fields and values as a tree.
     <Fact>
     Public Sub DrivesListStructure_ShowsTheFirstDisksFields()

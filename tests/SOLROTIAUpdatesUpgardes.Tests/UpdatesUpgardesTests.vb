@@ -256,4 +256,40 @@ Public Class UpdatesUpgardesTests
         Dim xml As XElement = XElement.Load(dir & "CurrentVerstions.xml")
         Assert.Equal({"UpdateFilesInstaller.exe", "Updates.dll", "Manual.pdf"}, xml.Descendants("Component").Select(Function(c) CStr(c.Attribute("Name"))).Where(Function(n) n IsNot Nothing))
     End Sub
+
+    <Fact>
+    Public Sub CreateFileVersionList_ListsTheAviFiles()
+        Dim dir As String = NewInstall()
+        Directory.CreateDirectory(dir & "Avi Files")
+        File.WriteAllText(dir & "Avi Files" & Path.DirectorySeparatorChar & "Intro.avi", "RIFF")
+        FTPSupport.CreateFileVersionList(dir)
+        Assert.Contains(File.ReadAllLines(dir & "FilesVersions.txt"), Function(l) l.StartsWith("Intro.avi" & vbTab))
+    End Sub
+
+    ' Updates Wizard's Update (009) lists the files of a release that the earlier release lacks, or
+    ' holds with another size or last-write date; each goes under the release's "Modified Files".
+    <Fact>
+    Public Sub CollectModifiedFile_ListsTheFilesTheEarlierReleaseLacksOrHoldsChanged()
+        Dim versions As String = Path.Combine(Path.GetTempPath(), "u007-" & Guid.NewGuid().ToString("N"), "Versions")
+        Dim newer As String = Path.Combine(versions, "5.0.2", "Released Files") & Path.DirectorySeparatorChar
+        Dim older As String = Path.Combine(versions, "5.0.1", "Released Files") & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(Path.Combine(newer, "EzBackup 5.0", "Help"))
+        Directory.CreateDirectory(Path.Combine(older, "EzBackup 5.0"))
+        Dim day As Date = Date.Today.AddDays(-5)
+        For Each f In {"Same.txt", "Bigger.txt", "Older.txt", "New.txt", Path.Combine("Help", "Manual.pdf")}
+            File.WriteAllText(Path.Combine(newer, "EzBackup 5.0", f), "12345")
+            File.SetLastWriteTime(Path.Combine(newer, "EzBackup 5.0", f), day)
+        Next
+        For Each f In {"Same.txt", "Bigger.txt", "Older.txt"}
+            File.WriteAllText(Path.Combine(older, "EzBackup 5.0", f), If(f = "Bigger.txt", "123", "12345"))
+            File.SetLastWriteTime(Path.Combine(older, "EzBackup 5.0", f), If(f = "Older.txt", day.AddDays(-2), day))
+        Next
+        Dim info As New SOLROTIA.DataType.DataTypes.EzUpdatesInfo
+        Call New UpgradeWizard().CollectModifiedFile(newer, older, info)
+        Assert.Equal({"Bigger.txt", "Manual.pdf", "New.txt", "Older.txt"}, info.ModifiedFilesList.Select(Function(v) v.Name).OrderBy(Function(n) n, StringComparer.Ordinal))
+        Assert.Equal(4, info.TotalFiles)
+        Dim modified As String = Path.Combine(versions, "5.0.2", "Modified Files") & Path.DirectorySeparatorChar
+        Assert.Equal(modified, info.ModifiedFilesList.Single(Function(v) v.Name = "New.txt").CurrentFilePath)
+        Assert.Equal(modified & "\Help", info.ModifiedFilesList.Single(Function(v) v.Name = "Manual.pdf").CurrentFilePath)
+    End Sub
 End Class
