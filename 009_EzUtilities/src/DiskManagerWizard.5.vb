@@ -299,13 +299,13 @@ Partial Public Class DiskManagerWizard
         Me.pbPartitionManager.Show()
     End Sub
 
-    Private Function GetDiskForVolumeLabel(ByRef volumeLabel As Infragistics.Win.Misc.UltraLabel) As Utilities.DiskDrive
+    Private Function GetDiskForVolumeLabel(ByRef volumeLabel As Infragistics.Win.Misc.UltraLabel) As SOLROTIA.DataType.DiskDrive
 
         ' The disk is read from the Tag of the label's third ancestor. A Tag of another type makes
         ' the CType below throw.
         Dim volumeLayoutTag As Object = volumeLabel.Parent.Parent.Parent.Tag
         If volumeLayoutTag Is Nothing Then Return Nothing
-        Dim disk As Utilities.DiskDrive = CType(volumeLayoutTag, Utilities.DiskDrive)
+        Dim disk As SOLROTIA.DataType.DiskDrive = CType(volumeLayoutTag, SOLROTIA.DataType.DiskDrive)
 
         Return disk
 
@@ -313,7 +313,7 @@ Partial Public Class DiskManagerWizard
 
     Private Function GetNewVolumeSizeForPercent(ByRef volumeLabel As Infragistics.Win.Misc.UltraLabel, ByVal percent As Byte) As Long
         Dim vol As Volume = CType(volumeLabel.Tag, Volume)
-        Dim disk As Utilities.DiskDrive = GetDiskForVolumeLabel(volumeLabel)
+        Dim disk As SOLROTIA.DataType.DiskDrive = GetDiskForVolumeLabel(volumeLabel)
         ' The last argument tells the size calculation whether a move is pending. disk must not be
         ' Nothing.
         Dim newVolumeSizeMB As Long = GetVolumeSizeFromPercent(disk.DiskIndex, vol.VolumeID, percent, _PendingMoveOperation IsNot Nothing)
@@ -401,7 +401,7 @@ Partial Public Class DiskManagerWizard
 
         ' If target is the source volume itself or on a different disk than source, deny
         If Not targetVolumeLabel.Tag.VolumeID = sourceVolumeLabel.Tag.VolumeID Then
-            Dim disk As Utilities.DiskDrive = GetDiskForVolumeLabel(targetVolumeLabel)
+            Dim disk As SOLROTIA.DataType.DiskDrive = GetDiskForVolumeLabel(targetVolumeLabel)
             ' GetDiskForVolumeLabel returns Nothing for an untagged ancestor, and that throws
             ' here.
             If Not disk.DiskIndex = GetDiskForVolumeLabel(sourceVolumeLabel).DiskIndex Then

@@ -1032,11 +1032,12 @@ uint8_t GetDiskVolumeAllowedFeatures(uint8_t device, uint8_t volume, int type)
     return 0;
 }
 
-/* Sectors a volume could grow by with percent of the free space after it. */
+/* Whole megabytes of percent of a unit's size: what a size slider over that unit takes from it
+   (the callers add it to the volume beside it and pass it on as a partition length in MB). */
 static int64_t extra_size(const uint8_t *lay, uint8_t volume, uint8_t percent)
 {
-    if (volume + 1 >= lay[0] || lay[LAY_START + (volume + 1) * LAY_WIDTH + 2] != 0x20) return 0;
-    return (int64_t)(get64(lay + LAY_START + (volume + 1) * LAY_WIDTH + 24) * percent / 100);
+    if (volume >= lay[0]) return 0;
+    return (int64_t)(get64(lay + LAY_START + volume * LAY_WIDTH + 40) * percent / 100 * SECTOR / 1048576);
 }
 int64_t GetExtraSizeValue(uint8_t device, uint8_t volume, uint8_t percent)
 {

@@ -124,6 +124,21 @@ Public Class DiskToolsTests
         Assert.DoesNotContain("letter1=", File.ReadAllText(dir & "disk0.img.info"))
     End Sub
 
+    ' Partition Tools Wizard, Extend: Extened Partition on a volume puts the slider over the free
+    ' space after it; at 50 % Next grows the partition by half of that space (3 of 7 MB, whole MB).
+    <Fact>
+    Public Sub PartitionTools_ExtendsAVolumeIntoTheFreeSpaceAfterIt()
+        Dim dir As String = NewDisks({16, 8, "E"})
+        Using wizard As New EzUtilities.DiskManagerWizard
+            wizard.ShowDiskManager(True, New Button)
+            Dim e = VolumeLabels(wizard).Single(Function(l) CType(l.Tag, EzUtilities.Utilities.Volume).DriveLetter = "E:\")
+            e.ContextMenuStrip.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Extened Partition").PerformClick()
+            CType(Friendly(wizard, "tbPartitionExpander"), TrackBar).Value = 50
+            Click(wizard, "btnDiskManagerNext_Click")
+        End Using
+        Assert.Equal((8 + 3) * 2048, Slots(dir & "disk0.img")(0).Item3)
+    End Sub
+
     ' MIVEZO Support, EzMount protocol: Dis Mount and Mount Backup Device reach the DD5 unit of the
     ' backup volume E: (a disk in a dock), which ejects and loads its drive.
     <Fact>
