@@ -81,6 +81,13 @@ Partial Public Class DiskManagerWizard
             End If
 
             ClearDiskLayout(DiskBox.DiskLayout)
+            ' As PopulateSelectedDisk: the disk picture's Host Protected Area menu, and the disk on
+            ' the layout, which an HPA unit's Remove item carries.
+            DiskBox.DiskLayout.Tag = disk
+            If ShowCurrentDiskProperties AndAlso Not (disk.HPA) AndAlso Not (disk.Virtual) Then
+                DiskBox.DriveImage.ContextMenuStrip = New ContextMenuStrip()
+                CType(DiskBox.DriveImage.ContextMenuStrip.Items.Add("Host Protected Area"), ToolStripMenuItem).DropDownItems.Add("Create", Nothing, AddressOf CreateHPA_Click).Tag = disk
+            End If
 
             ' The outer Try skips the whole layout if reading the unit count fails. The inner Try
             ' skips just the failing unit, so the remaining partitions are still drawn.

@@ -400,7 +400,7 @@ Partial Public Class DiskManagerWizard
     End Sub
     Public Sub ModifyHPA_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim menuItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
-        Dim vol As Utilities.Volume = CType(menuItem.Tag, Utilities.Volume)
+        Dim disk As DiskDrive = CType(menuItem.Tag, DiskDrive)
 
     End Sub
 

@@ -318,6 +318,7 @@ static void fill_record(int index, uint8_t *b)
     b[member_offset[M_DD4Device]] = side_exists(index, "dock");
     put32(b + member_offset[M_PortId], (uint32_t)index);
     b[member_offset[M_48Bit]] = 1;
+    b[member_offset[M_HPA]] = kv_int(index, "info", "hpa", 0) > 0;
     put64(b + member_offset[M_MaxNativeAddress], disk_size(index) / SECTOR);
     for (int i = 0; i < n; i++) {
         uint8_t *e = b + PART_TABLE + 16 * i;
@@ -416,7 +417,7 @@ int Get_PartitionType(uint8_t device, uint8_t part, int *type)
 #define LAY_START 16
 #define LAY_WIDTH 256
 #define LAY_MAXUNITS 9
-#define TWIPS 9000
+#define TWIPS 5000   /* a whole disk's width: the 335-pixel layout panels of the disk maps, at 15 twips a pixel */
 
 static int lay_value_offset(int type)
 {
@@ -456,7 +457,7 @@ static void lay_unit(uint8_t *b, int u, int index, uint64_t start, uint64_t coun
         l[1] = (uint8_t)p->slot;
         l[2] = p->type;
         l[3] = p->boot;
-        l[6] = 1; l[7] = 1;
+        l[7] = 1;
         put64(l + 64, p->start);
         put64(l + 72, 0);
         put64(l + 80, count * SECTOR);
@@ -478,8 +479,9 @@ static int build_layout(int index, uint8_t *b)
 {
     part_t p[4];
     int n = partitions(index, p), u = 0;
-    uint64_t total = disk_size(index) / SECTOR, at = 63;
+    uint64_t total = disk_size(index) / SECTOR, at = 63, hpa = (uint64_t)kv_int(index, "info", "hpa", 0);
     if (total == 0) return FAILURE;
+    if (hpa == 0 || hpa >= total) hpa = total;   /* sectors from "hpa=" on are the host protected area */
     memset(b, 0, LAY_START + LAY_MAXUNITS * LAY_WIDTH);
     if (n && p[0].start < at) at = p[0].start;
     for (int i = 0; i < n; i++) {
@@ -487,7 +489,10 @@ static int build_layout(int index, uint8_t *b)
         lay_unit(b, u++, index, p[i].start, p[i].count, &p[i], total);
         at = (uint64_t)p[i].start + p[i].count;
     }
-    if (total > at + 2048) lay_unit(b, u++, index, at, total - at, NULL, total);
+    if (hpa > at + 2048) lay_unit(b, u++, index, at, hpa - at, NULL, total);
+    if (hpa < total) { lay_unit(b, u, index, hpa, total - hpa, NULL, total); b[LAY_START + u++ * LAY_WIDTH + 2] = 0x21; }
+    for (int k = 0; k < u; k++)   /* a partition can grow only into free space right after it */
+        b[LAY_START + k * LAY_WIDTH + 6] = b[LAY_START + k * LAY_WIDTH + 1] && k + 1 < u && b[LAY_START + (k + 1) * LAY_WIDTH + 2] == 0x20;
     b[0] = (uint8_t)u;
     b[1] = (uint8_t)n;
     b[2] = LAY_START; b[3] = 0;

@@ -139,6 +139,25 @@ Public Class DiskToolsTests
         Assert.Equal((8 + 3) * 2048, Slots(dir & "disk0.img")(0).Item3)
     End Sub
 
+    ' Partition Tools Wizard, Host Protected Area: Create on the disk picture's menu hides the last
+    ' 5 GB of a 6 GB disk; the map then shows them as an HPA unit, whose Remove shows the disk whole.
+    <Fact>
+    Public Sub PartitionTools_CreatesAndRemovesAHostProtectedArea()
+        Dim dir As String = NewDisks({6144, 8, "E"})
+        Using wizard As New EzUtilities.DiskManagerWizard
+            wizard.ShowDiskManager(True, New Button)
+            Dim menu = CType(Friendly(wizard, "picDisk0"), Control).ContextMenuStrip
+            CType(menu.Items(0), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Create").PerformClick()
+        End Using
+        Assert.Contains("hpa=" & 1024 * 2048, File.ReadAllText(dir & "disk0.img.info"))
+        Using wizard As New EzUtilities.DiskManagerWizard
+            wizard.ShowDiskManager(True, New Button)
+            Dim hpa = VolumeLabels(wizard).Single(Function(l) CType(l.Tag, EzUtilities.Utilities.Volume).PartionFormat = "HPA")
+            CType(hpa.ContextMenuStrip.Items(0), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Remove").PerformClick()
+        End Using
+        Assert.DoesNotContain("hpa=", File.ReadAllText(dir & "disk0.img.info"))
+    End Sub
+
     ' MIVEZO Support, EzMount protocol: Dis Mount and Mount Backup Device reach the DD5 unit of the
     ' backup volume E: (a disk in a dock), which ejects and loads its drive.
     <Fact>
