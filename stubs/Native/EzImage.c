@@ -243,15 +243,17 @@ static char part_letter(int index, int slot)
 
 /* ---------- version, helpers ---------- */
 
-/* EzImageVersions (Pack 1): Units, Size, then five {Status, char[11]} for Dll, Sys, Snap, Mount, Spy. */
+/* EzImageVersions (Pack 1): Units, Size, then {Status, char[11]} per unit for Dll, Sys, Snap, Mount, Spy;
+   Status 0xA5 marks an installed one. This stand-in is the library and the disk driver (Dll, Sys); it
+   fills three units (Snap not installed): 008 and 009 pass a 51-byte buffer, which five would overrun. */
 int GetEzImageComponentsVerstion(uint8_t *v)
 {
     static const char *ver = "5.0.0.1";
     if (!v) return FAILURE;
-    memset(v, 0, 1 + 4 + 5 * 12);
-    v[0] = 5;
-    put32(v + 1, 1 + 4 + 5 * 12);
-    for (int i = 0; i < 5; i++) { v[5 + 12 * i] = 1; strncpy((char *)v + 6 + 12 * i, ver, 10); }
+    memset(v, 0, 1 + 4 + 3 * 12);
+    v[0] = 3;
+    put32(v + 1, 1 + 4 + 3 * 12);
+    for (int i = 0; i < 2; i++) { v[5 + 12 * i] = 0xA5; strncpy((char *)v + 6 + 12 * i, ver, 10); }
     return SUCCESS;
 }
 
