@@ -77,7 +77,7 @@ Public Class EzMigrationTests
         Next
         If Answers.Count = 0 Then Return
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.Visible AndAlso (TypeOf f Is ActivationDialog OrElse TypeOf f Is TechSupportForm) Then
+            If f.Visible AndAlso (TypeOf f Is ActivationDialog OrElse TypeOf f Is TechSupportForm OrElse TypeOf f Is RestartDialog) Then
                 Dim answer As String = Answers.Dequeue()
                 If answer.Contains("=") Then
                     For Each field As String In answer.Split(";"c)
@@ -213,6 +213,64 @@ Public Class EzMigrationTests
         Finally
             IO.Directory.Delete(offered, True)
         End Try
+    End Sub
+
+    ' Help lists the program and the engine components the EzImage stand-in reports installed.
+    <Fact>
+    Public Sub Help_ListsTheEngineComponentVersions()
+        MakeDisks()
+        Dim w As MainWindow = Start("btnDemo")
+        Inv(w, "LoadPanel", Ctl(Of Panel)(w, "PanelHelp"))
+        Dim list As ComboBox = Ctl(Of ComboBox)(w, "cmbVersionComponents")
+        Assert.Equal({"EzMigration.exe", "EzImage.dll", "EzImage.sys"}, list.Items.Cast(Of Data.DataRowView).Select(Function(r) CStr(r("Name"))))
+        list.SelectedIndex = 1
+        Assert.Equal("5.0.0.1", Ctl(Of Control)(w, "lblVersion").Text)
+    End Sub
+
+    ' A copy of an activated program first installs the disk filter (before PartMgr in the disk
+    ' class's upper filters) and asks to restart; No leaves the flag, so it asks again next time.
+    <Fact>
+    Public Sub InitialReboot_FilterGoesBeforePartMgr_AndTheRestartIsAsked()
+        Const diskClass As String = "SYSTEM\CurrentControlSet\Control\Class\{4D36E967-E325-11CE-BFC1-08002BE10318}"
+        Registry.LocalMachine.CreateSubKey(diskClass).SetValue("UpperFilters", {"PartMgr"}, RegistryValueKind.MultiString)
+        Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Services").Close()
+        Try
+            Dim w As MainWindow = Start("btnDemo")
+            Answers.Enqueue("btnNo")
+            Assert.Equal("InValid", Inv(w, "CheckForInitialReboot"))
+            Assert.Contains("RestartDialog.btnNo", Clicked)
+            Assert.Equal({"EzImage", "PartMgr"}, Registry.LocalMachine.OpenSubKey(diskClass).GetValue("UpperFilters"))
+            Assert.Equal("1", Registry.LocalMachine.OpenSubKey(Key).GetValue("InitialReboot"))
+        Finally
+            Registry.LocalMachine.DeleteSubKeyTree(diskClass, False)
+            Registry.LocalMachine.DeleteSubKeyTree("SYSTEM\CurrentControlSet\Services\EzImage", False)
+        End Try
+    End Sub
+
+    ' The boot editor (Help's hidden Boot Editor button) opens on the source and target disks
+    ' that the last copy recorded.
+    <Fact>
+    Public Sub BootEditor_OpensOnTheDisksTheCopyRecorded()
+        MakeDisks()
+        ' The source volume has a letter, so the editor needs no diskpart to look for its store.
+        IO.File.WriteAllText(IO.Path.Combine(Environment.GetEnvironmentVariable("EZIMAGE_DISKS"), "disk0.img.info"), "letter1=E" & vbLf)
+        Dim w As MainWindow = Start("btnDemo")
+        Dim devices As RegistryKey = Registry.LocalMachine.CreateSubKey(Key & "\Devices")
+        devices.SetValue("Source Device", "\\?\ezimage#disk0.img")
+        devices.SetValue("Target Device", "\\?\ezimage#disk1.img")
+        devices.Close()
+        Dim shown As New List(Of String)
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each f As BCDEdit In Application.OpenForms.OfType(Of BCDEdit).ToList()
+                                       shown.AddRange({"CBSourceDevice", "CBTargetDevice"}.Select(Function(n) CType(Ctl(Of ComboBox)(f, n).Tag, SOLROTIA.DataType.DiskDrive).SymbolicName))
+                                       f.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            Inv(w, "BtnBootEditor_Click", w, EventArgs.Empty)
+        End Using
+        Assert.Equal({"\\?\ezimage#disk0.img", "\\?\ezimage#disk1.img"}, shown)
     End Sub
 
     ' Two image disks for the EzImage stand-in: an 8 MB source with one NTFS partition and a mark
