@@ -1670,7 +1670,7 @@ Public Class DiskDrive
             Loop
 
             Debug_Position = 2
-            FieldOffset = GetDeviceMemberOffset(SysDeviceInfoMember._VendorId)
+            FieldOffset = GetDeviceDetailMemberOffset(SysDeviceInfoMember._VendorId)
             Do
                 If Buffer(FieldOffset) = 0 Then Exit Do
                 Disk.m_VendorID = Disk.m_VendorID + Convert.ToChar(Buffer(FieldOffset))

@@ -393,7 +393,7 @@ Partial Public Class MainWindow
     Public Sub ConvertTo_NTFS_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
-        Dim labelVolume As Infragistics.Win.Misc.UltraLabel = sender
+        Dim labelVolume As Infragistics.Win.Misc.UltraLabel = sender.Tag
         Dim volume As Volume = labelVolume.Tag
 
         ' Sets fields on the existing operation object instead of creating a new one.
@@ -420,7 +420,7 @@ Partial Public Class MainWindow
 
         If volume.CanConvert Then
             ' Conversion is not offered on dynamic disks.
-            If Not GetDiskForVolumeLabel(sender).DiskType.Equals("Dynamic") Then
+            If Not GetDiskForVolumeLabel(label).DiskType.Equals("Dynamic") Then
                 label.ContextMenuStrip.Items.Add("Convert to NTFS", Nothing, AddressOf Me.ConvertTo_NTFS_Click).Tag = label
             End If
 

@@ -291,7 +291,19 @@ static const int member_offset[M_COUNT] = {
 #define RECORD_LEN 0x300
 
 int GetDeviceDetailMemberOffset(int member) { return member >= 0 && member < M_COUNT ? member_offset[member] : 0; }
-int GetDeviceMemberOffset(int member) { return GetDeviceDetailMemberOffset(member); }
+/* GetDeviceMemberOffset names the members of the older record that GetDeviceInformation fills, in
+   its own order (DeviceInfo of 004, 008 and 009), and reports each one 4 bytes beyond its place
+   in the caller's buffer (the callers take 4 off). Here they sit in the same record as above. */
+enum { D_DeviceType, D_BusType, D_MediaType, D_BootSector, D_Removable, D_ZBackup, D_TotalPartitions,
+       D_Handle, D_PartitionID, D_ProductID, D_VendorID, D_SerialID, D_ProductRevision, D_Capacities,
+       D_ValidBootSector, D_Partition1, D_Partition2, D_Partition3, D_Partition4, D_SystemDisk,
+       D_DD4Device, D_PortNumber, D_PathId, D_OsIndex, D_Guid, D_FirstDriveLetter,
+       D_TotalValidPartitions, D_HPA, D_LbaSupport, D_MaxNativeAddress, D_BytesPerSector, D_COUNT };
+static const int device_member[D_COUNT] = {
+    0x0EE, 0x03, 0x0EF, 0x0E5, 0x01, 0x0E6, 0x05, 0x0F8, 0x08, 0x30, 0x10, 0x70, 0x0B0, 0x0F0,
+    0x0E5, 0x200, 0x210, 0x220, 0x230, 0x0E4, 0x0E6, 0x0E8, 0x0F8, 0x02, 0x100, 0x04,
+    0x05, 0x0ED, 0x0EC, 0x0F0, 0x0C };
+int GetDeviceMemberOffset(int member) { return member >= 0 && member < D_COUNT ? device_member[member] + 4 : 0; }
 
 static void fill_record(int index, uint8_t *b)
 {
@@ -427,8 +439,8 @@ static int lay_value_offset(int type)
     case 4: return 40;  /* Size: sectors */
     case 5: return 48;  /* Position */
     case 12: return 64; /* HiddenSectors */
-    case 14: return 72; /* TotalUsedSpace */
-    case 15: return 80; /* TotalFreeSpace */
+    case 14: return 72; /* TotalUsedSpace: clusters */
+    case 15: return 80; /* TotalFreeSpace: clusters */
     case 16: return 88; /* TotalClusters */
     case 17: return 96; /* SectorsPerCluster */
     case 18: return 104;/* BytesPerSector */
@@ -459,7 +471,7 @@ static void lay_unit(uint8_t *b, int u, int index, uint64_t start, uint64_t coun
         l[6] = 1; l[7] = 1;
         put64(l + 64, p->start);
         put64(l + 72, 0);
-        put64(l + 80, count * SECTOR);
+        put64(l + 80, count / 8);
         put64(l + 88, count / 8);
         put64(l + 96, 8);
         put32(l + 56, disk_signature(index) ^ p->start);
@@ -638,14 +650,15 @@ static int create_partition(int index, uint64_t offset, uint64_t size, int type)
     return FAILURE;
 }
 
+/* dev is a device path (009 declares it so) or, below MAXDISKS, a disk index (008 passes a Byte). */
 int EZ_CreatePartition(const char *dev, uint64_t offset, uint64_t size, int type)
 {
-    int i = resolve(dev);
+    int i = (uintptr_t)dev < MAXDISKS ? (disk_size((int)(uintptr_t)dev) ? (int)(uintptr_t)dev : -1) : resolve(dev);
     return i < 0 ? FAILURE : create_partition(i, offset, size * SECTOR, type);   /* size in sectors */
 }
 
-/* Grows the partition with drive letter Volume by SizeToExpend bytes into the free space after it. */
-static int extend(int index, char letter, uint64_t bytes)
+/* Grows the partition with drive letter Volume by SizeToExpend MB into the free space after it. */
+static int extend(int index, char letter, uint64_t mb)
 {
     part_t p[4];
     int n = partitions(index, p);
@@ -653,14 +666,14 @@ static int extend(int index, char letter, uint64_t bytes)
     for (int j = 0; j < n; j++) {
         if ((part_letter(index, p[j].slot) & ~0x20) != (letter & ~0x20)) continue;
         uint64_t limit = j + 1 < n ? p[j + 1].start : total;
-        uint64_t c = p[j].count + bytes / SECTOR;
+        uint64_t c = p[j].count + mb * 1048576 / SECTOR;
         if (p[j].start + c > limit) return FAILURE;
         return write_entry(index, p[j].slot, p[j].type, p[j].start, (uint32_t)c);
     }
     return FAILURE;
 }
-int ExtendRequestedVolume(uint8_t device, char volume, uint64_t bytes) { return extend(device, volume, bytes); }
-int ExtendRequestedVolume_A(const char *dev, char volume, uint64_t bytes) { int i = resolve(dev); return i < 0 ? FAILURE : extend(i, volume, bytes); }
+int ExtendRequestedVolume(uint8_t device, char volume, uint64_t mb) { return extend(device, volume, mb); }
+int ExtendRequestedVolume_A(const char *dev, char volume, uint64_t mb) { int i = resolve(dev); return i < 0 ? FAILURE : extend(i, volume, mb); }
 
 /* Copies the MBR partition table of the source disk to the target. */
 int DuplicatePartionInfo(const char *src, const char *dst, uint32_t sbps, uint32_t tbps)

@@ -117,7 +117,7 @@ Public Class DiskManager
                     currentDisk.Volumes(i).Width = CInt(drive.DeviceLayOut.LayoutWidth(i) / 15)
                     ' Only FAT12, FAT16 and FAT32 volumes other than the system volume can be
                     ' converted, and never on Windows 2000.
-                    currentDisk.Volumes(i).CanConvert = (drive.DeviceLayOut.SystemID(i).Equals("FAT12") OrElse drive.DeviceLayOut.SystemID(i).Equals("FAT16") OrElse drive.DeviceLayOut.SystemID(i).Equals("FAT32")) AndAlso Win32.Windows.GetVersion() <> Win32.WindowsVersions.v2000 AndAlso Not currentDisk.Volumes(i).IsSystemVolume
+                    currentDisk.Volumes(i).CanConvert = (drive.DeviceLayOut.SystemID(i).Equals("FAT12 ") OrElse drive.DeviceLayOut.SystemID(i).Equals("FAT16 ") OrElse drive.DeviceLayOut.SystemID(i).Equals("FAT32 ")) AndAlso Win32.Windows.GetVersion() <> Win32.WindowsVersions.v2000 AndAlso Not currentDisk.Volumes(i).IsSystemVolume
 
                 Next
 

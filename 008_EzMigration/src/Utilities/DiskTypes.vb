@@ -43,14 +43,14 @@ Namespace Utilities
         Public Width As Integer
     End Structure
 
-    ''' <summary>Results of the imaging engine's disk operations.</summary>
+    ''' <summary>Results of the imaging engine's disk operations: the engine's own codes (004's EzImageStatus).</summary>
     Public Enum DiskManagerCodes
-        Success = 0
-        DuplicationCompletedSuccesfully
-        AbortedByUser
-        TargetDriveTooSmall
-        Err_DisMountingDevice
-        Err_InvalidPartitionStructure
+        Success = SOLROTIA.DataType.Enums.EzImageStatus.DoneSuccesfully
+        DuplicationCompletedSuccesfully = SOLROTIA.DataType.Enums.EzImageStatus.DuplicationComletedSuccesfully
+        AbortedByUser = SOLROTIA.DataType.Enums.EzImageStatus.AbortedByUser
+        TargetDriveTooSmall = SOLROTIA.DataType.Enums.EzImageStatus.TargetDriveIsSmall
+        Err_DisMountingDevice = SOLROTIA.DataType.Enums.EzImageStatus.Err_DisMountingDevice
+        Err_InvalidPartitionStructure = SOLROTIA.DataType.Enums.EzImageStatus.Err_InvalidPartitionStructure
     End Enum
 
     Public Class DiskManagerVersionInfo
