@@ -1127,7 +1127,17 @@ int Get_VolumesDataInfo(uint8_t device, uint8_t volume, uint8_t *buf)
     volume_record(temp_layout, volume, buf);
     return SUCCESS;
 }
-int Get_VolumesDataInfo_B(const uint8_t *layout, uint8_t volume, uint8_t *buf) { volume_record(layout, volume, buf); return SUCCESS; }
+/* The _B record has one byte more before the system ID (its MBR slot): [0] letter, [1] slot, [2] system ID,
+   [3] boot flag, [4] slot, [5] can create, [6] can expand, [7] can move, [8] in an extended partition. */
+int Get_VolumesDataInfo_B(const uint8_t *layout, uint8_t volume, uint8_t *buf)
+{
+    uint8_t r[16];
+    volume_record(layout, volume, r);
+    memset(buf, 0, 16);
+    buf[0] = r[0]; buf[1] = r[3];
+    memcpy(buf + 2, r + 1, 7);
+    return SUCCESS;
+}
 int64_t Get_ExtraSizeValue(uint8_t device, uint8_t volume, uint8_t percent)
 {
     return (int)device == temp_device ? extra_size(temp_layout, volume, percent) : GetExtraSizeValue(device, volume, percent);

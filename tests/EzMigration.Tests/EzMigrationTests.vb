@@ -11,6 +11,8 @@ Public Class EzMigrationTests
     Const ServerData As String = "/tmp/suite-servers"
     Const All As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
     ReadOnly Clicked As New List(Of String)
+    ' Texts of the message boxes and notices the program showed, in order.
+    ReadOnly Shown As New List(Of String)
     Private Answers As New Queue(Of String)
     WithEvents DialogTimer As New Timer With {.Interval = 200}
 
@@ -39,6 +41,8 @@ Public Class EzMigrationTests
             f.Close()
         Next
         Registry.LocalMachine.DeleteSubKeyTree(Key, False)
+        ' The full demo a test chose ends with it: the next test starts in demo again.
+        If GlobalModule.LicenseSystem IsNot Nothing Then GlobalModule.LicenseSystem.AllowFullDemo = False
     End Sub
 
     ' Calls a member of any access; Integer arguments become the enum a parameter asks for.
@@ -71,7 +75,13 @@ Public Class EzMigrationTests
     Private Sub DialogTimer_Tick(sender As Object, e As EventArgs) Handles DialogTimer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType.Name = "MessageBoxForm" Then
+                Shown.Add(CStr(Mem(f, "msgbox_text")))
                 f.Controls.OfType(Of Button).First().PerformClick()
+                Return
+            End If
+            If TypeOf f Is NoticeDialog AndAlso f.Visible Then
+                Shown.Add(Ctl(Of Control)(f, "lblMessage").Text)
+                f.BeginInvoke(New Action(AddressOf Ctl(Of Button)(f, "btnOK").PerformClick))
                 Return
             End If
         Next
@@ -279,6 +289,21 @@ Public Class EzMigrationTests
         Assert.Equal(100, Mem(w, "ProgressPercent"))
     End Sub
 
+    ' A copy cancelled through the imaging callback ends with the engine's AbortedByUser.
+    <Fact>
+    Public Sub CopyDrive_CancelledCopy_EndsAsAbortedByUser()
+        MakeDisks()
+        Dim w As MainWindow = Start("btnDemo")
+        Inv(w, "LoadPanel", Ctl(Of Panel)(w, "PanelCopyDrive"))
+        GlobalModule.SourceDrive = GlobalModule.drivesList(0)
+        GlobalModule.targetDrive = GlobalModule.drivesList(1)
+        Dim copy As Task(Of Object) = Task.Run(Function() Inv(w, "CloneDrive"))
+        While Not copy.IsCompleted
+            GlobalModule.CancelImageRequest = True
+        End While
+        Assert.Equal(DiskManagerCodes.AbortedByUser, CType(copy.Result, DiskManagerCodes))
+    End Sub
+
     <Fact>
     Public Sub Progress_CancelAsksFirst_YesStopsTheCopy()
         Dim w As MainWindow = Start("btnDemo")
@@ -306,6 +331,134 @@ Public Class EzMigrationTests
         Assert.Same(Ctl(Of Panel)(w, "PanelHomeScreen"), Mem(w, "_CurrentPanel"))
         Assert.True(Ctl(Of Panel)(w, "PanelHomeScreen").Visible)
         Assert.False(Ctl(Of Panel)(w, "PanelProgress").Visible)
+    End Sub
+#End Region
+
+#Region "Manage Partitions"
+    ' One 32 MB image disk for the EzImage stand-in: an 8 MB FAT32 volume F: at sector 2048 and
+    ' free space after it. Returns the disk's file.
+    Private Shared Function MakeFatDisk() As String
+        Dim disks As String = IO.Path.Combine(IO.Path.GetTempPath(), "EzMigration.Tests.disks")
+        If IO.Directory.Exists(disks) Then IO.Directory.Delete(disks, True)
+        IO.Directory.CreateDirectory(disks)
+        Dim disk(32 * 1048576 - 1) As Byte
+        disk(&H1BE + 4) = &HB
+        BitConverter.GetBytes(2048).CopyTo(disk, &H1BE + 8)
+        BitConverter.GetBytes(16384).CopyTo(disk, &H1BE + 12)
+        disk(510) = &H55
+        disk(511) = &HAA
+        Dim file As String = IO.Path.Combine(disks, "disk0.img")
+        IO.File.WriteAllBytes(file, disk)
+        IO.File.WriteAllText(file & ".info", "letter1=F" & vbLf)
+        Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
+        Return file
+    End Function
+
+    ' The MBR entries of an image disk: system ID, start and sector count.
+    Private Shared Function Partitions(file As String) As String
+        Dim mbr() As Byte = IO.File.ReadAllBytes(file).Take(512).ToArray()
+        Return String.Join(";", Enumerable.Range(0, 4).Where(Function(i) mbr(&H1BE + 16 * i + 4) <> 0).Select(
+            Function(i) String.Format("{0:X}@{1}+{2}", mbr(&H1BE + 16 * i + 4), BitConverter.ToUInt32(mbr, &H1BE + 16 * i + 8), BitConverter.ToUInt32(mbr, &H1BE + 16 * i + 12))))
+    End Function
+
+    ' Opens the disk map as the Manage Partitions tile does and returns the first disk's volume labels.
+    Private Shared Function OpenDiskMap(w As MainWindow) As List(Of UltraLabel)
+        Inv(w, "LoadPanel", Ctl(Of Panel)(w, "PanelManagePartitions"))
+        Return VolumeLabels(w)
+    End Function
+
+    Private Shared Function VolumeLabels(w As MainWindow) As List(Of UltraLabel)
+        Return Ctl(Of Control)(w, "pnlDiskContainer").Controls.Find("lblVolume0", True).Concat(Ctl(Of Control)(w, "pnlDiskContainer").Controls.Find("lblVolume1", True)).Cast(Of UltraLabel).ToList()
+    End Function
+
+    ' Right-clicks a volume: its menu is built as it opens; returns the menu's item texts.
+    Private Shared Function OpenVolumeMenu(label As UltraLabel) As ToolStripItemCollection
+        label.ContextMenuStrip.Show(label, Point.Empty)
+        Return label.ContextMenuStrip.Items
+    End Function
+
+    <Fact>
+    Public Sub ManagePartitions_DiskMapShowsTheVolumesOfTheImageDisk_WithoutAnError()
+        MakeFatDisk()
+        Dim w As MainWindow = Start("btnDemo")
+        Dim volumes As List(Of UltraLabel) = OpenDiskMap(w)
+        Assert.Empty(Shown)
+        Assert.Equal(2, volumes.Count)
+        Assert.Contains("8.00 MB (FAT32 )", volumes(0).Text)
+        Assert.Contains("(Unallocated )", volumes(1).Text)
+    End Sub
+
+    ' Expand: the slider takes space from the free space on the right, Next asks, Yes grows the
+    ' volume on the disk by what the slider shows.
+    <Fact>
+    Public Sub ManagePartitions_Expand_GrowsTheVolumeIntoTheFreeSpace()
+        Dim file As String = MakeFatDisk()
+        Dim w As MainWindow = Start("btnDemo")
+        Dim volumes As List(Of UltraLabel) = OpenDiskMap(w)
+        OpenVolumeMenu(volumes(0)).Cast(Of ToolStripItem).First(Function(i) i.Text = "Expand Partition").PerformClick()
+        Ctl(Of TrackBar)(w, "tbPartitionExpander").Value = 50
+        Dim addedMB As Long = CLng(Mem(w, "volumeSizeAdditionMB"))
+        Assert.True(addedMB >= 8)
+        Ctl(Of Button)(w, "btnForward").PerformClick()
+        Assert.True(Ctl(Of Panel)(w, "pnlManagePartitionsConfirmation").Visible)
+
+        GlobalModule.LicenseSystem.AllowFullDemo = True
+        Ctl(Of Button)(w, "btnManagePartitionsYes").PerformClick()
+        Assert.Equal(AppResources.Messages.VolumeExpansionSuccess, Shown.Last())
+        Assert.Equal("B@2048+" & (16384 + addedMB * 2048), Partitions(file))
+    End Sub
+
+    ' Convert: a FAT volume's menu offers it and asks first; in demo the licence check stops it.
+    <Fact>
+    Public Sub ManagePartitions_ConvertFatVolume_AsksFirst_DemoLicenceCheckStopsIt()
+        Dim file As String = MakeFatDisk()
+        Dim w As MainWindow = Start("btnDemo")
+        Dim volumes As List(Of UltraLabel) = OpenDiskMap(w)
+        OpenVolumeMenu(volumes(0)).Cast(Of ToolStripItem).First(Function(i) i.Text = "Convert to NTFS").PerformClick()
+        Assert.True(Ctl(Of Panel)(w, "pnlManagePartitionsConfirmation").Visible)
+
+        Answers.Enqueue("btnDemo")
+        Ctl(Of Button)(w, "btnManagePartitionsYes").PerformClick()
+        Assert.Equal({"ActivationDialog.btnDemo", "ActivationDialog.btnDemo"}, Clicked)
+        Assert.Same(Ctl(Of Panel)(w, "PanelHomeScreen"), Mem(w, "_CurrentPanel"))
+        Assert.DoesNotContain("fs1=", IO.File.ReadAllText(file & ".info"))
+    End Sub
+
+    ' Move: a volume dropped on the free space is shown there at once; Next, Yes moves it on the disk.
+    <Fact>
+    Public Sub ManagePartitions_DragVolumeOntoFreeSpace_MovesIt()
+        Dim file As String = MakeFatDisk()
+        Dim w As MainWindow = Start("btnDemo")
+        Dim volumes As List(Of UltraLabel) = OpenDiskMap(w)
+        Dim dragged As Control = CType(Mem(w, "_DragControlCopy"), Control)
+        dragged.Tag = volumes(0)
+        dragged.Location = New Point(-10000, -10000)
+        Inv(w, "VolumeLabel_MouseEnter", volumes(1), EventArgs.Empty)
+        Assert.Contains(VolumeLabels(w), Function(l) l.Text.EndsWith("MB (FAT32)"))
+
+        GlobalModule.LicenseSystem.AllowFullDemo = True
+        Ctl(Of Button)(w, "btnForward").PerformClick()
+        Ctl(Of Button)(w, "btnManagePartitionsYes").PerformClick()
+        Assert.Equal(AppResources.Messages.VolumeMoveSuccess, Shown.Last())
+        Assert.NotEqual("B@2048+16384", Partitions(file))
+        Assert.Matches("^B@[0-9]+\+16384$", Partitions(file))
+    End Sub
+
+    ' Create partition (the button the volume menu keeps disabled): the wizard's Finish makes the
+    ' partition in the free space.
+    <Fact>
+    Public Sub CreatePartition_WizardFinish_MakesThePartitionInTheFreeSpace()
+        Dim file As String = MakeFatDisk()
+        Dim w As MainWindow = Start("btnDemo")
+        Dim free As UltraLabel = OpenDiskMap(w)(1)
+        Ctl(Of Control)(w, "btnCreateNewPartition").Tag = free.Tag
+        Inv(w, "btnCreateNewPartition_Click", Ctl(Of Control)(w, "btnCreateNewPartition"), EventArgs.Empty)
+        Dim wizard As DiskManagerWizard = Application.OpenForms.OfType(Of DiskManagerWizard).First()
+        For i As Integer = 1 To 6
+            Ctl(Of Button)(wizard, "btnDiskManagerNext").PerformClick()
+        Next
+        Assert.Equal("New Partition Wizard completed Succssfully", Shown.Last())
+        Assert.StartsWith("B@2048+16384;7@18432+", Partitions(file))
     End Sub
 #End Region
 
