@@ -284,11 +284,36 @@ Namespace Infragistics.Win.Misc
             End If
             PopupControl.Visible = True
             PopupControl.BringToFront()
+            ' Like the real popup, a mouse press anywhere outside it closes it.
+            If _Closer IsNot Nothing Then Application.RemoveMessageFilter(_Closer)
+            _Closer = New OutsideClickCloser(Me)
+            Application.AddMessageFilter(_Closer)
         End Sub
 
         Public Sub Close()
+            If _Closer IsNot Nothing Then Application.RemoveMessageFilter(_Closer)
+            _Closer = Nothing
             If PopupControl IsNot Nothing Then PopupControl.Visible = False
         End Sub
+
+        Private _Closer As OutsideClickCloser
+
+        Private Class OutsideClickCloser
+            Implements IMessageFilter
+            Private ReadOnly _Popup As UltraPopupControlContainer
+            Public Sub New(popup As UltraPopupControlContainer)
+                _Popup = popup
+            End Sub
+            Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+                ' WM_LBUTTONDOWN, WM_RBUTTONDOWN, WM_MBUTTONDOWN
+                If m.Msg <> &H201 AndAlso m.Msg <> &H204 AndAlso m.Msg <> &H207 Then Return False
+                Dim target As Control = Control.FromHandle(m.HWnd)
+                Dim popup As Control = _Popup.PopupControl
+                If popup IsNot Nothing AndAlso (target Is popup OrElse (target IsNot Nothing AndAlso popup.Contains(target))) Then Return False
+                _Popup.Close()
+                Return False
+            End Function
+        End Class
     End Class
 
     Public Class UltraDesktopAlertButton
