@@ -1076,14 +1076,15 @@ static int plan_move(int device, uint8_t src, uint8_t dst, uint8_t percent, int6
     if (build_layout(device, lay) || src >= lay[0] || dst >= lay[0]) return 0;
     const uint8_t *s = lay + LAY_START + src * LAY_WIDTH, *d = lay + LAY_START + dst * LAY_WIDTH;
     if (s[2] == 0x20) return 0;
-    uint64_t count = get64(s + 24), fs = get64(d + 16), fc = get64(d + 24), start;
+    uint64_t count = get64(s + 40), fs = get64(d + 16), fc = get64(d + 40), start;
     if (d[2] != 0x20 && dst != src) return 0;
     /* the free unit plus the volume's own place when they touch */
     uint64_t lo = fs, hi = fs + fc;
     if (get64(s + 16) + count == fs || dst == src) lo = get64(s + 16) < lo ? get64(s + 16) : lo;
     if (fs + fc == get64(s + 16)) hi = get64(s + 16) + count;
     if (hi - lo < count) return 0;
-    start = at >= 0 ? (uint64_t)at : lo + (hi - lo - count) * percent / 100;
+    /* a drop on another unit places the volume inside that unit, at the percent of its room */
+    start = at >= 0 ? (uint64_t)at : dst == src ? lo + (hi - lo - count) * percent / 100 : fs + (fc > count ? fc - count : 0) * percent / 100;
     start = start / 2048 * 2048;
     if (start < lo) start += 2048;
     if (start < lo || start + count > hi) return 0;
@@ -1289,7 +1290,7 @@ int DumpDriveVolumesData(const char *file, uint8_t device)
     for (int u = 0; u < lay[0]; u++) {
         const uint8_t *l = lay + LAY_START + u * LAY_WIDTH;
         fprintf(f, "%d: letter %c type %02X start %llu sectors %llu\n", u, l[0] ? l[0] : '-', l[2],
-                (unsigned long long)get64(l + 16), (unsigned long long)get64(l + 24));
+                (unsigned long long)get64(l + 16), (unsigned long long)get64(l + 40));
     }
     fclose(f);
     return SUCCESS;
