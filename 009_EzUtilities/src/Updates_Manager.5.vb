@@ -37,7 +37,8 @@ Partial Public Class Updates_Manager
 
     ''' <summary>
     ''' Names the version that follows the newest one under UpdatesPath (last number plus one), sets
-    ''' where its release set goes (CBNextVersion.Tag) and shows the new build's files
+    ''' where Create puts its changed files (CBNextVersion.Tag, the folder BtnCreate fills, so that
+    ''' SaveModifiedFilesList finds each file's path below it) and shows the new build's files
     ''' (UTreeNextFiles.Tag holds the folder that contains "EzBackup 5.0\").
     ''' </summary>
     Private Sub SerachNewVersion()
@@ -53,10 +54,10 @@ Partial Public Class Updates_Manager
         CBNextVersion.Items.Add(nextVersion)
         CBNextVersion.SelectedIndex = 0
         If CStr(CBUpdatesPath.Tag) = "Intermediate" Then
-            CBNextVersion.Tag = String.Format("{0}Versions\{1}\Intermediate Files\", UpdatesPath, nextVersion)
+            CBNextVersion.Tag = String.Format("{0}Versions\{1}\Intermediate Files\Files\", UpdatesPath, nextVersion)
             UTreeNextFiles.Tag = IntermidiatePath
         Else
-            CBNextVersion.Tag = String.Format("{0}Versions\{1}\Modified Files\", UpdatesPath, nextVersion)
+            CBNextVersion.Tag = String.Format("{0}Versions\{1}\Modified Files\Files\", UpdatesPath, nextVersion)
             UTreeNextFiles.Tag = LocalUpdatePath.Substring(0, LocalUpdatePath.Length - "EzBackup 5.0".Length)
         End If
         PopulateVestionPath(CStr(UTreeNextFiles.Tag), UTreeNextFiles)

@@ -230,6 +230,22 @@ Public Class EzUtilitiesTests
         End Using
     End Sub
 
+    ' Updates Wizard, New release: Create copies each changed file of the new build into the
+    ' release's "Modified Files\Files" folder, whose path it then cuts off to find the file in the build.
+    <Fact>
+    Public Sub UpdatesWizard_NewReleasePlacesChangedFilesInItsModifiedFilesFolder()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "upd-" & Guid.NewGuid().ToString("N")) & "/"
+        Directory.CreateDirectory(root & "updates/Versions/5.0.7")
+        Using wizard As New EzUtilities.Updates_Manager
+            wizard.UpdatesPath = root & "updates/"
+            wizard.LocalUpdatePath = root & "build/EzBackup 5.0"
+            wizard.Show()
+            GetType(EzUtilities.Updates_Manager).GetMethod("NewToolStripMenuItem_Click_1", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {Nothing, EventArgs.Empty})
+            Dim place As Object = GetType(EzUtilities.Updates_Manager).GetMethod("GetNewFilePath", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {root & "build/EzBackup 5.0/grown.cfg"})
+            Assert.Equal(root & "updates/Versions/5.0.8/Modified Files/Files", CStr(place).Replace("\", "/").TrimEnd("/"c))
+        End Using
+    End Sub
+
     ' The Editors menu opens its tools.
     <Theory>
     <InlineData("HexEditorToolStripMenuItem_Click", "HexEditor")>
