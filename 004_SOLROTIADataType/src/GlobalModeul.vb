@@ -206,7 +206,7 @@ Public Module GlobalModeul
     Public Declare Function IsEzTouchPressed Lib "EzImage" (ByVal EzTouchId As Enums.EzTouchIndetification, ByVal Device As Integer) As Integer
     Public Declare Function IsEzTouchPressed_A Lib "EzImage" (ByVal EzTouchId As Enums.EzTouchIndetification, ByVal DeviceName As String) As Integer
     Public Declare Function SetRemovalPolicy Lib "EzImage" (ByVal DeviceName As String, ByVal RemovalPolicy As Integer) As Integer
-    Public Declare Ansi Function Get_Vhd_Snap_FileProgressStatus Lib "EzImage" (ByRef ImageOrSnapshotFilePath As String, ByRef Status As Integer) As Integer
+    Public Declare Ansi Function Get_Vhd_Snap_FileProgressStatus Lib "EzImage" (ByVal ImageOrSnapshotFilePath As String, ByRef Status As Integer) As Integer
     Public Declare Function UnMountVhd Lib "EzImage" (ByVal DriveLetter As String) As Integer
 #End Region
 

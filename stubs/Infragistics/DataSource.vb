@@ -150,6 +150,8 @@ Namespace Infragistics.Win.UltraWinDataSource
 
         Friend Sub OnChanged(type As ListChangedType, index As Integer)
             RaiseEvent ListChanged(Me, New ListChangedEventArgs(type, index))
+            ' A change under a row reaches the listeners of the top rows (a grid shows child rows under their parent).
+            If ParentRow IsNot Nothing AndAlso ParentRow.Owner IsNot Nothing Then ParentRow.Owner.OnChanged(If(type = ListChangedType.ItemChanged, type, ListChangedType.Reset), -1)
         End Sub
 
         Public Overloads Function Add() As UltraDataRow

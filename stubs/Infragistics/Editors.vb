@@ -23,8 +23,9 @@ Namespace Infragistics.Win.UltraWinEditors
         Public Event ValueChanged As EventHandler
 
         Public Sub New()
+            ' Items go down a column and, where the height ends, on in the next column (a low set shows them side by side).
             FlowDirection = FlowDirection.TopDown
-            WrapContents = False
+            WrapContents = True
             AddHandler Items.Changed, AddressOf RebuildButtons
         End Sub
 

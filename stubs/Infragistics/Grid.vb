@@ -498,11 +498,11 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Public Property Value As Object
             Get
-                If Column.Unbound OrElse Not Grid.HasField(Column.Key) Then Return _value
+                If Column.Unbound OrElse Not Grid.HasField(Column.Key, Row) Then Return _value
                 Return Grid.GetField(Row.ListObject, Column.Key)
             End Get
             Set(value As Object)
-                If Column.Unbound OrElse Not Grid.HasField(Column.Key) Then
+                If Column.Unbound OrElse Not Grid.HasField(Column.Key, Row) Then
                     _value = value
                     Grid.Invalidate()
                 Else
@@ -643,6 +643,11 @@ Namespace Infragistics.Win.UltraWinGrid
         Private _hidden As Boolean
         Private _activation As Activation
         Friend Index_ As Integer
+        ' A row of a child band (an UltraDataRow's child rows): its band, its place among its siblings and
+        ' its depth; it shows indented under its parent (Index_ is its place on screen).
+        Friend BandOf As UltraGridBand
+        Friend Sibling_ As Integer = -1
+        Friend Depth As Integer
 
         Friend Sub New(grid As UltraGrid, listObject As Object)
             Me.Grid = grid
@@ -652,13 +657,13 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Public ReadOnly Property Band As UltraGridBand
             Get
-                Return Grid.DisplayLayout.Band0()
+                Return If(BandOf, Grid.DisplayLayout.Band0())
             End Get
         End Property
 
         Public ReadOnly Property Index As Integer
             Get
-                Return Index_
+                Return If(Sibling_ < 0, Index_, Sibling_)
             End Get
         End Property
 
@@ -763,22 +768,23 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Default Public ReadOnly Property Item(index As Integer) As UltraGridRow
             Get
-                Return _grid.RowList(index)
+                Return _grid.TopRows(index)
             End Get
         End Property
 
         Public ReadOnly Property Count As Integer
             Get
-                Return _grid.RowList.Count
+                Return _grid.TopRows.Count
             End Get
         End Property
 
+        ''' <summary>The rows of the band (every band when Nothing).</summary>
         Public Function GetRowEnumerator(rowTypes As GridRowType, band As UltraGridBand, childBand As UltraGridBand) As IEnumerable
-            Return _grid.RowList.ToArray()
+            Return _grid.RowList.Where(Function(r) band Is Nothing OrElse r.Band Is band).ToArray()
         End Function
 
         Public Function GetEnumerator() As IEnumerator(Of UltraGridRow) Implements IEnumerable(Of UltraGridRow).GetEnumerator
-            Return New RowEnumerator(DirectCast(_grid.RowList.ToArray(), IEnumerable(Of UltraGridRow)).GetEnumerator())
+            Return New RowEnumerator(DirectCast(_grid.TopRows.ToArray(), IEnumerable(Of UltraGridRow)).GetEnumerator())
         End Function
         Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
             Return GetEnumerator()
@@ -1050,6 +1056,7 @@ Namespace Infragistics.Win.UltraWinGrid
                     If _uds IsNot Nothing Then band.Columns(k).DataType = _uds.Band.Columns(k).DataType
                     If _props IsNot Nothing Then band.Columns(k).DataType = _props(k).PropertyType
                 Next
+                If _uds IsNot Nothing Then SyncChildBands(_uds.Band, 0)
             End If
             _rowList = Nothing
             SyncColumns()
@@ -1098,9 +1105,11 @@ Namespace Infragistics.Win.UltraWinGrid
                         Dim o As Object = src(i)
                         Dim r As UltraGridRow = Nothing
                         If o Is Nothing OrElse Not _rowOf.TryGetValue(o, r) Then r = New UltraGridRow(Me, o)
-                        r.Index_ = i
+                        r.Index_ = list.Count
+                        r.Sibling_ = i
                         list.Add(r)
                         If o IsNot Nothing Then seen(o) = r
+                        AddChildRows(list, seen, r)
                     Next
                     _rowOf.Clear()
                     For Each kv In seen
@@ -1112,7 +1121,58 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
         End Property
 
-        Friend Function HasField(key As String) As Boolean
+        ''' <summary>The band-0 rows (grid.Rows).</summary>
+        Friend ReadOnly Property TopRows As List(Of UltraGridRow)
+            Get
+                If RowList.Count = SourceList().Count Then Return RowList
+                Return RowList.Where(Function(r) r.Depth = 0).ToList()
+            End Get
+        End Property
+
+        ''' <summary>The rows of an UltraDataRow's child bands follow it, all expanded, unless its band is not
+        ''' Expandable or the child band is Hidden.</summary>
+        Private Sub AddChildRows(list As List(Of UltraGridRow), seen As Dictionary(Of Object, UltraGridRow), parent As UltraGridRow)
+            Dim dr As UltraDataRow = TryCast(parent.ListObject, UltraDataRow)
+            If dr Is Nothing OrElse dr.Owner Is Nothing OrElse Not parent.Band.Expandable Then Return
+            For Each cb As UltraDataBand In dr.Band.ChildBands
+                Dim band As UltraGridBand = DisplayLayout.Bands.FirstOrDefault(Function(b) String.Equals(b.Key, cb.Key, StringComparison.OrdinalIgnoreCase))
+                If band Is Nothing OrElse band.Hidden Then Continue For
+                Dim rows As UltraDataRowsCollection = dr.GetChildRows(cb.Key)
+                For i As Integer = 0 To rows.Count - 1
+                    Dim r As UltraGridRow = Nothing
+                    If Not _rowOf.TryGetValue(rows(i), r) Then r = New UltraGridRow(Me, rows(i))
+                    r.BandOf = band
+                    r.Sibling_ = i
+                    r.Depth = parent.Depth + 1
+                    r.Index_ = list.Count
+                    list.Add(r)
+                    seen(rows(i)) = r
+                    AddChildRows(list, seen, r)
+                Next
+            Next
+        End Sub
+
+        ''' <summary>The grid bands of the data source's child bands take their columns from them, as band 0 does.</summary>
+        Private Sub SyncChildBands(parent As UltraDataBand, parentIndex As Integer)
+            For Each cb As UltraDataBand In parent.ChildBands
+                Dim band As UltraGridBand = DisplayLayout.Bands.FirstOrDefault(Function(b) String.Equals(b.Key, cb.Key, StringComparison.OrdinalIgnoreCase))
+                If band Is Nothing Then
+                    band = New UltraGridBand(cb.Key, parentIndex) With {.Layout = DisplayLayout}
+                    DisplayLayout.Bands.Add(band)
+                End If
+                For Each c As UltraGridColumn In band.Columns.ToArray()
+                    If Not c.Unbound AndAlso Not cb.Columns.Contains(c.Key) Then band.Columns.Remove(c)
+                Next
+                For Each c As UltraDataColumn In cb.Columns
+                    If Not band.Columns.Contains(c.Key) Then band.Columns.Add(New UltraGridColumn(c.Key))
+                    band.Columns(c.Key).DataType = c.DataType
+                Next
+                SyncChildBands(cb, band.Index)
+            Next
+        End Sub
+
+        Friend Function HasField(key As String, Optional row As UltraGridRow = Nothing) As Boolean
+            If row IsNot Nothing AndAlso row.Depth > 0 Then Return DirectCast(row.ListObject, UltraDataRow).Band.Columns.Contains(key)
             If _uds IsNot Nothing Then Return _uds.Band.Columns.Contains(key)
             Return _props IsNot Nothing AndAlso _props.Find(key, True) IsNot Nothing
         End Function
@@ -1242,12 +1302,53 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Friend Function CellOf(rowIndex As Integer, columnIndex As Integer) As UltraGridCell
             If rowIndex < 0 OrElse rowIndex >= RowList.Count OrElse columnIndex < 0 OrElse columnIndex >= MyBase.Columns.Count Then Return Nothing
+            If RowList(rowIndex).Depth > 0 Then Return ChildCellOf(RowList(rowIndex), columnIndex)
             Return RowList(rowIndex).Cells(DirectCast(MyBase.Columns(columnIndex).Tag, UltraGridColumn))
         End Function
+
+        ''' <summary>A child row's visible columns sit one to each visible grid column from the left, its last one
+        ''' reaching to the row's end.</summary>
+        Private Shared Function ChildColumns(r As UltraGridRow) As List(Of UltraGridColumn)
+            Return r.Band.Columns.Where(Function(c) Not c.Hidden).OrderBy(Function(c) c.Header.VisiblePosition).ToList()
+        End Function
+
+        Private Function ShownColumns() As List(Of DataGridViewColumn)
+            Return MyBase.Columns.Cast(Of DataGridViewColumn)().Where(Function(x) x.Visible).OrderBy(Function(x) x.DisplayIndex).ToList()
+        End Function
+
+        Private Function ChildCellOf(r As UltraGridRow, columnIndex As Integer) As UltraGridCell
+            Dim cols As List(Of UltraGridColumn) = ChildColumns(r)
+            Dim p As Integer = ShownColumns().IndexOf(MyBase.Columns(columnIndex))
+            If cols.Count = 0 OrElse p < 0 Then Return Nothing
+            Return r.Cells(cols(Math.Min(p, cols.Count - 1)))
+        End Function
+
+        ''' <summary>A child row shows its cells as "caption: text", indented under its parent.</summary>
+        Protected Overrides Sub OnRowPostPaint(e As DataGridViewRowPostPaintEventArgs)
+            MyBase.OnRowPostPaint(e)
+            If e.RowIndex < 0 OrElse e.RowIndex >= RowList.Count OrElse RowList(e.RowIndex).Depth = 0 Then Return
+            Dim r As UltraGridRow = RowList(e.RowIndex)
+            Dim cols As List(Of UltraGridColumn) = ChildColumns(r)
+            Dim shown As List(Of DataGridViewColumn) = ShownColumns()
+            Dim n As Integer = Math.Min(cols.Count, shown.Count)
+            Dim fore As Color = If((e.State And DataGridViewElementStates.Selected) <> 0, DefaultCellStyle.SelectionForeColor, DefaultCellStyle.ForeColor)
+            For i As Integer = 0 To n - 1
+                Dim left As Integer = GetColumnDisplayRectangle(shown(i).Index, False).Left + If(i = 0, 16 * r.Depth, 0)
+                Dim right As Integer = If(i = n - 1, e.RowBounds.Right, GetColumnDisplayRectangle(shown(i + 1).Index, False).Left)
+                TextRenderer.DrawText(e.Graphics, cols(i).Header.Caption & ": " & r.Cells(cols(i)).Text, Font, New Rectangle(left, e.RowBounds.Top, right - left, e.RowBounds.Height), fore,
+                                      TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine Or TextFormatFlags.EndEllipsis)
+            Next
+        End Sub
 
         Friend Function GridCell(cell As UltraGridCell) As DataGridViewCell
             Dim ri As Integer = cell.Row.Index_
             If ri < 0 OrElse ri >= MyBase.Rows.Count Then Return Nothing
+            If cell.Row.Depth > 0 Then
+                Dim p As Integer = ChildColumns(cell.Row).IndexOf(cell.Column)
+                Dim shown As List(Of DataGridViewColumn) = ShownColumns()
+                If p < 0 OrElse shown.Count = 0 Then Return Nothing
+                Return Me(shown(Math.Min(p, shown.Count - 1)).Index, ri)
+            End If
             For Each dc As DataGridViewColumn In MyBase.Columns
                 If dc.Tag Is cell.Column Then Return Me(dc.Index, ri)
             Next
@@ -1301,6 +1402,12 @@ Namespace Infragistics.Win.UltraWinGrid
         ''' <summary>A cell whose appearance holds an image shows it at its left.</summary>
         Protected Overrides Sub OnCellPainting(e As DataGridViewCellPaintingEventArgs)
             MyBase.OnCellPainting(e)
+            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.RowIndex < RowList.Count AndAlso RowList(e.RowIndex).Depth > 0 AndAlso Not e.Handled Then
+                ' A child row's cells get their background only; OnRowPostPaint writes the row.
+                e.Paint(e.ClipBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
+                e.Handled = True
+                Return
+            End If
             Dim cell As UltraGridCell = CellOf(e.RowIndex, e.ColumnIndex)
             If cell Is Nothing OrElse e.Handled Then Return
             Dim img As Image = TryCast(If(cell.HasAppearance, cell.Appearance.Image, Nothing), Image)

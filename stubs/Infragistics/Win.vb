@@ -244,6 +244,10 @@ Namespace Infragistics.Win
 
         Public Function GetContext(type As Type) As Object
             If SelectableItem IsNot Nothing AndAlso type.IsInstanceOfType(SelectableItem) Then Return SelectableItem
+            ' A grid cell's element is also in the context of its row and its column.
+            Dim cell As UltraWinGrid.UltraGridCell = TryCast(SelectableItem, UltraWinGrid.UltraGridCell)
+            If cell IsNot Nothing AndAlso type.IsInstanceOfType(cell.Row) Then Return cell.Row
+            If cell IsNot Nothing AndAlso type.IsInstanceOfType(cell.Column) Then Return cell.Column
             Return Nothing
         End Function
 
