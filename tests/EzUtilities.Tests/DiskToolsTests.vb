@@ -97,6 +97,22 @@ Public Class DiskToolsTests
         End Using
     End Sub
 
+    ' Signature Wizard, Modify: the physical drive picked in the drive list gets a new disk signature.
+    <Fact>
+    Public Sub SignatureWizard_ModifiesADrivesSignature()
+        Dim dir As String = NewDisks({16, 8, "E"})
+        Dim tools As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(DiskToolsTests).Assembly.Location), "../../../../../stubs/Tools"))
+        If Not Environment.GetEnvironmentVariable("PATH").Contains(tools) Then Environment.SetEnvironmentVariable("PATH", tools & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        Using wizard As New EzUtilities.Signature
+            wizard.Show()
+            Friendly(wizard, "osUtilityDriveType").Value = "Virtual"
+            Friendly(wizard, "osUtilityDriveType").Value = "Physical"
+            Assert.Equal("E:\", CType(Friendly(wizard, "CBUtilityDriveList"), ComboBox).Text)
+            ClosingDialogs(Sub() Click(wizard, "UBModify_Click"))
+        End Using
+        Assert.NotEqual(&H1234500, BitConverter.ToInt32(File.ReadAllBytes(dir & "disk0.img"), 440))
+    End Sub
+
     ' Partition Tools Wizard: the map shows the disk's partition and free space; New Partition on the
     ' free space walks the wizard to Finish and the disk gets an NTFS partition after the first;
     ' deleting the first volume clears its MBR entry and its drive letter.
@@ -159,8 +175,8 @@ Public Class DiskToolsTests
     End Sub
 
     ' VHD Support: the restore point of the registry's last image path lists its image C.vhd (a fixed
-    ' VHD of one partition) as volume C:; mounting it gives its volume the next free letter and
-    ' unmounting takes the disk away again.
+    ' VHD of one partition) as volume C:; Mount Image on its row's menu gives its volume the next free
+    ' letter and the row's UnMount takes the disk away again.
     <Fact>
     Public Sub VhdSupport_ListsMountsAndUnmountsAnImage()
         Dim dir As String = NewDisks({16, 8, "E"})
@@ -175,15 +191,21 @@ Public Class DiskToolsTests
         vhd(8 * 1048576 + 63) = 2
         File.WriteAllBytes(point & "/C.vhd", vhd)
         Registry.LocalMachine.CreateSubKey("Software\SOLROTIA\EzBackup\VHD").SetValue("Last.Image.Backup.Path", point)
+        ' A Windows 6.x (Mono reports the kernel's version) takes EzImage's MountVhd while UAC is off.
+        Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Policies\System").SetValue("EnableLUA", 0)
         Using wizard As New EzUtilities.VhdWizard
             wizard.Show()
             Assert.Equal(1, wizard.RestorePoints.TotalDevices)
             Assert.Equal("C", wizard.RestorePoints.Devices(0).UserID(0).UserRestorePoints(0).Volume(0).Volume)
-            Dim mounted As String = Nothing
-            ClosingDialogs(Sub() mounted = wizard.MountCurrentVHDFile(point & "/C.vhd"))
-            Assert.Equal("D:\", mounted)
+            Dim grid As Object = Friendly(wizard, "ugrdImageSnapHistory")
+            Dim row As Object = CType(grid.Rows.GetRowEnumerator(0, grid.DisplayLayout.Bands("Image Backups"), Nothing), IEnumerable).Cast(Of Object)().Single()
+            Dim menu = CType(Friendly(wizard, "cmuUgrdImageSnapHistory"), ContextMenuStrip)
+            wizard.cmuUgrdImageSnapHistory_RowPopup(row, New ComponentModel.CancelEventArgs)
+            ClosingDialogs(Sub() menu.Items(0).PerformClick())
             Assert.Contains("letter1=D", File.ReadAllText(dir & "vhd-C.vhd.img.info"))
-            wizard.DisMountCurrentVHDFile(point & "/C.vhd")
+            wizard.cmuUgrdImageSnapHistory_RowPopup(row, New ComponentModel.CancelEventArgs)
+            Assert.Equal("UnMount  (D:)", menu.Items(0).Text)
+            ClosingDialogs(Sub() menu.Items(0).PerformClick())
             Assert.False(File.Exists(dir & "vhd-C.vhd.img"))
         End Using
     End Sub
