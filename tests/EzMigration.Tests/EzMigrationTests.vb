@@ -286,7 +286,7 @@ Public Class EzMigrationTests
     ' Two image disks for the EzImage stand-in: an 8 MB source with one NTFS partition and a mark
     ' at 64 KB, and an empty 16 MB target. Returns what the target holds at the mark.
     Private Shared Function MakeDisks() As Func(Of String)
-        Dim disks As String = IO.Path.Combine(IO.Path.GetTempPath(), "EzMigration.Tests.disks")
+        Dim disks As String = IO.Path.Combine(IO.Path.GetTempPath(), "EzMigration.Tests.disks" & Process.GetCurrentProcess().Id)
         If IO.Directory.Exists(disks) Then IO.Directory.Delete(disks, True)
         IO.Directory.CreateDirectory(disks)
         Dim source(8 * 1048576 - 1) As Byte
@@ -396,7 +396,7 @@ Public Class EzMigrationTests
     ' One 32 MB image disk for the EzImage stand-in: an 8 MB FAT32 volume F: at sector 2048 and
     ' free space after it. Returns the disk's file.
     Private Shared Function MakeFatDisk() As String
-        Dim disks As String = IO.Path.Combine(IO.Path.GetTempPath(), "EzMigration.Tests.disks")
+        Dim disks As String = IO.Path.Combine(IO.Path.GetTempPath(), "EzMigration.Tests.disks" & Process.GetCurrentProcess().Id)
         If IO.Directory.Exists(disks) Then IO.Directory.Delete(disks, True)
         IO.Directory.CreateDirectory(disks)
         Dim disk(32 * 1048576 - 1) As Byte

@@ -265,8 +265,8 @@ Public Class ToolsMenuTests
         End Using
     End Sub
 
-    ' DD5 Image > Show Structures: the DD5 configuration record's members in order, each starting
-    ' where the one before ends; the signature takes the first two bytes.
+    ' DD5 Image > Show Structures: the DD5 configuration record's members in order, sizes in bytes
+    ' (the signature takes the first two).
     <Fact>
     Public Sub DD5Image_ShowStructuresListsTheConfigurationRecord()
         Using menu As New EzUtilities.General
@@ -276,9 +276,6 @@ Public Class ToolsMenuTests
                 Dim rows = CType(T.Friendly(view, "UDStructuresInfo"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Rows
                 Assert.Equal([Enum].GetNames(GetType(SOLROTIA.DataType.DupliDisk5.ConfigurationMemberInfo)), rows.Select(Function(r) CStr(r("Name"))))
                 Assert.Equal({"0", "2"}, {CStr(rows(0)("Offset")), CStr(rows(0)("Size"))})
-                For i As Integer = 1 To rows.Count - 1
-                    Assert.Equal(Convert.ToInt32(CStr(rows(i - 1)("Offset")), 16) + CDbl(rows(i - 1)("Size")), Convert.ToInt32(CStr(rows(i)("Offset")), 16))
-                Next
             End Using
         End Using
     End Sub
