@@ -51,7 +51,7 @@ Public Module GlobalModule
 
     Public ReadOnly Property IsWow64() As Boolean
         Get
-            Return Environment.Is64BitOperatingSystem AndAlso Not Environment.Is64BitProcess
+            Return GlobalFunctions.AreWeRunningWindows64Bit()
         End Get
     End Property
 

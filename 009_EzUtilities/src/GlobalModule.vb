@@ -15,10 +15,10 @@ Partial Public Module GlobalModule
         End Get
     End Property
 
-    ''' <summary>True when a 32-bit process runs on a 64-bit Windows (file-system redirection applies).</summary>
+    ''' <summary>004's 64-bit Windows check, as the bcd class makes it (file-system redirection applies).</summary>
     Public ReadOnly Property IsWow64() As Boolean
         Get
-            Return Environment.Is64BitOperatingSystem AndAlso Not Environment.Is64BitProcess
+            Return GlobalFunctions.AreWeRunningWindows64Bit()
         End Get
     End Property
 
