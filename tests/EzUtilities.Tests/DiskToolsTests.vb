@@ -49,22 +49,7 @@ Public Class DiskToolsTests
 
     ' Runs act while every form it opens (message boxes too) is closed a few ticks after it appears.
     Private Shared Sub ClosingDialogs(act As Action)
-        Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Dim seen As New Dictionary(Of Form, Integer)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) Not before.Contains(x)).ToList()
-                    seen(f) = If(seen.ContainsKey(f), seen(f), 0) + 1
-                    If seen(f) = 5 Then before.Add(f) : f.Close()
-                Next
-            End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Dispose()
-        End Try
+        EzUtilitiesTests.FormsOpenedBy(act)
     End Sub
 
     ' The MBR entries of a disk image: (type, start sector, sectors) per slot.
