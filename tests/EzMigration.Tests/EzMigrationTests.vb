@@ -461,9 +461,18 @@ Public Class EzMigrationTests
         Assert.True(Ctl(Of Panel)(w, "pnlManagePartitionsConfirmation").Visible)
 
         GlobalModule.LicenseSystem.AllowFullDemo = True
-        Ctl(Of Button)(w, "btnManagePartitionsYes").PerformClick()
+        ConfirmPartitionChange(w)
         Assert.Equal(AppResources.Messages.VolumeExpansionSuccess, Shown.Last())
         Assert.Equal("B@2048+" & (16384 + addedMB * 2048), Partitions(file))
+    End Sub
+
+    ' Yes runs 008's partition worker, which shows its notice and pumps messages on its own thread
+    ' while this one pumps too; Mono's X11 driver then races on its one hover timer if the pointer,
+    ' which the program put over the slider, moves over a window. The pointer leaves the windows first.
+    Private Shared Sub ConfirmPartitionChange(w As MainWindow)
+        Cursor.Position = New Point(Screen.PrimaryScreen.Bounds.Right - 1, Screen.PrimaryScreen.Bounds.Bottom - 1)
+        Application.DoEvents()
+        Ctl(Of Button)(w, "btnManagePartitionsYes").PerformClick()
     End Sub
 
     ' Convert: a FAT volume's menu offers it and asks first; in demo the licence check stops it.
@@ -496,7 +505,7 @@ Public Class EzMigrationTests
 
         GlobalModule.LicenseSystem.AllowFullDemo = True
         Ctl(Of Button)(w, "btnForward").PerformClick()
-        Ctl(Of Button)(w, "btnManagePartitionsYes").PerformClick()
+        ConfirmPartitionChange(w)
         Assert.Equal(AppResources.Messages.VolumeMoveSuccess, Shown.Last())
         Assert.NotEqual("B@2048+16384", Partitions(file))
         Assert.Matches("^B@[0-9]+\+16384$", Partitions(file))
