@@ -47,7 +47,7 @@ Partial Public Module GlobalModule
     Public TargetMissingFiles As String = AppPath & "TargetMissingFiles.txt"
 
     ''' <summary>The OEM licence matrix (BinaryFormatter), edited by OemManger, NewAccount and Coupons.</summary>
-    Public AllowedFeatursList As String = AppPath & "AllowedFeatursList.dat"
+    Public AllowedFeatursList As String = AppPath & GlobalFunctions.EzBackupCouponsList
     ''' <summary>The hex editor's manual, set when the editor starts.</summary>
     Public HelpPath As String = AppPath
 #End Region

@@ -337,7 +337,7 @@ Public Class EzUtilitiesTests
 
     ' Oem License Control, first start: with no OEM matrix yet, each OEM gets its builds under both
     ' licence schemes, every build with the features of the setup folder's list and the generic
-    ' coupons, and the matrix is saved.
+    ' coupons, and the matrix is saved as AllowedFeaturs.dat, the list 016's licence schemes read.
     <Fact>
     Public Sub OemLicenseControl_BuildsAndSavesTheDefaultOemMatrix()
         Dim setup As String = Path.Combine(Path.GetTempPath(), "oem" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
@@ -353,7 +353,7 @@ Public Class EzUtilitiesTests
                 Assert.Equal({"SOLROTIA", "DorteRen"}, CType(Friendly(editor, "CBOemName"), ComboBox).Items.Cast(Of String)())
             End Using
             Dim saved As List(Of DT.OemAccount)
-            Using fs As New FileStream(EzUtilities.GlobalModule.AllowedFeatursList, FileMode.Open)
+            Using fs As New FileStream(EzUtilities.GlobalModule.AppPath & "AllowedFeaturs.dat", FileMode.Open)
                 saved = CType(New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs), List(Of DT.OemAccount))
             End Using
             Assert.Equal({8, 8, 3, 3}, saved.SelectMany(Function(o) o.License_Type).Select(Function(l) l.BuildType.Count))
