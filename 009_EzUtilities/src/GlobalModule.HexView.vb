@@ -146,9 +146,10 @@ Partial Public Module GlobalModule
              String.Format("Size:{0}{0}{1}", vbTab, SizeText(ViewInfo.MaxCapacity)))
     End Sub
 
-    Public Sub UpdateFileInfo(ByVal ViewInfo As VolumeInformation)
+    Public Sub UpdateFileInfo(ByRef ViewInfo As VolumeInformation)
         Dim info As New FileInfo(ViewInfo.SymbolicName)
         If Not info.Exists Then Exit Sub
+        ViewInfo.MaxCapacity = CULng(info.Length)
         Show(ViewInfo, _
              String.Format("File:{0}{0}{1}", vbTab, info.Name), _
              String.Format("Length:{0}{0}{1}", vbTab, SizeText(info.Length)), _

@@ -995,7 +995,6 @@ static int compare(const char *a, const char *b, compare_cb cb, uint64_t *diff, 
                 if (stop_at_first) break;
             }
         done += k;
-        if (cb) cb((uint8_t)(done * 100 / big), done, 0, 0);
     }
     if (!(stop_at_first && d)) d += big - common;
     free(p); free(q);
@@ -1008,11 +1007,12 @@ static int compare(const char *a, const char *b, compare_cb cb, uint64_t *diff, 
 /* 0 same bytes, 38 when one file ends before the other, 82 when the data differs. */
 int FileCompare(const char *a, const char *b) { return compare(a, b, NULL, NULL, 1); }
 
-/* With a progress callback and the count of differing bytes: 0 when the sizes agree. */
+/* The callback gets each differing byte, the count goes to *diff: EzImageStatus.Success (107) when the
+   sizes agree, EzRet_File_Sizes_Are_Different (108) when they do not. */
 int FileCompare_A(compare_cb cb, const char *a, const char *b, uint64_t *diff)
 {
     int rc = compare(a, b, cb, diff, 0);
-    return rc == ERR_COMPARE_DATA ? SUCCESS : rc;
+    return rc == SUCCESS || rc == ERR_COMPARE_DATA ? 107 : rc == ERR_COMPARE_SIZE ? 108 : rc;
 }
 int FileCompare_B(compare_cb cb, const char *a, const char *b, uint64_t *diff) { return FileCompare_A(cb, a, b, diff); }
 

@@ -124,6 +124,27 @@ Public Class ToolsMenuTests
         Assert.Contains(form, Pick(entry))
     End Sub
 
+    ' Hex editor, File > Compare > Files, File > Open > First File and Second File: files that differ
+    ' at byte 3000 load, and Find First Different shows block 5 with that byte's row marked; equal files compare equal.
+    <Fact>
+    Public Sub FilesCompare_FindsTheFirstDifferentByte()
+        Dim a As String = NewFile(5000), b As String = NewFile(5000), data As Byte() = IO.File.ReadAllBytes(a)
+        data(3000) = CByte(data(3000) Xor 1)
+        IO.File.WriteAllBytes(b, data)
+        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\SOLROTIA\HexEditor\Recent Files").Close()
+        Using files As New EzUtilities.FilesOpertaion
+            files.FileOpertion("Files Compare")
+            Dim load = Sub(name As String, file As String) files.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(files, New Object() {file, "Compare"})
+            load("LoadFirstFile", a) : load("LoadSecondFile", b)
+            Click(files, "File_ButtonGoToFirst_NotEqual_Click")
+            Dim row = CType(T.Friendly(files, "ugrFile1"), Infragistics.Win.UltraWinGrid.UltraGrid).Rows(27)
+            Assert.Equal("0x0000000BB0", row.Cells("Offset").Text)
+            Assert.Equal(EzUtilities.GlobalModule.GetColor("not equal value backcolor"), row.Cells("8").Appearance.BackColor)
+            load("LoadSecondFile", NewFile(5000))
+            Assert.Equal("Files data is the same", CType(T.Friendly(files, "TBGlobalInfo"), ToolStripTextBox).Text)
+        End Using
+    End Sub
+
     Private Shared Function SaveSchedule(type As String) As DT.Schedule
         Dim schedule As New DT.Schedule With {.ID = Guid.NewGuid().ToString(), .Valid = True, .IsEnabled = True, .Type = type, .Frequency = "Daily", .NextRun = Now.AddDays(1)}
         Using fs As New FileStream(SOLROTIA.DataType.GlobalModeul.AppPath & "EzBackupScheulesList.dat", FileMode.Create)
