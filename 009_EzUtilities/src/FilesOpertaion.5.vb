@@ -250,7 +250,7 @@ Partial Public Class FilesOpertaion
 
     End Sub
 
-    Private Sub ugrFile1_InitializeLayout(sender As Object, e As InitializeLayoutEventArgs)
+    Private Sub ugrFile1_InitializeLayout(sender As Object, e As InitializeLayoutEventArgs) Handles ugrFile1.InitializeLayout
         IntiliazeUgr(ugrFile1, sender, e)
 
     End Sub
@@ -317,7 +317,7 @@ Partial Public Class FilesOpertaion
 
     End Sub
 
-    Private Sub UgrFile2_InitializeLayout(sender As Object, e As InitializeLayoutEventArgs)
+    Private Sub UgrFile2_InitializeLayout(sender As Object, e As InitializeLayoutEventArgs) Handles ugrFile2.InitializeLayout
         IntiliazeUgr(ugrFile2, sender, e)
     End Sub
     Private Sub IntiliazeUgr(ByVal ugr As UltraGrid, sender As Object, e As InitializeLayoutEventArgs)
