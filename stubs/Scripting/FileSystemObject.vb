@@ -1,7 +1,9 @@
 ' Stand-in for the COM Scripting runtime (scrrun.dll: FileSystemObject, Drive, File), which
 ' cannot be had here. It holds only the members the callers use and answers from
 ' System.IO.DriveInfo and FileInfo; the volume serial number and a network drive's share come
-' from the system (kernel32/mpr on Windows, statvfs and /proc/mounts elsewhere).
+' from the system (kernel32/mpr on Windows, statvfs and /proc/mounts elsewhere). Off Windows, the
+' label of a letter that a volume of the EzImage stand-in's disks holds is that volume's
+' ("<image>.info" in EZIMAGE_DISKS: letterN=X, labelN=...).
 Imports System.IO
 Imports System.Linq
 Imports System.Runtime.InteropServices
@@ -23,7 +25,19 @@ Namespace Scripting
             If Path.DirectorySeparatorChar = "\"c Then Return New Drive(New DriveInfo(driveSpec))
             ' Mono's DriveInfo takes only a mount point: the one holding the path is taken.
             Dim full As String = Path.GetFullPath(driveSpec)
-            Return New Drive(DriveInfo.GetDrives().Where(Function(d) full.StartsWith(d.Name)).OrderBy(Function(d) d.Name.Length).Last())
+            Return New Drive(DriveInfo.GetDrives().Where(Function(d) full.StartsWith(d.Name)).OrderBy(Function(d) d.Name.Length).Last(), ImageVolumeLabel(driveSpec))
+        End Function
+
+        ''' <summary>The label of the image volume with the letter of driveSpec; Nothing if none has it.</summary>
+        Private Shared Function ImageVolumeLabel(ByVal driveSpec As String) As String
+            Dim disks As String = Environment.GetEnvironmentVariable("EZIMAGE_DISKS")
+            If String.IsNullOrEmpty(disks) OrElse Not Directory.Exists(disks) OrElse driveSpec.Length < 2 OrElse driveSpec(1) <> ":"c Then Return Nothing
+            For Each info As String In Directory.GetFiles(disks, "*.info").OrderBy(Function(f) f, StringComparer.Ordinal)
+                Dim lines As String() = IO.File.ReadAllLines(info)
+                Dim slot As String = lines.Where(Function(l) l Like "letter[1-4]=?" AndAlso Char.ToUpperInvariant(l(8)) = Char.ToUpperInvariant(driveSpec(0))).Select(Function(l) l.Substring(6, 1)).FirstOrDefault()
+                If slot IsNot Nothing Then Return If(lines.LastOrDefault(Function(l) l.StartsWith("label" & slot & "=")), "label0=").Substring(7)
+            Next
+            Return Nothing
         End Function
 
         Public Function FileExists(ByVal fileSpec As String) As Boolean
@@ -62,9 +76,11 @@ Namespace Scripting
 
     Public Class Drive
         Private ReadOnly _Info As DriveInfo
+        Private ReadOnly _Label As String
 
-        Friend Sub New(ByVal info As DriveInfo)
+        Friend Sub New(ByVal info As DriveInfo, Optional ByVal label As String = Nothing)
             _Info = info
+            _Label = label
         End Sub
 
         Public ReadOnly Property IsReady As Boolean
@@ -75,7 +91,7 @@ Namespace Scripting
 
         Public ReadOnly Property VolumeName As String
             Get
-                Return _Info.VolumeLabel
+                Return If(_Label, _Info.VolumeLabel)
             End Get
         End Property
 
