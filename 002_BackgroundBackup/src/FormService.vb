@@ -147,7 +147,7 @@ Public Module FormService
 
             Task.Phase = DataTypes.BackupTaslPhases.FileCopy
             For i As Integer = 0 To Files.Count - 1
-                Dim Dest As String = Path.Combine(Task.BackupLocation, Files(i).Substring(Path.GetPathRoot(Files(i)).Length))
+                Dim Dest As String = Path.GetFullPath(Path.Combine(Task.BackupLocation, Files(i).Substring(Path.GetPathRoot(Files(i)).Length)))
                 If Task.BackupType = DataTypes.CopyType.SelectedFiles OrElse Not File.Exists(Dest) OrElse File.GetLastWriteTime(Files(i)) > File.GetLastWriteTime(Dest) Then
                     Directory.CreateDirectory(Path.GetDirectoryName(Dest))
                     File.Copy(Files(i), Dest, True)
