@@ -11,16 +11,30 @@ Public Class BackgroundBackupTests
 
     Private ReadOnly SchedulesFile As String = GlobalModeul.AppPath & "EzBackupScheulesList.dat"
     Private ReadOnly PreviousConfiguration As String = GlobalFunctions.GetConfigurationPath()
+    Private ReadOnly PreviousDirectory As String = Environment.CurrentDirectory
 
     Public Sub Dispose() Implements IDisposable.Dispose
         File.Delete(SchedulesFile)
         GlobalFunctions.SaveConfigurationPath(PreviousConfiguration)
+        Environment.CurrentDirectory = PreviousDirectory
+        Environment.SetEnvironmentVariable("EZIMAGE_DISKS", Nothing)
     End Sub
 
     Private Shared Function NewFolder() As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "bb-" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
         Directory.CreateDirectory(dir)
         Return dir
+    End Function
+
+    ' A disk folder of the EzImage stand-in (EZIMAGE_DISKS, the working directory) whose one image
+    ' has volume F: with the label; returns the folder "F:" that Mono reads "F:\" as.
+    Private Shared Function NewVolumeF(label As String) As String
+        Dim disks As String = NewFolder()
+        File.WriteAllBytes(disks & "disk0.img", New Byte(1048575) {})
+        File.WriteAllText(disks & "disk0.img.info", "letter1=F" & vbLf & "fs1=NTFS" & vbLf & "label1=" & label & vbLf)
+        Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
+        Environment.CurrentDirectory = disks
+        Return Directory.CreateDirectory(disks & "F:").FullName
     End Function
 
     ' A saved configuration whose source and backup drives are the two folders.
@@ -71,19 +85,20 @@ Public Class BackgroundBackupTests
         Return CType(tray.GetValue(Nothing), NotifyIcon).Text
     End Function
 
+    ' New/Modified into drive F:, twice: the second run copies only the edited and the added file.
     <Fact>
     Public Sub DueSchedule_CopiesTheJobFiles_SavesItsStatus_ShowsProgressInTheTray()
-        Dim src As String = NewFolder(), target As String = NewFolder()
+        Dim src As String = NewFolder(), volume As String = NewVolumeF("Data")
         Directory.CreateDirectory(src & "docs")
         File.WriteAllText(src & "docs/a.txt", "A")
         File.WriteAllText(src & "docs/b.txt", "B")
         File.WriteAllLines(src & "job.ezbjoblist", {src & "docs"})
-        Configure(src, target, GlobalModeul.BackupModes.FileBackup)
+        Configure(src, "F:\", GlobalModeul.BackupModes.FileBackup)
         Dim due As DT.Schedule = SaveDueSchedule(src & "job.ezbjoblist")
 
         StartServiceUntil(Function() SavedSchedule().Status <> "Ready")
 
-        Dim copy As String = target & src.Substring(1) & "docs/"
+        Dim copy As String = volume & src & "docs/"
         Assert.Equal("A", File.ReadAllText(copy & "a.txt"))
         Assert.Equal("B", File.ReadAllText(copy & "b.txt"))
         Dim saved As DT.Schedule = SavedSchedule()
@@ -92,23 +107,46 @@ Public Class BackgroundBackupTests
         Assert.Equal(due.NextRun.AddDays(1), saved.NextRun)
         Assert.Equal("EzGuard" & vbCrLf & "Backup in Progress 100%", TrayText())
         Assert.Empty(FormService.RunningTasks)
+
+        ' a's copy gets a later time of its own; copied again, it would take its source's time.
+        Dim kept As Date = Today.AddDays(1)
+        File.SetLastWriteTime(copy & "a.txt", kept)
+        File.WriteAllText(src & "docs/b.txt", "B2")
+        File.SetLastWriteTime(src & "docs/b.txt", Now.AddMinutes(1))
+        File.WriteAllText(src & "docs/c.txt", "C")
+        SaveDueSchedule(src & "job.ezbjoblist")
+
+        StartServiceUntil(Function() SavedSchedule().Status <> "Ready")
+
+        Assert.Equal(kept, File.GetLastWriteTime(copy & "a.txt"))
+        Assert.Equal("B2", File.ReadAllText(copy & "b.txt"))
+        Assert.Equal("C", File.ReadAllText(copy & "c.txt"))
     End Sub
 
+    ' Hard-disk mode backs up only to a volume labelled "EzBackup".
     <Fact>
-    Public Sub HardDiskTarget_WithoutTheEzBackupLabel_IsRefused()
-        Dim src As String = NewFolder(), target As String = NewFolder()
+    Public Sub HardDiskTarget_LabelledEzBackup_GetsTheFiles_AnotherLabelIsRefused()
+        Dim src As String = NewFolder(), volume As String = NewVolumeF("EzBackup")
         File.WriteAllText(src & "a.txt", "A")
         File.WriteAllLines(src & "job.ezbjoblist", {src & "a.txt"})
-        Configure(src, target, GlobalModeul.BackupModes.BackupToHardDiskDrive)
+        Configure(src, "F:\", GlobalModeul.BackupModes.BackupToHardDiskDrive)
+        SaveDueSchedule(src & "job.ezbjoblist")
+
+        StartServiceUntil(Function() SavedSchedule().Status <> "Ready")
+
+        Assert.Equal("A", File.ReadAllText(volume & src & "a.txt"))
+        Assert.Equal("Success", SavedSchedule().Status)
+
+        ' Relabelled: a refused task stays in the running list; nothing is copied or saved.
+        File.WriteAllText("disk0.img.info", "letter1=F" & vbLf & "label1=Other" & vbLf)
+        File.Delete(volume & src & "a.txt")
         SaveDueSchedule(src & "job.ezbjoblist")
         FormService.RunningTasks.Clear()
 
-        ' A refused task stays in the running list; nothing is copied or saved.
         StartServiceUntil(Function() FormService.RunningTasks.Count > 0)
 
-        Assert.NotEqual("EzBackup", GlobalModeul.FSys.GetDrive(target).VolumeName)
         Assert.Single(FormService.RunningTasks)
-        Assert.Empty(Directory.GetFiles(target, "a.txt", SearchOption.AllDirectories))
+        Assert.False(File.Exists(volume & src & "a.txt"))
         Assert.Equal("Ready", SavedSchedule().Status)
         FormService.RunningTasks.Clear()
     End Sub
