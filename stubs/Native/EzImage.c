@@ -552,18 +552,20 @@ uint64_t GetDiskVolumeData(uint8_t device, uint8_t volume, int type)
 
 /* ---------- volumes ---------- */
 
-/* Volume names of a lettered volume: "X:\" or "X:". */
+static int volume_slot(const char *vol, int *disk);
+
+/* Volume names: "X:\" or "X:" of a lettered volume, or the symbolic name "\\?\ezimage#<disk>#<slot>" of the layout. */
 static int volume_of_letter(const char *vol, int *disk, part_t *out)
 {
     char names[MAXDISKS][256];
-    int n = list_images(names);
+    int n = list_images(names), d = -1, slot = volume_slot(vol, &d);
     if (!vol || !vol[0]) return -1;
     char c = vol[0];
     for (int i = 0; i < n; i++) {
         part_t p[4];
         int k = partitions(i, p);
         for (int j = 0; j < k; j++)
-            if ((part_letter(i, p[j].slot) | 0x20) == (c | 0x20)) { *disk = i; *out = p[j]; return 0; }
+            if (slot ? i == d && p[j].slot == slot : (part_letter(i, p[j].slot) | 0x20) == (c | 0x20)) { *disk = i; *out = p[j]; return 0; }
     }
     return -1;
 }

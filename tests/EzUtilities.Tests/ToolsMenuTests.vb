@@ -82,14 +82,17 @@ Public Class ToolsMenuTests
         End Using
     End Sub
 
-    ' Hex editor (Editors menu) on a disk image: it opens on the first disk's first sector; Next shows the second.
+    ' Hex editor (Editors menu) on a disk image: it opens on the first disk's first sector; Next shows the second;
+    ' Drive > Logical Volume shows the first sector of the disk's volume F: (from LBA 2).
     <Fact>
     Public Sub HexEditor_ShowsADiskImage()
         Dim disks As String = Path.Combine(Path.GetTempPath(), "hd" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(disks)
         Dim image(1048575) As Byte
         image(510) = &H55 : image(511) = &HAA : image(512 + 17) = &H3C
+        image(446 + 4) = 7 : image(446 + 8) = 2 : image(446 + 12) = 100 : image(1024 + 3) = &H4E
         IO.File.WriteAllBytes(Path.Combine(disks, "disk0.img"), image)
+        IO.File.WriteAllText(Path.Combine(disks, "disk0.img.info"), "letter1=F" & vbLf)
         Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
         EzUtilities.HexEditor.ViewInfo = Nothing
         Using menu As New EzUtilities.General
@@ -102,6 +105,9 @@ Public Class ToolsMenuTests
                 Click(hex, "File_ButtonGoToNext_Click")
                 Assert.Equal("0x0000000200", rows(0)("Offset"))
                 Assert.Equal("3C", rows(1)("1"))
+                Click(hex, "LogicalToolStripMenuItem_Click")
+                Assert.Equal("F:\", CType(T.Friendly(hex, "CBDevices"), ComboBox).Text)
+                Assert.Equal("4E", rows(0)("3"))
             End Using
         End Using
     End Sub
