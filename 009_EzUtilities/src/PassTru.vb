@@ -892,8 +892,9 @@ Public Class PassTru
     Private Function GetVendorName(ByVal VendorID As String) As String
 
         ' Lowercasing lets "04FC" and "04fc" both match. FillCommandStraucture compares
-        ' case-sensitively against "04FC".
-        Select Case VendorID.ToLower
+        ' case-sensitively against "04FC". A USB drive whose vendor ID was not found (no WMI on
+        ' Mono) has none: UnKnown.
+        Select Case LCase(VendorID)
 
             Case "04fc"
                 Return "SunPlus"

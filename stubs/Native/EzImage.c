@@ -1404,6 +1404,21 @@ int SATA_ATA_PassThru(const char *dev, const uint8_t *regs, uint8_t *buf)
     return SUCCESS;
 }
 
+/* ElteRa SCSI command buffer (004 DupliDisk5, 009 Passthru SCSI): no ElteRa device is here, so an image disk
+   does not take the vendor command (Err_UnableToIndentifyMIVEZO) and nothing is written to the buffer. */
+int SendElteRaCommandBuffer(const char *dev, uint8_t *buf, uint32_t size)
+{
+    (void)buf; (void)size;
+    return resolve(dev) < 0 ? FAILURE : 56;
+}
+
+/* EzDuplicator USB control transfer (009 Product Selector): no EzDuplicator USB device is attached, so it fails. */
+int EzDuplicator_Usb_ControlTransfer(uint8_t request, uint16_t value, uint16_t index)
+{
+    (void)request; (void)value; (void)index;
+    return FAILURE;
+}
+
 /* The dock's EzTouch button: pressed once when the dock file says "eztouch=1". */
 static int eztouch(int i)
 {

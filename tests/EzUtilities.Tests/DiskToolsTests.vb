@@ -177,11 +177,12 @@ Public Class DiskToolsTests
         End Using
     End Sub
 
-    ' Passthru, ATA Identify Device: the drive's identify data, decoded (model and serial number).
+    ' Passthru, ATA Identify Device: the drive's identify data, decoded (model and serial number); on
+    ' this USB drive SCSI is offered, and its command goes to no ElteRa device and back to the form.
     <Fact>
     Public Sub Passthru_IdentifiesTheDrive()
         Dim dir As String = NewDisks({16, 8, "E"})
-        File.AppendAllText(dir & "disk0.img.info", "product=Test Model 1" & vbLf & "serial=SN-42" & vbLf)
+        File.AppendAllText(dir & "disk0.img.info", "product=Test Model 1" & vbLf & "serial=SN-42" & vbLf & "bus=7" & vbLf)
         SOLROTIA.DataType.DiskDrive.GetDiskDrives(SOLROTIA.DataType.Enums.ProductsType.All, True)
         Using tool As New EzUtilities.PassTru
             tool.Show()
@@ -190,6 +191,21 @@ Public Class DiskToolsTests
             Dim lines = CType(Friendly(tool, "LBInformation"), ListBox).Items.Cast(Of String)()
             Assert.Contains(lines, Function(l) l.StartsWith("Model Number") AndAlso l.Contains("Test Model 1"))
             Assert.Contains(lines, Function(l) l.Contains("SN-42"))
+            Friendly(tool, "OsCommandType").Value = "SCSI"
+            Click(tool, "SendCommand_Click")
+            Assert.Equal("SCSI", Friendly(tool, "OsCommandType").Value)
+        End Using
+    End Sub
+
+    ' Product Selector: Configure of a product sends its selection to no EzDuplicator USB device.
+    <Fact>
+    Public Sub ProductSelector_ConfiguresAProductWithNoDeviceAttached()
+        Using selector As New EzUtilities.DupliDisk5_Products_Selector
+            selector.Show()
+            CType(Friendly(selector, "CBProductLine"), ComboBox).SelectedItem = "Raid-1"
+            CType(Friendly(selector, "LBProducts"), ListBox).SelectedItem = "DD5B5K - MicroRaid"
+            Assert.True(CType(Friendly(selector, "BtnConfigure"), Control).Enabled)
+            Click(selector, "BtnConfigure_Click")
         End Using
     End Sub
 
