@@ -65,6 +65,14 @@ static int list_images(char names[MAXDISKS][256])
 
 static void image_path(const char *name, char *out, size_t len) { snprintf(out, len, "%s/%s", disks_dir(), name); }
 
+/* A Windows path as MONO_IOMAP reads it: backslashes are separators, "X:\name" is "X:/name" in the working directory. */
+static const char *unix_path(const char *win, char *out, size_t len)
+{
+    snprintf(out, len, "%s", win);
+    for (char *p = out; *p; p++) if (*p == '\\') *p = '/';
+    return out;
+}
+
 /* Disk index of a device path, or -1. */
 static int resolve(const char *dev)
 {
@@ -913,9 +921,7 @@ int FirmWareUpgrade_A(const char *dev, uint8_t *info, progress3_cb cb, const cha
     int i = dock_of(dev);
     if (i < 0) return FAILURE;
     char path[1024];
-    snprintf(path, sizeof path, "%s", file);
-    for (char *p = path; *p; p++) if (*p == '\\') *p = '/';   /* a Windows path, as MONO_IOMAP reads it */
-    FILE *f = fopen(path, "r");
+    FILE *f = fopen(unix_path(file, path, sizeof path), "r");
     if (!f) return 2;
     char line[600];
     long total = 0, done = 0, first = -1;
@@ -950,9 +956,10 @@ static int open_status(void) { return errno == EACCES || errno == EPERM ? 5 : er
 
 int DuplicateFile(const char *src, const char *dst, percent_cb cb)
 {
-    FILE *in = fopen(src, "rb");
+    char s[1024], t[1024];
+    FILE *in = fopen(unix_path(src, s, sizeof s), "rb");
     if (!in) return open_status();
-    FILE *out = fopen(dst, "wb");
+    FILE *out = fopen(unix_path(dst, t, sizeof t), "wb");
     if (!out) { int s = open_status(); fclose(in); return s; }
     struct stat st;
     fstat(fileno(in), &st);
@@ -977,9 +984,10 @@ int DuplicateFileEx(const char *src, const char *dst) { return DuplicateFile(src
 /* Compares two files; counts differing bytes in *diff (bytes past the shorter end count too). */
 static int compare(const char *a, const char *b, compare_cb cb, uint64_t *diff, int stop_at_first)
 {
-    FILE *x = fopen(a, "rb");
+    char s[1024], t[1024];
+    FILE *x = fopen(unix_path(a, s, sizeof s), "rb");
     if (!x) return open_status();
-    FILE *y = fopen(b, "rb");
+    FILE *y = fopen(unix_path(b, t, sizeof t), "rb");
     if (!y) { int s = open_status(); fclose(x); return s; }
     struct stat sa, sb;
     fstat(fileno(x), &sa);

@@ -130,7 +130,8 @@ Public Class EzUtilitiesTests
 
     ' Functions > File Duplicator, then Compare: a volume is copied file by file to another, and the
     ' compare logs the target's missing file and the file whose bytes differ. The volumes are the
-    ' folders "S:/" and "T:/" (a volume root is the path's first three characters).
+    ' folders "S:/" and "T:/" (a volume root is the path's first three characters). Duplicate > File
+    ' copies S:\a.txt into the folder dest, and Compare > Files finds the copy equal, b.bin not.
     <Fact>
     Public Sub FileDuplicatorAndCompare_CopyAVolumeAndLogItsDifferences()
         Dim root As String = Path.Combine(Path.GetTempPath(), "dup-" & Guid.NewGuid().ToString("N"))
@@ -149,6 +150,19 @@ Public Class EzUtilitiesTests
                 File.WriteAllBytes(Path.Combine(root, "T:", "docs", "b.bin"), New Byte() {1, 2, 9, 4})
                 File.WriteAllText(EzUtilities.GlobalModule.CompareErrors, "")
                 menu.ComapreAllFiles("S:/", "T:/")
+
+                Dim press = Sub(handler As String) GetType(EzUtilities.General).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu, New Object() {Nothing, EventArgs.Empty})
+                Directory.CreateDirectory("dest")
+                press("FileToolStripMenuItem1_Click")
+                Choose(CType(Friendly(menu, "CBFile1"), ComboBox), "S:\a.txt")
+                Choose(CType(Friendly(menu, "CBFile2"), ComboBox), "dest")
+                press("UBCompareFiles_Click")
+                Assert.Equal("alpha", File.ReadAllText(Path.Combine(root, "dest", "a.txt")))
+                press("FilesToolStripMenuItem_Click")
+                Choose(CType(Friendly(menu, "CBFile2"), ComboBox), "dest\a.txt")
+                Assert.Equal({"Files Compareed OK"}, FormsOpenedBy(Sub() press("UBCompareFiles_Click")))
+                Choose(CType(Friendly(menu, "CBFile2"), ComboBox), "S:\docs\b.bin")
+                Assert.Equal({"Comparing File Failed with Status -> 38"}, FormsOpenedBy(Sub() press("UBCompareFiles_Click")))
             End Using
             Assert.Contains("a.txt", File.ReadAllText(EzUtilities.GlobalModule.TargetMissingFiles))
             Assert.DoesNotContain("b.bin", File.ReadAllText(EzUtilities.GlobalModule.TargetMissingFiles))
