@@ -844,6 +844,7 @@ int IsThatDD5Device_A(const char *dev, uint8_t *info, int a, int b) { return IsT
 #define CMD_MOUNT 18     /* MIVEZO_MountDisMount: sub 0 load, 1 eject, 2 state */
 #define CMD_SECURITY 20  /* MIVEZO_Security: sub F1 set password, F2 unlock, F6 disable password */
 #define CMD_READBUF 4
+#define CMD_INIT 0
 #define CMD_REBOOT 13
 
 /* Runs one dock command on dock i; buf gets the reply (byte 0 state for the mount command). */
@@ -877,6 +878,7 @@ static int dock_command(int i, int code, int sub, const uint8_t *data, uint8_t *
     case CMD_READBUF:
         if (buf) dock_info(i, buf);
         return SUCCESS;
+    case CMD_INIT:     /* the unit starts over and loads its drive */
     case CMD_REBOOT:
         kv_setint(i, "dock", "present", 1);
         return SUCCESS;
@@ -1360,14 +1362,14 @@ int SendNew_DD5Command(const char *dev, uint8_t *cmd, uint8_t *status, dd4_cb cb
 }
 
 /* 009 MIVEZO Support's EzMount commands name the DD5 unit ("DupliDisk-5") and its backup volume by letter: the dock
-   disk holding that letter. Command 1 mounts the backup device, 2 dismounts it, 0 runs dock command sub (sub2). */
+   disk holding that letter. Command 1 mounts the backup device, 2 dismounts it, 0 runs dock command sub (sub2, -1: none). */
 static int dd5_dock(char volume)
 {
     char v[2] = {volume, 0};
     int d; part_t p;
     return volume_of_letter(v, &d, &p) == 0 && side_exists(d, "dock") ? d : -1;
 }
-int DD5BackupDeviceControl(const char *dev, char volume, uint8_t device, uint8_t command, uint8_t sub, uint8_t sub2, uint8_t *status)
+int DD5BackupDeviceControl(const char *dev, char volume, uint8_t device, int32_t command, int32_t sub, int32_t sub2, uint8_t *status)
 {
     (void)dev; (void)device;
     int i = dd5_dock(volume), rc;

@@ -160,7 +160,8 @@ Public Class DiskToolsTests
     End Sub
 
     ' MIVEZO Support, EzMount protocol: Dis Mount and Mount Backup Device reach the DD5 unit of the
-    ' backup volume E: (a disk in a dock), which ejects and loads its drive.
+    ' backup volume E: (a disk in a dock), which ejects and loads its drive; Initilization and Reboot
+    ' (no sub-commands) start the unit over, which loads it again.
     <Fact>
     Public Sub MivezoSupport_DismountsAndMountsTheBackupDevice()
         Dim dir As String = NewDisks({16, 8, "E"})
@@ -174,6 +175,13 @@ Public Class DiskToolsTests
             utility.SelectedItem = "Mount Backup Device"
             Click(tool, "SendCommand_Click")
             Assert.Contains("present=1", File.ReadAllText(dir & "disk0.img.dock"))
+            For Each command As String In {"Initilization", "Reboot"}
+                utility.SelectedItem = "Dis Mount Backup Device"
+                Click(tool, "SendCommand_Click")
+                utility.SelectedItem = command
+                Click(tool, "SendCommand_Click")
+                Assert.Contains("present=1", File.ReadAllText(dir & "disk0.img.dock"))
+            Next
         End Using
     End Sub
 
