@@ -65,6 +65,14 @@ static int list_images(char names[MAXDISKS][256])
 
 static void image_path(const char *name, char *out, size_t len) { snprintf(out, len, "%s/%s", disks_dir(), name); }
 
+/* A Windows path as MONO_IOMAP reads it: backslashes are separators, "X:\name" is "X:/name" in the working directory. */
+static const char *unix_path(const char *win, char *out, size_t len)
+{
+    snprintf(out, len, "%s", win);
+    for (char *p = out; *p; p++) if (*p == '\\') *p = '/';
+    return out;
+}
+
 /* Disk index of a device path, or -1. */
 static int resolve(const char *dev)
 {
@@ -552,18 +560,20 @@ uint64_t GetDiskVolumeData(uint8_t device, uint8_t volume, int type)
 
 /* ---------- volumes ---------- */
 
-/* Volume names of a lettered volume: "X:\" or "X:". */
+static int volume_slot(const char *vol, int *disk);
+
+/* Volume names: "X:\" or "X:" of a lettered volume, or the symbolic name "\\?\ezimage#<disk>#<slot>" of the layout. */
 static int volume_of_letter(const char *vol, int *disk, part_t *out)
 {
     char names[MAXDISKS][256];
-    int n = list_images(names);
+    int n = list_images(names), d = -1, slot = volume_slot(vol, &d);
     if (!vol || !vol[0]) return -1;
     char c = vol[0];
     for (int i = 0; i < n; i++) {
         part_t p[4];
         int k = partitions(i, p);
         for (int j = 0; j < k; j++)
-            if ((part_letter(i, p[j].slot) | 0x20) == (c | 0x20)) { *disk = i; *out = p[j]; return 0; }
+            if (slot ? i == d && p[j].slot == slot : (part_letter(i, p[j].slot) | 0x20) == (c | 0x20)) { *disk = i; *out = p[j]; return 0; }
     }
     return -1;
 }
@@ -834,6 +844,7 @@ int IsThatDD5Device_A(const char *dev, uint8_t *info, int a, int b) { return IsT
 #define CMD_MOUNT 18     /* MIVEZO_MountDisMount: sub 0 load, 1 eject, 2 state */
 #define CMD_SECURITY 20  /* MIVEZO_Security: sub F1 set password, F2 unlock, F6 disable password */
 #define CMD_READBUF 4
+#define CMD_INIT 0
 #define CMD_REBOOT 13
 
 /* Runs one dock command on dock i; buf gets the reply (byte 0 state for the mount command). */
@@ -867,6 +878,7 @@ static int dock_command(int i, int code, int sub, const uint8_t *data, uint8_t *
     case CMD_READBUF:
         if (buf) dock_info(i, buf);
         return SUCCESS;
+    case CMD_INIT:     /* the unit starts over and loads its drive */
     case CMD_REBOOT:
         kv_setint(i, "dock", "present", 1);
         return SUCCESS;
@@ -911,9 +923,7 @@ int FirmWareUpgrade_A(const char *dev, uint8_t *info, progress3_cb cb, const cha
     int i = dock_of(dev);
     if (i < 0) return FAILURE;
     char path[1024];
-    snprintf(path, sizeof path, "%s", file);
-    for (char *p = path; *p; p++) if (*p == '\\') *p = '/';   /* a Windows path, as MONO_IOMAP reads it */
-    FILE *f = fopen(path, "r");
+    FILE *f = fopen(unix_path(file, path, sizeof path), "r");
     if (!f) return 2;
     char line[600];
     long total = 0, done = 0, first = -1;
@@ -948,9 +958,10 @@ static int open_status(void) { return errno == EACCES || errno == EPERM ? 5 : er
 
 int DuplicateFile(const char *src, const char *dst, percent_cb cb)
 {
-    FILE *in = fopen(src, "rb");
+    char s[1024], t[1024];
+    FILE *in = fopen(unix_path(src, s, sizeof s), "rb");
     if (!in) return open_status();
-    FILE *out = fopen(dst, "wb");
+    FILE *out = fopen(unix_path(dst, t, sizeof t), "wb");
     if (!out) { int s = open_status(); fclose(in); return s; }
     struct stat st;
     fstat(fileno(in), &st);
@@ -975,9 +986,10 @@ int DuplicateFileEx(const char *src, const char *dst) { return DuplicateFile(src
 /* Compares two files; counts differing bytes in *diff (bytes past the shorter end count too). */
 static int compare(const char *a, const char *b, compare_cb cb, uint64_t *diff, int stop_at_first)
 {
-    FILE *x = fopen(a, "rb");
+    char s[1024], t[1024];
+    FILE *x = fopen(unix_path(a, s, sizeof s), "rb");
     if (!x) return open_status();
-    FILE *y = fopen(b, "rb");
+    FILE *y = fopen(unix_path(b, t, sizeof t), "rb");
     if (!y) { int s = open_status(); fclose(x); return s; }
     struct stat sa, sb;
     fstat(fileno(x), &sa);
@@ -1350,14 +1362,14 @@ int SendNew_DD5Command(const char *dev, uint8_t *cmd, uint8_t *status, dd4_cb cb
 }
 
 /* 009 MIVEZO Support's EzMount commands name the DD5 unit ("DupliDisk-5") and its backup volume by letter: the dock
-   disk holding that letter. Command 1 mounts the backup device, 2 dismounts it, 0 runs dock command sub (sub2). */
+   disk holding that letter. Command 1 mounts the backup device, 2 dismounts it, 0 runs dock command sub (sub2, -1: none). */
 static int dd5_dock(char volume)
 {
     char v[2] = {volume, 0};
     int d; part_t p;
     return volume_of_letter(v, &d, &p) == 0 && side_exists(d, "dock") ? d : -1;
 }
-int DD5BackupDeviceControl(const char *dev, char volume, uint8_t device, uint8_t command, uint8_t sub, uint8_t sub2, uint8_t *status)
+int DD5BackupDeviceControl(const char *dev, char volume, uint8_t device, int32_t command, int32_t sub, int32_t sub2, uint8_t *status)
 {
     (void)dev; (void)device;
     int i = dd5_dock(volume), rc;
@@ -1400,6 +1412,21 @@ int SATA_ATA_PassThru(const char *dev, const uint8_t *regs, uint8_t *buf)
     buf[167] = 0x04;                                    /* word 83: 48-bit addresses */
     put64(buf + 200, sectors);                          /* words 100-103 */
     return SUCCESS;
+}
+
+/* ElteRa SCSI command buffer (004 DupliDisk5, 009 Passthru SCSI): no ElteRa device is here, so an image disk
+   does not take the vendor command (Err_UnableToIndentifyMIVEZO) and nothing is written to the buffer. */
+int SendElteRaCommandBuffer(const char *dev, uint8_t *buf, uint32_t size)
+{
+    (void)buf; (void)size;
+    return resolve(dev) < 0 ? FAILURE : 56;
+}
+
+/* EzDuplicator USB control transfer (009 Product Selector): no EzDuplicator USB device is attached, so it fails. */
+int EzDuplicator_Usb_ControlTransfer(uint8_t request, uint16_t value, uint16_t index)
+{
+    (void)request; (void)value; (void)index;
+    return FAILURE;
 }
 
 /* The dock's EzTouch button: pressed once when the dock file says "eztouch=1". */

@@ -160,7 +160,8 @@ Public Class DiskToolsTests
     End Sub
 
     ' MIVEZO Support, EzMount protocol: Dis Mount and Mount Backup Device reach the DD5 unit of the
-    ' backup volume E: (a disk in a dock), which ejects and loads its drive.
+    ' backup volume E: (a disk in a dock), which ejects and loads its drive; Initilization and Reboot
+    ' (no sub-commands) start the unit over, which loads it again.
     <Fact>
     Public Sub MivezoSupport_DismountsAndMountsTheBackupDevice()
         Dim dir As String = NewDisks({16, 8, "E"})
@@ -174,14 +175,22 @@ Public Class DiskToolsTests
             utility.SelectedItem = "Mount Backup Device"
             Click(tool, "SendCommand_Click")
             Assert.Contains("present=1", File.ReadAllText(dir & "disk0.img.dock"))
+            For Each command As String In {"Initilization", "Reboot"}
+                utility.SelectedItem = "Dis Mount Backup Device"
+                Click(tool, "SendCommand_Click")
+                utility.SelectedItem = command
+                Click(tool, "SendCommand_Click")
+                Assert.Contains("present=1", File.ReadAllText(dir & "disk0.img.dock"))
+            Next
         End Using
     End Sub
 
-    ' Passthru, ATA Identify Device: the drive's identify data, decoded (model and serial number).
+    ' Passthru, ATA Identify Device: the drive's identify data, decoded (model and serial number); on
+    ' this USB drive SCSI is offered, and its command goes to no ElteRa device and back to the form.
     <Fact>
     Public Sub Passthru_IdentifiesTheDrive()
         Dim dir As String = NewDisks({16, 8, "E"})
-        File.AppendAllText(dir & "disk0.img.info", "product=Test Model 1" & vbLf & "serial=SN-42" & vbLf)
+        File.AppendAllText(dir & "disk0.img.info", "product=Test Model 1" & vbLf & "serial=SN-42" & vbLf & "bus=7" & vbLf)
         SOLROTIA.DataType.DiskDrive.GetDiskDrives(SOLROTIA.DataType.Enums.ProductsType.All, True)
         Using tool As New EzUtilities.PassTru
             tool.Show()
@@ -190,6 +199,21 @@ Public Class DiskToolsTests
             Dim lines = CType(Friendly(tool, "LBInformation"), ListBox).Items.Cast(Of String)()
             Assert.Contains(lines, Function(l) l.StartsWith("Model Number") AndAlso l.Contains("Test Model 1"))
             Assert.Contains(lines, Function(l) l.Contains("SN-42"))
+            Friendly(tool, "OsCommandType").Value = "SCSI"
+            Click(tool, "SendCommand_Click")
+            Assert.Equal("SCSI", Friendly(tool, "OsCommandType").Value)
+        End Using
+    End Sub
+
+    ' Product Selector: Configure of a product sends its selection to no EzDuplicator USB device.
+    <Fact>
+    Public Sub ProductSelector_ConfiguresAProductWithNoDeviceAttached()
+        Using selector As New EzUtilities.DupliDisk5_Products_Selector
+            selector.Show()
+            CType(Friendly(selector, "CBProductLine"), ComboBox).SelectedItem = "Raid-1"
+            CType(Friendly(selector, "LBProducts"), ListBox).SelectedItem = "DD5B5K - MicroRaid"
+            Assert.True(CType(Friendly(selector, "BtnConfigure"), Control).Enabled)
+            Click(selector, "BtnConfigure_Click")
         End Using
     End Sub
 
