@@ -47,6 +47,7 @@ Namespace Infragistics.Win.UltraWinEditors
                     .Checked = (i = _checkedIndex), .Margin = New Padding(3, 0, 3, ItemSpacingVertical)}
                 If Not item.Appearance.ForeColor.IsEmpty Then rb.ForeColor = item.Appearance.ForeColor
                 AddHandler rb.CheckedChanged, AddressOf ButtonChecked
+                AddHandler rb.Click, Sub(b, a) OnClick(a) ' a click on an item is a click on the set, as in the control
                 Controls.Add(rb)
             Next
             If _checkedIndex >= Items.Count Then CheckedIndex = -1
