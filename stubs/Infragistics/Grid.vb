@@ -963,6 +963,9 @@ Namespace Infragistics.Win.UltraWinGrid
             AllowUserToResizeRows = False
             RowHeadersWidth = 24
             BackgroundColor = SystemColors.Window
+            ' A binding context of its own: Mono's DataGridView rebinds, and moves the current cell to the first, when
+            ' its form makes one on first use (a combo cell's Items asks for it as its edit begins), so a pick went elsewhere.
+            BindingContext = New BindingContext
         End Sub
 
         Friend ReadOnly Property BaseRows As DataGridViewRowCollection
@@ -1617,6 +1620,14 @@ Namespace Infragistics.Win.UltraWinGrid
             If Not ClientRectangle.Contains(point) Then Return Nothing
             Dim hit As HitTestInfo = HitTest(point.X, point.Y)
             Dim el As UIElement = ElementOf(hit.RowIndex, hit.ColumnIndex)
+            If el Is Nothing AndAlso DisplayLayout.EmptyRowSettings.ShowEmptyRows AndAlso hit.Type = DataGridViewHitTestType.None Then
+                ' Below the rows: the cell of an empty row (Index -1) under the column at that point.
+                For Each dc As DataGridViewColumn In ShownColumns()
+                    Dim r As Rectangle = GetColumnDisplayRectangle(dc.Index, False)
+                    If point.X >= r.Left AndAlso point.X < r.Right Then Return New UIElement With {.Rect = r, .Control = Me,
+                        .SelectableItem = New UltraGridRow(Me, Nothing) With {.Index_ = -1}.Cells(DirectCast(dc.Tag, UltraGridColumn))}
+                Next
+            End If
             Return If(el, New UIElement With {.Rect = ClientRectangle, .Control = Me})
         End Function
 #End Region
