@@ -218,6 +218,19 @@ Namespace Infragistics.Win.UltraWinSchedule
 
         Public Sub New()
             UIElement = New MonthViewUIElement(Me)
+            OnFontChanged(EventArgs.Empty)
+        End Sub
+
+        ''' <summary>Mono 6.8 makes a day's cell Font.Height high and draws no day whose line is higher (none at 8.25 or 9 pt):
+        ''' the view takes the largest size, down from its font's, whose line fits.</summary>
+        Protected Overrides Sub OnFontChanged(e As EventArgs)
+            Dim f As Font = Font
+            Using b As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(b)
+                While f.Size > 1 AndAlso g.MeasureString("28", f, 100, StringFormat.GenericTypographic).Height > f.Height
+                    f = New Font(f.FontFamily, f.Size - 0.25F, f.Style)
+                End While
+            End Using
+            If f IsNot Font Then Font = f Else MyBase.OnFontChanged(e)
         End Sub
 
         Public Property CalendarInfo As UltraCalendarInfo
