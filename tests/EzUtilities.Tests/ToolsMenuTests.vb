@@ -32,10 +32,11 @@ Public Class ToolsMenuTests
         Return view
     End Function
 
-    ' Hex editor, Go to address: block 3 of a file is loaded and its first row marked as the active one.
+    ' Hex editor, Go to address: block 3 of a file is loaded and its first row marked as the active one;
+    ' Go To > Block with Decimal chosen reads the typed 2048 as decimal (offset 2048 * 512).
     <Fact>
     Public Sub HexEditor_GoToABlockLoadsAndMarksIt()
-        Dim file As String = NewFile(4096)
+        Dim file As String = NewFile(2049 * 512)
         Using hex As New EzUtilities.HexEditor
             Dim view As DT.VolumeInformation = FileView(hex, file)
             view.drive = New SOLROTIA.DataType.DiskDrive(0, Path.GetTempPath(), "Physical")
@@ -47,6 +48,18 @@ Public Class ToolsMenuTests
             Dim grid = CType(T.Friendly(hex, "ugrHexEditor"), Infragistics.Win.UltraWinGrid.UltraGrid)
             Assert.Equal("0x0000000600", grid.ActiveRow.Cells("Offset").Text)
             Assert.Equal(((1536 + 1) * 7 Mod 256).ToString("X2"), grid.ActiveRow.Cells("1").Text)
+            view.drive.m_Capacity = 2049 * 512
+            CType(T.Friendly(hex, "DriveToolStripMenuItem"), ToolStripMenuItem).Tag = view.drive
+            T.Answering("HexEditor_Functions",
+                Sub(f)
+                    CType(T.Friendly(f, "UosHex_vs_decimal"), Control).Controls.OfType(Of RadioButton)().Single(Function(b) b.Text = "Decimal").PerformClick()
+                    For Each typed In {"2", "20", "204", "2048"}
+                        CType(T.Friendly(f, "NudStartOffset"), NumericUpDown).Controls.OfType(Of TextBox)().Single().Text = typed
+                    Next
+                    CType(T.Friendly(f, "UBGoToAdrress"), Button).PerformClick()
+                End Sub,
+                Sub() Click(hex, "BlockToolStripMenuItem_Click"))
+            Assert.Equal("0x0000100000", grid.ActiveRow.Cells("Offset").Text)
         End Using
     End Sub
 
