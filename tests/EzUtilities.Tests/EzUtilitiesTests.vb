@@ -337,7 +337,7 @@ Public Class EzUtilitiesTests
 
     ' Oem License Control, first start: with no OEM matrix yet, each OEM gets its builds under both
     ' licence schemes, every build with the features of the setup folder's list and the generic
-    ' coupons, and the matrix is saved.
+    ' coupons, and the matrix is saved; a feature added below the rows is saved with its build.
     <Fact>
     Public Sub OemLicenseControl_BuildsAndSavesTheDefaultOemMatrix()
         Dim setup As String = Path.Combine(Path.GetTempPath(), "oem" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
@@ -351,6 +351,18 @@ Public Class EzUtilitiesTests
             Using editor As New EzUtilities.OemManger
                 editor.Show()
                 Assert.Equal({"SOLROTIA", "DorteRen"}, CType(Friendly(editor, "CBOemName"), ComboBox).Items.Cast(Of String)())
+                ' Modify, right-click below the rows, Add Feature "Cloud Backup", Update.
+                Dim modify = CType(Friendly(editor, "btnModify"), Button), grid = CType(Friendly(editor, "ugrFeatures"), Infragistics.Win.UltraWinGrid.UltraGrid)
+                modify.PerformClick()
+                Dim below As New Drawing.Point(grid.Width \ 2, grid.Height - 10)
+                Cursor.Position = grid.PointToScreen(below)
+                grid.ContextMenuStrip.Show(grid, below)
+                Answering("NewFeature", Sub(f)
+                                            f.Controls.OfType(Of TextBox)().Single().Text = "Cloud Backup"
+                                            CType(f.AcceptButton, Button).PerformClick()
+                                        End Sub, Sub() grid.ContextMenuStrip.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Add Feature").PerformClick())
+                grid.ContextMenuStrip.Close()
+                modify.PerformClick()
             End Using
             Dim saved As List(Of DT.OemAccount)
             Using fs As New FileStream(EzUtilities.GlobalModule.AllowedFeatursList, FileMode.Open)
@@ -359,7 +371,7 @@ Public Class EzUtilitiesTests
             Assert.Equal({8, 8, 3, 3}, saved.SelectMany(Function(o) o.License_Type).Select(Function(l) l.BuildType.Count))
             Dim first As DT.OemSubAccount = saved(0).License_Type(0).BuildType(0)
             Assert.Equal("Advanced", first.Build)
-            Assert.Equal({"Image Backup", "File Backup"}, first.Features.Select(Function(f) f.Name))
+            Assert.Equal({"Image Backup", "File Backup", "Cloud Backup"}, first.Features.Select(Function(f) f.Name))
             Assert.NotEmpty(first.Coupon)
         Finally
             settings("OemSetupFolder") = previous
