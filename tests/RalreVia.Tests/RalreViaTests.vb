@@ -152,6 +152,17 @@ Public Class RalreViaTests
         Assert.Equal("0", DockState("keylock"))
     End Sub
 
+    ' The user picks a day from the Week Day list of a row and clicks its "#" cell to save it.
+    Sub PickDayAndSave(grid As UltraGrid, row As Integer, day As String)
+        Dim view As DataGridView = grid
+        view.CurrentCell = view(view.Columns("Week Day").Index, row)
+        view.BeginEdit(True)
+        CType(view.EditingControl, ComboBox).SelectedItem = day
+        view.EndEdit()
+        CType(Mem(Swap, "TBRottionNotes"), TextBox).Text = day & " drive"
+        GetType(DataGridView).GetMethod("OnCellClick", All).Invoke(grid, {New DataGridViewCellEventArgs(view.Columns("#").Index, row)})
+    End Sub
+
     <Fact>
     Public Sub RotationEditor_SavesTheDocksDrive_RefusesItTwice_AndDeletes()
         Dim f = Open("Rotation Editor")
@@ -159,28 +170,31 @@ Public Class RalreViaTests
         DoubleClickEmptyRow(grid)
         Dim row As UltraGridRow = grid.Rows(0)
         row.Cells("Frequency").Value = "Weekly"
-        row.Cells("Week Day").Value = "Monday"
         row.Cells("Time").Value = New Date(2030, 1, 7, 9, 0, 0)
-        CType(Mem(f, "TBRottionNotes"), TextBox).Text = "Monday drive"
-        Dim number As Integer = CType(grid, DataGridView).Columns.Cast(Of DataGridViewColumn).First(Function(c) CType(c.Tag, UltraGridColumn).Key = "#").Index
-        GetType(DataGridView).GetMethod("OnCellClick", All).Invoke(grid, {New DataGridViewCellEventArgs(number, 0)})
+        PickDayAndSave(grid, 0, "Friday")
         Assert.True(Saw("Would you like to save current rotation?"))
 
         Dim saved As New List(Of DT.DayDriveRotation)
         DiskDrive.LoadRotationList(saved)
         Dim r = saved.Single()
-        Assert.Equal({"Weekly", "Monday", "Monday drive"}, {r.Frequency, r.WeekDay, r.Notes})
+        Assert.Equal({"Weekly", "Friday", "Friday drive"}, {r.Frequency, r.WeekDay, r.Notes})
         Assert.Equal(New Date(2030, 1, 7, 9, 0, 0), r.ReminderTime)
         Assert.True(r.IsValid)
         Assert.Equal(CType(Bar(f).Tag, DiskDrive).DD4DeviceInformation.DriveSerialNimber, r.SerialNumber)
 
+        ' The same drive again is refused; No adds a drive to be loaded later, saved for Monday.
+        Answers.Enqueue("No")
         DoubleClickEmptyRow(grid)
-        Assert.True(Saw("Current Drive has been designated for Monday"))
-        Assert.Equal(1, grid.Rows.Count)
+        Assert.True(Saw("Current Drive has been designated for Friday"))
+        PickDayAndSave(grid, 1, "Monday")
+        f.Dispose()
+        f = Open("Rotation Editor")
+        grid = Mem(f, "ugrRotationDrives")
+        Assert.Equal({"Friday", "Monday"}, grid.Rows.Cast(Of UltraGridRow).Select(Function(x) x.Cells("Week Day").Text))
 
         Inv(f, "DeleteRotationDrive_Click", New ToolStripMenuItem With {.Tag = grid.Rows(0)}, EventArgs.Empty)
         DiskDrive.LoadRotationList(saved)
-        Assert.Empty(saved)
+        Assert.Equal("Monday", saved.Single().WeekDay)
     End Sub
 
     <Fact>
