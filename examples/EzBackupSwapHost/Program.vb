@@ -1,6 +1,7 @@
 ' The host's part of EzBackup for the EzBackup-Swap dock manager (003): it reads the disks and the
-' configuration through 004 and opens the dock manager at the group named on the command line
-' ("Properties", "Rotation Editor", "Security Guard", "Rotation Wizard", "Frimware Upgrade").
+' configuration through 004, puts the saved rotations on the reminder calendar and opens the dock manager at
+' the group named on the command line ("Properties", "Rotation Editor", "Security Guard", "Rotation Wizard",
+' "Frimware Upgrade").
 ' With "--configure" it first saves a configuration: the first disk is the source, the dock's
 ' disk the backup (Image Backup).
 Module Program
@@ -20,6 +21,7 @@ Module Program
         Dim config As New ConfigurationSetting.CurrentConfigurationInfo
         ConfigurationSetting.Load(config)
         Dim swap As New RalreVia.EzBackupSwap()
+        swap.InitializeRotationList()
         swap.LoadSwapPanel(config, If(args.FirstOrDefault(Function(a) Not a.StartsWith("--")), "Properties"))
         If swap.Visible Then Application.Run(swap)
     End Sub

@@ -185,14 +185,21 @@ Public Class RalreViaTests
 
     <Fact>
     Public Sub DueRotation_ShowsTheReminder_AndRotateNowOpensTheEditor()
+        DiskDrive.SaveDriveRotationList(New List(Of DT.DayDriveRotation) From {New DT.DayDriveRotation With {.IsValid = True, .ID = "1", .WeekDay = "Friday", .Frequency = "Weekly", .ReminderTime = Now.AddSeconds(2)}})
         Dim f = Open("Properties")
-        f.LoadRotationAppointments(New DT.DayDriveRotation With {.ID = "1", .WeekDay = "Friday", .Frequency = "Weekly", .ReminderTime = Now})
+        f.InitializeRotationList()
         Dim limit As Date = Now.AddSeconds(10)
         Do Until Application.OpenForms.OfType(Of ReminderWizard).Any() OrElse Now > limit
             Application.DoEvents()
         Loop
         Dim toast As ReminderWizard = Application.OpenForms.OfType(Of ReminderWizard).Single()
         Assert.Equal("It is time to rotate your Friday drive", CType(Mem(toast, "LBRotationReminder"), Label).Text)
+
+        ' Remind Me Later: OK does nothing more (the minutes are not read), the reminder stays.
+        CType(Mem(toast, "RBRotationReminder"), RadioButton).Checked = True
+        CType(Mem(toast, "UBRotationReminderOK"), Button).PerformClick()
+        Assert.True(toast.Visible)
+        Assert.Single(Application.OpenForms.OfType(Of EzBackupSwap))
 
         CType(Mem(toast, "RBRotateNow"), RadioButton).Checked = True
         CType(Mem(toast, "UBRotationReminderOK"), Button).PerformClick()
