@@ -22,9 +22,10 @@ Public Class EzMigrationTests
         Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", IO.Path.Combine(IO.Path.GetTempPath(), "EzMigration.Tests.registry"))
     End Sub
 
-    ' The keys the installer leaves: the program's key with its folder and preferences, and a
-    ' registration that was already submitted.
+    ' What the installer leaves: the trial licence file in the program folder, the program's key
+    ' with its folder and preferences, and a registration that was already submitted.
     Sub New()
+        IO.File.WriteAllText(Application.StartupPath & IO.Path.DirectorySeparatorChar & "license_IM.dll", "")
         Dim k As RegistryKey = Registry.LocalMachine.CreateSubKey(Key)
         k.SetValue("INSTALLDIR", Application.StartupPath & IO.Path.DirectorySeparatorChar)
         k.CreateSubKey("Preferences").Close()
@@ -122,9 +123,30 @@ Public Class EzMigrationTests
 #Region "Jobs"
     <Fact>
     Public Sub StartUp_UnactivatedTrial_RefusesTheLicence_DemoGoesOnToTheHomeScreen()
-        Dim w As MainWindow = Start("btnEnterLicense", "btnDemo")
+        ' Online: a local answer 200 stands in for www.google.com (local addresses bypass this proxy).
+        Dim web As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0), offline As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        web.Start()
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & CType(web.LocalEndpoint, Net.IPEndPoint).Port & "/", True)
+        Dim ok As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & "Content-Length: 0" & vbCrLf & vbCrLf)
+        Call New Threading.Thread(
+            Sub()
+                Do
+                    Using c = web.AcceptTcpClient(), st = c.GetStream()
+                        st.Read(New Byte(4095) {}, 0, 4096)
+                        st.Write(ok, 0, ok.Length)
+                    End Using
+                Loop
+            End Sub) With {.IsBackground = True}.Start()
+        Dim w As MainWindow
+        Try
+            w = Start("btnEnterLicense", "btnDemo")
+        Finally
+            Net.WebRequest.DefaultWebProxy = offline
+            web.Stop()
+        End Try
 
         Assert.Equal({"ActivationDialog.btnEnterLicense", "ActivationDialog.btnDemo"}, Clicked)
+        Assert.Contains(Shown, Function(t) t.StartsWith("Unable to reach the server"))
         Assert.False(GlobalModule.LicenseSystem.IsActivated)
         Assert.Equal("Yes", Registry.LocalMachine.OpenSubKey(Key).GetValue("Activation Attempt"))
         Assert.Same(Ctl(Of Panel)(w, "PanelHomeScreen"), Mem(w, "_CurrentPanel"))
