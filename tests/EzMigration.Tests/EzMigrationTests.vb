@@ -130,12 +130,15 @@ Public Class EzMigrationTests
         Dim ok As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & "Content-Length: 0" & vbCrLf & vbCrLf)
         Call New Threading.Thread(
             Sub()
-                Do
-                    Using c = web.AcceptTcpClient(), st = c.GetStream()
-                        st.Read(New Byte(4095) {}, 0, 4096)
-                        st.Write(ok, 0, ok.Length)
-                    End Using
-                Loop
+                Try
+                    Do
+                        Using c = web.AcceptTcpClient(), st = c.GetStream()
+                            st.Read(New Byte(4095) {}, 0, 4096)
+                            st.Write(ok, 0, ok.Length)
+                        End Using
+                    Loop
+                Catch ex As Exception ' the listener stopped
+                End Try
             End Sub) With {.IsBackground = True}.Start()
         Dim w As MainWindow
         Try
