@@ -1555,13 +1555,18 @@ Namespace Infragistics.Win.UltraWinGrid
             If e.RowIndex >= 0 AndAlso e.RowIndex < RowList.Count Then RaiseEvent DoubleClickRow(Me, New DoubleClickRowEventArgs(RowList(e.RowIndex)))
         End Sub
 
-        ''' <summary>With ShowEmptyRows, the area below the rows holds empty rows: a double-click there raises
-        ''' DoubleClickRow for an empty row, whose Index is -1.</summary>
+        ''' <summary>With ShowEmptyRows, the area below the rows holds empty rows: the empty row (Index -1) at a
+        ''' hit there, Nothing elsewhere.</summary>
+        Private Function EmptyRowAt(hit As HitTestInfo) As UltraGridRow
+            If DisplayLayout.EmptyRowSettings.ShowEmptyRows AndAlso hit.Type = DataGridViewHitTestType.None Then Return New UltraGridRow(Me, Nothing) With {.Index_ = -1}
+            Return Nothing
+        End Function
+
+        ''' <summary>A double-click below the rows raises DoubleClickRow for an empty row.</summary>
         Protected Overrides Sub OnMouseDoubleClick(e As MouseEventArgs)
             MyBase.OnMouseDoubleClick(e)
-            If DisplayLayout.EmptyRowSettings.ShowEmptyRows AndAlso HitTest(e.X, e.Y).Type = DataGridViewHitTestType.None Then
-                RaiseEvent DoubleClickRow(Me, New DoubleClickRowEventArgs(New UltraGridRow(Me, Nothing) With {.Index_ = -1}))
-            End If
+            Dim empty As UltraGridRow = EmptyRowAt(HitTest(e.X, e.Y))
+            If empty IsNot Nothing Then RaiseEvent DoubleClickRow(Me, New DoubleClickRowEventArgs(empty))
         End Sub
 
         Protected Overrides Sub OnCellMouseEnter(e As DataGridViewCellEventArgs)
@@ -1620,12 +1625,12 @@ Namespace Infragistics.Win.UltraWinGrid
             If Not ClientRectangle.Contains(point) Then Return Nothing
             Dim hit As HitTestInfo = HitTest(point.X, point.Y)
             Dim el As UIElement = ElementOf(hit.RowIndex, hit.ColumnIndex)
-            If el Is Nothing AndAlso DisplayLayout.EmptyRowSettings.ShowEmptyRows AndAlso hit.Type = DataGridViewHitTestType.None Then
-                ' Below the rows: the cell of an empty row (Index -1) under the column at that point.
+            Dim empty As UltraGridRow = If(el Is Nothing, EmptyRowAt(hit), Nothing)
+            If empty IsNot Nothing Then
+                ' Below the rows: the empty row's cell under the column at that point.
                 For Each dc As DataGridViewColumn In ShownColumns()
                     Dim r As Rectangle = GetColumnDisplayRectangle(dc.Index, False)
-                    If point.X >= r.Left AndAlso point.X < r.Right Then Return New UIElement With {.Rect = r, .Control = Me,
-                        .SelectableItem = New UltraGridRow(Me, Nothing) With {.Index_ = -1}.Cells(DirectCast(dc.Tag, UltraGridColumn))}
+                    If point.X >= r.Left AndAlso point.X < r.Right Then Return New UIElement With {.Rect = r, .Control = Me, .SelectableItem = empty.Cells(DirectCast(dc.Tag, UltraGridColumn))}
                 Next
             End If
             Return If(el, New UIElement With {.Rect = ClientRectangle, .Control = Me})
