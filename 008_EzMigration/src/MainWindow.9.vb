@@ -157,14 +157,14 @@ Partial Public Class MainWindow
     Friend Class ThreadExceptionHandler
 
         ''' <summary>
-        ''' The error goes to the global handler with the entry assembly's name. End then stops the
+        ''' The error goes to the global handler with the program's file name. End then stops the
         ''' process at once, so no form closing events or Finally blocks run and the wizard never
         ''' continues after an unhandled UI-thread exception.
         ''' </summary>
         Public Shared Sub Application_ThreadException(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
 
             Dim obj As New LogsWizard.GlobalException
-            obj.HandleMyException(sender, e, System.Reflection.Assembly.GetEntryAssembly().GetName().Name)
+            obj.HandleMyException(sender, e, IO.Path.GetFileName(Application.ExecutablePath))
             End
 
         End Sub
