@@ -27,14 +27,14 @@ Public Class LogsWizardTests
                     End Using
                 Loop
             End Sub) With {.IsBackground = True}.Start()
-        ' What the installer and the program leave: registration, message key, folders, the exes.
+        ' What the installer and the program leave: registration, message key, folders, the exes
+        ' (the program's faked, EzBackup.exe the stand-in's, which the build puts beside this dll).
         Register()
         Registry.LocalMachine.CreateSubKey("Software\SOLROTIA\EzBackup 5.0\Messages").Close()
         Directory.CreateDirectory(AppPath & "Logs")
         Directory.CreateDirectory(AppPath & "Boot")
-        For Each exe As String In {"EzMigration.exe", "EzBackup.exe"}
-            File.Copy(GetType(SOLROTIA.RegEx.RegExValidator).Assembly.Location, AppPath & exe, True)
-        Next
+        File.Copy(GetType(SOLROTIA.RegEx.RegExValidator).Assembly.Location, AppPath & "EzMigration.exe", True)
+        File.Copy(Path.Combine(here, "EzBackup.exe"), AppPath & "EzBackup.exe", True)
         GlobalModeul.LicenseSystem = Licensing.LincenseInfo.IndentifyLicenseSchem(Enums.ProductsType.EzMigration, DupliDisk5.Duplication_ProductsLine.None)
     End Sub
 
@@ -136,6 +136,7 @@ Public Class LogsWizardTests
         Assert.Equal(before + 1, logged.Length)
         Assert.Contains(id, File.ReadAllText(logged.Last()))
         Assert.Contains("U17", File.ReadAllText(logged.Last()))
+        Assert.Contains("EzBackup.exe - 5.0.0.0", File.ReadAllText(logged.Last()))
         Assert.Contains(id, File.ReadAllText(Path.Combine(Data, "ftp", "LogSupport", "EzMigration.exe", "Exceptions", "Ann Lee-U17-DateString-Exception.txt")))
     End Sub
 
