@@ -143,6 +143,7 @@ Partial Public Class General
         CBFile2.Enabled = True
         LabelFile1.Text = "File-1"
         LabelFile2.Text = "File-2"
+        CBFile2.BringToFront()
         LabelFile2.BringToFront()
         GBFilesCompare.BringToFront()
         Application.DoEvents()

@@ -130,8 +130,9 @@ Public Class EzUtilitiesTests
 
     ' Functions > File Duplicator, then Compare: a volume is copied file by file to another, and the
     ' compare logs the target's missing file and the file whose bytes differ. The volumes are the
-    ' folders "S:/" and "T:/" (a volume root is the path's first three characters). Duplicate > File
-    ' copies S:\a.txt into the folder dest, and Compare > Files finds the copy equal, b.bin not.
+    ' folders "S:/" and "T:/" (a volume root is the path's first three characters). Compare > Files,
+    ' opened first, finds b.bin differing from S:\a.txt; Duplicate > File copies S:\a.txt into the
+    ' folder dest, and Compare > Files finds the copy equal.
     <Fact>
     Public Sub FileDuplicatorAndCompare_CopyAVolumeAndLogItsDifferences()
         Dim root As String = Path.Combine(Path.GetTempPath(), "dup-" & Guid.NewGuid().ToString("N"))
@@ -152,17 +153,21 @@ Public Class EzUtilitiesTests
                 menu.ComapreAllFiles("S:/", "T:/")
 
                 Dim press = Sub(handler As String) GetType(EzUtilities.General).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu, New Object() {Nothing, EventArgs.Empty})
+                ' Compare > Files opened first: File-2's box is the one at its place, over the disabled target volume's.
+                press("FilesToolStripMenuItem_Click")
+                Dim file2 = CType(Friendly(menu, "CBFile2"), ComboBox)
+                Assert.Same(file2, file2.Parent.GetChildAtPoint(New Drawing.Point(file2.Left + 5, file2.Top + 5)))
+                Choose(CType(Friendly(menu, "CBFile1"), ComboBox), "S:\a.txt")
+                Choose(file2, "S:\docs\b.bin")
+                Assert.Equal({"Comparing File Failed with Status -> 38"}, FormsOpenedBy(Sub() press("UBCompareFiles_Click")))
                 Directory.CreateDirectory("dest")
                 press("FileToolStripMenuItem1_Click")
-                Choose(CType(Friendly(menu, "CBFile1"), ComboBox), "S:\a.txt")
-                Choose(CType(Friendly(menu, "CBFile2"), ComboBox), "dest")
+                Choose(file2, "dest")
                 press("UBCompareFiles_Click")
                 Assert.Equal("alpha", File.ReadAllText(Path.Combine(root, "dest", "a.txt")))
                 press("FilesToolStripMenuItem_Click")
-                Choose(CType(Friendly(menu, "CBFile2"), ComboBox), "dest\a.txt")
+                Choose(file2, "dest\a.txt")
                 Assert.Equal({"Files Compareed OK"}, FormsOpenedBy(Sub() press("UBCompareFiles_Click")))
-                Choose(CType(Friendly(menu, "CBFile2"), ComboBox), "S:\docs\b.bin")
-                Assert.Equal({"Comparing File Failed with Status -> 38"}, FormsOpenedBy(Sub() press("UBCompareFiles_Click")))
             End Using
             Assert.Contains("a.txt", File.ReadAllText(EzUtilities.GlobalModule.TargetMissingFiles))
             Assert.DoesNotContain("b.bin", File.ReadAllText(EzUtilities.GlobalModule.TargetMissingFiles))
