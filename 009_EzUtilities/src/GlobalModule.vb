@@ -69,7 +69,7 @@ Partial Public Module GlobalModule
     Public Declare Function FlushRegistryKey Lib "EzImage" () As Integer
     Public Declare Function ChageDiskSignature Lib "EzImage" (ByVal DiskIndex As Integer) As Integer
     Public Declare Ansi Function DD5BackupDeviceControl Lib "EzImage" (ByVal DeviceName As String, ByVal Volume As Char, ByVal Device As Byte, ByVal Command As Integer, ByVal SubCommand As Integer, ByVal SubCommand2 As Integer, ByRef Status As Byte) As Integer
-    Public Declare Ansi Function DD5BackupDeviceRdWRData Lib "EzImage" (ByVal DeviceName As String, ByVal Volume As Char, ByVal DeviceType As Byte, ByVal Command As Byte, ByVal Lba As UInteger, ByVal Sectors As UShort, ByVal TransferMode As Byte, ByRef Buffer As Byte) As Integer
+    Public Declare Ansi Function DD5BackupDeviceRdWRData Lib "EzImage" (ByVal DeviceName As String, ByVal Volume As Char, ByVal DeviceType As Integer, ByVal Command As Byte, ByVal Lba As UInteger, ByVal Sectors As UShort, ByVal TransferMode As Integer, ByRef Buffer As Byte) As Integer
     Public Declare Function LoadSunPlusCommandBlock Lib "EzImage" (ByRef CommandPacket As DataTypes.PassTruPacket) As Integer
     Public Declare Ansi Function SATA_ATA_PassThru Lib "EzImage" (ByVal DevicePath As String, ByRef TaskRegisters As DataTypes.TaskRegisters, ByRef Buffer As Byte) As Integer
     Public Declare Ansi Function SendDD4Device_Command Lib "EzImage" (ByVal DeviceName As String, ByRef CommandBuffer As Byte, ByRef DataBuffer As Byte) As Integer

@@ -1382,7 +1382,7 @@ int DD5BackupDeviceControl(const char *dev, char volume, uint8_t device, int32_t
     return rc;
 }
 /* Command 5 uploads a device descriptor: one sector from Buffer written at Lba of the backup device. */
-int DD5BackupDeviceRdWRData(const char *dev, char volume, uint8_t type, uint8_t command, uint32_t lba, uint16_t sectors, uint8_t mode, uint8_t *buf)
+int DD5BackupDeviceRdWRData(const char *dev, char volume, int32_t type, uint8_t command, uint32_t lba, uint16_t sectors, int32_t mode, uint8_t *buf)
 {
     (void)dev; (void)type; (void)mode; (void)sectors;
     int i = dd5_dock(volume);

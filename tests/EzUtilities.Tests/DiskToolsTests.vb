@@ -161,7 +161,8 @@ Public Class DiskToolsTests
 
     ' MIVEZO Support, EzMount protocol: Dis Mount and Mount Backup Device reach the DD5 unit of the
     ' backup volume E: (a disk in a dock), which ejects and loads its drive; Initilization and Reboot
-    ' (no sub-commands) start the unit over, which loads it again.
+    ' (no sub-commands) start the unit over, which loads it again. "upload the device descriptor" writes
+    ' its sector at the LBA with nothing checked (LBA 8) and with SATA and PIO (LBA 9).
     <Fact>
     Public Sub MivezoSupport_DismountsAndMountsTheBackupDevice()
         Dim dir As String = NewDisks({16, 8, "E"})
@@ -182,6 +183,14 @@ Public Class DiskToolsTests
                 Click(tool, "SendCommand_Click")
                 Assert.Contains("present=1", File.ReadAllText(dir & "disk0.img.dock"))
             Next
+            utility.SelectedItem = "upload the device descriptor"
+            For Each index As Integer In {-1, 0}
+                Friendly(tool, "os_Backup_Device_Type").CheckedIndex = index
+                Friendly(tool, "os_Backup_Xfr_Mode").CheckedIndex = index
+                CType(Friendly(tool, "NupDownLba"), NumericUpDown).Value = 9 + index
+                Click(tool, "SendCommand_Click")
+            Next
+            Assert.Equal(Enumerable.Repeat(CByte(&H55), 1024), File.ReadAllBytes(dir & "disk0.img").Skip(8 * 512).Take(1024))
         End Using
     End Sub
 
