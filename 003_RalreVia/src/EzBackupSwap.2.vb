@@ -390,6 +390,7 @@ Partial Public Class EzBackupSwap
         ' This must run before the reminders are rescheduled, so edits the user agrees to save are
         ' in RotationDrivesList when it is read below.
         ShouldweSaveAnyRotationChanges()
+        UltraCalendarRotation.Appointments.Clear()
         For Each sRotation In RotationDrivesList
             If sRotation.IsValid Then
                 ' Only valid rotations are looked at. A reminder still in the future is scheduled

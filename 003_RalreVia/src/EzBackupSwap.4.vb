@@ -202,6 +202,7 @@ Partial Public Class EzBackupSwap
 
         DiskDrive.ReadRotationList(RotationList)
 
+        UltraCalendarRotation.Appointments.Clear()
         For Each item In RotationList
 
             If item.IsValid = True Then
@@ -328,10 +329,6 @@ Partial Public Class EzBackupSwap
 
     Public Sub LoadRotationAppointments(ByVal Rotation As DataTypes.DayDriveRotation)
 
-        ' Every existing appointment is removed first, so after the call the calendar holds only
-        ' this rotation's appointment.
-        UltraCalendarRotation.Appointments.Clear()
-
         Dim owner As Owner = UltraCalendarRotation.Owners.Add(Rotation.WeekDay)
         Dim newApt As Appointment = New Appointment(Rotation.ReminderTime, Rotation.ReminderTime.AddMinutes(5))
         Dim newRurrcurrance As AppointmentRecurrence = New AppointmentRecurrence()
@@ -340,8 +337,7 @@ Partial Public Class EzBackupSwap
 
         ' Add the appointment to the appointments collection.            
         Try
-            ' A failed add is ignored, which leaves the calendar empty because it was cleared
-            ' above.
+            ' A failed add is ignored, which leaves this rotation off the calendar.
             Me.UltraCalendarRotation.Appointments.Add(newApt)
         Catch ex As Exception
         End Try

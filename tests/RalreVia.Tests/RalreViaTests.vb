@@ -199,15 +199,19 @@ Public Class RalreViaTests
 
     <Fact>
     Public Sub DueRotation_ShowsTheReminder_AndRotateNowOpensTheEditor()
-        DiskDrive.SaveDriveRotationList(New List(Of DT.DayDriveRotation) From {New DT.DayDriveRotation With {.IsValid = True, .ID = "1", .WeekDay = "Friday", .Frequency = "Weekly", .ReminderTime = Now.AddSeconds(2)}})
+        ' Two rotations due in 2 s and one due in an hour: both due ones show their reminder, the other none.
+        DiskDrive.SaveDriveRotationList(New List(Of DT.DayDriveRotation) From {New DT.DayDriveRotation With {.IsValid = True, .ID = "1", .WeekDay = "Friday", .Frequency = "Weekly", .ReminderTime = Now.AddSeconds(2)},
+            New DT.DayDriveRotation With {.IsValid = True, .ID = "2", .WeekDay = "Wednesday", .Frequency = "Weekly", .ReminderTime = Now.AddHours(1)},
+            New DT.DayDriveRotation With {.IsValid = True, .ID = "3", .WeekDay = "Monday", .Frequency = "Weekly", .ReminderTime = Now.AddSeconds(2)}})
         Dim f = Open("Properties")
         f.InitializeRotationList()
         Dim limit As Date = Now.AddSeconds(10)
-        Do Until Application.OpenForms.OfType(Of ReminderWizard).Any() OrElse Now > limit
+        Do Until Application.OpenForms.OfType(Of ReminderWizard).Count() = 2 OrElse Now > limit
             Application.DoEvents()
         Loop
-        Dim toast As ReminderWizard = Application.OpenForms.OfType(Of ReminderWizard).Single()
-        Assert.Equal("It is time to rotate your Friday drive", CType(Mem(toast, "LBRotationReminder"), Label).Text)
+        Dim texts = Application.OpenForms.OfType(Of ReminderWizard).Select(Function(x) CType(Mem(x, "LBRotationReminder"), Label).Text)
+        Assert.Equal({"It is time to rotate your Friday drive", "It is time to rotate your Monday drive"}, texts.OrderBy(Function(t) t))
+        Dim toast As ReminderWizard = Application.OpenForms.OfType(Of ReminderWizard).First(Function(x) CType(Mem(x, "LBRotationReminder"), Label).Text.Contains("Friday"))
 
         ' Remind Me Later: OK does nothing more (the minutes are not read), the reminder stays.
         CType(Mem(toast, "RBRotationReminder"), RadioButton).Checked = True
