@@ -205,6 +205,7 @@ Partial Public Class EzBackupSwap
         If ret = 6 Then
             drive = SwapExplorerBar.Tag
             Eject(drive, "Swap Wizard")
+            AllowFormClsing = True
         End If
         ToolStrip1.Enabled = True
     End Sub

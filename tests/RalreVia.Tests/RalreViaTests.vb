@@ -150,6 +150,10 @@ Public Class RalreViaTests
         Assert.True(Saw("Drive Successfully loaded"))
         Assert.Equal("1", DockState("present"))
         Assert.Equal("0", DockState("keylock"))
+        ' Exit closes the manager after the toolbar's eject, without the Busy box.
+        CType(Mem(f, "ToolStripButton1"), ToolStripItem).PerformClick()
+        Assert.True(f.IsDisposed)
+        Assert.False(Saw("Busy"))
     End Sub
 
     ' The user picks a day from the Week Day list of a row and clicks its "#" cell to save it.
