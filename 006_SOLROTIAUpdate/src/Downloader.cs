@@ -268,7 +268,7 @@ namespace SOLROTIA.Update
                         //if the downloaded file hasn't been determined yet,
                         //search the temporary directory for a file created
                         //since the download process began
-                        if (!_DownloadFile.Equals("") && !File.Exists(_DownloadFile))
+                        if (tempFileName.Equals("") && !_DownloadFile.Equals("") && !File.Exists(_DownloadFile))
                         {
                             string[] fileList = Directory.GetFiles(Environment.ExpandEnvironmentVariables("%TEMP%"));
                             for (int i = 0; i < fileList.Length; i++)
@@ -277,7 +277,7 @@ namespace SOLROTIA.Update
                                 if (DateTime.Compare(tempFileInfo.CreationTime, tempFileCreationMarkerTime) > 0)
                                 {
                                     tempFileName = tempFileInfo.FullName;
-                                    _DownloadFile = tempFileName;
+                                    Debug.WriteLine("--> GetFileByFTP(): temporary file detected: " + tempFileName);
                                     break;
                                 }
                             }
