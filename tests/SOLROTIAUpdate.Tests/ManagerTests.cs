@@ -115,4 +115,25 @@ public class ManagerTests : IDisposable
         Assert.Equal("Error retrieving file: Downloaded file is missing", manager.Status);
         Assert.DoesNotContain("1.0.1.0", File.ReadAllText("CurrentVersionInformation.xml"));
     }
+
+    [Fact]
+    public void FilesOtherProgramsMakeInTempMeanwhile_AreLeftAloneAndTheUpdateIsDownloaded()
+    {
+        Offer("1.0.1.0", "Help", "Readme.txt", "new help");
+        Manager manager = new Manager();
+        Assert.True(manager.IsUpdateAvailable(Path.Combine(InstallDir, "CurrentVersionInformation.xml")));
+        // Another program keeps making files in %TEMP% while the update downloads: none of them takes the download's place.
+        string temp = Environment.GetEnvironmentVariable("TEMP");
+        bool done = false;
+        Thread other = new Thread(() => { for (int i = 0; !done; i++) { File.WriteAllText(Path.Combine(temp, i + ".tmp"), "other program"); Thread.Yield(); } });
+        other.Start();
+
+        ErrorCode result = manager.DownloadUpdate();
+        done = true;
+        other.Join();
+
+        Assert.Equal(ErrorCode.SUCCESS, result);
+        Assert.Equal("new help", File.ReadAllText("Readme.txt"));
+        Assert.All(Directory.GetFiles(temp), f => Assert.Equal("other program", File.ReadAllText(f)));
+    }
 }
