@@ -35,7 +35,7 @@ namespace QueryCancelAutoPlay
 			this._mk = Ole32.CreateClassMoniker(ref clsid);
 			this._rot = Ole32.GetRunningObjectTable();
 			// Keep alive and allow any client.
-			this._rotEntryId = this._rot.Register(3, this, this._mk);
+			this._rotEntryId = this._rot.Register(Ole32.ROTFLAGS_REGISTRATIONKEEPSALIVE | Ole32.ROTFLAGS_ALLOWANYCLIENT, this, this._mk);
 		}
 
 		public void Unregister()
