@@ -130,17 +130,17 @@ namespace QueryCancelAutoPlay
             if (!IsRegistered(clsid))
             {
                 // If we're here, the CLSID value we're looking for doesn't exist
-                Microsoft.Win32.RegistryKey runOnceKey;
+                Microsoft.Win32.RegistryKey cancelAutoplayKey;
                 // Opened with ReadWriteSubTree so the value can be written; this needs write
                 // access to HKLM, and if the key is absent OpenSubKey returns null and SetValue
                 // throws.
-                runOnceKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(
+                cancelAutoplayKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(
 					@"SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\AutoplayHandlers\CancelAutoplay\CLSID",
 					Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree);
 
                 // The value name is the upper-case CLSID and its data is empty; only the name's
                 // presence is tested later.
-                runOnceKey.SetValue(clsid.ToString().ToUpper(), "");
+                cancelAutoplayKey.SetValue(clsid.ToString().ToUpper(), "");
             }
         }
 
@@ -149,27 +149,27 @@ namespace QueryCancelAutoPlay
             // Deleting only when present keeps DeleteValue from throwing on a missing name.
             if (IsRegistered(clsid))
             {
-                Microsoft.Win32.RegistryKey runOnceKey;
+                Microsoft.Win32.RegistryKey cancelAutoplayKey;
 
-                runOnceKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(
+                cancelAutoplayKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(
 					@"SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\AutoplayHandlers\CancelAutoplay\CLSID",
 					Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree);
 
-                runOnceKey.DeleteValue(clsid.ToString().ToUpper());
+                cancelAutoplayKey.DeleteValue(clsid.ToString().ToUpper());
             }
         }
 
         public static bool IsRegistered(Guid clsid)
         {
-            Microsoft.Win32.RegistryKey runOnceKey;
+            Microsoft.Win32.RegistryKey cancelAutoplayKey;
 
-            runOnceKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(
+            cancelAutoplayKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(
 				@"SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\AutoplayHandlers\CancelAutoplay\CLSID",
 				Microsoft.Win32.RegistryKeyPermissionCheck.ReadSubTree);
 
             object result;
             // The lookup uses the upper-case name that Register writes (Mono's registry is case-sensitive).
-            result = runOnceKey.GetValue(clsid.ToString().ToUpper());
+            result = cancelAutoplayKey.GetValue(clsid.ToString().ToUpper());
 
             if (result != null)
                 return true;
