@@ -69,7 +69,7 @@ namespace QueryCancelAutoPlay
             {
                 queryCancelAutoPlay.CanAllowAutoPlay +=
                     new AllowAutoPlayEventHandler(
-                      Form1_CanAllowAutoPlay);
+                      queryCancelAutoPlay_CanAllowAutoPlay);
 
                 //Register the COM object for disabling autorun capability.
                 queryCancelAutoPlay.Register(ref clsidQueryCancelAutoPlay);
@@ -87,7 +87,7 @@ namespace QueryCancelAutoPlay
         }
 
         // Handler for the CanAllowAutoPlay event.
-        private static void Form1_CanAllowAutoPlay(
+        private static void queryCancelAutoPlay_CanAllowAutoPlay(
             object sender,
             AllowAutoPlayEventArgs e
             )
