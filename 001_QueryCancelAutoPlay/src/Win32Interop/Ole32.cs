@@ -41,15 +41,15 @@ namespace Win32Interop
             CreateClassMoniker(ref Guid rclsid)
         {
             int hr;
-            object oRot;
+            object oMk;
 
             // The GUID is passed by reference because the native call takes a pointer to it; the
             // caller's value is not changed by the wrapper.
-            hr = CreateClassMoniker(ref rclsid, out oRot);
+            hr = CreateClassMoniker(ref rclsid, out oMk);
             if (hr != 0)
                 throw new COMException("CreateClassMoniker", hr);
 
-            return (System.Runtime.InteropServices.ComTypes.IMoniker)oRot;
+            return (System.Runtime.InteropServices.ComTypes.IMoniker)oMk;
         }
     }
 }
