@@ -96,7 +96,7 @@ namespace SOLROTIA.SystemStateBackup
                             if(!fString.Equals(""))
                             {
                                 // Duplicates are dropped, so each path appears once.
-                                if(!fileList.Contains(fString.ToString()))
+                                if(!fileList.Contains(fString))
                                     fileList.Add(fString);
                                 fString = "";
                             }

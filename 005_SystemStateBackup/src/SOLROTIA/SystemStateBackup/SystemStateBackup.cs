@@ -247,7 +247,7 @@ namespace SOLROTIA.SystemStateBackup
 			
 			for(int a = 0; a < files.Length; a++)
 			{
-				string filePath = (string)files[a];
+				string filePath = files[a];
 				FileInfo fileImage = new FileInfo(filePath);
 				File.Copy(fileImage.FullName, userDirectory + @"\SFP Service Catalog\" + fileImage.Name, true);
 			}
@@ -324,7 +324,7 @@ namespace SOLROTIA.SystemStateBackup
 			string [] files = Directory.GetFiles(sourcePath, "perf*00*.***");
 			for(int a = 0; a < files.Length; a++)
 			{
-				string filePath = (string)files[a];
+				string filePath = files[a];
 				FileInfo fileImage = new FileInfo(filePath);
 				File.Copy(fileImage.FullName, userDirectory + @"\Performance Counter Files\" + fileImage.Name, true);
 			}
