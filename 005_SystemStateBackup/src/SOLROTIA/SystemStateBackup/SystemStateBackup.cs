@@ -335,11 +335,11 @@ namespace SOLROTIA.SystemStateBackup
 		/// </summary>
 		public int BackupRegistry(string userDirectory)
 		{
-			int executionTime = 0;
+			int progressStep = 0;
 
 			// Each of the three hives adds this step, for example (100 - 30) / 3 = 23, which
 			// brings progress to 99.
-			executionTime = (100 - this.progress) / 3;
+			progressStep = (100 - this.progress) / 3;
 
 			if(!Directory.Exists(userDirectory + @"\Registry Backup"))
 				Directory.CreateDirectory(userDirectory + @"\Registry Backup");
@@ -366,7 +366,7 @@ namespace SOLROTIA.SystemStateBackup
 
 			proc.Start();
 			proc.WaitForExit();
-			this.progress = this.progress + executionTime;
+			this.progress = this.progress + progressStep;
 
 			// Delete any existing SAM hive back-up...
 			if(File.Exists(userDirectory + @"\Registry Backup\sam.bku"))
@@ -376,7 +376,7 @@ namespace SOLROTIA.SystemStateBackup
 
 			proc.Start();
 			proc.WaitForExit();
-			this.progress = this.progress + executionTime;
+			this.progress = this.progress + progressStep;
 
 			// Delete any existing SYSTEM hive back-up...
 			if(File.Exists(userDirectory + @"\Registry Backup\system.bku"))
@@ -386,7 +386,7 @@ namespace SOLROTIA.SystemStateBackup
 
 			proc.Start();
 			proc.WaitForExit();
-			this.progress = this.progress + executionTime;
+			this.progress = this.progress + progressStep;
 
 			DeleteRegistryUtilities(userDirectory);
 
