@@ -154,17 +154,17 @@ namespace SOLROTIA.Update
                 for (int FileCounter = 0; FileCounter < updateInfo.Product[0].Versions[0].Components[ComponentCounter].Files.Length; FileCounter++)
                 {
                     //assemble the file path
-                    string KeyString;
-                    KeyString = "/" + updateInfo.Product[0].Name + "/";
-                    KeyString = KeyString + updateInfo.Product[0].Versions[0].Number + "/";
-                    KeyString = KeyString + updateInfo.Product[0].Versions[0].Components[ComponentCounter].Name + "/";
+                    string FilePath;
+                    FilePath = "/" + updateInfo.Product[0].Name + "/";
+                    FilePath = FilePath + updateInfo.Product[0].Versions[0].Number + "/";
+                    FilePath = FilePath + updateInfo.Product[0].Versions[0].Components[ComponentCounter].Name + "/";
                     if (!updateInfo.Product[0].Versions[0].Components[ComponentCounter].SpecialVersion.Equals(""))
-                        KeyString = KeyString + updateInfo.Product[0].Versions[0].Components[ComponentCounter].SpecialVersion + "/";
-                    KeyString = KeyString + updateInfo.Product[0].Versions[0].Components[ComponentCounter].Files[FileCounter].Name;
-                    Int64 KeyInt64Value = Convert.ToInt64(updateInfo.Product[0].Versions[0].Components[ComponentCounter].Files[FileCounter].Size);
+                        FilePath = FilePath + updateInfo.Product[0].Versions[0].Components[ComponentCounter].SpecialVersion + "/";
+                    FilePath = FilePath + updateInfo.Product[0].Versions[0].Components[ComponentCounter].Files[FileCounter].Name;
+                    Int64 FileSize = Convert.ToInt64(updateInfo.Product[0].Versions[0].Components[ComponentCounter].Files[FileCounter].Size);
 
                     _ComponentCurrentlyDownloading = ComponentCounter;
-                    if (GetFileByFTP(KeyString, FTP_TIMEOUT_INFINITE, KeyInt64Value, true) == ErrorCode.FAILURE)
+                    if (GetFileByFTP(FilePath, FTP_TIMEOUT_INFINITE, FileSize, true) == ErrorCode.FAILURE)
                         return ErrorCode.FAILURE;
 
                     if (!updateInfo.Product[0].Versions[0].Components[ComponentCounter].InstallerRequired)
