@@ -522,14 +522,14 @@ Partial Public Class MainWindow
     ''' on values above 255.
     ''' </summary>
     Private Sub MoveRequestedVolumeToTheLeft(ByRef message As String, ByRef title As String, ByRef icon As MessageBoxIcon)
-        Dim returnCodeStr As UltraLabel = DirectCast(pnlPartitionManagerContextMenu.Tag, UltraLabel)
+        Dim contextVolume As UltraLabel = DirectCast(pnlPartitionManagerContextMenu.Tag, UltraLabel)
         Dim retCode As DiskManagerCodes
         Dim LBALocation As ULong
         Dim moveOperation As MoveVolumeOperation
 
-        _TempDisk = GetDiskForVolumeLabel(returnCodeStr)
+        _TempDisk = GetDiskForVolumeLabel(contextVolume)
 
-        Dim vol As Volume = returnCodeStr.Tag
+        Dim vol As Volume = contextVolume.Tag
         Dim scrollVolume As Volume = _ScrollVolumeLabel.Tag
 
         LBALocation = 0
