@@ -98,14 +98,14 @@ Partial Public Class MainWindow
         message = AppResources.Messages.VolumeMoveSuccess
         title = "Success"
 
-        Dim timeStamp As Utilities.DiskManagerCodes = DiskManager.MoveVolume(_PendingMoveOperation, AddressOf MoveVolume_ProgressChanged)
+        Dim returnCode As Utilities.DiskManagerCodes = DiskManager.MoveVolume(_PendingMoveOperation, AddressOf MoveVolume_ProgressChanged)
 
-        If timeStamp = Utilities.DiskManagerCodes.Err_InvalidPartitionStructure Then
+        If returnCode = Utilities.DiskManagerCodes.Err_InvalidPartitionStructure Then
             message = AppResources.Messages.VolumeMoveInvalidPartition
             title = "Failed"
             icon = MessageBoxIcon.Error
-        ElseIf timeStamp <> Utilities.DiskManagerCodes.Success Then
-            message = AppResources.Messages.VolumeMoveUnknownError & " Error code: " & CType(timeStamp, Integer)
+        ElseIf returnCode <> Utilities.DiskManagerCodes.Success Then
+            message = AppResources.Messages.VolumeMoveUnknownError & " Error code: " & CType(returnCode, Integer)
             title = "Failed"
             icon = MessageBoxIcon.Error
         End If
@@ -113,7 +113,7 @@ Partial Public Class MainWindow
         ' Only a successful move goes on to the rescan; on failure _PendingMoveOperation is
         ' kept. On success the icon is left as the caller passed it, because only failures
         ' assign it.
-        If Not timeStamp = Utilities.DiskManagerCodes.Success Then Exit Sub
+        If Not returnCode = Utilities.DiskManagerCodes.Success Then Exit Sub
 
         pbPartitionManager.Value = 100
         pbPartitionManager.Text = "Rescanning disk..."
