@@ -1338,7 +1338,7 @@ Public Class DiskManager
         Dim reconnectCount As Integer = 10
         Dim ReconnectDrive As Boolean = False
         Dim targetDriveReconnected As Boolean = False
-        Dim diskDriveGuid As String = ""
+        Dim efiDriveLetter As String = ""
         Dim efi_index As Integer = 0
         Dim lines As New ArrayList
 
@@ -1448,7 +1448,7 @@ Public Class DiskManager
             If GlobalModule.SourceDrive.PartitinStyle = SOLROTIA.DataType.Enums.PartitionStyles.GPT Then
                 ' GetNextAvailableDriveLetter returns a form like "F:\", and the first two
                 ' characters give "F:".
-                diskDriveGuid = DiskManager.GetNextAvailableDriveLetter().Substring(0, 2)
+                efiDriveLetter = DiskManager.GetNextAvailableDriveLetter().Substring(0, 2)
                 ' GetEFIIndexPartition counts from 1 and returns 0 when no EFI partition is found.
                 ' That case ends the refresh with False before any letter is assigned.
                 efi_index = GetEFIIndexPartition(GlobalModule.targetDrive)
@@ -1457,7 +1457,7 @@ Public Class DiskManager
                     GlobalModule.WriteToLog("Unable to find index to th efi partition")
                     Return False
                 End If
-                DiskPart.DiskPartFunctions(GlobalModule.targetDrive.DiskIndex, diskDriveGuid, efi_index, DiskPart.DiskPart_Functions.AssignLetter, lines)
+                DiskPart.DiskPartFunctions(GlobalModule.targetDrive.DiskIndex, efiDriveLetter, efi_index, DiskPart.DiskPart_Functions.AssignLetter, lines)
 
             End If
 
@@ -1549,10 +1549,10 @@ Public Class DiskManager
         If useVistaBootPrep Then
             Dim _bcd As New EzUtilities.bcd
             Dim err As SOLROTIA.DataType.Enums.BcdDataReturnCods = _bcd.PrepareVistaBootManager(GlobalModule.SourceDrive, GlobalModule.targetDrive)
-            ' diskDriveGuid is non-empty only when a letter was assigned for a GPT source. The
+            ' efiDriveLetter is non-empty only when a letter was assigned for a GPT source. The
             ' letter is removed whether or not boot preparation succeeded.
-            If Not diskDriveGuid = "" Then
-                DiskPart.DiskPartFunctions(GlobalModule.targetDrive.DiskIndex, diskDriveGuid, efi_index, DiskPart.DiskPart_Functions.RemoveLetter, lines)
+            If Not efiDriveLetter = "" Then
+                DiskPart.DiskPartFunctions(GlobalModule.targetDrive.DiskIndex, efiDriveLetter, efi_index, DiskPart.DiskPart_Functions.RemoveLetter, lines)
             End If
             Select Case err
                 Case SOLROTIA.DataType.Enums.BcdDataReturnCods.Success
