@@ -644,24 +644,24 @@ Public Class BCDEdit
     ''' report, or "" when all are in use. A:, B: and C: are never offered.
     ''' </summary>
     Public Function GetNextAvailableDriveLetter() As String
-        Dim a_number As String = ""
-        Dim NumericArray() As Object
+        Dim availableLetter As String = ""
+        Dim candidateLetters() As Object
         Dim boolFound As Boolean = False
         Dim sNext As String
 
         Dim proposedDriveLetters() As String = {"D:\", "E:\", "F:\", "G:\", "H:\", "I:\", "J:\", "K:\", "L:\", "M:\", "N:\", "O:\", "P:\", "Q:\", "R:\", "S:\", "T:\", "U:\", "V:\", "W:\", "X:\", "Y:\", "Z:\"}
-        NumericArray = proposedDriveLetters
+        candidateLetters = proposedDriveLetters
 
         Dim currentDrives() As Object = System.IO.Directory.GetLogicalDrives
 
-        For Each sNext In NumericArray
+        For Each sNext In candidateLetters
             If Array.IndexOf(currentDrives, sNext) < 0 Then
-                a_number = sNext
+                availableLetter = sNext
                 Exit For
             End If
         Next
 
-        Return a_number
+        Return availableLetter
 
     End Function
 
