@@ -156,7 +156,7 @@ Public Class DiskManagerWizard
             End If
         Next
     End Sub
-    Private Sub RBAssignDriveLetter_CursorChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBAssignDriveLetter.CheckedChanged
+    Private Sub RBAssignDriveLetter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBAssignDriveLetter.CheckedChanged
         If RBAssignDriveLetter.Checked Then
             CBAvalibleDriveLetters.Enabled = True
         End If
