@@ -299,8 +299,8 @@ Partial Public Class MainWindow
 
                 Case "Expend Partition"
                     StartExpendingPartition()
-                    Dim percent As Long = GetNewVolumeSizeForPercent(_LeftVolumeLabel, tbPartitionExpander.Value)
-                    percent += _LeftVolumeLabel.Tag.SizeMB
+                    Dim newSizeMB As Long = GetNewVolumeSizeForPercent(_LeftVolumeLabel, tbPartitionExpander.Value)
+                    newSizeMB += _LeftVolumeLabel.Tag.SizeMB
 
                     _CurrentPartitionOperation.Operation = PartitionManagerOperations.ExpandVolume
                     _CurrentPartitionOperation.DiskIndex = GetDiskForVolumeLabel(_LeftVolumeLabel).DiskIndex
