@@ -340,7 +340,7 @@ Partial Public Class MainWindow
             End If
 
             Try
-                OldDriveSetting = CType(tDrive.OriginalPolicy, SOLROTIA.DataType.Enums.OptimizeDriveFor)
+                OldDriveSetting = tDrive.OriginalPolicy
                 SOLROTIA.DataType.DiskDrive.SetDriveRemovalPolicy(tDrive, OldDriveSetting)
             Catch ex As Exception
                 'Don't care what happened to it
