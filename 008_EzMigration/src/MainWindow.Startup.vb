@@ -369,8 +369,7 @@ EndProcess:
         EzMigratioRegistryKey = Registry.LocalMachine
         EzMigratioRegistryKey = EzMigratioRegistryKey.OpenSubKey(EZMIGRATION_KEY, True)
         ' This returns Nothing when INSTALLDIR is not set.
-        Dim strValue As String = CType(EzMigratioRegistryKey.GetValue("INSTALLDIR"), String)
-        Return strValue
+        Return CType(EzMigratioRegistryKey.GetValue("INSTALLDIR"), String)
     End Function
 #Region "Get and Set Preference Value"
     Public Sub SetPerferncenValue(ByVal Preference As String, ByVal Value As String)
