@@ -426,7 +426,7 @@ EndProcess:
         ' Only 0 is recognized. Other numbers do nothing.
         Select Case argument
             'Prompt on startup
-            Case 0
+            Case CommandLineArguments.DisplayPrompt
                 PromptAtStartup(False)
                 PanelHomeScreen_DisplayPrompt(True)
         End Select
