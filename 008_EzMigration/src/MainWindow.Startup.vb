@@ -369,8 +369,7 @@ EndProcess:
         EzMigratioRegistryKey = Registry.LocalMachine
         EzMigratioRegistryKey = EzMigratioRegistryKey.OpenSubKey(EZMIGRATION_KEY, True)
         ' This returns Nothing when INSTALLDIR is not set.
-        Dim strValue As String = CType(EzMigratioRegistryKey.GetValue("INSTALLDIR"), String)
-        Return strValue
+        Return CType(EzMigratioRegistryKey.GetValue("INSTALLDIR"), String)
     End Function
 #Region "Get and Set Preference Value"
     Public Sub SetPerferncenValue(ByVal Preference As String, ByVal Value As String)
@@ -427,7 +426,7 @@ EndProcess:
         ' Only 0 is recognized. Other numbers do nothing.
         Select Case argument
             'Prompt on startup
-            Case 0
+            Case CommandLineArguments.DisplayPrompt
                 PromptAtStartup(False)
                 PanelHomeScreen_DisplayPrompt(True)
         End Select
