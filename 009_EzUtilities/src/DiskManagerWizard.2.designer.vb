@@ -1,4 +1,0 @@
-Partial Class DiskManagerWizard
-    Inherits System.Windows.Forms.Form
-
-End Class
