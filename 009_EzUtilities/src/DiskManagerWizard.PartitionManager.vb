@@ -230,7 +230,7 @@ Partial Public Class DiskManagerWizard
 
     Public Shared Function GetVolumeSizeFromPercent(ByVal diskIndex As Byte, ByVal volume As Byte, ByVal percent As Byte, ByVal isTempDisk As Boolean) As Long
 
-        Return Utilities.DiskManager.GetVolumeSizeFromPercent(CType(diskIndex, Byte), CType(volume, Byte), percent, isTempDisk)
+        Return Utilities.DiskManager.GetVolumeSizeFromPercent(diskIndex, volume, percent, isTempDisk)
 
     End Function
     Public Shared Function ConvertMBtoGB(ByVal sizeMB As Long) As Double

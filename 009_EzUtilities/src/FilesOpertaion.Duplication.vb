@@ -281,14 +281,14 @@ Partial Public Class FilesOpertaion
         value = frmEzbMsgBox.ShowEzbMsgBox("Format Volume " & BackUpVol.Substring(0, 2) & " ?", _
                                             frmEzbMsgBox.EzbMsgBoxButtons.YesNo, "Volume Duplication")
         If (value = frmEzbMsgBox.EzbMsgBoxResult.Yes) Then
-            TBActiviy.Text = "Formating Volume " & "(" & CStr(BackUpVol) & ")"
+            TBActiviy.Text = "Formating Volume " & "(" & BackUpVol & ")"
             Application.DoEvents()
             FileCopyProgressBar.Value = 0
 
             Drive = LBVolume_2_Info.Tag
             ' Index is the target's position in the drive's Volumes list and indexes the
             ' DeviceLayOut arrays. The format call comes before the copy worker starts below.
-            Index = Me.GetVolumeIndex(Drive, CStr(BackUpVol))
+            Index = Me.GetVolumeIndex(Drive, BackUpVol)
             DiskPart.FormatNewVolume(BackUpVol, Drive.DeviceLayOut.SystemID(Index), Drive.DeviceLayOut.VolumeName(Index), New DiskPart.UpdateFormatProgressDlgt(AddressOf FormatingVolumeProgress))
         End If
         ' ShowWizard is reset before the lookup. An unreadable preference, or any value other than

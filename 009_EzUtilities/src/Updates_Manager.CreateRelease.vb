@@ -561,10 +561,10 @@ Partial Public Class Updates_Manager
 
         Dim SoftwarePath As String = String.Format(UpdatesPath + "Versions\{0}\Released Files\EzBackup 5.0\EzBackup.exe", CBUpdateVersion.Text)
 
-        UTreeUpdateFiles.Tag = CStr(ReleasedFilesPath)
+        UTreeUpdateFiles.Tag = ReleasedFilesPath
         Dim vFilesList As New DataTypes.EzUpdatesInfo
 
-        CBUpdateVersion.Tag = CStr(ReleasedFilesPath)
+        CBUpdateVersion.Tag = ReleasedFilesPath
         ReadModifiedFilesList(ModifiedPath, vFilesList)
 
         If File.Exists(SoftwarePath) Then
