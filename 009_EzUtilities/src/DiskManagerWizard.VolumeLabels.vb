@@ -305,9 +305,7 @@ Partial Public Class DiskManagerWizard
         ' the CType below throw.
         Dim volumeLayoutTag As Object = volumeLabel.Parent.Parent.Parent.Tag
         If volumeLayoutTag Is Nothing Then Return Nothing
-        Dim disk As SOLROTIA.DataType.DiskDrive = CType(volumeLayoutTag, SOLROTIA.DataType.DiskDrive)
-
-        Return disk
+        Return CType(volumeLayoutTag, SOLROTIA.DataType.DiskDrive)
 
     End Function
 
@@ -316,9 +314,7 @@ Partial Public Class DiskManagerWizard
         Dim disk As SOLROTIA.DataType.DiskDrive = GetDiskForVolumeLabel(volumeLabel)
         ' The last argument tells the size calculation whether a move is pending. disk must not be
         ' Nothing.
-        Dim newVolumeSizeMB As Long = GetVolumeSizeFromPercent(disk.DiskIndex, vol.VolumeID, percent, _PendingMoveOperation IsNot Nothing)
-
-        Return newVolumeSizeMB
+        Return GetVolumeSizeFromPercent(disk.DiskIndex, vol.VolumeID, percent, _PendingMoveOperation IsNot Nothing)
     End Function
 
     Private Sub ModifyVolumeSizeForLabel(ByRef volumeLabel As Infragistics.Win.Misc.UltraLabel, ByVal newSizeMB As Double)

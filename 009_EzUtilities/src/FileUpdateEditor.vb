@@ -163,8 +163,7 @@ Public Class FileUpdateEditor
 
     End Function
     Private Function GetNewFilePath(ByVal FilePath As String) As String
-        Dim NewFilePath As String = ""
-        Return NewFilePath
+        Return ""
 
     End Function
     ''' <summary>

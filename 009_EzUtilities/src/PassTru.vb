@@ -179,15 +179,12 @@ Public Class PassTru
         Dim DrivePath As String = drive.SymbolicName
 
         Dim CommandPacket As New SOLROTIA.DataType.DataTypes.PassTruPacket
-        Dim status As Integer
         Dim TaskRegisters As New SOLROTIA.DataType.DataTypes.TaskRegisters
         ReDim CommandPacket.Cdb(12)
         CommandPacket.CommantType = SOLROTIA.DataType.Enums.PassThruTypes.ATA
 
         TaskRegisters.CommnandReg = command
-        status = GlobalModule.SATA_ATA_PassThru(DrivePath, TaskRegisters, buffer(0))
-
-        Return status
+        Return GlobalModule.SATA_ATA_PassThru(DrivePath, TaskRegisters, buffer(0))
 
     End Function
 

@@ -91,8 +91,7 @@ Module VhdSupport
     Public Function GetSnapshotFilePath(ByVal snapIndexPath As String, ByVal selectedSnapIndex As Integer) As String
         Dim snapshots As String() = GetSnapshots(snapIndexPath, False)
         Dim snapResult As String = snapshots(selectedSnapIndex)
-        Dim snapPath As String = IO.Path.Combine(IO.Path.GetDirectoryName(snapIndexPath), IO.Path.GetFileNameWithoutExtension(snapIndexPath) & "- " & snapResult & ".snp")
-        Return snapPath
+        Return IO.Path.Combine(IO.Path.GetDirectoryName(snapIndexPath), IO.Path.GetFileNameWithoutExtension(snapIndexPath) & "- " & snapResult & ".snp")
     End Function
     ''' <summary>
     ''' Returns an empty array, never Nothing, when the path is empty.

@@ -469,9 +469,7 @@ Partial Public Class VhdWizard
   End Sub
 
   Function GetCurrentVHDOriginalDriveLetter(ByVal CatalogPath As String, ByVal VhdFile As String) As String
-    Dim Letter As String
-    Letter = GetVolumDriveLetter(CatalogPath, VhdFile)
-    Return Letter
+    Return GetVolumDriveLetter(CatalogPath, VhdFile)
   End Function
   ''' <summary>
   ''' All EzMount volumes are unmounted on close, so no mount outlives the form.
@@ -961,8 +959,7 @@ Partial Public Class VhdWizard
       For Each item In GlobalFunctions.mountedImages
         'Obtain the object stored in the collection
         If item.FullPath = File Then
-          Dim MountPoint As String = item.MountPoint.Substring(0, 2)
-          Return MountPoint
+          Return item.MountPoint.Substring(0, 2)
         End If
       Next item
     Catch ex As Exception

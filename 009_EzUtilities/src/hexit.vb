@@ -93,11 +93,8 @@ Public Class HexIt
 
     End Function
     Private Function ConvertToString(ByVal offset As UInt32) As String
-        Dim offsetString As String
-
         'this routine will convert an integer to a string 
-        offsetString = Format(offset, "X4")
-        Return offsetString
+        Return Format(offset, "X4")
     End Function
     ''' <summary>
     ''' Expects uppercase hex after the leading colon, as written by X2 and X4. Letters drop 7 more
