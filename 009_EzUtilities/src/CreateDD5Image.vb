@@ -128,8 +128,8 @@ Public Class CreateDD5Image
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             If System.IO.File.Exists(OpenFileDialog1.FileName) Then
                 CBUbootFile.Text = OpenFileDialog1.FileName
-                Dim didi As New System.IO.FileInfo(CBUbootFile.Text)
-                TBUbootSize.Text = String.Format("0x{0}", Hex(didi.Length))
+                Dim info As New System.IO.FileInfo(CBUbootFile.Text)
+                TBUbootSize.Text = String.Format("0x{0}", Hex(info.Length))
             End If
         End If
     End Sub
@@ -141,8 +141,8 @@ Public Class CreateDD5Image
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             If System.IO.File.Exists(OpenFileDialog1.FileName) Then
                 CBUimageFile.Text = OpenFileDialog1.FileName
-                Dim didi As New System.IO.FileInfo(CBUimageFile.Text)
-                TBuImageSize.Text = String.Format("0x{0}", Hex(didi.Length))
+                Dim info As New System.IO.FileInfo(CBUimageFile.Text)
+                TBuImageSize.Text = String.Format("0x{0}", Hex(info.Length))
 
                 Dim buffer As New System.IO.BinaryReader(System.IO.File.OpenRead(CBUimageFile.Text))
             End If
@@ -157,8 +157,8 @@ Public Class CreateDD5Image
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             If System.IO.File.Exists(OpenFileDialog1.FileName) Then
                 CBRootFsFile.Text = OpenFileDialog1.FileName
-                Dim didi As New System.IO.FileInfo(CBRootFsFile.Text)
-                TBRootfsSize.Text = String.Format("0x{0}", Hex(didi.Length))
+                Dim info As New System.IO.FileInfo(CBRootFsFile.Text)
+                TBRootfsSize.Text = String.Format("0x{0}", Hex(info.Length))
 
                 Dim buffer As New System.IO.BinaryReader(System.IO.File.OpenRead(CBRootFsFile.Text))
             End If

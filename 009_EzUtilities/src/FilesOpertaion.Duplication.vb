@@ -17,7 +17,7 @@ Partial Public Class FilesOpertaion
     Private Sub LoadVolumeBitMap(ByRef ViewInfo As DataTypes.VolumeInformation)
         Dim MaxBytesRead As Integer
         Dim BytesRead As Integer
-        Dim XX As DiskDrive
+        Dim viewDrive As DiskDrive
         Dim FileInfo As FileInfo
         Dim FileName As String
         Dim obj As FilesOpertaion
@@ -68,10 +68,10 @@ Partial Public Class FilesOpertaion
         Next
         ViewInfo.Volume_Index = VolumeOrdinal
 
-        XX = ViewInfo.drive
+        viewDrive = ViewInfo.drive
         ' The ordinal indexes DeviceLayOut.SymbolicName, so that list must follow the same order
         ' as drive.Volumes.
-        ViewInfo.SymbolicName = XX.DeviceLayOut.SymbolicName(VolumeOrdinal)
+        ViewInfo.SymbolicName = viewDrive.DeviceLayOut.SymbolicName(VolumeOrdinal)
 
         '-------------------- Getting Bit Map File Name --------------------
 

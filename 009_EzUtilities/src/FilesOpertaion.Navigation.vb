@@ -131,23 +131,23 @@ Partial Public Class FilesOpertaion
         If x.Appearance.BackColor = Color.Red Then
 
 
-            Dim meTno As ToolStripItem = ugrFile2.ContextMenuStrip.Items.Add("Delete Book Mark", Nothing, AddressOf Delete_BookMark_Click)
+            Dim bookMarkItem As ToolStripItem = ugrFile2.ContextMenuStrip.Items.Add("Delete Book Mark", Nothing, AddressOf Delete_BookMark_Click)
 
 
             ' The click handlers cast Tag to VolumeInformation, so it must hold the view.
-            meTno.Tag = ViewInfo2
+            bookMarkItem.Tag = ViewInfo2
 
-            Dim meTno1 As ToolStripItem = ugrFile2.ContextMenuStrip.Items.Add("Clear Background", Nothing, AddressOf Clear_Background_Click)
+            Dim clearBackgroundItem As ToolStripItem = ugrFile2.ContextMenuStrip.Items.Add("Clear Background", Nothing, AddressOf Clear_Background_Click)
             ' Clear_Background_Click casts Tag to UltraGridCell.
-            meTno1.Tag = x
+            clearBackgroundItem.Tag = x
 
 
         Else
 
-            Dim meTno As ToolStripItem = ugrFile2.ContextMenuStrip.Items.Add("Add Book Mark", Nothing, AddressOf Add_BookMark_Click)
+            Dim bookMarkItem As ToolStripItem = ugrFile2.ContextMenuStrip.Items.Add("Add Book Mark", Nothing, AddressOf Add_BookMark_Click)
 
 
-            meTno.Tag = ViewInfo2
+            bookMarkItem.Tag = ViewInfo2
 
 
         End If
@@ -295,7 +295,7 @@ Partial Public Class FilesOpertaion
             Exit Sub
         End If
 
-        Dim meTno As ToolStripItem = LBFile1BookMarks.ContextMenuStrip.Items.Add("Remove Book Mark", Nothing, AddressOf Remove_BookMark_Click_1)
+        Dim bookMarkItem As ToolStripItem = LBFile1BookMarks.ContextMenuStrip.Items.Add("Remove Book Mark", Nothing, AddressOf Remove_BookMark_Click_1)
         Dim menuX As ToolStripItem = LBFile1BookMarks.ContextMenuStrip.Items.Add("Save Book Marks List", Nothing, AddressOf Save_BookMark_Click_1)
 
     End Sub
@@ -311,7 +311,7 @@ Partial Public Class FilesOpertaion
         End If
 
 
-        Dim meTno As ToolStripItem = LBFile2BookMarks.ContextMenuStrip.Items.Add("Remove Book Mark", Nothing, AddressOf Remove_BookMark_Click_2)
+        Dim bookMarkItem As ToolStripItem = LBFile2BookMarks.ContextMenuStrip.Items.Add("Remove Book Mark", Nothing, AddressOf Remove_BookMark_Click_2)
         Dim menuX As ToolStripItem = LBFile2BookMarks.ContextMenuStrip.Items.Add("Save Book Marks List", Nothing, AddressOf Save_BookMark_Click_2)
 
 

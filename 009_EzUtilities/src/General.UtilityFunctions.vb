@@ -117,8 +117,8 @@ Partial Public Class General
                 AllErros.ShowDialog()
             Case "Snap Merger"
 
-                Dim dsd As New SnapFileAnalyzer
-                dsd.ShowDialog()
+                Dim analyzer As New SnapFileAnalyzer
+                analyzer.ShowDialog()
             Case "Scheduling Editor"
 
                 Dim Sch As New Scheduling_Editor.Scheduling_Manager

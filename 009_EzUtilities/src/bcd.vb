@@ -382,13 +382,13 @@ Public Class bcd
 
         AdditionalVolumnLetters = New ArrayList
         Dim OperationResult As String = "No"
-        Dim xm As DiskManagerWizard
+        Dim wizard As DiskManagerWizard
 
         ' A volume without a letter gets the next free letter through DiskPart, at the partition
         ' given by PartitionOffSet.
         For Each VolumeString In drive.Volumes
             If VolumeString = "" Then
-                xm = New DiskManagerWizard
+                wizard = New DiskManagerWizard
 
                 VolumeString = GetNextAvailableDriveLetter()
                 DiskPart.DiskPartFunctions(drive.DiskIndex, VolumeString.Substring(0, 1), PartitionOffSet, DiskPart.DiskPart_Functions.AssignLetter, AdditionalVolumnLetters)
