@@ -466,14 +466,14 @@ FoundDrive:
             bAlreadyDisabled = (Wow64DisableWow64FsRedirection(pv) <> 0)
         End If
         Dim pid As Integer = Shell(Exe, AppWinStyle.Hide)
-        hdl = SOLROTIA.Win32.WinFunctions.OpenProcess(1024, 0, pid)
+        hdl = SOLROTIA.Win32.WinFunctions.OpenProcess(SOLROTIA.Win32.WinFunctions.PROCESS_QUERY_INFORMATION, 0, pid)
         ' If the process handle cannot be opened, there is no wait and the call returns at once.
         If hdl Then
             Do 'wait till the process finishes(ret hold the state of the process when checked)
                 System.Threading.Thread.Sleep(10)
                 SOLROTIA.Win32.WinFunctions.GetExitCodeProcess(hdl, ret)
                 Application.DoEvents()
-            Loop While ret = 259
+            Loop While ret = SOLROTIA.Win32.winapiIMPL.STILL_ACTIVE
         End If
         Try
             If IsWow64 Then
