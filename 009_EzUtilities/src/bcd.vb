@@ -200,8 +200,8 @@ Public Class bcd
         Dim ScriptFile As IO.StreamWriter = IO.File.CreateText(mypath)
         ScriptFile.Write(builder)
         ScriptFile.Close()
-        AsynchShell(mypath)
-        ' The target store is dumped again after the script has finished, because AsynchShell
+        ShellAndWait(mypath)
+        ' The target store is dumped again after the script has finished, because ShellAndWait
         ' blocks until the batch exits.
         ReadBcdInformation(TargetDrive, AppPath & "BackupBcdData.txt")
         Return Enums.BcdDataReturnCods.Succeeded
@@ -443,7 +443,7 @@ FoundDrive:
         End Try
 
         Try
-            AsynchShell("" & ScriptPath)
+            ShellAndWait("" & ScriptPath)
         Catch ex As Exception
             WriteToLog("Error running Vista boot settings script: " & ex.ToString)
             Return ReturnCodes.FAILURE
@@ -454,10 +454,9 @@ FoundDrive:
     End Function
 
     ''' <summary>
-    ''' Despite the name, this blocks until the started process exits. DoEvents keeps the UI
-    ''' responsive while it waits.
+    ''' Blocks until the started process exits. DoEvents keeps the UI responsive while it waits.
     ''' </summary>
-    Private Sub AsynchShell(ByVal Exe As String)
+    Private Sub ShellAndWait(ByVal Exe As String)
         Dim hdl, ret As Integer
         Dim pv As Long
         Dim bAlreadyDisabled As Boolean = False
