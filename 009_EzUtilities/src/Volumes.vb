@@ -76,7 +76,7 @@ Public Class Volumes
                     For Each layoutCtl As Control In panelCtl.Controls
                         For Each volumeCtl As Control In layoutCtl.Controls
                             If volumeCtl.Name.Contains("lblVolume") Then
-                                AddHandler volumeCtl.MouseClick, AddressOf a_MouseClick
+                                AddHandler volumeCtl.MouseClick, AddressOf VolumeLabel_MouseClick
                             End If
                         Next
                     Next
@@ -86,7 +86,7 @@ Public Class Volumes
         Next
     End Sub
 
-    Private Sub a_MouseClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub VolumeLabel_MouseClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Tt As System.Type
         Tt = sender.GetType
         Dim q As Object = sender.Tag
