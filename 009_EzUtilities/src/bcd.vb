@@ -200,8 +200,8 @@ Public Class bcd
         Dim ScriptFile As IO.StreamWriter = IO.File.CreateText(mypath)
         ScriptFile.Write(builder)
         ScriptFile.Close()
-        AsynchShell(mypath)
-        ' The target store is dumped again after the script has finished, because AsynchShell
+        ShellAndWait(mypath)
+        ' The target store is dumped again after the script has finished, because ShellAndWait
         ' blocks until the batch exits.
         ReadBcdInformation(TargetDrive, AppPath & "BackupBcdData.txt")
         Return Enums.BcdDataReturnCods.Succeeded
@@ -382,13 +382,13 @@ Public Class bcd
 
         AdditionalVolumnLetters = New ArrayList
         Dim OperationResult As String = "No"
-        Dim xm As DiskManagerWizard
+        Dim wizard As DiskManagerWizard
 
         ' A volume without a letter gets the next free letter through DiskPart, at the partition
         ' given by PartitionOffSet.
         For Each VolumeString In drive.Volumes
             If VolumeString = "" Then
-                xm = New DiskManagerWizard
+                wizard = New DiskManagerWizard
 
                 VolumeString = GetNextAvailableDriveLetter()
                 DiskPart.DiskPartFunctions(drive.DiskIndex, VolumeString.Substring(0, 1), PartitionOffSet, DiskPart.DiskPart_Functions.AssignLetter, AdditionalVolumnLetters)
@@ -443,7 +443,7 @@ FoundDrive:
         End Try
 
         Try
-            AsynchShell("" & ScriptPath)
+            ShellAndWait("" & ScriptPath)
         Catch ex As Exception
             WriteToLog("Error running Vista boot settings script: " & ex.ToString)
             Return ReturnCodes.FAILURE
@@ -454,10 +454,9 @@ FoundDrive:
     End Function
 
     ''' <summary>
-    ''' Despite the name, this blocks until the started process exits. DoEvents keeps the UI
-    ''' responsive while it waits.
+    ''' Blocks until the started process exits. DoEvents keeps the UI responsive while it waits.
     ''' </summary>
-    Private Sub AsynchShell(ByVal Exe As String)
+    Private Sub ShellAndWait(ByVal Exe As String)
         Dim hdl, ret As Integer
         Dim pv As Long
         Dim bAlreadyDisabled As Boolean = False
@@ -466,14 +465,14 @@ FoundDrive:
             bAlreadyDisabled = (Wow64DisableWow64FsRedirection(pv) <> 0)
         End If
         Dim pid As Integer = Shell(Exe, AppWinStyle.Hide)
-        hdl = SOLROTIA.Win32.WinFunctions.OpenProcess(1024, 0, pid)
+        hdl = SOLROTIA.Win32.WinFunctions.OpenProcess(SOLROTIA.Win32.WinFunctions.PROCESS_QUERY_INFORMATION, 0, pid)
         ' If the process handle cannot be opened, there is no wait and the call returns at once.
         If hdl Then
             Do 'wait till the process finishes(ret hold the state of the process when checked)
                 System.Threading.Thread.Sleep(10)
                 SOLROTIA.Win32.WinFunctions.GetExitCodeProcess(hdl, ret)
                 Application.DoEvents()
-            Loop While ret = 259
+            Loop While ret = SOLROTIA.Win32.winapiIMPL.STILL_ACTIVE
         End If
         Try
             If IsWow64 Then
