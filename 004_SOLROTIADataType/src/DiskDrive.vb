@@ -3118,23 +3118,23 @@ Public Class DiskDrive
             Return False
         End If
         Dim NumberOfBuffer As Integer
-        Dim fEIS As Integer = DupliDisk5.GetUtiltyBufferMemberOffset(0)
+        Dim offset As Integer = DupliDisk5.GetUtiltyBufferMemberOffset(0)
         ' The length field is two bytes, low byte first, and must equal 0x125 (293).
-        NumberOfBuffer = Buffer(fEIS) + Buffer(fEIS + 1) * 256
+        NumberOfBuffer = Buffer(offset) + Buffer(offset + 1) * 256
 
         If NumberOfBuffer <> &H125 Then
             status = 3
             Return False
         End If
-        fEIS = DupliDisk5.GetUtiltyBufferMemberOffset(7)
+        offset = DupliDisk5.GetUtiltyBufferMemberOffset(7)
 
-        If Buffer(fEIS) <> &H5A Then
+        If Buffer(offset) <> &H5A Then
             status = 4
             Return False
         End If
 
-        fEIS = DupliDisk5.GetUtiltyBufferMemberOffset(10)
-        If Buffer(fEIS) <> Command Or Buffer(fEIS + 1) <> SubCommand Then
+        offset = DupliDisk5.GetUtiltyBufferMemberOffset(10)
+        If Buffer(offset) <> Command Or Buffer(offset + 1) <> SubCommand Then
             status = 5
             Return False
         End If

@@ -243,13 +243,13 @@ Partial Public Class DupliDisk5
             Return Status
         End If
         Dim count As Integer = 30
-        Dim Kk As Integer
+        Dim eraseStatus As Integer
 
         While True
 
-            Call GetDD5SflahEreaseStatus(Kk, Device)
+            Call GetDD5SflahEreaseStatus(eraseStatus, Device)
             ' 153 is the status value that ends the wait.
-            If Kk = 153 Then
+            If eraseStatus = 153 Then
                 Exit While
             Else
                 Threading.Thread.Sleep(100)

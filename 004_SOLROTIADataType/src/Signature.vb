@@ -263,20 +263,20 @@ Partial Public Class Signature
             Return String.Empty
         End If
         Dim bytes As Byte() = Nothing
-        Dim duh As String
+        Dim result As String
         Try
             bytes = CType(Array.CreateInstance(GetType(Byte), count), Byte())
             ' A start or count outside the buffer throws here and comes back as FAILURE in
             ' return_value, with an empty string.
             Array.Copy(buffer, start, bytes, 0, count)
-            duh = AsciiChars2Str(bytes)
+            result = AsciiChars2Str(bytes)
         Catch ex As Exception
             WriteToLog("Error in GetStrFromAsciiBuffer(): " & ex.ToString)
             return_value = FAILURE
             Return String.Empty
         End Try
         return_value = SUCCESS
-        Return duh
+        Return result
     End Function
 
     Public Shared Function Int2InterfaceType(ByVal interface_type As Integer) As InterfaceType
