@@ -1720,7 +1720,7 @@ Public Class DiskDrive
             FieldOffset = GetDeviceDetailMemberOffset(SysDeviceInfoMember._ConfigurationPortId)
             ' Hex does not pad, so bytes 01 0A 00 10 give "1A010", and bytes 1A 00 01 00 give
             ' the same text.
-            Disk.m_PortId = CStr(Hex(Buffer(FieldOffset))) & CStr(Hex(Buffer(FieldOffset + 1))) & CStr(Hex(Buffer(FieldOffset + 2))) & CStr(Hex(Buffer(FieldOffset + 3)))
+            Disk.m_PortId = Hex(Buffer(FieldOffset)) & Hex(Buffer(FieldOffset + 1)) & Hex(Buffer(FieldOffset + 2)) & Hex(Buffer(FieldOffset + 3))
 
             ' Get 32 Bit Disk Volmne Idnetifier
             FieldOffset = GetDeviceDetailMemberOffset(SysDeviceInfoMember._DiskSignature)
@@ -1730,7 +1730,7 @@ Public Class DiskDrive
             Debug_Position = 5
             ' Uses the same four bytes as the signature, written highest byte first: bytes 78
             ' 56 34 12 give "12345678". A byte below 0x10 adds a single digit.
-            Disk.m_DiskID = CStr(Hex(Buffer(FieldOffset + 3))) & CStr(Hex(Buffer(FieldOffset + 2))) & CStr(Hex(Buffer(FieldOffset + 1))) & CStr(Hex(Buffer(FieldOffset)))
+            Disk.m_DiskID = Hex(Buffer(FieldOffset + 3)) & Hex(Buffer(FieldOffset + 2)) & Hex(Buffer(FieldOffset + 1)) & Hex(Buffer(FieldOffset))
 
 
             ' Drive Letter
@@ -2566,7 +2566,7 @@ Public Class DiskDrive
         Dim FieldOffset As Integer
         Dim DefinedPType As PartitionType
         FieldOffset = GetDeviceDetailMemberOffset(15 + Partition)
-        DefinedPType = CType(Buffer(FieldOffset), Byte)
+        DefinedPType = Buffer(FieldOffset)
         Return DefinedPType.ToString
     End Function
 

@@ -1554,7 +1554,7 @@ GOn:
             totale = 1
             For i As Integer = 1 To prevIndex.Length
                 If prevIndex(i - 1) <> "EzImage" Then
-                    NewIndex(CInt(totale - 1)) = prevIndex(i - 1)
+                    NewIndex(totale - 1) = prevIndex(i - 1)
                     'Clear Previouse indexer
                     totale += 1
                 End If
