@@ -2455,13 +2455,11 @@ Public Class DiskDrive
         If regkey Is Nothing Then
             Return ""
         End If
-        Dim AskvalueStr As String = regkey.GetValue(Name)
-        Return AskvalueStr
+        Return regkey.GetValue(Name)
     End Function
 
     Public Function GetDeviceRegistryValue_(ByVal Device As String, ByVal Name As String)
-        Dim resultStr As String = ""
-        Return resultStr
+        Return ""
     End Function
 
     ''' <summary>

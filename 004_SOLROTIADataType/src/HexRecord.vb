@@ -485,7 +485,6 @@ Partial Public Class DupliDisk5
     Private Function ComplyDD5Command(ByVal Code As MIVEZO_Commands, ByVal SubCode As Byte, ByRef Buffer As Byte) As Integer
         Dim CommandBuffer(32) As Byte
         Dim request As DD5Command
-        Dim status As Integer
         request = New DD5Command
         request.CommandCode = Code
         request.SubCommandCode = SubCode
@@ -511,8 +510,7 @@ Partial Public Class DupliDisk5
         CommandBuffer(7) = request.Aplication
         CommandBuffer(8) = request.Protocol
         CommandBuffer(20) = request.FlashAreaType
-        status = SendDD5Command(CommandBuffer, Buffer, request.FlashAddress, MyHexRecord.SectoretSize)
-        Return status
+        Return SendDD5Command(CommandBuffer, Buffer, request.FlashAddress, MyHexRecord.SectoretSize)
     End Function
     ''' <summary>
     ''' Converts one ASCII hex digit: '0'-'9' give 0-9 and 'A'-'F' give 10-15. Lowercase letters

@@ -73,8 +73,7 @@ Partial Public Class Signature
         ' No separator is added, so drive_volume must end with one: "E:\" gives
         ' "E:\ezbackupsignature". An empty volume gives an empty path, which each caller shown
         ' treats as failure.
-        Dim file_path As String = drive_volume & SignatureFile
-        Return file_path
+        Return drive_volume & SignatureFile
     End Function
 
     'Note: *Not* thread safe. Make sure to wrap the call to this method in Try / Catch
