@@ -2289,14 +2289,14 @@ Public Class DiskDrive
         mySysInfo.Devices(Device).PortId = Hex(Buffer(idx + 0)) & Hex(Buffer(idx + 1)) & Hex(Buffer(idx + 2)) & Hex(Buffer(idx + 3))
 
         ' Get the Total Partitions
-        mySysInfo.Devices(Device).TotalPartition = Buffer(GetDeviceMemberOffset(6) - 4)
+        mySysInfo.Devices(Device).TotalPartition = Buffer(GetDeviceMemberOffset(DupliDisk5.DeviceInfo.TotalPartition) - 4)
 
         ' Get the Partitions ID 32 bit HEX
-        idx = GetDeviceMemberOffset(8) - 4
+        idx = GetDeviceMemberOffset(DupliDisk5.DeviceInfo.PartitionID) - 4
 
         mySysInfo.Devices(Device).PartitionID = Hex(Buffer(idx + 3)) & Hex(Buffer(idx + 2)) & Hex(Buffer(idx + 1)) & Hex(Buffer(idx))
 
-        idx = GetDeviceMemberOffset(9) - 4 ' Zero based index
+        idx = GetDeviceMemberOffset(DupliDisk5.DeviceInfo.productid) - 4 ' Zero based index
 
 
         ' Get the Vendor Model Number 
@@ -2316,7 +2316,7 @@ Public Class DiskDrive
         mySysInfo.Devices(Device).productid = mySysInfo.Devices(Device).productid & mySysInfo.Devices(Device).BusType
 
         ' Get the Vendore Id 
-        idx = GetDeviceMemberOffset(10) - 4 ' Zero based index
+        idx = GetDeviceMemberOffset(DupliDisk5.DeviceInfo.VendorId) - 4 ' Zero based index
         i = 1
         Do
             If Buffer(idx + i - 1) <> 0 Then mySysInfo.Devices(Device).VendorId = mySysInfo.Devices(Device).VendorId & Convert.ToChar(Buffer(idx + i - 1))
@@ -2324,7 +2324,7 @@ Public Class DiskDrive
         Loop Until i > 40
 
         ' GEt Serial Number 
-        idx = GetDeviceMemberOffset(11) - 4 ' Zero based index
+        idx = GetDeviceMemberOffset(DupliDisk5.DeviceInfo.SerialId) - 4 ' Zero based index
         i = 1
         Do
             If Buffer(idx + i - 1) <> 0 Then mySysInfo.Devices(Device).SerialId = mySysInfo.Devices(Device).SerialId & Convert.ToChar(Buffer(idx + i - 1))
@@ -2358,7 +2358,7 @@ Public Class DiskDrive
 
 
         ' Check For Boot Sector
-        idx = GetDeviceMemberOffset(3) - 4
+        idx = GetDeviceMemberOffset(DupliDisk5.DeviceInfo.BootSector) - 4
         ' Only the value 1 counts as set, here and for the flags below.
         If Buffer(idx) = 1 Then
             mySysInfo.Devices(Device).BootSector = "Valid"
@@ -2368,7 +2368,7 @@ Public Class DiskDrive
 
 
         ' System disk
-        idx = GetDeviceMemberOffset(19) - 4
+        idx = GetDeviceMemberOffset(DupliDisk5.DeviceInfo.SystemDisk) - 4
         If Buffer(idx) = 1 Then
             mySysInfo.Devices(Device).SystemDisk = "YES"
         Else
@@ -2376,12 +2376,12 @@ Public Class DiskDrive
         End If
 
         ' Is Removable
-        If Buffer(GetDeviceMemberOffset(4) - 4) = 1 Then
+        If Buffer(GetDeviceMemberOffset(DupliDisk5.DeviceInfo.Removable) - 4) = 1 Then
             mySysInfo.Devices(Device).Removable = "YES"
         End If
 
         ' Get the Device Swap flag
-        If Buffer(GetDeviceMemberOffset(5) - 4) = 1 Then
+        If Buffer(GetDeviceMemberOffset(DupliDisk5.DeviceInfo.ZBackup) - 4) = 1 Then
             mySysInfo.Devices(Device).ZBackup = "YES"
             ' SwapDevice covers the whole system and is not reset here, so one swap device
             ' keeps it "YES".
@@ -3112,32 +3112,32 @@ Public Class DiskDrive
         ' The buffer must start with the bytes "ARCO". Or evaluates all four tests, so a
         ' buffer shorter than four bytes throws.
         If Not Buffer(0) = Asc("A") Or Not Buffer(1) = Asc("R") Or Not Buffer(2) = Asc("C") Or Not Buffer(3) = Asc("O") Then
-            status = 3
+            status = DupliDisk5.SendDD5CommandStatus.InavlidChecksum
             Return False
         End If
         Dim NumberOfBuffer As Integer
-        Dim offset As Integer = DupliDisk5.GetUtiltyBufferMemberOffset(0)
+        Dim offset As Integer = DupliDisk5.GetUtiltyBufferMemberOffset(DupliDisk5.UtilityMemberInfo.CheckSum1)
         ' The length field is two bytes, low byte first, and must equal 0x125 (293).
         NumberOfBuffer = Buffer(offset) + Buffer(offset + 1) * 256
 
         If NumberOfBuffer <> &H125 Then
-            status = 3
+            status = DupliDisk5.SendDD5CommandStatus.InavlidChecksum
             Return False
         End If
-        offset = DupliDisk5.GetUtiltyBufferMemberOffset(7)
+        offset = DupliDisk5.GetUtiltyBufferMemberOffset(DupliDisk5.UtilityMemberInfo.Constant_A5)
 
         If Buffer(offset) <> &H5A Then
-            status = 4
+            status = DupliDisk5.SendDD5CommandStatus.InavlidConstant_5A
             Return False
         End If
 
-        offset = DupliDisk5.GetUtiltyBufferMemberOffset(10)
+        offset = DupliDisk5.GetUtiltyBufferMemberOffset(DupliDisk5.UtilityMemberInfo.LastCommand)
         If Buffer(offset) <> Command Or Buffer(offset + 1) <> SubCommand Then
-            status = 5
+            status = DupliDisk5.SendDD5CommandStatus.InalidLastCommand
             Return False
         End If
 
-        status = 0
+        status = DupliDisk5.SendDD5CommandStatus.Success
         Return True
 
     End Function
