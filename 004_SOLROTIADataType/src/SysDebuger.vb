@@ -634,32 +634,32 @@ Public Class SysDebuger
 
       Dim row As UltraDataRow = UdsDupliPtr.Rows.Add
       row("Item") = "Rebuild Status"
-      Offset = GetDupliPtrBufferMemberOffset(2)
+      Offset = GetDupliPtrBufferMemberOffset(DupliDisk5.DupliPtrMemberInfo.DupliPtr_RebuildStatus)
       row("Value") = Hex(Buffer(Offset))
 
       row = UdsDupliPtr.Rows.Add
       row("Item") = "CurrentDuplicationPercent"
-      Offset = GetDupliPtrBufferMemberOffset(3)
+      Offset = GetDupliPtrBufferMemberOffset(DupliDisk5.DupliPtrMemberInfo.DupliPtr_CurrentDuplicationPercent)
       row("Value") = Hex(Buffer(Offset))
 
       row = UdsDupliPtr.Rows.Add
       row("Item") = "Percent"
-      Offset = GetDupliPtrBufferMemberOffset(4)
+      Offset = GetDupliPtrBufferMemberOffset(DupliDisk5.DupliPtrMemberInfo.DupliPtr_Percent)
       row("Value") = Hex(Buffer(Offset))
 
       row = UdsDupliPtr.Rows.Add
       row("Item") = "Duplication Mode"
-      Offset = GetDupliPtrBufferMemberOffset(5)
+      Offset = GetDupliPtrBufferMemberOffset(DupliDisk5.DupliPtrMemberInfo.DupliPtr_DuplicationMode)
       row("Value") = Hex(Buffer(Offset))
 
       row = UdsDupliPtr.Rows.Add
       row("Item") = "Requested Targets"
-      Offset = GetDupliPtrBufferMemberOffset(6)
+      Offset = GetDupliPtrBufferMemberOffset(DupliDisk5.DupliPtrMemberInfo.DupliPtr_Targets)
       row("Value") = Hex(Buffer(Offset))
 
       row = UdsDupliPtr.Rows.Add
       row("Item") = "Actual Targets Targets"
-      Offset = GetDupliPtrBufferMemberOffset(7)
+      Offset = GetDupliPtrBufferMemberOffset(DupliDisk5.DupliPtrMemberInfo.DupliPtr_ActualTargets)
       row("Value") = Hex(Buffer(Offset))
 
       row = UdsDupliPtr.Rows.Add
@@ -669,23 +669,23 @@ Public Class SysDebuger
 
       row = UdsDupliPtr.Rows.Add
       row("Item") = "Eraser_Status"
-      Offset = GetDupliPtrBufferMemberOffset(12)
+      Offset = GetDupliPtrBufferMemberOffset(DupliDisk5.DupliPtrMemberInfo.DupliPtr_Eraser_Status)
       row("Value") = Hex(Buffer(Offset))
 
       row = UdsDupliPtr.Rows.Add
       row("Item") = "EreasingMode"
-      Offset = GetDupliPtrBufferMemberOffset(13)
+      Offset = GetDupliPtrBufferMemberOffset(DupliDisk5.DupliPtrMemberInfo.DupliPtr_Eraser_EreasingMode)
       row("Value") = Hex(Buffer(Offset))
 
 
       row = UdsDupliPtr.Rows.Add
       row("Item") = "Eraser_Targets"
-      Offset = GetDupliPtrBufferMemberOffset(15)
+      Offset = GetDupliPtrBufferMemberOffset(DupliDisk5.DupliPtrMemberInfo.DupliPtr_Eraser_Targets)
       row("Value") = Hex(Buffer(Offset))
 
       row = UdsDupliPtr.Rows.Add
       row("Item") = "Eraser_ActualTargets"
-      Offset = GetDupliPtrBufferMemberOffset(16)
+      Offset = GetDupliPtrBufferMemberOffset(DupliDisk5.DupliPtrMemberInfo.DupliPtr_Eraser_ActualTargets)
       row("Value") = Hex(Buffer(Offset))
 
       ' All 16 phase bytes sit back to back from member 8, so phase i is read at that offset plus
@@ -693,11 +693,11 @@ Public Class SysDebuger
       For i = 0 To 15
         row = UdsDupliPtr.Rows.Add
         row("Item") = String.Format("Phase - {0}", i)
-        Offset = GetDupliPtrBufferMemberOffset(8)
+        Offset = GetDupliPtrBufferMemberOffset(DupliDisk5.DupliPtrMemberInfo.DupliPtr_Phases)
         row("Value") = String.Format("{0}={1} ", i, Hex(Buffer(Offset + i)))
       Next
 
-      Offset = GetDupliPtrBufferMemberOffset(9)
+      Offset = GetDupliPtrBufferMemberOffset(DupliDisk5.DupliPtrMemberInfo.DupliPtr_RTC)
       ' Each byte goes through Hex without padding, so bytes 1, 5 and 9 print as "1:5:9".
       lblSystemTime.Text = String.Format("System Time: {0}:{1}:{2}", Hex(Buffer(Offset)), Hex(Buffer(Offset + 1)), Hex(Buffer(Offset + 2)))
     Catch ex As Exception
@@ -967,40 +967,38 @@ Public Class SysDebuger
 
     row = UdsRegisters.Rows.Add
     row("Offset") = "Chunk ID"
-    ' The argument is the ChunkMemberInfo value of the member: 4 ChunkID, 1 ChunkNumber, 0
-    ' DiskMask, 9 ChunkType, 15 Status and 19 CommandCompleted.
-    Offset = GetDupliChunkMemberOffset(4)
+    Offset = GetDupliChunkMemberOffset(ChunkMemberInfo.ChunkID)
     row("Value") = Hex(ConvertToLong(Buffer(Offset), Buffer(Offset + 1), Buffer(Offset + 2), Buffer(Offset + 3)))
 
 
     row = UdsRegisters.Rows.Add
     row("Offset") = "Chunk Number"
-    Offset = GetDupliChunkMemberOffset(1)
+    Offset = GetDupliChunkMemberOffset(ChunkMemberInfo.ChunkNumber)
     row("Value") = Hex(ConvertToLong(Buffer(Offset), Buffer(Offset + 1), Buffer(Offset + 2), Buffer(Offset + 3)))
 
 
     row = UdsRegisters.Rows.Add
     row("Offset") = "Disk Mask"
-    Offset = GetDupliChunkMemberOffset(0)
+    Offset = GetDupliChunkMemberOffset(ChunkMemberInfo.DiskMask)
     row("Value") = Hex(ConvertToLong(Buffer(Offset), Buffer(Offset + 1), Buffer(Offset + 2), Buffer(Offset + 3)))
 
     row = UdsRegisters.Rows.Add
     row("Offset") = "Chunk Type"
-    Offset = GetDupliChunkMemberOffset(9)
+    Offset = GetDupliChunkMemberOffset(ChunkMemberInfo.ChunkType)
     TypeInfo = ConvertToLong(Buffer(Offset), Buffer(Offset + 1), Buffer(Offset + 2), Buffer(Offset + 3))
     row("Value") = TypeInfo.ToString
 
 
     row = UdsRegisters.Rows.Add
     row("Offset") = "Chunk Status"
-    Offset = GetDupliChunkMemberOffset(15)
+    Offset = GetDupliChunkMemberOffset(ChunkMemberInfo.Status)
     value = ConvertToLong(Buffer(Offset), Buffer(Offset + 1), Buffer(Offset + 2), Buffer(Offset + 3))
     ' The read chunk's status is shown as a decimal number, not through TranslateStatus.
     row("Value") = value
 
     row = UdsRegisters.Rows.Add
     row("Offset") = "Command Completed"
-    Offset = GetDupliChunkMemberOffset(19)
+    Offset = GetDupliChunkMemberOffset(ChunkMemberInfo.CommandCompleted)
     row("Value") = Hex(ConvertToLong(Buffer(Offset), Buffer(Offset + 1), Buffer(Offset + 2), Buffer(Offset + 3)))
 
     For i = 0 To 3
@@ -1015,37 +1013,37 @@ Public Class SysDebuger
 
       row = UdsRegisters.Rows.Add
       row("Offset") = "Chunk ID"
-      Offset = GetDupliChunkMemberOffset(4)
+      Offset = GetDupliChunkMemberOffset(ChunkMemberInfo.ChunkID)
       row("Value") = Hex(ConvertToLong(Buffer(Offset), Buffer(Offset + 1), Buffer(Offset + 2), Buffer(Offset + 3)))
 
 
       row = UdsRegisters.Rows.Add
       row("Offset") = "Chunk Number"
-      Offset = GetDupliChunkMemberOffset(1)
+      Offset = GetDupliChunkMemberOffset(ChunkMemberInfo.ChunkNumber)
       row("Value") = Hex(ConvertToLong(Buffer(Offset), Buffer(Offset + 1), Buffer(Offset + 2), Buffer(Offset + 3)))
 
 
       row = UdsRegisters.Rows.Add
       row("Offset") = "Disk Mask"
-      Offset = GetDupliChunkMemberOffset(0)
+      Offset = GetDupliChunkMemberOffset(ChunkMemberInfo.DiskMask)
       row("Value") = Hex(ConvertToLong(Buffer(Offset), Buffer(Offset + 1), Buffer(Offset + 2), Buffer(Offset + 3)))
 
       row = UdsRegisters.Rows.Add
       row("Offset") = "Chunk Type"
-      Offset = GetDupliChunkMemberOffset(9)
+      Offset = GetDupliChunkMemberOffset(ChunkMemberInfo.ChunkType)
       TypeInfo = CInt(Hex(ConvertToLong(Buffer(Offset), Buffer(Offset + 1), Buffer(Offset + 2), Buffer(Offset + 3))))
       row("Value") = TypeInfo.ToString
 
 
       row = UdsRegisters.Rows.Add
       row("Offset") = "Chunk Status"
-      Offset = GetDupliChunkMemberOffset(15)
+      Offset = GetDupliChunkMemberOffset(ChunkMemberInfo.Status)
       value = ConvertToLong(Buffer(Offset), Buffer(Offset + 1), Buffer(Offset + 2), Buffer(Offset + 3))
       row("Value") = TranslateStatus(value)
 
       row = UdsRegisters.Rows.Add
       row("Offset") = "Command Completed"
-      Offset = GetDupliChunkMemberOffset(19)
+      Offset = GetDupliChunkMemberOffset(ChunkMemberInfo.CommandCompleted)
       row("Value") = Hex(ConvertToLong(Buffer(Offset), Buffer(Offset + 1), Buffer(Offset + 2), Buffer(Offset + 3)))
 
       row = UdsRegisters.Rows.Add
