@@ -1094,8 +1094,8 @@ Public Class SysDebuger
     DD5.Port = 0
     DD5.Volume = Convert.ToByte(LineToFill)
     DD5.DeviceIndex = Target
-    DD5.CommandCode = 21
-    DD5.SubCommandCode = 5
+    DD5.CommandCode = DupliDisk5.MIVEZO_Commands.DD5_EreaseDrives
+    DD5.SubCommandCode = DupliDisk5.DD5_EreaseChannel_Sub.Get_Ereasing_Status
     DD5.Aplication = 0
     DD5.Protocol = DupliDisk5.DD4ProtocolTransfer.Serial_Port
     DD5.Adapter = 0
@@ -1121,7 +1121,7 @@ Public Class SysDebuger
       Return
     End If
 
-    Offset = DupliDisk5.GetUtiltyBufferMemberOffset(37)
+    Offset = DupliDisk5.GetUtiltyBufferMemberOffset(DupliDisk5.UtilityMemberInfo.Eraser_Status)
 
     ' The status byte sits at utility member 37, and the 32 target bytes start at member 43.
     Status = buff1(Offset)
