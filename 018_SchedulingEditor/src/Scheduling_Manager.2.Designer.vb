@@ -1,4 +1,0 @@
-Partial Class Scheduling_Manager
-    Inherits System.Windows.Forms.Form
-
-End Class
