@@ -28,7 +28,7 @@ Partial Public Class EzBackupSwap
         lblIsSecurityEnabled.Text = "No"
         lblTransferMode_MIVEZO.Text = ""
         lblInterrface_MIVEZO.Text = drive.m_BusType
-        lblTransferMode_MIVEZO.Text = CStr(drive.DD4DeviceInformation.DD4Protocol.ToString)
+        lblTransferMode_MIVEZO.Text = drive.DD4DeviceInformation.DD4Protocol.ToString
         lblSerialNumber_MIVEZO.Text = drive.DD4DeviceInformation.DD4SerialNumber
         lblBackupDriveModel_MIVEZO.Text = drive.DD4DeviceInformation.DriveModelNumber
         lblBackupDriveSerial_MIVEZO.Text = drive.DD4DeviceInformation.DriveSerialNimber
@@ -184,19 +184,19 @@ Partial Public Class EzBackupSwap
     Private Function GetDayWeek(ByVal day As Integer) As String
         Select Case day
             Case (1)
-                Return CType(DaysOfTheWeek.Monday, DaysOfTheWeek).ToString
+                Return DaysOfTheWeek.Monday.ToString
             Case (2)
-                Return CType(DaysOfTheWeek.Tuesday, DaysOfTheWeek).ToString
+                Return DaysOfTheWeek.Tuesday.ToString
             Case (3)
-                Return CType(DaysOfTheWeek.Wednesday, DaysOfTheWeek).ToString
+                Return DaysOfTheWeek.Wednesday.ToString
             Case (4)
-                Return CType(DaysOfTheWeek.Thursday, DaysOfTheWeek).ToString
+                Return DaysOfTheWeek.Thursday.ToString
             Case (5)
-                Return CType(DaysOfTheWeek.Friday, DaysOfTheWeek).ToString
+                Return DaysOfTheWeek.Friday.ToString
             Case (6)
-                Return CType(DaysOfTheWeek.Saturday, DaysOfTheWeek).ToString
+                Return DaysOfTheWeek.Saturday.ToString
             Case (7)
-                Return CType(DaysOfTheWeek.Sunday, DaysOfTheWeek).ToString
+                Return DaysOfTheWeek.Sunday.ToString
         End Select
 
     End Function
