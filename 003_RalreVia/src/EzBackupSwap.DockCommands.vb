@@ -202,7 +202,7 @@ Partial Public Class EzBackupSwap
         Dim drive As DiskDrive
         ToolStrip1.Enabled = False
         ret = EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox("Would you like to Eject the drive now?", EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.YesNo, "Eject", Me)
-        If ret = 6 Then
+        If ret = DialogResult.Yes Then
             drive = SwapExplorerBar.Tag
             Eject(drive, "Swap Wizard")
             AllowFormClsing = True
@@ -662,7 +662,7 @@ Partial Public Class EzBackupSwap
 
             Case "EzBackup"
                 ret = EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox("Eject Drive Now?", EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.YesNo, "Eject", Me)
-                If ret = 6 Then
+                If ret = DialogResult.Yes Then
                     SwapExplorerBar.Tag = drive
                     EjectProcess(drive)
                     ret = EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox("Would you like to load new drive?", EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.YesNo, "Ejecting", Me)
@@ -713,7 +713,7 @@ Partial Public Class EzBackupSwap
 
             Case "EzBackup"
                 ret = EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox("Load Drive Now?", EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.YesNo, "Loader", Me)
-                If ret = 6 Then
+                If ret = DialogResult.Yes Then
                     SwapExplorerBar.Tag = drive
                     LoadProcess(drive, True)
                 End If

@@ -92,7 +92,7 @@ Partial Public Class EzBackupSwap
                 If RotationItem.IsValid = True Then
                     If drive.DD4DeviceInformation.DriveModelNumber = RotationItem.ModelNumber Then
                         If drive.DD4DeviceInformation.DriveSerialNimber = RotationItem.SerialNumber Then
-                            RotationDrive = ShowEzbMsgBox(String.Format("Drive {0} is designated for {1}.{2}Would you like to delete it for {1} use?", drive.DD4DeviceInformation.DriveModelNumber.TrimEnd(" "), RotationItem.WeekDay, vbCrLf), 4, "Rotation Wizard", Me)
+                            RotationDrive = ShowEzbMsgBox(String.Format("Drive {0} is designated for {1}.{2}Would you like to delete it for {1} use?", drive.DD4DeviceInformation.DriveModelNumber.TrimEnd(" "), RotationItem.WeekDay, vbCrLf), EzbMsgBoxButtons.YesNo, "Rotation Wizard", Me)
                             Select Case RotationDrive
                                 Case System.Windows.Forms.DialogResult.No
 
@@ -111,7 +111,7 @@ Partial Public Class EzBackupSwap
         End Try
 
         Try
-            RotationDrive = ShowEzbMsgBox(String.Format("Current Drive {0} {1} is not part of your drive rotation list.{1} Would you like to add it?", drive.DD4DeviceInformation.DriveModelNumber.TrimEnd(" "), vbCrLf), 4, "Rotation Wizard", Me)
+            RotationDrive = ShowEzbMsgBox(String.Format("Current Drive {0} {1} is not part of your drive rotation list.{1} Would you like to add it?", drive.DD4DeviceInformation.DriveModelNumber.TrimEnd(" "), vbCrLf), EzbMsgBoxButtons.YesNo, "Rotation Wizard", Me)
             If RotationDrive = DialogResult.Yes Then
                 Return AddDriveToList(RotationDrivesList, drive)
             End If
@@ -610,9 +610,9 @@ Partial Public Class EzBackupSwap
         Dim UserRespond = DialogResult.No
         Select Case Request
             Case "Set Password"
-                UserRespond = ShowEzbMsgBox(String.Format("Please keep your password secured from unautorized use{0}Would you like to continue?", vbCrLf), 4, "Security Guard", Me)
+                UserRespond = ShowEzbMsgBox(String.Format("Please keep your password secured from unautorized use{0}Would you like to continue?", vbCrLf), EzbMsgBoxButtons.YesNo, "Security Guard", Me)
             Case "Disable Password"
-                UserRespond = ShowEzbMsgBox(String.Format("Removing the security will allow access to your drive data once connected to another computer{0}Would you like to continue?", vbCrLf), 4, "Security Guard", Me)
+                UserRespond = ShowEzbMsgBox(String.Format("Removing the security will allow access to your drive data once connected to another computer{0}Would you like to continue?", vbCrLf), EzbMsgBoxButtons.YesNo, "Security Guard", Me)
         End Select
 
         ' Any answer other than Yes, and any unknown request (which shows no prompt), returns
@@ -671,7 +671,7 @@ Partial Public Class EzBackupSwap
                 If Not IsThatRebuildUserPassword(drive) Then
                     For i = 0 To 31
                         If drive.DD4DeviceInformation.Security.UserPassword(i) <> inputBuffer(i + 7) Then
-                            ShowEzbMsgBox("Invalid user password", 0, "Security Guard", Me)
+                            ShowEzbMsgBox("Invalid user password", EzbMsgBoxButtons.OK, "Security Guard", Me)
                             TBUserPassword.Text = ""
                             TBRetypeUserPassword.Text = ""
                             TBUserPassword.Focus()
@@ -695,7 +695,7 @@ Partial Public Class EzBackupSwap
             ' Only a result of 0 counts as success. Any other value is shown to the user, and the
             ' wizard returns to the password page.
             Case 0
-                ShowEzbMsgBox(suucessMessage, 0, "Security Guard", Me)
+                ShowEzbMsgBox(suucessMessage, EzbMsgBoxButtons.OK, "Security Guard", Me)
                 '//////////////Update the driveslist
                 Me.drivesList = DiskDrive.GetDiskDrives(Enums.ProductsType.EzBackup50, True)
 
@@ -714,7 +714,7 @@ Partial Public Class EzBackupSwap
                 SwapExplorerBar.ActiveGroup = SwapExplorerBar.Groups("Properties")
                 Exit Sub
             Case Else
-                ShowEzbMsgBox("Securtiy request failed with an error code - " & RequestResult, 0, "Security Guard", Me)
+                ShowEzbMsgBox("Securtiy request failed with an error code - " & RequestResult, EzbMsgBoxButtons.OK, "Security Guard", Me)
                 StartSecurtySetting()
         End Select
     End Sub
