@@ -138,7 +138,7 @@ Partial Public Class EzBackupSwap
         Dim source As DiskDrive = CurrentEzBackupInfo_A.SourceDrive
         ' The division yields a Double, which is rounded when stored in the Long. For example,
         ' 1003 MB * 15 / 100 = 150.45, stored as 150.
-        Dim IncrementalCapacity As Long = source.Capacity_MB * 15 / 100
+        Dim IncrementalCapacity As Long = source.Capacity_MB * MIN_PERCENT_FREE_SPACE_FOR_INCREMENTAL_BACKUP / 100
         Dim MirroringCapacity As Long = source.Capacity_MB * 1 / 100
 
         NewDriveCapacity = source.Capacity_MB
