@@ -392,10 +392,7 @@ Partial Public Class EzBackupSwap
     End Sub
 
     Public Function IsMounted(ByVal drive As DiskDrive)
-        Dim result As Boolean = False
-        result = True
-        result = EzBackupSwapCommand(drive, "Is Ejected")
-        Return result
+        Return EzBackupSwapCommand(drive, "Is Ejected")
     End Function
 
     ''' <summary>
