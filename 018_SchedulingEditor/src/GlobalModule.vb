@@ -30,13 +30,9 @@ Module GlobalModule
 
     Public Function EzbMsgBox(ByVal Prompt As String, Optional ByVal Buttons As System.Windows.Forms.MessageBoxButtons = MessageBoxButtons.OK, Optional ByVal Title As String = Nothing) As frmEzbMsgBox.EzbMsgBoxResult
 
-        Dim result As frmEzbMsgBox.EzbMsgBoxResult
-
         ' The MessageBoxButtons value is cast by number, so both enums must keep the same numeric
         ' values.
-        result = frmEzbMsgBox.ShowEzbMsgBox(Prompt, CType(Buttons, frmEzbMsgBox.EzbMsgBoxButtons), Title)
-
-        Return result
+        Return frmEzbMsgBox.ShowEzbMsgBox(Prompt, CType(Buttons, frmEzbMsgBox.EzbMsgBoxButtons), Title)
 
     End Function
 

@@ -510,8 +510,7 @@ Partial Public Class Scheduling_Manager
     End Function
     Private Function IsOutlookMailFileTypeAvailable() As Boolean
         ' Always reports Outlook Mail as available, so "Outlook Mail" is always listed.
-        Dim Supported As Boolean = True
-        Return Supported
+        Return True
 
     End Function
     Private Sub LoadOutlookMailFileTypeNode(ByRef parentNode As Infragistics.Win.UltraWinTree.UltraTreeNode)
