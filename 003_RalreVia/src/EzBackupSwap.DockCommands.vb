@@ -74,10 +74,10 @@ Partial Public Class EzBackupSwap
         If IsWow64 Then
             Wow64DisableWow64FsRedirection(withoutwow64fsredirection)
         End If
-        Dim Link As String
-        Link = e.Argument
+        Dim Command As String
+        Command = e.Argument
         Dim s As Integer
-        Select Case Link
+        Select Case Command
             Case "Scan"
                 s = DevCon.ScanDiskDrive
             Case "ReLoad"

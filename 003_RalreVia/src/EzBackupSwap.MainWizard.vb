@@ -86,14 +86,14 @@ Partial Public Class EzBackupSwap
             MsgBox("QualifyTheInsetredRotationDrive ->(1) " & ex.Message)
             Return False
         End Try
-        Dim RotationDrive As DialogResult
+        Dim Answer As DialogResult
         Try
             For Each RotationItem In RotationDrivesList
                 If RotationItem.IsValid = True Then
                     If drive.DD4DeviceInformation.DriveModelNumber = RotationItem.ModelNumber Then
                         If drive.DD4DeviceInformation.DriveSerialNimber = RotationItem.SerialNumber Then
-                            RotationDrive = ShowEzbMsgBox(String.Format("Drive {0} is designated for {1}.{2}Would you like to delete it for {1} use?", drive.DD4DeviceInformation.DriveModelNumber.TrimEnd(" "), RotationItem.WeekDay, vbCrLf), EzbMsgBoxButtons.YesNo, "Rotation Wizard", Me)
-                            Select Case RotationDrive
+                            Answer = ShowEzbMsgBox(String.Format("Drive {0} is designated for {1}.{2}Would you like to delete it for {1} use?", drive.DD4DeviceInformation.DriveModelNumber.TrimEnd(" "), RotationItem.WeekDay, vbCrLf), EzbMsgBoxButtons.YesNo, "Rotation Wizard", Me)
+                            Select Case Answer
                                 Case System.Windows.Forms.DialogResult.No
 
                                 Case System.Windows.Forms.DialogResult.Yes
@@ -111,8 +111,8 @@ Partial Public Class EzBackupSwap
         End Try
 
         Try
-            RotationDrive = ShowEzbMsgBox(String.Format("Current Drive {0} {1} is not part of your drive rotation list.{1} Would you like to add it?", drive.DD4DeviceInformation.DriveModelNumber.TrimEnd(" "), vbCrLf), EzbMsgBoxButtons.YesNo, "Rotation Wizard", Me)
-            If RotationDrive = DialogResult.Yes Then
+            Answer = ShowEzbMsgBox(String.Format("Current Drive {0} {1} is not part of your drive rotation list.{1} Would you like to add it?", drive.DD4DeviceInformation.DriveModelNumber.TrimEnd(" "), vbCrLf), EzbMsgBoxButtons.YesNo, "Rotation Wizard", Me)
+            If Answer = DialogResult.Yes Then
                 Return AddDriveToList(RotationDrivesList, drive)
             End If
         Catch ex As Exception

@@ -134,20 +134,20 @@ Partial Public Class EzBackupSwap
     ''' </summary>
     Private Function IsRotationDriveCapacityIsSufficent(ByVal drive As DiskDrive) As Boolean
 
-        Dim NewDriveCapacity As Long
+        Dim RequiredCapacity As Long
         Dim source As DiskDrive = CurrentEzBackupInfo_A.SourceDrive
         ' The division yields a Double, which is rounded when stored in the Long. For example,
         ' 1003 MB * 15 / 100 = 150.45, stored as 150.
         Dim IncrementalCapacity As Long = source.Capacity_MB * MIN_PERCENT_FREE_SPACE_FOR_INCREMENTAL_BACKUP / 100
         Dim MirroringCapacity As Long = source.Capacity_MB * 1 / 100
 
-        NewDriveCapacity = source.Capacity_MB
+        RequiredCapacity = source.Capacity_MB
 
         Select Case CurrentEzBackupInfo_A.BackupMode
 
             Case GlobalModeul.BackupModes.ImageBackup
 
-                If drive.Capacity_MB >= NewDriveCapacity Then
+                If drive.Capacity_MB >= RequiredCapacity Then
                     Return True
                 Else
                     Return False
@@ -155,7 +155,7 @@ Partial Public Class EzBackupSwap
 
             Case GlobalModeul.BackupModes.Mirroring
 
-                If drive.Capacity_MB >= NewDriveCapacity Then
+                If drive.Capacity_MB >= RequiredCapacity Then
                     Return True
                 Else
                     Return False
@@ -163,9 +163,9 @@ Partial Public Class EzBackupSwap
 
             Case GlobalModeul.BackupModes.Incremental
 
-                NewDriveCapacity = source.Capacity_MB + IncrementalCapacity
+                RequiredCapacity = source.Capacity_MB + IncrementalCapacity
 
-                If drive.Capacity_MB >= NewDriveCapacity Then
+                If drive.Capacity_MB >= RequiredCapacity Then
                     Return True
                 Else
                     Return False
