@@ -336,7 +336,7 @@ Partial Public Class Scheduling_Manager
         Dim Permision As String = "Add"
 
         Dim EzTouchRun As String = ("Add")
-        Dim Backucedge As String = ("Add")
+        Dim DriveConnectionRun As String = ("Add")
         Dim OrginalVelue As String
         OrginalVelue = Me.ugrScheduls.Rows(Row.Index).Cells("Frequency").Value
         ' make Sure that System Shutdown is not selected in next otherrows that are except Current Row
@@ -359,14 +359,14 @@ Partial Public Class Scheduling_Manager
         Next
         For i = 0 To Me.ugrScheduls.Rows.Count - 1
             If Me.ugrScheduls.Rows(i).Cells("Frequency").Value = "Backup Drive Connection(USB)" AndAlso Row.Index <> i Then
-                Backucedge = "Remove"
+                DriveConnectionRun = "Remove"
                 Exit For
             End If
         Next
         If EzTouchRun = "Add" Then
             Me.FrequencyValues.ValueListItems.Add("EzTouch Button Pressed")
         End If
-        If Backucedge = "Add" Then
+        If DriveConnectionRun = "Add" Then
             Me.FrequencyValues.ValueListItems.Add("Backup Drive Connection(USB)")
         End If
         ' The value is read before the list is cleared and is written back after the rebuild.

@@ -336,17 +336,17 @@ Partial Public Class Scheduling_Manager
     Private Sub BtnMore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         Dim EzAccountManager As New EzUtilities.FTPAccountWizard
         Me.BtnEdit.Enabled = False
-        Dim Brandlocatin As DataType.Enums.BackupLocations = Enums.BackupLocations.Same
+        Dim BackupLocation As DataType.Enums.BackupLocations = Enums.BackupLocations.Same
         Select Case ugrScheduls.ActiveRow.Cells.Item("Backup To..").Text
             Case DataType.Enums.BackupLocations.Virtual.ToString
-                Brandlocatin = Enums.BackupLocations.Virtual
+                BackupLocation = Enums.BackupLocations.Virtual
             Case DataType.Enums.BackupLocations.Offsite.ToString
-                Brandlocatin = Enums.BackupLocations.Offsite
+                BackupLocation = Enums.BackupLocations.Offsite
 
         End Select
         System.Windows.Forms.Application.DoEvents()
         Dim EditedFTPInfo As String = BtnEdit.Text
-        Dim NewFTPAccount As UltraWinTree.UltraTreeNode = EzAccountManager.ManageAccount(CCAccounts, CurrentConfiguration, UTreeSites.ActiveNode, Brandlocatin, EditedFTPInfo, "None")
+        Dim NewFTPAccount As UltraWinTree.UltraTreeNode = EzAccountManager.ManageAccount(CCAccounts, CurrentConfiguration, UTreeSites.ActiveNode, BackupLocation, EditedFTPInfo, "None")
         AccountLoaders(NewFTPAccount)
         Me.BtnEdit.Enabled = True
 
