@@ -416,7 +416,7 @@ Partial Public Class DiskManagerWizard
         Next
     End Sub
 
-    Private Sub RBAssignDriveLetter_CursorChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBAssignDriveLetter.CheckedChanged
+    Private Sub RBAssignDriveLetter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBAssignDriveLetter.CheckedChanged
         If RBAssignDriveLetter.Checked Then
             CBAvalibleDriveLetters.Enabled = True
         End If
