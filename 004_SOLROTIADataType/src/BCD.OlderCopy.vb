@@ -256,12 +256,12 @@ Public Class BCD
 
 
             Dim WriteCurrentBcd As IO.StreamWriter
-            ' The batch file goes in the current directory, not under AppPath. AsynchShell blocks
+            ' The batch file goes in the current directory, not under AppPath. ShellAndWait blocks
             ' until it exits, so the dump below sees the changed store.
             WriteCurrentBcd = System.IO.File.CreateText("ChangeVistaBootSettings.bat")
             WriteCurrentBcd.Write(BcdBackupBuilder)
             WriteCurrentBcd.Close()
-            AsynchShell("ChangeVistaBootSettings.bat")
+            ShellAndWait("ChangeVistaBootSettings.bat")
         Catch ex As Exception
 
         End Try
@@ -447,7 +447,7 @@ Public Class BCD
                     WriteCurrentBcd = System.IO.File.CreateText("ChangeVistaBootSettings.bat")
                     WriteCurrentBcd.Write(BcdBackupBuilder)
                     WriteCurrentBcd.Close()
-                    AsynchShell("ChangeVistaBootSettings.bat")
+                    ShellAndWait("ChangeVistaBootSettings.bat")
                     For Each Volume As String In TargetDrive.Volumes
                         If Volume <> String.Empty Then
                             If IO.File.Exists(Volume & "boot\bcd") Then
@@ -570,7 +570,7 @@ Public Class BCD
         Try
             ' Only a write or launch failure returns FAILURE, so SUCCESS means just that the batch
             ' file ran.
-            AsynchShell("ReadVistaBCDData.bat")
+            ShellAndWait("ReadVistaBCDData.bat")
         Catch ex As Exception
             Return GlobalModeul.ReturnCodes.FAILURE
         End Try
@@ -582,7 +582,7 @@ Public Class BCD
     ''' This waits for the program to finish by polling its exit code every 10 ms. It pumps Windows
     ''' messages between polls so the form stays responsive.
     ''' </summary>
-    Private Sub AsynchShell(ByVal Exe As String)
+    Private Sub ShellAndWait(ByVal Exe As String)
         Dim handle As Integer, retVal As Integer 'Apihandle 
         Dim NewValue As Long
         ' On 64-bit Windows a 32-bit process is sent from System32 to SysWOW64, where bcdedit is

@@ -268,12 +268,12 @@ Public Class BCD
         End Try
         Try
 
-            ' The relative name puts the batch file in the current directory. AsynchShell
+            ' The relative name puts the batch file in the current directory. ShellAndWait
             ' returns only after the batch ends, so the re-read below sees the edited store.
             ChangeAscilFileWriter = File.CreateText("ChangeVistaBootSettings.bat")
             ChangeAscilFileWriter.Write(BcdRecord)
             ChangeAscilFileWriter.Close()
-            AsynchShell("ChangeVistaBootSettings.bat")
+            ShellAndWait("ChangeVistaBootSettings.bat")
 
         Catch ex As Exception
         End Try
@@ -466,7 +466,7 @@ Public Class BCD
                 ChangeAscilFileWriter = File.CreateText("ChangeVistaBootSettings.bat")
                 ChangeAscilFileWriter.Write(BcdRecord)
                 ChangeAscilFileWriter.Close()
-                AsynchShell("ChangeVistaBootSettings.bat")
+                ShellAndWait("ChangeVistaBootSettings.bat")
                 For Each destinationVolume In TargetDrive.Volumes
                     If destinationVolume <> String.Empty AndAlso System.IO.File.Exists(destinationVolume & "boot\bcd") = True Then
                         ReadBCDFile(destinationVolume, MG.AppPath & "BackupBcdData.txt", False)
@@ -580,7 +580,7 @@ Public Class BCD
         End Try
 
         Try
-            AsynchShell("ReadVistaBCDData.bat")
+            ShellAndWait("ReadVistaBCDData.bat")
 
         Catch ex As Exception
 
@@ -595,7 +595,7 @@ Public Class BCD
     ''' handlers can run during the wait. If the process cannot be opened, it returns at once
     ''' without waiting.
     ''' </summary>
-    Private Sub AsynchShell(Exe As String)
+    Private Sub ShellAndWait(Exe As String)
         Dim hProcess As Integer
         Dim lReturn As Integer
         Dim OldRedirection As Long
@@ -809,7 +809,7 @@ Public Class BCD
             ChangeAscilFileWriter = File.CreateText(PrepareBootScriptFileName)
             ChangeAscilFileWriter.Write(BcdRecord)
             ChangeAscilFileWriter.Close()
-            AsynchShell(PrepareBootScriptFileName)
+            ShellAndWait(PrepareBootScriptFileName)
 
         Catch ex As Exception
             MsgBox("PrepareVistaBootManager->(3) " & ex.Message)
@@ -887,7 +887,7 @@ Public Class BCD
         End Try
 
         Try
-            AsynchShell("" & ExeFile)
+            ShellAndWait("" & ExeFile)
 
         Catch ex As Exception
 
