@@ -265,9 +265,9 @@ namespace SOLROTIA.Update
                     //for Windows XP and later
                     if (dVersion >= 5.2)
                     {
-                        //if the downloaded file hasn't been determined yet,
-                        //search the temporary directory for a file created
-                        //since the download process began
+                        //until the download file appears, log the first file created
+                        //in the temporary directory since the download process began;
+                        //the download keeps its own path
                         if (tempFileName.Equals("") && !_DownloadFile.Equals("") && !File.Exists(_DownloadFile))
                         {
                             string[] fileList = Directory.GetFiles(Environment.ExpandEnvironmentVariables("%TEMP%"));
