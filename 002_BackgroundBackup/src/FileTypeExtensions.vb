@@ -157,7 +157,7 @@ Module FileTypeExtensions
           ".htm", _
           ".html", _
           ".jc", _
-          ".mhmtl", _
+          ".mhtml", _
           ".mht", _
           ".ppt", _
           ".pptx", _
