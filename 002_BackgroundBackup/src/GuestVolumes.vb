@@ -32,7 +32,7 @@ Public Module GuestVolumes
         FilesList.Clear()
         BackupTask.SpecificExtentionList = new Collection
         BackupTask.SpecificExtentionList.Clear()
-        Dim sr As StreamReader = System.IO.File.OpenText(BackupTask.SelectedFileList)
+        Dim sr As StreamReader
         BackupTask.Phase =  DataTypes.BackupTaslPhases.Guests
         sr = System.IO.File.OpenText(BackupTask.SelectedFileList)
         Do While sr.Peek() <> -1
@@ -185,7 +185,7 @@ Public Module GuestVolumes
             File.Delete("GestFileList.txt")
         End If
         guestFile = File.AppendText("GestFileList.txt")
-
+        Try
         For Each Path As String In FilesList
             Dest = destPath.Replace ("*" ,Path.Substring (0,1)   & "-" & fSys.GetDrive (Path.Substring (0,3)).SerialNumber) 
             ' The extra vbCrLf leaves a blank line after each entry. A failed copy adds an "Error
@@ -200,8 +200,9 @@ Public Module GuestVolumes
             End Try
             Application.DoEvents()
         Next
-
+        Finally
         guestFile.Close
+        End Try
     End Sub
 
 End Module
