@@ -113,11 +113,14 @@ Class Scheduler
                     ' Hard disk mode runs only when the incremental volume's label is "EzBackup".
                     ' A failed drive lookup is logged and the form disposed.
                     If FSys.GetDrive(BackupTask.IncrementalVolume).VolumeName <> "EzBackup" Then
+                        DisposeTask(BackupTask)
+                        Me.Dispose()
                         Exit Sub
                     End If
 
                 Catch ex As Exception
                     WriteToLog(ex.Message)
+                    DisposeTask(BackupTask)
                     Me.Dispose()
                     Exit Sub
                 End Try
@@ -132,10 +135,12 @@ Class Scheduler
 
                     Else
                         DisposeTask(BackupTask)
+                        Me.Dispose()
                         Exit Sub
                     End If
                 Catch ex As Exception
                     DisposeTask(BackupTask)
+                    Me.Dispose()
                     Exit Sub
                 End Try
 
