@@ -29,7 +29,7 @@ Partial Public Class EzBackupSwap
             CurrentRotation.ID = Now.Ticks.ToString
             CurrentRotation.Notes = ""
             ' The placeholder text is never stored as notes.
-            If TBRottionNotes.Text <> "Type here your notes" Then CurrentRotation.Notes = TBRottionNotes.Text
+            If TBRottionNotes.Text <> "Type here your notes" AndAlso TBRottionNotes.Text <> "Enter your notes here" Then CurrentRotation.Notes = TBRottionNotes.Text
             ' Writing the item back is what stores the edit if DayDriveRotation is a structure,
             ' because indexing a list of structures returns a copy.
             RotationDrivesList(row.Index) = CurrentRotation
@@ -132,6 +132,7 @@ Partial Public Class EzBackupSwap
         Dim DriveRotationList As New List(Of DayDriveRotation)
         Dim RotationCalendar As New List(Of DayDriveRotation)
         DiskDrive.ReadRotationList(DriveRotationList)
+        Me.UltraCalendarRotation.Appointments.Clear()
         For Each Rotation In DriveRotationList
             If Rotation.IsValid Then
                 If Now < Rotation.ReminderTime Then
@@ -225,9 +226,8 @@ Partial Public Class EzBackupSwap
     Public Sub LoadRotationAppointments(ByVal Rotation As DayDriveRotation)
         Dim appointment As Infragistics.Win.UltraWinSchedule.Appointment
         Dim owner As Infragistics.Win.UltraWinSchedule.Owner
-        ' Every appointment is cleared before this one is added, so the calendar holds at most one
-        ' rotation after each call.
-        Me.UltraCalendarRotation.Appointments.Clear()
+        ' Appointments are cleared once in InitializeRotationList, so each call adds to those
+        ' already on the calendar.
 
         owner = Me.UltraCalendarRotation.Owners.Add(Rotation.WeekDay)
         ' create a basic appointment
@@ -236,7 +236,7 @@ Partial Public Class EzBackupSwap
         ' create a recurrence rule
         Dim rec As New Infragistics.Win.UltraWinSchedule.AppointmentRecurrence()
         SetUpNewRotationAppointment(appointment, Rotation)
-        ' A failed add is ignored, which leaves the calendar empty because it was just cleared.
+        ' A failed add is ignored, which leaves this rotation without an appointment.
         Try
             Me.UltraCalendarRotation.Appointments.Add(appointment)
         Catch ex As Exception
@@ -405,7 +405,7 @@ Partial Public Class EzBackupSwap
         Select Case Rotation.Frequency
             Case "Weekly"
                 For Each rot In RotationDrivesList
-                    If rot.Frequency = "Weekly" Then
+                    If rot.Frequency = "Weekly" AndAlso rot.ID <> Rotation.ID Then
                         If rot.WeekDay = Rotation.WeekDay Then
                             Dim span As TimeSpan
                             If rot.ReminderTime < Rotation.ReminderTime Then
@@ -413,10 +413,8 @@ Partial Public Class EzBackupSwap
                             Else
                                 span = rot.ReminderTime - Rotation.ReminderTime
                             End If
-                            ' Hours is only the hour part of the span, not the total. Reminders 25
-                            ' hours apart give Hours = 1 and are rejected, while 26 hours apart
-                            ' give 2 and pass.
-                            If span.Hours < 2 Then
+                            ' TotalHours is the whole span, so reminders 25 hours apart pass.
+                            If span.TotalHours < 2 Then
                                 ShowEzbMsgBox("Rotation Number " & 1 & " run time should be at least 2 hour later than Rotation Number " & 2 & ".", frmEzbMsgBox.EzbMsgBoxButtons.Okey, "Rotation Editor", Me)
                                 Return False
                             End If
@@ -433,7 +431,7 @@ Partial Public Class EzBackupSwap
                             Else
                                 span = rot.ReminderTime - Rotation.ReminderTime
                             End If
-                            If span.Hours < 2 Then
+                            If span.TotalHours < 2 Then
                                 ShowEzbMsgBox("Rotation Number " & 1 & " run time should be at least 2 hour later than Rotation Number " & 2 & ".", frmEzbMsgBox.EzbMsgBoxButtons.Okey, "Rotation Editor", Me)
                                 Return False
                             End If
