@@ -426,13 +426,15 @@ Partial Public Class EzBackupSwap
         If RotaionListChagneList.Count <> 0 Then
             DiskDrive.SaveDriveRotationList(RotationDrivesList)
         End If
-        For Each ctrl As Control In Me.Controls
-            ctrl.Dispose()
+        For i As Integer = Me.Controls.Count - 1 To 0 Step -1
+            Me.Controls(i).Dispose()
         Next
         Notifiy = New Notification
         ' This tells the rest of the program the window is gone so it can turn its swap menu back
         ' on.
         Notifiy.SendEzBackupMessage("EzBackupSwap", "Enable Swap Menu")
+    End Sub
+    Private Sub EzBackupSwap_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Dispose()
     End Sub
     Private Sub ShouldweSaveAnyRotationChanges()
@@ -443,6 +445,7 @@ Partial Public Class EzBackupSwap
                     If EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox("Would you like to save changes?", EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.Yes_No, "Rotaion Editor", Me) = EzMsgBox.frmEzbMsgBox.EzbMsgBoxResult.Yes Then
                         SaveAllRotationDrives()
                     End If
+                    Exit For
                 End If
             Next
         End If
@@ -471,6 +474,7 @@ NextRow:
             Next
 
         Catch ex As Exception
+            EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox("Rotation changes could not be saved: " & ex.Message, EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.OK, "Rotation Editor", Me)
             Exit Sub
         End Try
         ' Removal waits until the loops end, because a List cannot change while For Each is
