@@ -366,8 +366,8 @@ Partial Public Class EzBackupSwap
         End If
 
         aRow.Tag = drive
-        ' Any exception below, for example no drive in the grid's Tag, silently ends item
-        ' building. The menu then shows only the items added before it.
+        ' Any exception below, for example no drive in the grid's Tag, ends item building and is
+        ' traced. The menu then shows the items added before it, plus Delete.
         Try
             If drive.DD4DeviceInformation.DriveModelNumber = ugrRotationDrives.Rows(aRow.Index).Cells("Drive Model Number").Value Then 'Verify loaded drive is in the list
                 If drive.DD4DeviceInformation.DriveSerialNimber = ugrRotationDrives.Rows(aRow.Index).Cells("Serial #").Value Then  'Verify loaded drive is in the list
@@ -392,11 +392,11 @@ Partial Public Class EzBackupSwap
             End If
 
 
-            ugrRotationDrives.ContextMenuStrip.Items.Add("Delete Rotation Drive ", My.Resources.Delete_16, AddressOf DeleteRotationDrive_Click).Tag = aRow
-
         Catch ex As Exception
-
+            System.Diagnostics.Trace.WriteLine("Rotation menu: " & ex.Message)
         End Try
+
+        ugrRotationDrives.ContextMenuStrip.Items.Add("Delete Rotation Drive ", My.Resources.Delete_16, AddressOf DeleteRotationDrive_Click).Tag = aRow
 
 
     End Sub
@@ -419,9 +419,11 @@ Partial Public Class EzBackupSwap
         Dim Mi As ToolStripItem = sender
         Dim aRow As Infragistics.Win.UltraWinGrid.UltraGridRow = Mi.Tag
         Dim drive As SOLROTIA.DataType.DiskDrive = ugrRotationDrives.Tag
-        ' Indexes the saved list by grid row index. This assumes the list is in grid order and as
-        ' long as the grid, which new unsaved rows break.
-        Dim Rotation As SOLROTIA.DataType.DataTypes.DayDriveRotation = Globals.RotationDrivesList.Item(aRow.Index)
+        ' Finds the saved entry by the row's ID. New unsaved rows have no saved entry and leave
+        ' Rotation as Nothing.
+        Dim Rotation As SOLROTIA.DataType.DataTypes.DayDriveRotation = Nothing
+        Dim RotationIndex As Integer = GetRotationIndexByID(CStr(aRow.Cells("ID").Value))
+        If RotationIndex <> -1 Then Rotation = Globals.RotationDrivesList.Item(RotationIndex)
         SetRotateDrivesInfo()
         PanelRotateDrives.BringToFront()
 
