@@ -377,12 +377,12 @@ Partial Public Class EzBackupSwap
                 Application.DoEvents()
             End While
         Catch ex As Exception
-            Return ret
+            Throw
         End Try
         If File.Exists(localPath) Then
             Dim count As Integer
             Dim FileContent(10) As String
-            Dim sr As StreamReader = New StreamReader(localPath)
+            Using sr As StreamReader = New StreamReader(localPath)
             count = 0
             Do Until sr.Peek = -1
                 If count >= 10 Then
@@ -395,7 +395,7 @@ Partial Public Class EzBackupSwap
             ret.FileName = FileContent(3)
             ret.Size = CLng(FileContent(5))
             ret.LastModified = CDate(FileContent(7))
-            sr.Close()
+            End Using
         End If
         Return ret
 
@@ -418,7 +418,12 @@ Partial Public Class EzBackupSwap
         PictureDwonLoadFrom.Image = My.Resources.globe
         PictureDownLoadTo.Image = My.Resources.computer
         PanelProgressBar.BringToFront()
-        FirmwareInfo = CheckForLatestFirmware(FileType)
+        Try
+            FirmwareInfo = CheckForLatestFirmware(FileType)
+        Catch ex As Exception
+            MsgBox("Error checking for latest Frimware: " & ex.Message & vbCrLf & "Please contact Northwind for Technical Support.", MsgBoxStyle.OkOnly, "Frimware Upgrade")
+            Return ""
+        End Try
         If FirmwareInfo.Version = "" Then
             EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox("There are no firmware upgrades available on the Northwind website", EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.OK, "Checking for Latest Firmware", Me)
             Return ""
@@ -494,7 +499,7 @@ Partial Public Class EzBackupSwap
     Private Sub upgradeFirmware_Completed(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles upgradeFirmware.RunWorkerCompleted
         If AbortDownLoad Then Exit Sub
         If Not e.Error Is Nothing Then
-
+            EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox("Firmware upgrade failed: " & e.Error.Message, EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.OK, "Firmware Upgrade", Me)
 
         Else
             If e.Result = GlobalModeul.ReturnCodes.Sucess Then
@@ -676,7 +681,7 @@ Partial Public Class EzBackupSwap
             Case Else
                 EzBackupSwapCommand(drive, "Eject")
                 returnCode = True
-                Do While returnCode OrElse RetryCount = 0
+                Do While returnCode AndAlso RetryCount > 0
                     returnCode = EzBackupSwapCommand(drive, "Is Ejected")
                     Application.DoEvents()
                     Thread.Sleep(100)
@@ -721,7 +726,7 @@ Partial Public Class EzBackupSwap
             Case Else
                 EzBackupSwapCommand(drive, "Loder")
                 returnCode = True
-                Do While returnCode OrElse RetryCount = 0
+                Do While returnCode AndAlso RetryCount > 0
                     returnCode = EzBackupSwapCommand(drive, "Is Ejected")
                     Application.DoEvents()
                     Thread.Sleep(100)
