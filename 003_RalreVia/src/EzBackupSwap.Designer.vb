@@ -1313,6 +1313,7 @@ Partial Class EzBackupSwap
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.TBRetypeUserPassword.Location = New System.Drawing.Point(11, 102)
         Me.TBRetypeUserPassword.MaxLength = 32
+        Me.TBRetypeUserPassword.UseSystemPasswordChar = True
         Me.TBRetypeUserPassword.Name = "TBRetypeUserPassword"
         Me.TBRetypeUserPassword.Size = New System.Drawing.Size(398, 20)
         Me.TBRetypeUserPassword.TabIndex = 4
@@ -1335,6 +1336,7 @@ Partial Class EzBackupSwap
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.TBUserPassword.Location = New System.Drawing.Point(11, 50)
         Me.TBUserPassword.MaxLength = 32
+        Me.TBUserPassword.UseSystemPasswordChar = True
         Me.TBUserPassword.Name = "TBUserPassword"
         Me.TBUserPassword.Size = New System.Drawing.Size(398, 20)
         Me.TBUserPassword.TabIndex = 2
