@@ -70,16 +70,16 @@ Partial Public Class GlobalException
             Dim SubRegKey As RegistryKey
             Dim RegKey As RegistryKey = Registry.LocalMachine
             SubRegKey = Registry.LocalMachine
-            If RegKey.OpenSubKey(RegKeyName, True) Is Nothing Then
+            RegKey = RegKey.OpenSubKey(RegKeyName, False)
+            If RegKey Is Nothing Then
                 Return ""
             End If
             Try
-                RegKey = RegKey.OpenSubKey(RegKeyName, True)
-                If RegKey.OpenSubKey(SubKey) Is Nothing Then
+                SubRegKey = RegKey.OpenSubKey(SubKey)
+                If SubRegKey Is Nothing Then
                     RegKey.Close()
                     Return ""
                 End If
-                SubRegKey = RegKey.OpenSubKey(SubKey)
                 Dim Result As String = CStr(SubRegKey.GetValue(value))
                 If Result Is Nothing Then
                     Result = ""
