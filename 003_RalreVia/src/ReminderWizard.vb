@@ -91,7 +91,6 @@ Public Class ReminderWizard
 
         If RBRotateNow.Checked Then
 
-            Me.FadeDown()
             Dim EzBackupSwap As New EzBackupSwap
             ConfigurationSetting.Load(Globals.CurrentEzBackupInfo_A)
             EzBackupSwap.LoadSwapPanel(Globals.CurrentEzBackupInfo_A, "Rotation Editor", DayDriveRotation.ID)
