@@ -51,9 +51,9 @@ Public Class CCAcountManager
         ' BinaryFormatter needs CCAccount and everything it holds to be serializable.
         Dim binaryReader As New BinaryFormatter
         Try
-            Dim fileIn As New System.IO.FileStream(Path, System.IO.FileMode.Open, System.IO.FileAccess.ReadWrite)
-            Accounts = CType(binaryReader.Deserialize(fileIn), List(Of CCAccount))
-            fileIn.Close()
+            Using fileIn As New System.IO.FileStream(Path, System.IO.FileMode.Open, System.IO.FileAccess.ReadWrite)
+                Accounts = CType(binaryReader.Deserialize(fileIn), List(Of CCAccount))
+            End Using
         Catch ex As Exception
         End Try
     End Sub
@@ -64,11 +64,15 @@ Public Class CCAcountManager
         Dim a As New Collection
 
         Try
-            ' FileMode.Create truncates the file, and a failed save is swallowed, so callers get
-            ' no sign of it.
-            fs = New System.IO.FileStream(FTPAccountsPath, IO.FileMode.Create, IO.FileAccess.ReadWrite)
-            binaryFormatter.Serialize(fs, CCAccounts)
-            fs.Close()
+            ' The list is serialized in memory before FileMode.Create truncates the file, and a
+            ' failed save is swallowed, so callers get no sign of it.
+            Using ms As New System.IO.MemoryStream()
+                binaryFormatter.Serialize(ms, CCAccounts)
+                fs = New System.IO.FileStream(FTPAccountsPath, IO.FileMode.Create, IO.FileAccess.ReadWrite)
+                Using fs
+                    ms.WriteTo(fs)
+                End Using
+            End Using
         Catch ex As Exception
         End Try
     End Sub
