@@ -42,7 +42,7 @@ Public Class CCAcountManager
 
     Private Shared Sub ReadAccountsData(ByVal Path As String, ByRef Accounts As List(Of CCAccount))
         Dim Format As New BinaryFormatter
-        Dim FS As FileStream
+        Dim FS As FileStream = Nothing
         Try
             FS = New FileStream(Path, FileMode.Open, FileAccess.ReadWrite)
             ' If the file is missing or unreadable, the exception is dropped and the list keeps
@@ -50,12 +50,14 @@ Public Class CCAcountManager
             Accounts = Format.Deserialize(FS)
             FS.Close()
         Catch ex As Exception
+        Finally
+            If FS IsNot Nothing Then FS.Close()
         End Try
     End Sub
 
     Private Shared Sub SaveAccounts()
         Dim Format As New BinaryFormatter
-        Dim FS As FileStream
+        Dim FS As FileStream = Nothing
         Dim tmp As New Microsoft.VisualBasic.Collection
         Try
             ' FileMode.Create truncates the file, so the whole list is rewritten each save.
@@ -63,6 +65,8 @@ Public Class CCAcountManager
             Format.Serialize(FS, CCAccounts)
             FS.Close()
         Catch ex As Exception
+        Finally
+            If FS IsNot Nothing Then FS.Close()
         End Try
     End Sub
 
