@@ -942,6 +942,7 @@ Public Class DataTypes
 
     End Enum
 
+    <StructLayout(LayoutKind.Sequential, Size:=32)> _
     Public Structure PARTITION_INFORMATION
         ''' <summary>
         ''' A 64-bit offset split into two halves: value = High * 4,294,967,296 + Low. For
@@ -958,9 +959,9 @@ Public Class DataTypes
         Dim HiddenSectors As UInt32
         Dim PartitionNumber As UInt32
         Dim PartitionType As Byte
-        Dim RecognizePartition As Boolean
-        Dim RewritePartition As Boolean
-        Dim BootIndicator As Boolean
+        <MarshalAsAttribute(UnmanagedType.U1)> Dim BootIndicator As Boolean
+        <MarshalAsAttribute(UnmanagedType.U1)> Dim RecognizePartition As Boolean
+        <MarshalAsAttribute(UnmanagedType.U1)> Dim RewritePartition As Boolean
     End Structure
     ''' <summary>
     ''' Values are explicit and not contiguous (1, 4 to 7, 11, 12, 14, 15), so casting an
