@@ -33,10 +33,9 @@ Public Class DeskTopAlert
         ' must be assigned before this is called.
         a.AlertButtons.Clear()
         Dim showWindowInfo As New UltraDesktopAlertShowWindowInfo
-        ' Overwrites the appointment's own owner name with bold markup, so the caption below wraps
-        ' an already formatted name inside the green template.
-        Alert.Owner.Name = FormatLink(Alert.Owner.Name, True)
-        showWindowInfo.Caption = FormatLink(Alert.Owner.Name, "", Color.DarkGreen, Color.DarkGreen)
+        ' Formats the owner name with bold markup, so the caption below wraps an already
+        ' formatted name inside the green template.
+        showWindowInfo.Caption = FormatLink(FormatLink(Alert.Owner.Name, True), "", Color.DarkGreen, Color.DarkGreen)
         Dim CategoryName As String = Alert.Owner.Name
         showWindowInfo.Text = FormatLink(Alert.Subject, Alert.Description, LineColor1, LineColor2)
         showWindowInfo.Data = Alert.Description
@@ -49,9 +48,10 @@ Public Class DeskTopAlert
             Dim resName As String = String.Format("{0}.{1}.{2}", "EzBackup", "NOTIFY", "WAV")
             Dim esm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
 
-            ' Builds a new stream on every read and replaces the stored one. Returns Nothing if no
+            ' Builds the stream once and rewinds it on every read. Returns Nothing if no
             ' resource has exactly this name, and the lookup is case-sensitive.
-            _notifySound = esm.GetManifestResourceStream(resName)
+            If _notifySound Is Nothing Then _notifySound = esm.GetManifestResourceStream(resName)
+            If _notifySound IsNot Nothing Then _notifySound.Position = 0
 
 
             Return _notifySound
