@@ -748,6 +748,7 @@ Public Class DiskDrive
         ' Check that the media is inserted and ready
         If DriveLetter <> "" Then
             Try
+                drive = FSys.GetDrive(DriveLetter)
                 driveReady = drive.IsReady
             Catch ex As Exception
             End Try
@@ -1486,7 +1487,7 @@ Public Class DiskDrive
                         ' backslashes leaves "{GUID}". The padded "none" fallback is longer than
                         ' 10 characters, so Remove does not throw on it.
                         drive.m_ProductID = GetVolumeUniqueName(m_Drive.Name).Remove(0, 10).Replace("\", "")
-                        drive.m_Capacity = FSys.GetDrive(m_Drive.Name).TotalSize / 106954752
+                        drive.m_Capacity = FSys.GetDrive(m_Drive.Name).TotalSize
                         drive.m_DriveLetters.Add(m_Drive.Name)
                         drive.m_VolumeSerialNumber.Add(GetCurrentVolumeSerialNumber(m_Drive.Name))
                         drive.m_VendorModelNumber = " "
@@ -1548,7 +1549,7 @@ Public Class DiskDrive
 
                 drive.m_DiskID = GetCurrentVolumeSerialNumber(Name)
                 drive.m_ProductID = GetVolumeUniqueName(Name).Remove(0, 10).Replace("\", "")
-                drive.m_Capacity = FSys.GetDrive(Name).TotalSize / 106954752
+                drive.m_Capacity = FSys.GetDrive(Name).TotalSize
                 drive.m_DriveLetters.Add(Name)
                 drive.m_VolumeSerialNumber.Add(GetCurrentVolumeSerialNumber(Name))
                 drive.m_VendorModelNumber = " "
@@ -1599,9 +1600,11 @@ Public Class DiskDrive
 
                 Case Current_Configuration.SourceDriveSymbolicName
                     notify.SendEzBackupMessage("Configuration", "Source Consistency Check")
+                    Return True
 
                 Case Current_Configuration.BackupDriveSymbolicName
                     notify.SendEzBackupMessage("Configuration", "Backup Consistency Check")
+                    Return True
 
             End Select
 
@@ -2100,13 +2103,16 @@ Public Class DiskDrive
 
                                 Disk.m_EzTouchId = IndentifyEzTouchDevice(Disk.m_vid, Disk.m_pid)
                                 pressedResult = GlobalModeul.IsEzTouchPressed_A(Disk.EzTouchId, Disk.SymbolicName)
+                                usbsubkey.Close()
+                                usbKey.Close()
                                 Exit Sub
 
                             End If
-                            usbsubkey.Close()
                         Next
+                        usbsubkey.Close()
 
                     Next
+                    usbKey.Close()
 
                 End If
 
@@ -2169,7 +2175,7 @@ Public Class DiskDrive
                     Dim parent_ID As String
                     parent_ID = sunregKey.GetValue("ParentIdPrefix")
                     sunregKey.Close()
-                    If PNPDeviceID.ToLower.Contains(parent_ID.ToLower) Then
+                    If parent_ID IsNot Nothing AndAlso PNPDeviceID.ToLower.Contains(parent_ID.ToLower) Then
                         Disk.DeviceHardwareId = "@PCIIDE\IDEChannel\" & subKey
                         Exit For
                     End If
@@ -2493,12 +2499,12 @@ Public Class DiskDrive
         ' Opened writable, which requires write access to the key.
         key = key.OpenSubKey("Software\SOLROTIA\EzBackup 5.0\", True)
 
-        If key.OpenSubKey(SubKey) Is Nothing Then
+        subkeyzBackup = key.OpenSubKey(SubKey)
+        If subkeyzBackup Is Nothing Then
 
             key.Close()
             Return "None"
         End If
-        subkeyzBackup = key.OpenSubKey(SubKey)
         Dim RegistryValue As String = CType(subkeyzBackup.GetValue(value), String)
 
 
@@ -2552,6 +2558,7 @@ Public Class DiskDrive
             Return ""
         End If
         RegistryValue = CType(subkeyzBackup.GetValue(Name), String)
+        subkeyzBackup.Close()
         Return RegistryValue
 
     End Function
@@ -2714,7 +2721,7 @@ Public Class DiskDrive
                     Return Enums.OptimizeDriveFor.QuickRemoval
                 End If
 
-                regKey = Registry.LocalMachine.OpenSubKey(start_key)
+                regKey = RegkeyExist
 
                 ' A key without the value converts Nothing to the enum's zero value.
                 RemovalPolicy = CType(regKey.GetValue("UserRemovalPolicy"), Enums.OptimizeDriveFor)
