@@ -7,6 +7,7 @@ Partial Public Class DupliDisk5
     ''' SerialPortIsBuzy gate in SendDD5Command.
     ''' </summary>
     Public Shared MSComm1 As New IO.Ports.SerialPort
+    Private Shared SerialPortOwnerThread As Integer = 0
     Public Shared mySysInfo As SystemInfo
 
     ''' <summary>
@@ -163,10 +164,15 @@ Partial Public Class DupliDisk5
                     ' Only one serial command runs at a time. DoEvents keeps the UI responsive
                     ' while another command holds the port.
                     While GlobalModeul.SerialPortIsBuzy = True
+                        If SerialPortOwnerThread = Threading.Thread.CurrentThread.ManagedThreadId Then
+                            Return SendDD5CommandStatus.Execption
+                        End If
                         Application.DoEvents()
                     End While
                     GlobalModeul.SerialPortIsBuzy = True
+                    SerialPortOwnerThread = Threading.Thread.CurrentThread.ManagedThreadId
                     status = ProcessDD5SerialCommand(Command, tmpbuffer, LinarAddress, DataLength)
+                    SerialPortOwnerThread = 0
                     GlobalModeul.SerialPortIsBuzy = False
             End Select
 
@@ -452,10 +458,6 @@ Partial Public Class DupliDisk5
         request.SubCommandCode = Command(6)
 
         Try
-            ' These are set from CommandTimeOut before it is reset for this command below, so the
-            ' port timeouts take the value the previous command left.
-            MSComm1.ReadTimeout = SerialPort.CommandTimeOut
-            MSComm1.WriteTimeout = SerialPort.CommandTimeOut
 
 
             GenarteCommandStaus = GenerateDD5CommandBlock(Command(0), CommandBlock(0), UserBuffer(0), LinarAddress, DataLength)
@@ -479,6 +481,9 @@ Partial Public Class DupliDisk5
                 Case Else
                     SerialPort.CommandTimeOut = 1000
             End Select
+            ' The port timeouts take the value set for this command.
+            MSComm1.ReadTimeout = SerialPort.CommandTimeOut
+            MSComm1.WriteTimeout = SerialPort.CommandTimeOut
             '##############################
 
             Select Case (request.CommandCode)
@@ -787,7 +792,7 @@ Partial Public Class DupliDisk5
 
 
         Catch ex As Exception
-
+            Return SendDD5CommandStatus.Execption
         End Try
     End Function
 
@@ -921,9 +926,9 @@ Partial Public Class DupliDisk5
             CommandBuffer(8) = request.Protocol
             CommandBuffer(9) = Convert.ToByte(save)
             CommandBuffer(12) = DataSize And &HFF
-            CommandBuffer(13) = DataSize >> 8
-            CommandBuffer(14) = DataSize >> 16
-            CommandBuffer(15) = DataSize >> 24
+            CommandBuffer(13) = (DataSize >> 8) And &HFF
+            CommandBuffer(14) = (DataSize >> 16) And &HFF
+            CommandBuffer(15) = (DataSize >> 24) And &HFF
             CommandBuffer(20) = FlashAreaType
 
         Catch ex As Exception
@@ -963,9 +968,9 @@ Partial Public Class DupliDisk5
         CommandBuffer(8) = request.Protocol
 
         CommandBuffer(12) = DataSize And &HFF
-        CommandBuffer(13) = DataSize >> 8
-        CommandBuffer(14) = DataSize >> 16
-        CommandBuffer(15) = DataSize >> 24
+        CommandBuffer(13) = (DataSize >> 8) And &HFF
+        CommandBuffer(14) = (DataSize >> 16) And &HFF
+        CommandBuffer(15) = (DataSize >> 24) And &HFF
         Return SendDD5Command(CommandBuffer, Buffer, offset, DataSize)
     End Function
 #End Region
@@ -1347,7 +1352,7 @@ Partial Public Class DupliDisk5
 
         EnvSize = ConvertToLong(buffer(0), buffer(1), buffer(2), buffer(3))
 
-        For Index = 4 To 4096
+        For Index = 4 To buffer.Length - 3
             EvnString = EvnString & Convert.ToChar(buffer(Index))
             If buffer(Index + 1) = 0 Then
                 EnvironmentInfo.Add(EvnString)
