@@ -301,7 +301,7 @@ Public Class Enums
         SecurityFrozen = 8
         SecurityCountExpire = &H10
         SecurityEnhacedEraseSupported = &H20
-        SecurityLevel = &H80
+        SecurityLevel = &H100
     End Enum
 
     ''' <summary>
@@ -519,7 +519,7 @@ Public Class Enums
         Err_NotUsed_32
         Err_InvalidChannel                                                  'Error_33
         Err_TargetDriveIsSmallerThenActiveChannel
-        Err_UtilityCommandError = 34
+        Err_UtilityCommandError = 35
         ''' <summary>
         ''' Counting resumes from this explicit 36, so Err_MemoryTedtFailure lands on 39 and
         ''' Err_WrongUpgradeFile on 76, matching the trailing notes.
