@@ -353,9 +353,9 @@ Public Class Enums
         Err_NotUsed_32     '                             32
         Err_InvalidChannel '                            33
         Err_TargetDriveIsSmallerThenActiveChannel ' 34 'Target is smaller then the  Active Channel
-        Err_UtilityCommandError = 34 'in middil of utility command
+        Err_UtilityCommandError = 35 'in middil of utility command
         ''' <summary>
-        ''' The explicit 36 restarts the count, so 35 has no name and every entry below follows on
+        ''' The explicit 36 restarts the count, and every entry below follows on
         ''' from 36: Err_DupliDiskIsBusy is 40, Err_InavlidSecurityPassword is 81 and
         ''' Msg_MustBePowerCycle is 105.
         ''' </summary>
@@ -477,7 +477,7 @@ Public Class Enums
         SecurityFrozen = &H8
         SecurityCountExpire = &H10
         SecurityEnhacedEraseSupported = &H20
-        SecurityLevel = &H80
+        SecurityLevel = &H100
     End Enum
 
 #End Region
