@@ -132,9 +132,11 @@ Public Class GlobalFunctions
 
         ' Returns "" when the key is missing. A missing value under an existing key returns
         ' Nothing.
-        If reg.OpenSubKey(ModifiedFilesPath, False) Is Nothing Then
+        Dim checkKey As Microsoft.Win32.RegistryKey = reg.OpenSubKey(ModifiedFilesPath, False)
+        If checkKey Is Nothing Then
             Return ""
         End If
+        checkKey.Close()
         addreg = reg.OpenSubKey(ModifiedFilesPath, True)
         LogFile = addreg.GetValue(FileType)
         addreg.Close()
@@ -174,7 +176,7 @@ Public Class GlobalFunctions
     Public Shared Sub LoadSchedulesRecords(ByRef Schedules As List(Of DataTypes.Schedule))
         Dim datafileStruc As String = GetIntallDir() + "EzBackupScheulesList.dat"
         Dim bf As BinaryFormatter
-        Dim fs As FileStream
+        Dim fs As FileStream = Nothing
         Try
             bf = New BinaryFormatter
             fs = New FileStream(datafileStruc, FileMode.Open, FileAccess.ReadWrite)
@@ -185,6 +187,7 @@ Public Class GlobalFunctions
         Catch ex As Exception
             ' A file that cannot be read is deleted. The next load then finds no file and returns
             ' the empty list that LoadAllScheduls left.
+            If fs IsNot Nothing Then fs.Close()
             If File.Exists(datafileStruc) Then
                 File.Delete(datafileStruc)
             End If
@@ -427,7 +430,7 @@ Public Class GlobalFunctions
 
     Public Shared Sub LoadCouponsValue(ByVal Path As String, ByRef Coupons As List(Of DataTypes.Coupons))
         Dim binaryserial As New BinaryFormatter
-        Dim fileStream As FileStream
+        Dim fileStream As FileStream = Nothing
         Dim coupArr As New Collection
         ' Coupons is left unchanged when the file is missing or cannot be read.
         If File.Exists(Path) Then
@@ -437,6 +440,7 @@ Public Class GlobalFunctions
                 fileStream.Close()
                 Exit Sub
             Catch ex As Exception
+                If fileStream IsNot Nothing Then fileStream.Close()
 
             End Try
         End If
@@ -610,6 +614,7 @@ Public Class GlobalFunctions
         Dim scheduler As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine
         TimeStmp = Now.Ticks
         addreg = addreg.OpenSubKey("Software\SOLROTIA\EzBackup 5.0\Messages\" + Message.MessageID, True)
+        scheduler = addreg
 
 
         Select Case Message.EcxectionTime
@@ -618,7 +623,7 @@ Public Class GlobalFunctions
             Case DataTypes.EcxecutionSchedules.ApplicationClosing
                 scheduler.SetValue("Exceution Time", "Application Closing")
             Case DataTypes.EcxecutionSchedules.SchduleIt
-                scheduler = addreg.OpenSubKey(Message.MessageID, True)
+                scheduler = addreg
                 scheduler.SetValue("Exceution Time", Message.Time)
         End Select
 
@@ -638,8 +643,8 @@ Public Class GlobalFunctions
         ' returned to every user until UpdateSahredUserName changes it.
         If scheduler.GetValue("Shared User Name") Is Nothing Then
             scheduler.SetValue("Shared User Name", UserName)
-            scheduler.Close()
         End If
+        scheduler.Close()
         Try
             addreg = addreg.OpenSubKey("Software\SOLROTIA\EzBackup 5.0\")
             UserName = addreg.GetValue("Shared User Name")
@@ -896,7 +901,7 @@ Public Class GlobalFunctions
             ts.Close()
         Catch ex As Exception
         End Try
-        If IsWow64 Then Wow64DisableWow64FsRedirection(oldValue)
+        If IsWow64 Then Wow64RevertWow64FsRedirection(oldValue)
     End Sub
 
     Private Shared WithEvents FTPConnect As New System.ComponentModel.BackgroundWorker
