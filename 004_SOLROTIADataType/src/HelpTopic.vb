@@ -74,6 +74,8 @@ Public Class HelpTopic
                 frmPDF.Size = New Size(sizeScreen.Width - (owner.Location.X + ((formSize.Width) / 2)), sizeScreen.Height)
                 frmPDF.Show()
             Catch ex As System.Exception
+                WriteToLog(Now() & "  " & ex.Message)
+                Exit Sub
             End Try
             Application.DoEvents()
 
@@ -124,7 +126,9 @@ Public Class HelpTopic
         Dim rKey As RegistryKey
         ' Only checks that the key exists. No version is read.
         rKey = Registry.LocalMachine.OpenSubKey("Software\Adobe\Acrobat Reader")
-        Return Not (rKey Is Nothing)
+        Dim installed As Boolean = Not (rKey Is Nothing)
+        If installed Then rKey.Close()
+        Return installed
     End Function
 
 End Class
