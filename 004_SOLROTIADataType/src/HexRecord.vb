@@ -122,7 +122,8 @@ Partial Public Class DupliDisk5
     ''' <summary>
     ''' Reads an upgrade list file. The first line must be one of the two header texts; ":Start" is
     ''' skipped and ":End" stops reading. Each ":File:" line names a HEX file in the same folder as
-    ''' the list. Returns 7 on cancel, otherwise the status of the last file processed. The first
+    ''' the list. Returns 7 on cancel, InavlidChecksum for a missing or unrecognised list, otherwise
+    ''' the status of the last file processed. The first
     ''' nonzero status stops the list.
     ''' </summary>
     Public Function CheckFlashFilesAndStartFlashing(ByVal Device As Integer, ByVal flashname As String, ByVal btncancel As Infragistics.Win.Misc.UltraButton) As Integer
@@ -136,7 +137,7 @@ Partial Public Class DupliDisk5
         If (System.IO.File.Exists(flashname) = True) Then
 
             ' The upgrade flag is cleared before any file is written, and SetUpgardePointer sets
-            ' it again after the loop.
+            ' it again after the loop once every file has been written.
             ClearUpgradePointer(Device)
             FlashStream = System.IO.File.OpenText(flashname)
             CurrentLine = FlashStream.ReadLine
@@ -173,15 +174,17 @@ Partial Public Class DupliDisk5
                     End If
                 End While
                 FlashStream.Close()
-                ' Runs after the loop however it ended: on ":End", at end of file, or on a failed
-                ' file.
-                SetUpgardePointer(Device)
+                ' Runs after the loop only when no file failed: on ":End" or at end of file.
+                If Status = 0 Then
+                    SetUpgardePointer(Device)
+                End If
                 Return Status
 
             Else
                 FlashStream.Close()
             End If
         End If
+        Return SendDD5CommandStatus.InavlidChecksum
 
     End Function
 
@@ -307,6 +310,7 @@ Partial Public Class DupliDisk5
         MyHexRecord.NumberOfSectors = GetFlashNumberOfSectors(flashname)
         MyHexRecord.SectoretSize = &H10000
         FlashFilestream = System.IO.File.OpenText(flashname)
+        Try
 
 
         While ((FlashFilestream.Peek <> -1) And ProcessLoop = True)
@@ -320,7 +324,9 @@ Partial Public Class DupliDisk5
             totalrecord += 1
 
         End While
-        FlashFilestream.Close()
+        Finally
+            FlashFilestream.Close()
+        End Try
 
         mySysInfo.Devices(Device).FlashProgressBar.Value = 0
         Application.DoEvents()
@@ -338,6 +344,7 @@ Partial Public Class DupliDisk5
         ' TotalSectors = 512.
         MyHexRecord.TotalSectors = MyHexRecord.TotalSegments * 128
         FlashFilestream = System.IO.File.OpenText(flashname)
+        Try
         MyHexRecord.Segment = 0
         While ((FlashFilestream.Peek <> -1) And ProcessLoop = True)
             If btncancel.Tag = "Cancel Upgrade" Then
@@ -377,21 +384,22 @@ Partial Public Class DupliDisk5
 
                     ' At end of file, the last gathered segment is erased and programmed.
                     Case "Last Record"
-                        If EraseCurrentSector(Device) = 0 Then
+                        Status = EraseCurrentSector(Device)
+                        If Status = 0 Then
 
                             Status = ProgramRecord(Device, spiBuffer, 128)
                         End If
                         ' For rootfs files, the sectors after the last written segment are erased
                         ' too, one 64 KB step at a time, never at or past address 0x1000000. With
-                        ' Segment = 10, 64 - 10 + 1 = 55 further steps are tried.
+                        ' Segment = 10, 64 - 10 = 54 further steps are tried.
                         If flashname.ToLower.Contains("rootfs") = True Then
                             value = 64
-                            value = value - MyHexRecord.Segment + 1
+                            value = value - MyHexRecord.Segment
                             For i = 0 To value - 1
-                                MyHexRecord.LiniarAddress += &H10000
                                 If MyHexRecord.LiniarAddress < &H1000000 Then
                                     EraseCurrentSector(Device)
                                 End If
+                                MyHexRecord.LiniarAddress += &H10000
                             Next
                         End If
 
@@ -403,12 +411,13 @@ Partial Public Class DupliDisk5
                         ' record marks the end of the segment's data. The first 04 record has
                         ' nothing buffered before it.
                         If MyHexRecord.Segment > 0 Then
-                            If EraseCurrentSector(Device) = 0 Then
+                            Status = EraseCurrentSector(Device)
+                            If Status = 0 Then
                                 Status = ProgramRecord(Device, spiBuffer, 128)
-                                If Status <> 0 Then
-                                    FlashFilestream.Close()
-                                    Return Status
-                                End If
+                            End If
+                            If Status <> 0 Then
+                                FlashFilestream.Close()
+                                Return Status
                             End If
 
                         End If
@@ -426,6 +435,9 @@ Partial Public Class DupliDisk5
                 End Select
             End With
         End While
+        Finally
+            FlashFilestream.Close()
+        End Try
 
 
     End Function
