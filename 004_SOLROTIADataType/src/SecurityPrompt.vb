@@ -128,8 +128,8 @@ Public Shared Sub PopSecurityWindow(ByVal host As String, ByVal Handle As IntPtr
         End Try
 
         CREDUI_FLAGS = New CREDUI_FLAGS
-        ' &H1 Or &H8 Or &H10 Or &H1000 gives &H1019.
-        CREDUI_FLAGS = CREDUI_FLAGS.INCORRECT_PASSWORD Or CREDUI_FLAGS.EXCLUDE_CERTIFICATES Or CREDUI_FLAGS.REQUIRE_CERTIFICATE Or CREDUI_FLAGS.PERSIST
+        ' &H1 Or &H8 Or &H1000 gives &H1009.
+        CREDUI_FLAGS = CREDUI_FLAGS.INCORRECT_PASSWORD Or CREDUI_FLAGS.EXCLUDE_CERTIFICATES Or CREDUI_FLAGS.PERSIST
 
         bmpWindowTitle = Nothing
         ' The caller's userid and password variables receive what was typed. Save is passed as a
