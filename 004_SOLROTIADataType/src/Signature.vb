@@ -548,7 +548,7 @@ Partial Public Class Signature
                     'Copy source drive model #, S/N, & interface ascii and convert to hex
                     CopyStr2AsciiBuffer(SourceDrive_ModelNumber, buffer, SourceDrive_ModelNumber_StartIndex, ModelNumber_Length)
                     CopyStr2AsciiBuffer(SourceDrive_SerialNumber, buffer, SourceDrive_SerialNumber_StartIndex, SerialNumber_Length)
-                    buffer(174) = GetBusTypeInHex(BackupDrive_InterfaceType)
+                    buffer(174) = GetBusTypeInHex(SourceDrive_InterfaceType)
 
                     'convert Source drive capacity to sectors and write to buffer
                     If SourceDrive_Capacity_MB > 0 Then
@@ -774,14 +774,20 @@ Partial Public Class Signature
                 ' FileMode.Create truncates an existing file, so no bytes from a longer earlier
                 ' file remain.
                 fileWriter = New BinaryWriter(File.Open(sig_file_path, FileMode.Create))
-                fileWriter.Write(sigBuffer)
-                ' BinaryWriter.Write(String) writes a length prefix followed by UTF-8 text, so
-                ' that is what follows the block in the file. Readers only take the first
-                ' SignatureBlock_Length bytes.
-                fileWriter.Write(SignatureFileEpilogue)
-                fileWriter.Close()
+                Try
+                    fileWriter.Write(sigBuffer)
+                    ' BinaryWriter.Write(String) writes a length prefix followed by UTF-8 text, so
+                    ' that is what follows the block in the file. Readers only take the first
+                    ' SignatureBlock_Length bytes.
+                    fileWriter.Write(SignatureFileEpilogue)
+                Finally
+                    fileWriter.Close()
+                End Try
             Catch ex As Exception
                 WriteToLog("Error occurred writing " & sig_file_path & " to drive: " & ex.Message & " at " & CStr(Now))
+                If Not (targetDrive.DriveType = IO.DriveType.Network) Then
+                    LockSignatureFile(sig_file_path)
+                End If
                 Return GlobalModeul.ReturnCodes.FAILURE
             End Try
             targetDrive = New System.IO.DriveInfo(IO.Path.GetPathRoot(IO.Path.GetFullPath(drive_volume)))
@@ -838,15 +844,20 @@ Partial Public Class Signature
             End If
             Try
                 fileReader = New BinaryReader(File.Open(sig_file_path, FileMode.Open))
-                ' Only the first 512 bytes are read and the trailing text is ignored. A shorter
-                ' file is thrown here so that it reaches the log.
-                return_value = fileReader.Read(sigBuffer, 0, SignatureBlock_Length)
-                If return_value <> SignatureBlock_Length Then
-                    Throw New IO.IOException("Invalid signature file read from " & sig_file_path)
-                End If
-                fileReader.Close()
+                Try
+                    ' Only the first 512 bytes are read and the trailing text is ignored. A shorter
+                    ' file is thrown here so that it reaches the log.
+                    return_value = fileReader.Read(sigBuffer, 0, SignatureBlock_Length)
+                    If return_value <> SignatureBlock_Length Then
+                        Throw New IO.IOException("Invalid signature file read from " & sig_file_path)
+                    End If
+                Finally
+                    fileReader.Close()
+                End Try
+                return_value = SUCCESS
             Catch ex As Exception
                 WriteToLog("Error occurred reading " & sig_file_path & " from drive: " & ex.Message & " at " & CStr(Now))
+                return_value = FAILURE
             End Try
             ' The attributes removed before reading are restored afterwards, even when the read
             ' failed.
@@ -854,7 +865,7 @@ Partial Public Class Signature
             If Not (targetDrive.DriveType = IO.DriveType.Network) Then
                 LockSignatureFile(sig_file_path)
             End If
-            Return SUCCESS
+            Return return_value
         End Function
 
         Public Shared Function ClearFromDrive(Optional ByVal drive_index As Integer = -1) As Integer
@@ -887,11 +898,14 @@ Partial Public Class Signature
                 Dim sigBuffer As [Byte]() = New [Byte](Signature.EzBackupSignature.SignatureBlock_Length) {}
                 sigBuffer.Initialize()
                 fileWriter = New BinaryWriter(File.Open(sig_file_path, FileMode.Create))
-                ' The file is overwritten with a zero block and the text before it is deleted, so
-                ' its block contents are replaced first.
-                fileWriter.Write(sigBuffer)
-                fileWriter.Write(SignatureFileEpilogue)
-                fileWriter.Close()
+                Try
+                    ' The file is overwritten with a zero block and the text before it is deleted, so
+                    ' its block contents are replaced first.
+                    fileWriter.Write(sigBuffer)
+                    fileWriter.Write(SignatureFileEpilogue)
+                Finally
+                    fileWriter.Close()
+                End Try
                 System.IO.File.Delete(sig_file_path)
             Catch ex As Exception
                 WriteToLog("Error occurred deleting " & sig_file_path & " from drive: " & ex.Message & " at " & CStr(Now))
