@@ -105,8 +105,11 @@ Public Class Statistics
         Formatter.Binder = New StatisticsBinder
         Dim Stream As New FileStream(StatsticsFile, FileMode.Open, FileAccess.ReadWrite)
         Dim statinfo As New Statistic
-        statinfo = CType(Formatter.Deserialize(Stream), Statistic)
-        Stream.Close()
+        Try
+            statinfo = CType(Formatter.Deserialize(Stream), Statistic)
+        Finally
+            Stream.Close()
+        End Try
 
         ' Registration lookup errors are ignored. Fields already read keep their new values, and
         ' the rest are saved as they were.
@@ -154,9 +157,12 @@ Public Class Statistics
             Try
                 'open stream
                 Dim Stream As New FileStream(StatsticsFile, FileMode.Open, FileAccess.ReadWrite)
-                Statistic = CType(Formatter.Deserialize(Stream), Statistic)
-                'close stream
-                Stream.Close()
+                Try
+                    Statistic = CType(Formatter.Deserialize(Stream), Statistic)
+                Finally
+                    'close stream
+                    Stream.Close()
+                End Try
 
                 ' Entries are keyed by Type, SourceID and TargetID together. At most one matching
                 ' entry is updated, then the loop exits.
@@ -194,8 +200,7 @@ Public Class Statistics
 
                 'add the new detail into statistics
                 Statistic.Details.Add(detail)
-                Save(Statistic)
-                Return ReturnCodes.SUCCESS
+                Return Save(Statistic)
             Catch ex As Exception
                 ' Any read or deserialization failure, including a type rejected by the binder,
                 ' leaves the file unchanged and returns FAILURE.
@@ -235,8 +240,11 @@ Public Class Statistics
         If filesize <= 104857600 Then
             Try
                 Dim Stream As New FileStream(StatsticsFile, FileMode.Open, FileAccess.ReadWrite)
-                Statistic = CType(Formatter.Deserialize(Stream), Statistic)
-                Stream.Close()
+                Try
+                    Statistic = CType(Formatter.Deserialize(Stream), Statistic)
+                Finally
+                    Stream.Close()
+                End Try
 
                 For i As Integer = 1 To Statistic.Details.Count
                     If Statistic.Details(i - 1).Type = detail.Type Then
@@ -256,8 +264,7 @@ Public Class Statistics
                 Next
 
                 Statistic.Details.Add(detail)
-                Save(Statistic)
-                Return ReturnCodes.SUCCESS
+                Return Save(Statistic)
             Catch ex As Exception
                 Return ReturnCodes.FAILURE
             End Try
