@@ -216,7 +216,7 @@ Public Class SysDebuger
 
           ' String.Contains is ordinal and case-sensitive, so names must spell "Control", "Base",
           ' "Remap Low" and "Remap High" exactly.
-          If newm.Contains(String.Format("Window{0}", index1)) Then
+          If System.Text.RegularExpressions.Regex.IsMatch(newm, String.Format("Window{0}(?!\d)", index1)) Then
             If newm.Contains("Control") Then
               ' A window takes its address and description from its Control register.
               Window.Address = Device.Components(ComponentIndex).Registers(i).Adress
@@ -307,7 +307,7 @@ Public Class SysDebuger
 
 #Region "ProcessDevicesInfo "
   ''' <summary>
-  ''' Reads tab-separated lines until one whose first field is ":END"; that line is the only exit.
+  ''' Reads tab-separated lines until one whose first field is ":END" or the end of the file.
   ''' Component.Registers must already be a list.
   ''' </summary>
   Private Sub ProcessNextComponent(ByVal reader As System.IO.StreamReader, ByRef Component As DupliDisk5.Component)
@@ -318,6 +318,9 @@ Public Class SysDebuger
 
       Try
         Line = reader.ReadLine
+        If Line Is Nothing Then
+          Exit Do
+        End If
         Dim Fiels() As String = Line.Split(vbTab)
         Select Case Fiels(0)
           Case ":START"
@@ -393,8 +396,8 @@ Public Class SysDebuger
     If e.Button = Windows.Forms.MouseButtons.Left Then
       Dim Peripheral As UltraButton = sender
 
-      HighlightButtonControlBorder(Peripheral)
       ResetButtonControlBorder(Peripheral)
+      HighlightButtonControlBorder(Peripheral)
     End If
 
 
@@ -422,6 +425,7 @@ Public Class SysDebuger
     ' Cases must match the button text exactly, and that text is the component name from the file.
     Select Case Peripheral.Text
       Case "Sheeva CPU"
+        UdsRegisters.Rows.Clear()
         Dim ComponnentIndex As Integer = GetMvComponentIndex(Marvell88F6192, "Sheeva CPU")
         For Each reg As DupliDisk5.MvRegister In Marvell88F6192.Components(ComponnentIndex).Registers
           Dim row As UltraDataRow = UdsRegisters.Rows.Add
@@ -866,6 +870,10 @@ Public Class SysDebuger
     e.Layout.Bands(0).Override.AllowColMoving = Infragistics.Win.UltraWinGrid.AllowColMoving.NotAllowed
     e.Layout.Bands(0).Override.AllowColSizing = Infragistics.Win.UltraWinGrid.AllowColSizing.None
     UgrRegisters.DisplayLayout.Override.FixedHeaderIndicator = Infragistics.Win.UltraWinGrid.FixedHeaderIndicator.Button
+    If UgrRegisters.ContextMenuStrip IsNot Nothing Then
+      RemoveHandler UgrRegisters.ContextMenuStrip.Opening, AddressOf UgrRegisters_Openning
+      UgrRegisters.ContextMenuStrip.Dispose()
+    End If
     UgrRegisters.ContextMenuStrip = New ContextMenuStrip
 
     AddHandler UgrRegisters.ContextMenuStrip.Opening, AddressOf UgrRegisters_Openning
@@ -880,7 +888,7 @@ Public Class SysDebuger
     e.Layout.Bands(0).Override.BorderStyleRow = UIElementBorderStyle.None
     e.Layout.Bands(0).Override.AllowColMoving = Infragistics.Win.UltraWinGrid.AllowColMoving.NotAllowed
     e.Layout.Bands(0).Override.AllowColSizing = Infragistics.Win.UltraWinGrid.AllowColSizing.None
-    UgrRegisters.DisplayLayout.Override.FixedHeaderIndicator = Infragistics.Win.UltraWinGrid.FixedHeaderIndicator.Button
+    ugrDupliPtr.DisplayLayout.Override.FixedHeaderIndicator = Infragistics.Win.UltraWinGrid.FixedHeaderIndicator.Button
 
     ' The designer gives the Value column a descending sort indicator. Disabling sorting keeps
     ' rows in the order UpdateDupliPtrStructure adds them.
@@ -922,7 +930,7 @@ Public Class SysDebuger
     End Try
 
 
-    If row.Index = -1 Then
+    If row.Index = -1 OrElse row.Index >= Marvell88F6192.Windows.Count Then
       e.Cancel = True
       Return
     End If
@@ -1280,18 +1288,18 @@ Public Class SysDebuger
     Dim MainHeaderNode As UltraTreeNode = tree.Nodes.Add("Main Header")
     MainHeaderNode.Override.NodeAppearance.FontData.Bold = DefaultableBoolean.True
     MainHeaderNode.Override.NodeAppearance.ForeColor = Color.Blue
-    MainHeaderNode.Nodes.Add(Format("Boot From SPI ", String.Format("Boot From SPI (0x{0})", Hex(Buffer(0)))))
-    MainHeaderNode.Nodes.Add(Format("NAND ECC ", String.Format("NAND ECC ({0})", Hex(Buffer(1)))))
+    MainHeaderNode.Nodes.Add(String.Format("Boot From SPI (0x{0})", Hex(Buffer(0))))
+    MainHeaderNode.Nodes.Add(String.Format("NAND ECC ({0})", Hex(Buffer(1))))
     ' The shift count is (8 + Buffer(2)) And 7, which equals Buffer(2) And 7 because 8 And 7 is 0.
     ' With Buffer(2) = 1 and Buffer(3) = &H10 the node shows 0x20. The shift is done on a Byte, so
     ' bits pushed past bit 7 are dropped.
-    MainHeaderNode.Nodes.Add(Format("NAND-Page Flash Size ", String.Format("NAND-Page Flash Size (0x{0})", Hex(Buffer(3) << ((8 + Buffer(2)) And &H7)))))
-    MainHeaderNode.Nodes.Add(Format("Block Size ", String.Format("Block Size (0x{0})", Hex(ConvertToLong(Buffer(4), Buffer(5), Buffer(6), Buffer(7))))))
-    MainHeaderNode.Nodes.Add(Format("Source Address ", String.Format("Source Address (0x{0})", Hex(ConvertToLong(Buffer(12), Buffer(13), Buffer(14), Buffer(15))))))
-    MainHeaderNode.Nodes.Add(Format("Destination Address ", String.Format("Destination Address (0x{0})", Hex(ConvertToLong(Buffer(16), Buffer(17), Buffer(18), Buffer(19))))))
-    MainHeaderNode.Nodes.Add(Format("Execution Address ", String.Format("Execution Address (0x{0})", Hex(ConvertToLong(Buffer(20), Buffer(21), Buffer(22), Buffer(23))))))
-    MainHeaderNode.Nodes.Add(Format("Extended Header ", String.Format("Extended Header ({0})", Buffer(30))))
-    MainHeaderNode.Nodes.Add(Format("Checksum ", String.Format("Checksum ({0})", Hex(Buffer(31)))))
+    MainHeaderNode.Nodes.Add(String.Format("NAND-Page Flash Size (0x{0})", Hex(Buffer(3) << ((8 + Buffer(2)) And &H7))))
+    MainHeaderNode.Nodes.Add(String.Format("Block Size (0x{0})", Hex(ConvertToLong(Buffer(4), Buffer(5), Buffer(6), Buffer(7)))))
+    MainHeaderNode.Nodes.Add(String.Format("Source Address (0x{0})", Hex(ConvertToLong(Buffer(12), Buffer(13), Buffer(14), Buffer(15)))))
+    MainHeaderNode.Nodes.Add(String.Format("Destination Address (0x{0})", Hex(ConvertToLong(Buffer(16), Buffer(17), Buffer(18), Buffer(19)))))
+    MainHeaderNode.Nodes.Add(String.Format("Execution Address (0x{0})", Hex(ConvertToLong(Buffer(20), Buffer(21), Buffer(22), Buffer(23)))))
+    MainHeaderNode.Nodes.Add(String.Format("Extended Header ({0})", Buffer(30)))
+    MainHeaderNode.Nodes.Add(String.Format("Checksum ({0})", Hex(Buffer(31))))
 
     ' Only the value 1 in byte 30 adds the extended header. Any other value shows the main header
     ' alone.
