@@ -130,12 +130,14 @@ Public Class SystemDPI
 
     Public Declare Function CreateFontIndirect Lib "gdi32" Alias "CreateFontIndirectA" (ByVal lpLogFont As IntPtr) As IntPtr
 
+    Private Declare Function DeleteObject Lib "gdi32" (ByVal hObject As IntPtr) As Boolean
+
     <DllImport("gdi32.dll")> Private Shared Function GetStockObject(ByVal fnObject As StockObjects) As IntPtr
     End Function
 
 #Region "More API"
 
-    Public Declare Function ChooseFontFun Lib "comdlg32.dll" Alias "ChooseFontA" (ByVal pChoosefont As CHOOSEFONT) As Long
+    Public Declare Function ChooseFontFun Lib "comdlg32.dll" Alias "ChooseFontA" (ByRef pChoosefont As CHOOSEFONT) As Long
 
     Public Declare Function GetTextMetrics Lib "gdi32" Alias "GetTextMetricsA" (ByVal hdc As Long, ByVal lpMetrics As TEXTMETRIC) As Integer
 
@@ -250,7 +252,8 @@ Public Class SystemDPI
         hFont = System.Runtime.InteropServices.Marshal.AllocHGlobal(System.Runtime.InteropServices.Marshal.SizeOf(lf))
         Try
             System.Runtime.InteropServices.Marshal.StructureToPtr(lf, hFont, False)
-            Dim hFont1 As Integer = CreateFontIndirect(hFont)
+            Dim hFont1 As IntPtr = CreateFontIndirect(hFont)
+            DeleteObject(hFont1)
 
         Catch exp As Exception
             MsgBox("Message=" & exp.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
@@ -359,7 +362,7 @@ Public Class SystemDPI
                                 ' already reduced control font in place.
                                 If MyCtrl.ProductName.Contains("UltraWinEditors") AndAlso MyCtrl.Name.Substring(0, 2) = "os" Then
                                     Dim tempCtrl As Infragistics.Win.UltraWinEditors.UltraOptionSet = CType(MyCtrl, Infragistics.Win.UltraWinEditors.UltraOptionSet)
-                                    MySize = tempCtrl.Appearance.FontData.SizeInPoints
+                                    MySize = tempCtrl.Appearance.FontData.SizeInPoints / ScaleFactor
                                     If MySize < 6 Then Exit Try
                                     tempCtrl.Appearance.FontData.SizeInPoints = MySize
                                     Exit Try
@@ -423,7 +426,7 @@ Public Class SystemDPI
                 If MyCtrl.CompanyName.Contains("Microsoft") Then
 
                     MySize = MyCtrl.Font.Size / Scale
-                    If MySize >= 6 Then
+                    If MySize >= 6 AndAlso MyCtrl.Font IsNot Control.Font Then
                         MyCtrl.Font = New Font(MyCtrl.Font.Name, MySize, MyCtrl.Font.Style)
                     End If
 
@@ -431,7 +434,7 @@ Public Class SystemDPI
 
                     Try
 
-                        MySize = MyCtrl.Font.Size / Scale
+                        MySize = If(MyCtrl.Font Is Control.Font, MyCtrl.Font.Size, MyCtrl.Font.Size / Scale)
                         If MySize < 6 Then Exit Try
                         MyCtrl.Font = New Font(MyCtrl.Font.Name, MySize, MyCtrl.Font.Style)
 
@@ -439,7 +442,7 @@ Public Class SystemDPI
                             Try
                                 If MyCtrl.ProductName.Contains("UltraWinEditors") AndAlso MyCtrl.Name.Substring(0, 2) = "os" Then
                                     Dim tempCtrl As Infragistics.Win.UltraWinEditors.UltraOptionSet = CType(MyCtrl, Infragistics.Win.UltraWinEditors.UltraOptionSet)
-                                    MySize = tempCtrl.Appearance.FontData.SizeInPoints
+                                    MySize = tempCtrl.Appearance.FontData.SizeInPoints / Scale
                                     If MySize < 6 Then Exit Try
                                     tempCtrl.Appearance.FontData.SizeInPoints = MySize
                                     Exit Try
@@ -450,12 +453,12 @@ Public Class SystemDPI
                                     Dim ExBar As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar = CType(MyCtrl, Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar)
                                     Dim ExG As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup
 
-                                    MySize = ExBar.Font.Size / Scale
+                                    MySize = ExBar.Font.Size
                                     If MySize < 6 Then Exit Try
                                     ExBar.Font = New Font(ExBar.Font.Name, MySize, ExBar.Font.Style)
 
                                     For Each ExG In ExBar.Groups
-                                        MySize = ExG.ExplorerBar.Font.Size / Scale
+                                        MySize = ExG.ExplorerBar.Font.Size
                                         If MySize < 6 Then Exit For
                                         ExG.ExplorerBar.Font = New Font(ExG.ExplorerBar.Font.Name, MySize, ExG.ExplorerBar.Font.Style)
                                         ExG.ExplorerBar.Appearance.FontData.SizeInPoints = 0S
