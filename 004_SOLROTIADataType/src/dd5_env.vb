@@ -50,7 +50,7 @@ Public Class dd5_env
             ' entry is used. If no entry matches, nothing is added or saved.
             If s.Contains(Envkey) Then
                 ' The value is compared and stored in lower case. The key is kept as passed.
-                If s.Contains(envval.ToLower) Then
+                If s = String.Format("{0}={1}", Envkey, envval.ToLower) Then
                     Exit Sub
                 Else
                     ' The Exit Sub right after changing the list stops the For Each before it
@@ -92,7 +92,7 @@ Public Class dd5_env
         ' Get the Length of the Environment info
         returnLongVal = ConvertToLong(buf(0), buf(1), buf(2), buf(3))
         ' Copy the Environment info
-        For m As Integer = 4 To 4096
+        For m As Integer = 4 To buf.Length - 3
             st_env &= Convert.ToChar(buf(m))
             If buf(m + 1) = 0 Then
                 EnvironmentInfo.Add(st_env)
