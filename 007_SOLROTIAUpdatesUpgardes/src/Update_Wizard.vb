@@ -12,6 +12,8 @@ Public Class UpgradeWizard
     Private Upgradelogs As IO.StreamWriter
 
     Public Sub Upgarde()
+        Dim UpadteReminder As UpadteReminder = Nothing
+        Dim TopFileCopyFailed As Boolean = False
         Try
             Dim AssUpgraded As System.Reflection.Assembly
             Dim AssInstalled As System.Reflection.Assembly
@@ -44,7 +46,7 @@ Public Class UpgradeWizard
             AssUpgraded = Reflection.Assembly.LoadFrom(Upgradepath + "EzBackup.exe")
             UPgradeVer = AssUpgraded.GetName.Version.ToString
 
-            Dim UpadteReminder = New UpadteReminder()
+            UpadteReminder = New UpadteReminder()
             UpadteReminder.PBUpgardeWizard.Visible = False
             UpadteReminder.TBUpgrade.Visible = False
             UpadteReminder.Text = String.Format("Upgrading {0} to {1} Version", Installedver, UPgradeVer)
@@ -75,11 +77,12 @@ Public Class UpgradeWizard
                 Dim filepathToUpgrade = upgradeFile.Replace(Upgradepath, strInstalledVerPath)
                 Directory.CreateDirectory(Path.GetDirectoryName(filepathToUpgrade))
 
-                ' A failed copy of a top-level file is dropped without notice, and the loop goes
+                ' A failed copy of a top-level file is recorded, and the loop goes
                 ' on with the next file.
                 Try
                     File.Copy(upgradeFile, upgradeFile.Replace(Upgradepath, strInstalledVerPath), True)
                 Catch ex As Exception
+                    TopFileCopyFailed = True
                 End Try
             Next
 
@@ -94,13 +97,21 @@ Public Class UpgradeWizard
                 End If
             Next
 
-            UpadteReminder.LabelMessage.Text = "Upgrade process completed succssfully"
+            If TopFileCopyFailed Then
+                UpadteReminder.LabelMessage.Text = "Upgrade process completed with errors: some files could not be copied"
+            Else
+                UpadteReminder.LabelMessage.Text = "Upgrade process completed succssfully"
+            End If
             UpadteReminder.PanelUpdateMessage.BringToFront()
             UpadteReminder.ShowDialog()
             UpadteReminder.Close()
 
         Catch ex As Exception
             MsgBox("Upgarde ->" + ex.Message)
+        Finally
+            If UpadteReminder IsNot Nothing Then
+                UpadteReminder.Dispose()
+            End If
         End Try
 
     End Sub
