@@ -42,6 +42,10 @@ Public Class BCDEdit
     ''' Shared by every call to ReadBCDInformation and closed after each dump is read.
     ''' </summary>
     Dim reader As StreamReader
+
+    <DllImport("kernel32.dll", SetLastError:=True)> _
+    Private Shared Function CloseHandle(ByVal hObject As IntPtr) As Boolean
+    End Function
 #End Region
 
     ''' <summary>
@@ -253,6 +257,10 @@ Public Class BCDEdit
                     ' volume.
                     If fileILine.Length = 0 Then
                         WriteToLog(String.Format("the size of the {0} is 0", fileName))
+                        If _IsNonLettered = "Yes" Then
+                            DiskPart.DiskPartFunctions(drive.DiskIndex, vol.Substring(0, 1), volume, DiskPart.DiskPart_Functions.RemoveLetter, paramList)
+                        End If
+                        _IsNonLettered = "No"
                         volume += 1
                         Continue For
                     End If
@@ -273,6 +281,10 @@ Public Class BCDEdit
                     If _IsNonLettered = "Yes" Then
                         DiskPart.DiskPartFunctions(drive.DiskIndex, vol.Substring(0, 1), volume, DiskPart.DiskPart_Functions.RemoveLetter, paramList)
                     End If
+                End If
+            Else
+                If _IsNonLettered = "Yes" Then
+                    DiskPart.DiskPartFunctions(drive.DiskIndex, vol.Substring(0, 1), volume, DiskPart.DiskPart_Functions.RemoveLetter, paramList)
                 End If
             End If
             _IsNonLettered = "No"
@@ -407,6 +419,7 @@ Public Class BCDEdit
                 WriteToLog(Now & "BcdEdit Editor ->  Wow64RevertWow64FsRedirection")
                 Wow64RevertWow64FsRedirection(redirectionValue)
             End If
+            If hprocess <> 0 Then CloseHandle(New IntPtr(hprocess))
 
         Catch ex As Exception
 
@@ -451,7 +464,7 @@ Public Class BCDEdit
         ' Create text file for the vista boot settings change
         '-------------------------------------------------------
         Try
-            sr = File.CreateText("ReadVistaBCDData.bat")
+            sr = File.CreateText(AppPath + "ReadVistaBCDData.bat")
             sr.Write(commandStr)
             sr.Close()
 
@@ -570,7 +583,7 @@ Public Class BCDEdit
 
         Select Case success_or_fail
 
-            Case Enums.BcdDataReturnCods.Repair_Boot_File_Failed
+            Case Enums.BcdDataReturnCods.SUCCESS
 
                 CBTargetDevice_SelectedIndexChanged(sender, e)
                 MsgBox("The Boot record was succesfully updated")
@@ -619,6 +632,9 @@ Public Class BCDEdit
 
         If drivesList Is Nothing Then Return
 
+        CBSourceDevice.Items.Clear()
+        CBTargetDevice.Items.Clear()
+
         For Each drv As DiskDrive In drivesList
             If drv.IsSystemDisk = True Then
                 CBSourceDevice.Tag = drv
@@ -631,7 +647,7 @@ Public Class BCDEdit
 
         For Each drv As DiskDrive In drivesList
             If drv.IsSystemDisk = False Then
-                CBTargetDevice.Tag = drv
+                If CBTargetDevice.Items.Count = 0 Then CBTargetDevice.Tag = drv
                 CBTargetDevice.Items.Add(drv.Text)
                 CBTargetDevice.SelectedIndex = 0
             End If
