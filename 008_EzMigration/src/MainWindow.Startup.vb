@@ -50,7 +50,11 @@ Partial Public Class MainWindow
 
         _DragControlCopy.AllowDrop = True
         _DragControlCopy.BackColor = Color.White
+        Dim previousImage As Object = _DragControlCopy.Image
         _DragControlCopy.Image = controlImage
+        If TypeOf previousImage Is IDisposable Then
+            CType(previousImage, IDisposable).Dispose()
+        End If
         _DragControlCopy.Size = controlImage.Size
         ' Tag keeps the original control so IsDragAndDropOperation can hand it back once.
         _DragControlCopy.Tag = ctrl
@@ -138,10 +142,13 @@ Partial Public Class MainWindow
             ' A 32-bit process on 64-bit Windows is redirected away from System32. Redirection is
             ' turned off for these copies and turned back on after them.
             Wow64DisableWow64FsRedirection(oldvalue)
-            File.Copy(AppPath & "System32\x64\EzImage64.sys", SystemPath & "\drivers\EzImage64.sys", True)
-            File.Copy(AppPath & "System32\x64\DevCon.exe", AppPath & "DevCon.exe", True)
-            File.Copy(SystemPath & "\Bcdedit.exe", AppPath & "Bcdedit.exe", True)
-            Wow64RevertWow64FsRedirection(oldvalue)
+            Try
+                File.Copy(AppPath & "System32\x64\EzImage64.sys", SystemPath & "\drivers\EzImage64.sys", True)
+                File.Copy(AppPath & "System32\x64\DevCon.exe", AppPath & "DevCon.exe", True)
+                File.Copy(SystemPath & "\Bcdedit.exe", AppPath & "Bcdedit.exe", True)
+            Finally
+                Wow64RevertWow64FsRedirection(oldvalue)
+            End Try
         Else
             File.Copy(AppPath & "System32\x86\EzImage.sys", SystemPath & "\drivers\EzImage.sys", True)
             File.Copy(AppPath & "System32\x86\DevCon.exe", AppPath & "DevCon.exe", True)
@@ -155,6 +162,7 @@ Partial Public Class MainWindow
         CheckEzImageRegistryKeys()
         EzMigrationRegKey = EzMigrationRegKey.OpenSubKey(EZMIGRATION_KEY, True)
         If ((EzMigrationRegKey.GetValue("InitialReboot", String.Empty) = String.Empty)) Then
+            EzMigrationRegKey.Close()
             Return "Valid"
         ElseIf Not (EzMigrationRegKey.GetValue("InitialReboot", String.Empty) = String.Empty) Then
             Dim InitialReboot As New RestartDialog
@@ -166,14 +174,17 @@ Partial Public Class MainWindow
             SplashScreen.Hide()
 
             Dim result As DialogResult = RestartDialog.ShowRestartDialog(Me)
+            InitialReboot.Dispose()
 
             If result = DialogResult.Yes Then
                 ' The flag is cleared only when the user accepts, so declining asks again at the
                 ' next start.
                 EzMigrationRegKey.DeleteValue("InitialReboot")
+                EzMigrationRegKey.Close()
                 Utilities.DiskManager.RebootSystem()
                 Return "InValid"
             Else
+                EzMigrationRegKey.Close()
                 Return "InValid"
             End If
         End If
@@ -184,8 +195,10 @@ Partial Public Class MainWindow
         EzMigrationRegKey = Registry.LocalMachine
         CheckEzImageRegistryKeys()
         EzMigrationRegKey = EzMigrationRegKey.OpenSubKey(EZMIGRATION_KEY, True)
+        Dim bootRecordCorrection As Object = EzMigrationRegKey.GetValue("bootrecordcorrection", String.Empty)
+        EzMigrationRegKey.Close()
         ' Any non-empty value counts as "yes".
-        If ((EzMigrationRegKey.GetValue("bootrecordcorrection", String.Empty) = String.Empty)) Then
+        If ((bootRecordCorrection = String.Empty)) Then
             Return "no"
         Else
             Return "yes"
@@ -205,11 +218,12 @@ Partial Public Class MainWindow
         EzMigrationRegKey = EzMigrationRegKey.OpenSubKey(EZMIGRATION_KEY, True)
 
         If (SystemRegKey.OpenSubKey("SYSTEM\CurrentControlSet\Control\Class\{4D36E967-E325-11CE-BFC1-08002BE10318}") Is Nothing) Then
+            If EzMigrationRegKey IsNot Nothing Then EzMigrationRegKey.Close()
             Return
         End If
         CurrentControlSetRegKey = SystemRegKey.OpenSubKey("SYSTEM\CurrentControlSet\Control\Class\{4D36E967-E325-11CE-BFC1-08002BE10318}", True)
         Dim CurUpperFilters As String()
-        CurUpperFilters = CurrentControlSetRegKey.GetValue("UpperFilters")
+        CurUpperFilters = CurrentControlSetRegKey.GetValue("UpperFilters", New String() {})
         For i As Integer = 1 To CurUpperFilters.Length
 
             If CurUpperFilters(i - (1)) = "EzImage" Then
@@ -217,6 +231,7 @@ Partial Public Class MainWindow
                 Exit For
             End If
         Next
+        CurrentControlSetRegKey.Close()
         ' The service entry is rewritten when it is missing or when EzImage is not yet an upper
         ' filter. Start 0 with Type 1 registers a kernel driver that loads at boot.
         If (SystemRegKey.OpenSubKey("SYSTEM\CurrentControlSet\Services\EzImage") Is Nothing) Or needsFilterSetup Then
@@ -224,7 +239,7 @@ Partial Public Class MainWindow
             CurrentControlSetRegKey.CreateSubKey("EzImage")
             CurrentControlSetRegKey.Close()
             CurrentControlSetRegKey = SystemRegKey.OpenSubKey("SYSTEM\CurrentControlSet\Services\EzImage", True)
-            CurrentControlSetRegKey.SetValue("ImagePath", "System32\Drivers\EzImage.sys")
+            CurrentControlSetRegKey.SetValue("ImagePath", If(IsWow64, "System32\Drivers\EzImage64.sys", "System32\Drivers\EzImage.sys"))
             CurrentControlSetRegKey.SetValue("DisplayName", "Contoso EzImage")
             CurrentControlSetRegKey.SetValue("ErrorControl", 1, RegistryValueKind.DWord)
             CurrentControlSetRegKey.SetValue("Start", 0, RegistryValueKind.DWord)
@@ -233,7 +248,7 @@ Partial Public Class MainWindow
 
             CurrentControlSetRegKey = SystemRegKey.OpenSubKey("SYSTEM\CurrentControlSet\Control\Class\{4D36E967-E325-11CE-BFC1-08002BE10318}", True)
             Dim UpperFilters As String()
-            UpperFilters = CurrentControlSetRegKey.GetValue("UpperFilters")
+            UpperFilters = CurrentControlSetRegKey.GetValue("UpperFilters", New String() {})
 
             ' If EzImage is already a filter, the list is left as is, but InitialReboot is still
             ' set below.
@@ -284,6 +299,8 @@ EndProcess:
             ' flag to ask for one.
             EzMigrationRegKey.SetValue("InitialReboot", "1")
             EzMigrationRegKey.Close()
+        Else
+            If EzMigrationRegKey IsNot Nothing Then EzMigrationRegKey.Close()
         End If
     End Sub
 
@@ -380,7 +397,9 @@ EndProcess:
         EzMigraionPerfernceRegKey = Registry.LocalMachine
 
         'Check to see if EzMigration's preferences key is present
-        If Not (EzMigrationRegKey.OpenSubKey("Software\SOLROTIA\EzMigration\Preferences", False) Is Nothing) Then
+        Dim preferencesCheckKey As RegistryKey = EzMigrationRegKey.OpenSubKey("Software\SOLROTIA\EzMigration\Preferences", False)
+        If Not (preferencesCheckKey Is Nothing) Then
+            preferencesCheckKey.Close()
 
             EzMigraionPerfernceRegKey = EzMigrationRegKey.OpenSubKey("Software\SOLROTIA\EzMigration\Preferences", True)
             EzMigraionPerfernceRegKey.SetValue(Preference, Value)
@@ -398,7 +417,9 @@ EndProcess:
         EzMigraionPerfernceRegKey = Registry.LocalMachine
         Try
             'Check to see if EzMigration's preferences key is present
-            If Not (EzMigrationRegKey.OpenSubKey("Software\SOLROTIA\EzMigration\Preferences", False) Is Nothing) Then
+            Dim preferencesCheckKey As RegistryKey = EzMigrationRegKey.OpenSubKey("Software\SOLROTIA\EzMigration\Preferences", False)
+            If Not (preferencesCheckKey Is Nothing) Then
+                preferencesCheckKey.Close()
 
                 EzMigraionPerfernceRegKey = EzMigrationRegKey.OpenSubKey("Software\SOLROTIA\EzMigration\Preferences", True)
                 ' This returns Nothing when the value is missing and "" when the Preferences key
