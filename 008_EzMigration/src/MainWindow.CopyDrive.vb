@@ -227,6 +227,7 @@ Partial Public Class MainWindow
         Dim srcDrive As SOLROTIA.DataType.DiskDrive = Nothing
         Dim tDrive As SOLROTIA.DataType.DiskDrive = Nothing
         Dim reval As DiskManagerCodes
+        Dim cloneError As Exception = Nothing
 
         For Each device As SOLROTIA.DataType.DiskDrive In drivesList
             If device.Guid = targetDrive.GUID Then
@@ -272,6 +273,11 @@ Partial Public Class MainWindow
                 FileClose()
             End If
         Catch ex As Exception
+            Try
+                SOLROTIA.DataType.DiskDrive.SetDriveRemovalPolicy(tDrive, CType(tDrive.OriginalPolicy, SOLROTIA.DataType.Enums.OptimizeDriveFor))
+            Catch policyEx As Exception
+                'Don't care what happened to it
+            End Try
             StopProgressMonitor()
             Exit Sub
         End Try
@@ -281,11 +287,12 @@ Partial Public Class MainWindow
 
 
         Catch ex As Exception
-
+            cloneError = ex
 
         End Try
 
         Try
+            If cloneError IsNot Nothing Then Throw New Exception("EzImage returned an error.", cloneError)
 
             ' Success codes continue. Abort, too-small and dismount errors fall through and get
             ' their own notices below. Any other code throws to the outer Catch, which logs it and
@@ -379,6 +386,11 @@ Partial Public Class MainWindow
             End If
 
         Catch ex As Exception
+            Try
+                SOLROTIA.DataType.DiskDrive.SetDriveRemovalPolicy(tDrive, CType(tDrive.OriginalPolicy, SOLROTIA.DataType.Enums.OptimizeDriveFor))
+            Catch policyEx As Exception
+                'Don't care what happened to it
+            End Try
 
             WriteToLog("Error occurred while copying drive " & Me.btnSourceDisk.Tag.DiskIndex & " to " & Me.btnDestinationDisk.Tag.DiskIndex & ": " & vbNewLine & ex.ToString())
             DisplayNotice(Me, AppResources.Messages.MigrationFailed & " Error Code: " & reval)
