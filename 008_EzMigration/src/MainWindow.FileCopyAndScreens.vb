@@ -178,6 +178,7 @@ Partial Public Class MainWindow
 
         ' Volumes are copied one at a time, pairing source and target by the same index. The
         ' counters are reset so each volume's progress starts at 0.
+        EzUtilities.FileDuplicator.CancelRequested = False
         For ndx = 0 To SourceDrive.DeviceLayOut.Units - 1
             SourceDriveItem = SourceDrive.DeviceLayOut.DriveLetter(ndx)
             targetDriveItem = targetDrive.DeviceLayOut.DriveLetter(ndx)
@@ -196,19 +197,24 @@ Partial Public Class MainWindow
                     pbProgress.Value = DuplicationProgress
                     TBFileInProgress.Text = FileInProgress
                     lblProgressStatus.Text = String.Format("File: {0} Out Of {1}", CurrentFile, totalFileCount)
-                    ' Cancelling returns at once, skipping every step below.
+                    ' Cancelling leaves the copy loop. The boot steps are skipped, and the cleanup
+                    ' below still runs.
                     If _OperationCancelled Then
+                        EzUtilities.FileDuplicator.CancelRequested = True
+                        EzFileCopy.CancelAsync()
                         EzFileCopy.Dispose()
-                        Return True
+                        Exit For
                     End If
                     Application.DoEvents()
                 End While
             End If
 
         Next
-        Dim MyFileDuplicator = New FileDuplicator
-        MyFileDuplicator.BackupSystemStateFiles(SourceDrive, targetDrive)
-        ErrorCode = ModifyDiskSignature(targetDrive.SymbolicName, DiskSignature)
+        If Not _OperationCancelled Then
+            Dim MyFileDuplicator = New FileDuplicator
+            MyFileDuplicator.BackupSystemStateFiles(SourceDrive, targetDrive)
+            ErrorCode = ModifyDiskSignature(targetDrive.SymbolicName, DiskSignature)
+        End If
 
         Try
             QueryCancelAutoPlay.Program.AllowAutoPlay()
@@ -217,10 +223,12 @@ Partial Public Class MainWindow
         End Try
 
 
-        TBFileInProgress.Text = " Setting Vista Boot Recored..............."
-        MyvistaBcd = New EzUtilities.bcd
-        ' Runs after the files are copied, while the temporary drive letters are still assigned.
-        MyvistaBcd.PrepareVistaBootManager(SourceDrive, targetDrive)
+        If Not _OperationCancelled Then
+            TBFileInProgress.Text = " Setting Vista Boot Recored..............."
+            MyvistaBcd = New EzUtilities.bcd
+            ' Runs after the files are copied, while the temporary drive letters are still assigned.
+            MyvistaBcd.PrepareVistaBootManager(SourceDrive, targetDrive)
+        End If
 
 
         Try
@@ -257,10 +265,13 @@ Partial Public Class MainWindow
         Dim RegisterKey As RegistryKey = Registry.LocalMachine
         Dim SubKey As RegistryKey = Registry.LocalMachine
         Try
-            If RegisterKey.OpenSubKey("SYSTEM\CurrentControlSet\Services\EzImage\EzMigration", False) Is Nothing Then
+            Dim ExistingKey As RegistryKey = RegisterKey.OpenSubKey("SYSTEM\CurrentControlSet\Services\EzImage\EzMigration", False)
+            If ExistingKey Is Nothing Then
                 SubKey = RegisterKey.OpenSubKey("SYSTEM\CurrentControlSet\Services\EzImage", True)
-                SubKey.CreateSubKey("EzMigration")
+                SubKey.CreateSubKey("EzMigration").Close()
                 SubKey.Close()
+            Else
+                ExistingKey.Close()
             End If
 
             SubKey = RegisterKey.OpenSubKey("SYSTEM\CurrentControlSet\Services\EzImage\EzMigration", True)
