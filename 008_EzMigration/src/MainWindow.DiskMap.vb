@@ -239,7 +239,10 @@ Partial Public Class MainWindow
       ' each volume generates two controls, so we blitz them all.
       Dim i As Integer
       For i = 0 To diskLayout.Controls.Count - 1
+         Dim ctrl As Control = diskLayout.Controls(0)
          diskLayout.Controls.RemoveAt(0)
+         If Not ctrl.ContextMenuStrip Is Nothing Then ctrl.ContextMenuStrip.Dispose()
+         ctrl.Dispose()
       Next
    End Sub
 
