@@ -277,7 +277,12 @@ Partial Public Class MainWindow
 
                 ' The pending move is cleared before the expansion step runs.
                 _PendingMoveOperation = Nothing
-                PerformVolumeExpansion_()
+                ' A failed move keeps its own message.
+                If title = "Failed" Then
+                    PerformVolumeExpansion_()
+                Else
+                    PerformVolumeExpansion_(message, title, icon)
+                End If
 
             Case PartitionManagerOperations.ExpandVolume
 
@@ -336,8 +341,8 @@ Partial Public Class MainWindow
                 'It will crash if we don't have the drive.
                 If destDrive Is Nothing Then
                     MsgBox("Unable to Indentify The traget drive.")
-                    ' Returning here skips DisplayNotice and
-                    ' PanelManagePartitions_ResetOperation at the end of this method.
+                    ' Returning here skips DisplayNotice at the end of this method.
+                    PanelManagePartitions_ResetOperation()
                     Return
                 End If
 
@@ -401,11 +406,17 @@ Partial Public Class MainWindow
     ''' </summary>
     Public Sub PerformVolumeExpansion_()
 
-        Dim drive As Utilities.DiskDrive
-
         Dim message As String = String.Empty
         Dim title As String = String.Empty
         Dim icon As MessageBoxIcon
+
+        PerformVolumeExpansion_(message, title, icon)
+
+    End Sub
+
+    Private Sub PerformVolumeExpansion_(ByRef message As String, ByRef title As String, ByRef icon As MessageBoxIcon)
+
+        Dim drive As Utilities.DiskDrive
 
         Dim retVal As Integer
         Dim gotDestDrive As Boolean
@@ -462,6 +473,9 @@ Partial Public Class MainWindow
 
         If destDrive Is Nothing Then
             MsgBox("Unable to Indentify The traget drive.")
+            message = AppResources.Messages.VolumeExpansionFailed
+            title = "Failed"
+            icon = System.Windows.Forms.MessageBoxIcon.Error
             ' Returning here leaves the expansion untried.
             Return
         End If
@@ -480,7 +494,9 @@ Partial Public Class MainWindow
                 gotDestDrive = True
             Else
                 'Retry with a slightly smaller size, addressing the disk by index
-                _CurrentPartitionOperation.VolumeSizeAddition -= 8
+                If _CurrentPartitionOperation.VolumeSizeAddition >= 8 Then
+                    _CurrentPartitionOperation.VolumeSizeAddition -= 8
+                End If
                 retVal = Utilities.DiskManager.ExtendRequestedVolume(destDrive.Index, _CurrentPartitionOperation.DriveLetter.Substring(0, 1), _CurrentPartitionOperation.VolumeSizeAddition)
 
                 If retVal = 0 Then
