@@ -82,7 +82,7 @@ Partial Public Class MainWindow
         _PendingMoveOperation = Nothing
 
         If Not _RequiresReboot Then
-            message = AppResources.Messages.VolumeMoveSuccess
+            If returnCode = Utilities.DiskManagerCodes.Success Then message = AppResources.Messages.VolumeMoveSuccess
         Else
             DisplayNotice(Me, AppResources.Messages.RebootRequired)
             PromptAtStartup(True)
@@ -144,14 +144,13 @@ Partial Public Class MainWindow
 
     Private Sub QuitDisManagerRequest()
         pnlManagePartitionsConfirmation.Hide()
+        If _CurrentPartitionOperation.Operation = PartitionManagerOperations.ExpandVolume Then
+            tbPartitionExpander.Visible = True
+        End If
         _CurrentPartitionOperation.Operation = PartitionManagerOperations.Idle
         EnableNavButton(NavButtons.Back)
         SetExplorerBar(True)
         ShowAllDiskGroupBoxes()
-
-        If _CurrentPartitionOperation.Operation = PartitionManagerOperations.ExpandVolume Then
-            tbPartitionExpander.Visible = True
-        End If
 
         ' The group box goes back to the location recorded for it before the operation moved
         ' it.
@@ -487,6 +486,7 @@ Partial Public Class MainWindow
             AdVideoTimer.Stop()
             wmAdPlayer.Ctlcontrols.stop()
             pnlProgressBox.Controls.Remove(wmAdPlayer)
+            wmAdPlayer.Dispose()
         Catch ex As Exception
             WriteToDebug("Error removing media player: " & vbCrLf & ex.ToString)
         End Try
