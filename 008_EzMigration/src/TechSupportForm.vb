@@ -35,6 +35,7 @@ Public Class TechSupportForm
             ' The splash is hidden while the modal dialog is up and shown again after it closes.
             SplashScreen.Hide()
             Dim regresult As MsgBoxResult = chkreg.ShowDialog
+            chkreg.Dispose()
 
             SplashScreen.Show()
             Select Case regresult
@@ -64,7 +65,9 @@ Public Class TechSupportForm
         ' Precondition: Software\SOLROTIA\EzMigration must exist under HKLM. OpenSubKey returns Nothing
         ' when it is absent.
         reg = reg.OpenSubKey("Software\SOLROTIA\EzMigration\")
-        If reg.OpenSubKey("EzRegistration") IsNot Nothing Then
+        Dim regSub As Microsoft.Win32.RegistryKey = reg.OpenSubKey("EzRegistration")
+        If regSub IsNot Nothing Then
+            regSub.Close()
             reg.Close()
             Return True
         Else
@@ -192,6 +195,7 @@ Public Class TechSupportForm
         Catch ex As Exception
             WriteToLog("SubmitMyRegistration ...." & ex.Message)
             Logexeption(ex)
+            If reg IsNot Nothing Then reg.Close()
         End Try
 
     End Sub
@@ -260,7 +264,7 @@ Public Class TechSupportForm
         regEzRegistration.SetValue("Name", ResisteredUserName)
         regEzRegistration.SetValue("Email", RegisteredUserEmail)
         regEzRegistration.SetValue("Version", SoftWareVersion)
-        regEzRegistration.SetValue("Submit", "Yes")
+        regEzRegistration.SetValue("Submit", "No")
         regEzRegistration.Close()
         reg.Close()
 
@@ -310,8 +314,8 @@ Public Class TechSupportForm
     End Function
 
     ''' <summary>
-    ''' btnOK has DialogResult set to OK, so clicking it closes the dialog with OK whatever this
-    ''' returns. On valid input no Return is reached, so the result is False.
+    ''' btnOK's click handler closes the dialog with OK only when this returns True. On valid
+    ''' input the result is True.
     ''' </summary>
     Public Function IsRegistrationDataValid() As Boolean
 
@@ -323,10 +327,11 @@ Public Class TechSupportForm
             RegistrestionSubmition = "Invalid Data"
             Return False
         End If
+        Return True
     End Function
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        IsRegistrationDataValid()
+        If IsRegistrationDataValid() Then Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub txtEmailAddress_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEmailAddress.TextChanged
