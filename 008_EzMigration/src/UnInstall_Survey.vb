@@ -110,9 +110,9 @@ Public Class UnInstall_Survey
         Dim Registry As Microsoft.Win32.RegistryKey
         Registry = Microsoft.Win32.Registry.LocalMachine
         Try
-            ' The key is opened writable. If it is missing or cannot be opened, the call throws
+            ' The key is opened read-only. If it is missing or cannot be opened, the call throws
             ' and the function returns "".
-            Registry = Registry.OpenSubKey("Software\SOLROTIA\EzMigration\" & EZREGISTRATION_VALUE, True)
+            Registry = Registry.OpenSubKey("Software\SOLROTIA\EzMigration\" & EZREGISTRATION_VALUE, False)
 
 
             Value = Registry.GetValue(key)
@@ -128,7 +128,7 @@ Public Class UnInstall_Survey
         Dim Registry As Microsoft.Win32.RegistryKey
         Registry = Microsoft.Win32.Registry.LocalMachine
         Try
-            Registry = Registry.OpenSubKey("Software\SOLROTIA\EzMigration\", True)
+            Registry = Registry.OpenSubKey("Software\SOLROTIA\EzMigration\", False)
 
 
             Value = Registry.GetValue(Key)
@@ -147,7 +147,7 @@ Public Class UnInstall_Survey
         Dim Registry As Microsoft.Win32.RegistryKey
         Registry = Microsoft.Win32.Registry.LocalMachine
         Try
-            Registry = Registry.OpenSubKey("Software\SOLROTIA\EzMigration\", True)
+            Registry = Registry.OpenSubKey("Software\SOLROTIA\EzMigration\", False)
 
 
             Value = Registry.GetValue("Demos")
