@@ -4,6 +4,7 @@ Imports System.Net
 Public Class UpdateForm
     Private _UpdateManager As Manager = New SOLROTIA.Update.Manager
     Private _UpdateVersion As String
+    Private _DownloadError As Exception
     Private ReadOnly CURRENT_VERSION_INFORMATION As String
     Private Const COMPONENT_NAME As String = "lblUpdate"
 
@@ -138,6 +139,7 @@ Public Class UpdateForm
 #Region " Event Handlers "
     Private Sub btnInstallUpdates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInstallUpdates.Click
         btnInstallUpdates.Enabled = False
+        _DownloadError = Nothing
         UpdateWorker.RunWorkerAsync()
         ' The download runs on UpdateWorker while this loop polls the manager on the UI thread.
         ' DoEvents keeps the form painting and lets Cancel be clicked until the worker finishes.
@@ -152,6 +154,15 @@ Public Class UpdateForm
         End While
 
         ' This runs once the worker has stopped, whether the download finished or not.
+        If _DownloadError IsNot Nothing Then
+            WriteToDebug("--> Error downloading update v." & _UpdateVersion & ": " & _DownloadError.ToString())
+            WriteToLog("Error downloading update: " & _DownloadError.ToString())
+            DisplayNotice(Me, "Error downloading update: " & _DownloadError.Message & " Please contact SOLROTIA for Technical Support.")
+            Me.Hide()
+            Me.Close()
+            Return
+        End If
+
         If _UpdateManager.InstallerRequired() Then
             DisplayNotice(Me, "EzMigration will close temporarily and automatically restart after updates have been completed. This may take a few moments. Click OK to continue.")
             WriteToDebug("--> Starting installation of update v." & _UpdateVersion & " at " & Now())
@@ -169,7 +180,11 @@ Public Class UpdateForm
     End Sub
 
     Private Sub UpdateWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles UpdateWorker.DoWork
-        _UpdateManager.DownloadUpdate()
+        Try
+            If _UpdateManager.DownloadUpdate() <> ErrorCode.SUCCESS Then _DownloadError = New Exception(_UpdateManager.Status)
+        Catch ex As Exception
+            _DownloadError = ex
+        End Try
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
