@@ -102,7 +102,7 @@ Public Class DiskManager
                     If drive.DeviceLayOut.LogicalDrive(i) Then
                         currentDisk.Volumes(i).InExtendedPartition = True
                         currentDisk.Volumes(i).ExtendedVolumeSize = drive.DeviceLayOut.Size(i)
-                        currentDisk.Volumes(i).ExtendedVolumeSizeGB = drive.DeviceLayOut.Size(i) / 1024 / 1024 / 1024
+                        currentDisk.Volumes(i).ExtendedVolumeSizeGB = (drive.DeviceLayOut.Size(i) * drive.m_BytePerSector) / 1024 / 1024 / 1024
                     End If
 
                     currentDisk.Volumes(i).offset = drive.DeviceLayOut.offset(i)
@@ -111,7 +111,7 @@ Public Class DiskManager
                     ' 500,107,862,016 bytes, shown as about 465.8 GB and 476,940 MB.
                     currentDisk.Volumes(i).SizeGB = (drive.DeviceLayOut.Size(i) * drive.m_BytePerSector) / 1024 / 1024 / 1024
                     currentDisk.Volumes(i).SizeMB = (drive.DeviceLayOut.Size(i) * drive.m_BytePerSector) / 1024 / 1024
-                    currentDisk.Volumes(i).UsedSpaceGB = (drive.DeviceLayOut.TotalFreeSpace(i) * drive.m_BytePerSector) / 1024 / 1024 / 1024
+                    currentDisk.Volumes(i).UsedSpaceGB = ((drive.DeviceLayOut.Size(i) - CDbl(drive.DeviceLayOut.TotalFreeSpace(i)) * drive.DeviceLayOut.SectorsPerCluster(i)) * drive.m_BytePerSector) / 1024 / 1024 / 1024
                     currentDisk.Volumes(i).VolumeID = i
                     ' LayoutWidth is in twips, 15 to a pixel, so 1500 becomes 100.
                     currentDisk.Volumes(i).Width = CInt(drive.DeviceLayOut.LayoutWidth(i) / 15)
@@ -436,9 +436,9 @@ Public Class DiskManager
             diskInfo.Disks(device).TotalPartitions = _Buffer(Interop.GetDeviceMemberOffset(DeviceInfo.TotalPartitions) - 4)
 
             index = Interop.GetDeviceMemberOffset(DeviceInfo.PartitionID) - 4
-            ' The four bytes are printed high byte first, and Hex does not pad. Bytes 01 0A 00 FF
-            ' give "FF0A1", so different IDs can produce the same text.
-            diskInfo.Disks(device).PartitionID = Hex(_Buffer(index + 3)) & Hex(_Buffer(index + 2)) & Hex(_Buffer(index + 1)) & Hex(_Buffer(index))
+            ' The four bytes are printed high byte first, each as two hex digits. Bytes 01 0A 00 FF
+            ' give "FF000A01".
+            diskInfo.Disks(device).PartitionID = _Buffer(index + 3).ToString("X2") & _Buffer(index + 2).ToString("X2") & _Buffer(index + 1).ToString("X2") & _Buffer(index).ToString("X2")
 
             index = Interop.GetDeviceMemberOffset(DeviceInfo.ProductID) - 4
 
@@ -472,15 +472,15 @@ Public Class DiskManager
             diskspace = DiskManager.ConvertToLong(_Buffer(index), _Buffer(index + 1), _Buffer(index + 2), _Buffer(index + 3))
             diskInfo.Disks(device).TotalBytesPerDisk = diskInfo.Disks(device).MaxBlocksPerDisk * diskspace
 
-            ' Capacity uses decimal units, and CLng rounds to the nearest whole number, so
-            ' CapacityTB becomes non-zero from about 0.5 TB. A 400 GB disk is labelled "(400 GB)",
-            ' but a 600 GB disk becomes "(1 TB)". Below 1 GB, CapacityGB is 0 and the MB figure is
+            ' Capacity uses decimal units. CapacityGB is rounded to the nearest whole number, and
+            ' CapacityTB is rounded down, so it becomes non-zero from 1 TB. A 600 GB disk is
+            ' labelled "(600 GB)". Below 1 GB, CapacityGB is 0 and the MB figure is
             ' shown.
             If (diskInfo.Disks(device).TotalBytesPerDisk / 1000 / 1000 / 1000) < 1 Then
                 diskInfo.Disks(device).CapacityGB = 0
             Else
                 diskInfo.Disks(device).CapacityGB = CLng(diskInfo.Disks(device).TotalBytesPerDisk / 1000 / 1000 / 1000)
-                diskInfo.Disks(device).CapacityTB = CLng(diskInfo.Disks(device).TotalBytesPerDisk / 1000 / 1000 / 1000 / 1000)
+                diskInfo.Disks(device).CapacityTB = CLng(Math.Floor(diskInfo.Disks(device).TotalBytesPerDisk / 1000 / 1000 / 1000 / 1000))
 
             End If
             diskInfo.Disks(device).CapacityMB = CLng(diskInfo.Disks(device).TotalBytesPerDisk / 1000 / 1000)
@@ -544,6 +544,7 @@ Public Class DiskManager
 
         Private Shared Sub BuildTempDiskInfoTable(ByRef diskInfo As DiskInformation, ByVal index As Integer, ByVal device As Byte, ByVal units As Integer)
             Dim j, d, k As Integer
+            Dim GuidBuffer() As Byte = New Byte(512) {}
             Dim Letter_Buffer() As Byte = New Byte(32) {}
 
             diskInfo.Disks(device).BusType = GetBusTypeString(_Buffer(3))
@@ -562,7 +563,7 @@ Public Class DiskManager
             diskInfo.Disks(device).TotalPartitions = _Buffer(Interop.GetDeviceMemberOffset(DeviceInfo.TotalPartitions) - 4)
 
             j = Interop.GetDeviceMemberOffset(DeviceInfo.PartitionID) - 4
-            diskInfo.Disks(device).PartitionID = Hex(_Buffer(j + 3)) & Hex(_Buffer(j + 2)) & Hex(_Buffer(j + 1)) & Hex(_Buffer(j))
+            diskInfo.Disks(device).PartitionID = _Buffer(j + 3).ToString("X2") & _Buffer(j + 2).ToString("X2") & _Buffer(j + 1).ToString("X2") & _Buffer(j).ToString("X2")
 
             j = Interop.GetDeviceMemberOffset(DeviceInfo.ProductID) - 4
 
@@ -591,11 +592,11 @@ Public Class DiskManager
                     diskInfo.Disks(device).VendorID = diskInfo.Disks(device).VendorID & Convert.ToChar(_Buffer(j + k - 1))
                 End If
             Next
-            DiskManager.GetDeviceGuid(device, _Buffer(0))
+            DiskManager.GetDeviceGuid(device, GuidBuffer(0))
 
             d = 0
-            Do While _Buffer(d) <> 0
-                diskInfo.Disks(device).GUID = diskInfo.Disks(device).GUID & Convert.ToChar(_Buffer(d))
+            Do While GuidBuffer(d) <> 0
+                diskInfo.Disks(device).GUID = diskInfo.Disks(device).GUID & Convert.ToChar(GuidBuffer(d))
                 d += 1
             Loop
 
@@ -612,7 +613,7 @@ Public Class DiskManager
                 diskInfo.Disks(device).CapacityGB = 0
             Else
                 diskInfo.Disks(device).CapacityGB = CLng(diskInfo.Disks(device).TotalBytesPerDisk / 1000 / 1000 / 1000)
-                diskInfo.Disks(device).CapacityTB = CLng(diskInfo.Disks(device).TotalBytesPerDisk / 1000 / 1000 / 1000 / 1000)
+                diskInfo.Disks(device).CapacityTB = CLng(Math.Floor(diskInfo.Disks(device).TotalBytesPerDisk / 1000 / 1000 / 1000 / 1000))
 
             End If
 
@@ -688,7 +689,7 @@ Public Class DiskManager
                 diskInfo.Disks(device).CapacityGB = 0
             Else
                 diskInfo.Disks(device).CapacityGB = CLng(diskInfo.Disks(device).TotalBytesPerDisk / 1000 / 1000 / 1000)
-                diskInfo.Disks(device).CapacityTB = CLng(diskInfo.Disks(device).TotalBytesPerDisk / 1000 / 1000 / 1000 / 1000)
+                diskInfo.Disks(device).CapacityTB = CLng(Math.Floor(diskInfo.Disks(device).TotalBytesPerDisk / 1000 / 1000 / 1000 / 1000))
 
             End If
             diskInfo.Disks(device).CapacityMB = CLng(diskInfo.Disks(device).TotalBytesPerDisk / 1000 / 1000)
@@ -1669,7 +1670,7 @@ Public Class DiskManager
                             Dim lettersAssigned As Boolean = True
 
                             For i As Integer = 1 To targetNumUnits
-                                If drive.DeviceLayOut.SystemID(i - 1).ToLower.Contains("Unallocated ") Then
+                                If drive.DeviceLayOut.SystemID(i - 1).ToLower.Contains("unallocated ") Then
 
                                 Else
                                     'The partition is one we are going to use
@@ -1776,6 +1777,7 @@ Public Class DiskManager
             End If
             Dim reader As StreamReader = RunDiskPart(input)
             results = reader.ReadToEnd()
+            reader.Close()
             If results.Contains(SUCCESSFULLY_EXTENDED) Then
                 Return True
             ElseIf results.Contains(DISKPART_VALIDATION_ERROR) Then
