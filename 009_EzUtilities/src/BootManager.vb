@@ -253,8 +253,8 @@ Public Class BootManager
     End Function
 
     ''' <summary>
-    ''' Polls until the target has at least the source's unit count, then returns True with the
-    ''' refreshed target in disk.
+    ''' Polls until the target has at least the source's unit count and a letter wherever the
+    ''' source has one, then returns True with the refreshed target in disk.
     ''' </summary>
     Public Function WaitforDriveLetterAssignment(ByRef disk As DiskDrive, ByRef Source As DiskDrive, Optional ByVal skipServer2003 As Boolean = True) As Boolean
         Dim tm As New Timer
@@ -303,9 +303,12 @@ Public Class BootManager
                         Try
                             ' A target with fewer units than the source returns False at once
                             ' instead of waiting.
-                            If (drive.DeviceLayOut.Units) < UnitsCount Then Exit Function
+                            If (drive.DeviceLayOut.Units) < UnitsCount Then
+                                tm.Dispose()
+                                Return False
+                            End If
                             For l = 1 To (UnitsCount)
-                                If (drive.DeviceLayOut.SystemID(l - 1).ToLower.Contains("Unallocated ")) Then
+                                If (drive.DeviceLayOut.SystemID(l - 1).ToLower.Contains("unallocated ")) Then
                                     Continue For
                                 End If
                                 ' A partition without a letter on both source and target needs
@@ -317,9 +320,11 @@ Public Class BootManager
                             Next
                             ' Replaces the caller's object through ByRef so later steps use the
                             ' refreshed layout and letters.
-                            disk = drive
-                            tm.Dispose()
-                            Return True
+                            If (l > UnitsCount) Then
+                                disk = drive
+                                tm.Dispose()
+                                Return True
+                            End If
                         Catch ex As Exception
                             WriteToLog("WaitforDriveLetterAssignment(Backup)->" & ex.Message)
                             Exit For
