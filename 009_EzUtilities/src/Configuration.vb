@@ -31,12 +31,13 @@ Public Class Configuration
                 End If
             End If
         Next
-        CBConfigurationFilesList.SelectedIndex = CBConfigurationFilesList.Items.Count - 1
+        If UTConfiguration.Nodes.Count = 0 Then CBConfigurationFilesList.SelectedIndex = CBConfigurationFilesList.Items.Count - 1
     End Sub
 
     Public Sub ViewSpecific(ByVal Configuration As SOLROTIA.DataType.ConfigurationSetting.EzConfiguration)
         Try
 
+            a = Configuration
             Me.LoadConfigurationTreeView(Configuration, Me.UTConfiguration)
 
         Catch ex As Exception
@@ -71,15 +72,18 @@ Public Class Configuration
         Configuration = CBConfigurationFilesList.Text
 
         If Configuration <> "" Then
-            Dim InputFileStream As New FileStream(Configuration, FileMode.Open, FileAccess.ReadWrite)
+            Dim InputFileStream As FileStream = Nothing
 
             Try
+                InputFileStream = New FileStream(Configuration, FileMode.Open, FileAccess.Read)
                 a = ConfigurationSerializer.Deserialize(InputFileStream)
                 InputFileStream.Close()
                 Me.LoadConfigurationTreeView(a, Me.UTConfiguration)
 
             Catch ex As Exception
                 MsgBox(ex.Message)
+            Finally
+                If InputFileStream IsNot Nothing Then InputFileStream.Close()
             End Try
         End If
 
