@@ -145,6 +145,7 @@ Public Class CreateDD5Image
                 TBuImageSize.Text = String.Format("0x{0}", Hex(info.Length))
 
                 Dim buffer As New System.IO.BinaryReader(System.IO.File.OpenRead(CBUimageFile.Text))
+                buffer.Close()
             End If
         End If
     End Sub
@@ -161,6 +162,7 @@ Public Class CreateDD5Image
                 TBRootfsSize.Text = String.Format("0x{0}", Hex(info.Length))
 
                 Dim buffer As New System.IO.BinaryReader(System.IO.File.OpenRead(CBRootFsFile.Text))
+                buffer.Close()
             End If
         End If
     End Sub
@@ -168,7 +170,7 @@ Public Class CreateDD5Image
     Private Sub CBDestinationFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBDestinationFile.Click
         CBDestinationFile.Text = ""
         SaveFileDialog1.FileName = "DupliDisk5_bay.img"
-        OpenFileDialog1.Filter = "img files (*.img)|*.img"
+        SaveFileDialog1.Filter = "img files (*.img)|*.img"
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             CBDestinationFile.Text = SaveFileDialog1.FileName
         End If
@@ -247,7 +249,7 @@ Public Class CreateDD5Image
                         currentRow.Cells("Size").Value = String.Format("0x{0}", Hex(ft.Length))
                         currentRow.Cells("Size").Tag = ft.Length
                         currentRow.Cells("Date").Value = ft.LastWriteTime.ToShortDateString
-                        currentRow.Cells("File Name").Tag = String.Format("{0}DupliDisk-5_{1}_upgrade.hex", OutputPah, "uboot")
+                        currentRow.Cells("File Name").Tag = String.Format("DupliDisk-5_{0}_upgrade.hex", "uboot")
                         currentRow.Cells("offset").Tag = 0
                     End If
                 End If
@@ -260,8 +262,8 @@ Public Class CreateDD5Image
                         currentRow.Cells("Date").Value = ft.LastWriteTime.ToShortDateString
                         currentRow.Cells("Size").Value = String.Format("0x{0}", Hex(ft.Length))
                         currentRow.Cells("Size").Tag = ft.Length
-                        currentRow.Cells("File Name").Tag = String.Format("{0}DupliDisk-5_{1}_upgrade.hex", OutputPah, "uimage")
-                        currentRow.Cells("offset").Tag = 1048576
+                        currentRow.Cells("File Name").Tag = String.Format("DupliDisk-5_{0}_upgrade.hex", "uimage")
+                        currentRow.Cells("offset").Tag = currentRow.Tag
                     End If
                 End If
 
@@ -275,8 +277,8 @@ Public Class CreateDD5Image
                         currentRow.Cells("Date").Value = ft.LastWriteTime.ToShortDateString
                         currentRow.Cells("Size").Value = String.Format("0x{0}", Hex(ft.Length))
                         currentRow.Cells("Size").Tag = ft.Length
-                        currentRow.Cells("File Name").Tag = String.Format("{0}DupliDisk-5_{1}_upgrade.hex", OutputPah, "rootsfs")
-                        currentRow.Cells("offset").Tag = 4194304
+                        currentRow.Cells("File Name").Tag = String.Format("DupliDisk-5_{0}_upgrade.hex", "rootsfs")
+                        currentRow.Cells("offset").Tag = currentRow.Tag
                     End If
                 End If
             Case "Configuration"
@@ -456,11 +458,12 @@ Public Class CreateDD5Image
     Private Sub ToolStripImageFile_DropDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripImageFile.DropDown
         CBDestinationFile.Text = ""
         SaveFileDialog1.FileName = "DupliDisk5_bay.img"
-        OpenFileDialog1.Filter = "img files (*.img)|*.img"
+        SaveFileDialog1.Filter = "img files (*.img)|*.img"
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             ToolStripImageFile.Items.Clear()
             ToolStripImageFile.Items.Add(SaveFileDialog1.FileName)
             ToolStripImageFile.SelectedIndex = 0
+            CBDestinationFile.Text = SaveFileDialog1.FileName
         End If
     End Sub
 
@@ -536,32 +539,35 @@ Public Class CreateDD5Image
         ' converted row, and ":End". It is closed before being added, so the archive gets the
         ' complete text.
         fi = System.IO.File.CreateText(String.Format("{0}DD5_upgrade_{1}.txt", OutputPah, CurrentVersion))
-        fi.WriteLine("DupliDisk-5 Upgrade File")
-        fi.WriteLine(String.Format("{0} {1}", Now.ToLongDateString, Now.ToLongTimeString))
-        fi.WriteLine(":Start")
-        ' The tool strip stays disabled until the archive is closed, which blocks another build or
-        ' a file type change.
-        ToolStrip1.Enabled = False
+        Try
+            fi.WriteLine("DupliDisk-5 Upgrade File")
+            fi.WriteLine(String.Format("{0} {1}", Now.ToLongDateString, Now.ToLongTimeString))
+            fi.WriteLine(":Start")
+            ' The tool strip stays disabled until the archive is closed, which blocks another build or
+            ' a file type change.
+            ToolStrip1.Enabled = False
 
-        For Each currentrow In Me.UgrFilesUpgrade.Rows
-            ' Here the check is on the cell text "True", while CreatTheRequestedImage tests the
-            ' cell value.
-            If currentrow.Cells("Hex").Text = "True" Then
-                If currentrow.Cells("File Name").Value <> "" Then
-                    ' The offset comes from the offset cell Tag; CUInt turns an unset Tag
-                    ' (Nothing) into 0.
-                    HI.ProcessBinaryFileToHexFile(currentrow.Cells("File Name").Value, String.Format("{0}\{1}", OutputPah, currentrow.Cells("File Name").Tag), CUInt(currentrow.Cells("Offset").Tag), 0)
-                    fi.WriteLine(String.Format(":{0}{1}", "File:", currentrow.Cells("File Name").Tag))
-                    archive.AddFiles(String.Format("{0}\{1}", OutputPah, currentrow.Cells("File Name").Tag))
+            For Each currentrow In Me.UgrFilesUpgrade.Rows
+                ' Here the check is on the cell text "True", while CreatTheRequestedImage tests the
+                ' cell value.
+                If currentrow.Cells("Hex").Text = "True" Then
+                    If currentrow.Cells("File Name").Value <> "" Then
+                        ' The offset comes from the offset cell Tag; CUInt turns an unset Tag
+                        ' (Nothing) into 0.
+                        HI.ProcessBinaryFileToHexFile(currentrow.Cells("File Name").Value, String.Format("{0}\{1}", OutputPah, currentrow.Cells("File Name").Tag), CUInt(currentrow.Cells("Offset").Tag), 0)
+                        fi.WriteLine(String.Format(":{0}{1}", "File:", currentrow.Cells("File Name").Tag))
+                        archive.AddFiles(String.Format("{0}\{1}", OutputPah, currentrow.Cells("File Name").Tag))
+                    End If
                 End If
-            End If
-        Next
-        fi.WriteLine(":End")
-        fi.Close()
-        archive.AddFiles(String.Format("{0}DD5_upgrade_{1}.txt", OutputPah, CurrentVersion))
-
-        archive.CloseArchive()
-        ToolStrip1.Enabled = True
+            Next
+            fi.WriteLine(":End")
+            fi.Close()
+            archive.AddFiles(String.Format("{0}DD5_upgrade_{1}.txt", OutputPah, CurrentVersion))
+        Finally
+            fi.Close()
+            archive.CloseArchive()
+            ToolStrip1.Enabled = True
+        End Try
         Return archive.FileName
     End Function
 
@@ -575,27 +581,30 @@ Public Class CreateDD5Image
         archive.OpenArchive(System.IO.FileMode.Create)
 
         fi = System.IO.File.CreateText(String.Format("{0}DD5_Base_{1}.txt", OutputPah, CurrentVersion))
-        fi.WriteLine("DupliDisk-5 Base File")
-        fi.WriteLine(String.Format("{0} {1}", Now.ToLongDateString, Now.ToLongTimeString))
-        fi.WriteLine(":Start")
-        ToolStrip1.Enabled = False
+        Try
+            fi.WriteLine("DupliDisk-5 Base File")
+            fi.WriteLine(String.Format("{0} {1}", Now.ToLongDateString, Now.ToLongTimeString))
+            fi.WriteLine(":Start")
+            ToolStrip1.Enabled = False
 
-        For Each currentrow In Me.UgrFilesUpgrade.Rows
-            If currentrow.Cells("Hex").Text = "True" Then
-                If currentrow.Cells("File Name").Value <> "" Then
-                    HI.ProcessBinaryFileToHexFile(currentrow.Cells("File Name").Value, String.Format("{0}\{1}", OutputPah, currentrow.Cells("File Name").Tag), CUInt(currentrow.Cells("Offset").Tag), 0)
-                    fi.WriteLine(String.Format(":{0}{1}", "File:", currentrow.Cells("File Name").Tag))
-                    archive.AddFiles(String.Format("{0}\{1}", OutputPah, currentrow.Cells("File Name").Tag))
+            For Each currentrow In Me.UgrFilesUpgrade.Rows
+                If currentrow.Cells("Hex").Text = "True" Then
+                    If currentrow.Cells("File Name").Value <> "" Then
+                        HI.ProcessBinaryFileToHexFile(currentrow.Cells("File Name").Value, String.Format("{0}\{1}", OutputPah, currentrow.Cells("File Name").Tag), CUInt(currentrow.Cells("Offset").Tag), 0)
+                        fi.WriteLine(String.Format(":{0}{1}", "File:", currentrow.Cells("File Name").Tag))
+                        archive.AddFiles(String.Format("{0}\{1}", OutputPah, currentrow.Cells("File Name").Tag))
+                    End If
                 End If
-            End If
 
-        Next
-        fi.WriteLine(":End")
-        fi.Close()
-        archive.AddFiles(String.Format("{0}DD5_Base_{1}.txt", OutputPah, CurrentVersion))
-
-        archive.CloseArchive()
-        ToolStrip1.Enabled = True
+            Next
+            fi.WriteLine(":End")
+            fi.Close()
+            archive.AddFiles(String.Format("{0}DD5_Base_{1}.txt", OutputPah, CurrentVersion))
+        Finally
+            fi.Close()
+            archive.CloseArchive()
+            ToolStrip1.Enabled = True
+        End Try
 
         Return archive.FileName
 
@@ -665,7 +674,9 @@ Public Class CreateDD5Image
                     DistrebutFiles(TstripCBFileType.SelectedItem, FullFileName)
                 End If
             Case "All"
-                DistrebutFiles(TstripCBFileType.SelectedItem, FullFileName)
+                If FullFileName <> "" Then
+                    DistrebutFiles(TstripCBFileType.SelectedItem, FullFileName)
+                End If
         End Select
     End Sub
     Private Sub GetLastReleaseVersion()
