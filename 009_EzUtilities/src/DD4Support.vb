@@ -127,11 +127,12 @@ Public Class DD4Support
         End Select
 
 
+        If drv Is Nothing Then Exit Sub
         Dim DD4Utility As New SOLROTIA.DataType.DupliDisk5
         ' The command code sent to the unit is the item's position in the list built in
         ' ExecuteCommand, so inserting or reordering items there changes the codes sent.
         commandBuffer(0) = CBDD4Command.SelectedIndex
-        commandBuffer(1) = CBDD4SubCommand.SelectedIndex
+        If CBDD4SubCommand.SelectedIndex >= 0 Then commandBuffer(1) = CBDD4SubCommand.SelectedIndex
         commandBuffer(2) = drv.DD4DeviceInformation.DD4DeviceType
         commandBuffer(3) = protocol
         commandBuffer(4) = 0
@@ -147,10 +148,9 @@ Public Class DD4Support
 
                 Dim i As Integer
                 For i = 0 To TBPassword.Text.Length - 1
-                    ' Convert.ToByte(String) parses each character as a decimal number, so the
-                    ' character "7" stores 7 and any non-digit throws. The password starts at
-                    ' offset 7, after the header bytes.
-                    commandBuffer(7 + i) = Convert.ToByte(TBPassword.Text.Substring(i, 1))
+                    ' Convert.ToByte(Char) stores each character's code, so the character "7"
+                    ' stores 55. The password starts at offset 7, after the header bytes.
+                    commandBuffer(7 + i) = Convert.ToByte(TBPassword.Text.Chars(i))
                 Next
                 Status = SendSecurityCommand_A(drv.SymbolicName, commandBuffer(0), pDataBuffer(0))
             Case Else
