@@ -44,6 +44,7 @@ Public Class DLEdit
         Else
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Close()
+            Return DialogResult.Cancel
         End If
 
     End Function
@@ -55,11 +56,15 @@ Public Class DLEdit
     Private Sub BOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BOk.Click
         Select Case Me.Tag
             Case Is = "Add"
-                Dim s As Integer = EzUtilities.Utilities.DiskManager.DLEdit(0, CBAvalibleDriveLetters.Text, VolumeInfo.DeviceName)
+                If Me.RBAssignDriveLetter.Checked Then
+                    Dim s As Integer = EzUtilities.Utilities.DiskManager.DLEdit(0, CBAvalibleDriveLetters.Text, VolumeInfo.DeviceName)
+                End If
             Case Is = "Change"
                 ' The current letter is removed before the new one is assigned.
                 Dim h As Integer = EzUtilities.Utilities.DiskManager.DLEdit(1, VolumeInfo.DriveLetter, VolumeInfo.DeviceName)
-                Dim j As Integer = EzUtilities.Utilities.DiskManager.DLEdit(0, CBAvalibleDriveLetters.Text, VolumeInfo.DeviceName)
+                If Me.RBAssignDriveLetter.Checked Then
+                    Dim j As Integer = EzUtilities.Utilities.DiskManager.DLEdit(0, CBAvalibleDriveLetters.Text, VolumeInfo.DeviceName)
+                End If
         End Select
 
         ' Setting DialogResult closes the modal form and is what ShowDialog returns. A Tag other
