@@ -184,7 +184,7 @@ Partial Public Class DiskManagerWizard
         _RightVolumeBasePoint = NextSisterVolumeLabel.Location
 
         PositionTrackBarForVolumeLabel(LeftVolumeLabel.Size.Width, NextSisterVolumeLabel, volume)
-        Cursor.Position = PointToScreen(tbPartitionExpander.Location + Location + New Point(13, 13))
+        Cursor.Position = PointToScreen(tbPartitionExpander.Location + New Point(13, 13))
 
         ' Only the disk that holds this volume stays enabled while it is being resized.
         DisableNonActiveDiskGroupBoxes(GetDiskForVolumeLabel(LeftVolumeLabel).DiskIndex)
@@ -252,7 +252,7 @@ Partial Public Class DiskManagerWizard
                     ' Converts megabytes to bytes. For example, 100 MB gives 104,857,600 bytes.
                     Dim Size As ULong = NUpDownPartitionSize.Value * 1024 * 1024
                     Dim FileSystem As SOLROTIA.DataType.DataTypes.PartitionFormat
-                    If RBDoNotFormat.Checked Then
+                    If RBDoNotFormat.Checked AndAlso Not RBExtendedPartition.Checked Then
                         FileSystem = PartitionFormat.FAT16
                     ElseIf RBPrimaryPartition.Checked OrElse RBLogicalVolume.Checked Then
                         ' The combo text must equal the enum names, which is why
@@ -273,6 +273,9 @@ Partial Public Class DiskManagerWizard
                     VolumeCommand.PartitionLength = Size
                     ' Convert.ToByte throws OverflowException if the enum value is above 255.
                     VolumeCommand.PartitionType = Convert.ToByte(FileSystem)
+                    If RBAssignDriveLetter.Checked AndAlso Not RBExtendedPartition.Checked AndAlso CBAvalibleDriveLetters.Text <> "" Then
+                        VolumeCommand.DriveLetter = Asc(CBAvalibleDriveLetters.Text)
+                    End If
                     ' The starting offset and the size are passed both as arguments and inside
                     ' VolumeCommand.
                     Result = Utilities.DiskManager.Partition_Tools_A(VolumeInfo.DevicePath, "", VolumeInfo.offset, Size, VolumeCommand)
@@ -313,9 +316,14 @@ Partial Public Class DiskManagerWizard
 
         Select Case Me.Tag
             Case "Completing New Partition Wizard"
-                Me.Tag = "Format Partition"
                 btnDiskManagerNext.Text = "Next"
-                PanelFormatPartition.BringToFront()
+                If RBExtendedPartition.Checked Then
+                    Me.Tag = "Specify Partition Size"
+                    PanelSpecifyPartitionSize.BringToFront()
+                Else
+                    Me.Tag = "Format Partition"
+                    PanelFormatPartition.BringToFront()
+                End If
 
             Case "Format Partition"
                 Me.Tag = "Assign Drive Letter"
@@ -329,7 +337,7 @@ Partial Public Class DiskManagerWizard
             Case "Select Partition Type"
                 Me.Tag = "General Screen"
                 btnDiskManagerBack.Enabled = False
-                PanelDisksLayouts.BringToFront()
+                PanelCreatePartitionWizard.BringToFront()
             Case "Extend Partition"
                 LoadPanelManagePartitions()
             Case "Change Path"
@@ -360,6 +368,8 @@ Partial Public Class DiskManagerWizard
 
     Private Sub btnDiskManagerCancle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDiskManagerCancle.Click
         Select Case Me.Tag
+            Case "General Screen", "Select Partition Type", "Specify Partition Size", "Assign Drive Letter", "Format Partition", "Completing New Partition Wizard"
+                Me.Close()
             Case "Extend Partition"
                 LoadPanelManagePartitions()
             Case "Change Path"
