@@ -287,8 +287,8 @@ Partial Public Class DiskManagerWizard
     End Sub
 
     ''' <summary>
-    ''' Any exception here is swallowed, and the volume keeps whatever fields were set before the
-    ''' failure. The caller still adds that partly filled volume to the layout.
+    ''' Any exception here is passed on to the caller, so a partly filled volume is not added to
+    ''' the layout.
     ''' </summary>
     Private Sub FillInDeviceLayout(ByVal x As Int32, ByRef volume As EzUtilities.Utilities.Volume, ByRef disk As DiskDrive, ByVal Factor As Int32)
         Try
@@ -334,7 +334,7 @@ Partial Public Class DiskManagerWizard
                 volume.IsSystemVolume = If((volume.DriveLetter = String.Empty) OrElse (Not Environment.SystemDirectory.StartsWith(drivLet, StringComparison.OrdinalIgnoreCase)), False, True)
             End If
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
