@@ -24,9 +24,9 @@ Partial Public Class DiskManagerWizard
         Dim volumeLabel As New Infragistics.Win.Misc.UltraLabel
 
         For i As Integer = 0 To diskLayout.Controls.Count - 1
-            ' Each volume adds a header and a label with the same Right edge, so halving each
-            ' control's Right counts that edge once per volume.
-            startPoint += diskLayout.Controls.Item(i).Bounds.Right / 2
+            ' Each volume adds a header and a label with the same Right edge, so the furthest
+            ' Right edge is where the next volume starts.
+            startPoint = Math.Max(startPoint, diskLayout.Controls.Item(i).Bounds.Right)
         Next
 
         If volume.InExtendedPartition Then
