@@ -95,7 +95,7 @@ Public Class DupliDisk5_Products_Selector
         SetFactoryValues = ControlToolStripMenuItem.DropDownItems.Add("Set Factory Values")
         SetFactoryValues.DropDownItems.Add("Setting 1", Nothing, AddressOf SetFactoryDefualtSetting)
         SetFactoryValues.DropDownItems.Add("Setting 2", Nothing, AddressOf SetFactoryDefualtSetting)
-        SetFactoryValues.DropDownItems.Add("Setting 2", Nothing, AddressOf SetFactoryDefualtSetting)
+        SetFactoryValues.DropDownItems.Add("Setting 3", Nothing, AddressOf SetFactoryDefualtSetting)
 
         ControlToolStripMenuItem.DropDownItems.Add("ReBoot", Nothing, AddressOf UtilityCommnads)
         ControlToolStripMenuItem.DropDownItems.Add("LCD Control", Nothing, AddressOf UtilityCommnads)
@@ -221,6 +221,9 @@ Public Class DupliDisk5_Products_Selector
 
     End Sub
     Private Sub BtnConfigure_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnConfigure.Click
+
+        ' Wait until a product line is picked; a -1 index cannot be packed into the value.
+        If CBProductLine.SelectedIndex < 0 Then Exit Sub
 
         Dim SetCategory As UInt16
         SetCategory = CBCategory.SelectedIndex + (CBProductLine.SelectedIndex * &H100)
