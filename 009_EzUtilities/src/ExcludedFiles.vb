@@ -12,6 +12,7 @@ Public Class ExcludedFiles
     ''' This is the starting folder of the specific-file dialog opened by the Add button.
     ''' </summary>
     Public InitialDirectory As String = "E:\Program Files\SOLROTIA\EzBackup 5.0"
+    Private ExclutionSaveFailed As Boolean
 
     ''' <summary>
     ''' Only List(Of String), String and String() may be deserialized. Any other type throws, and
@@ -52,11 +53,11 @@ Public Class ExcludedFiles
         Try
 
             If File.Exists(MyExcludedFile) Then
-                Dim stream As Stream = New FileStream(MyExcludedFile, FileMode.Open, FileAccess.ReadWrite)
+                Using stream As Stream = New FileStream(MyExcludedFile, FileMode.Open, FileAccess.ReadWrite)
 
-                ' The deserialized list replaces the caller's list through ByRef.
-                array = DirectCast(bformatter.Deserialize(stream), List(Of String))
-                stream.Close()
+                    ' The deserialized list replaces the caller's list through ByRef.
+                    array = DirectCast(bformatter.Deserialize(stream), List(Of String))
+                End Using
             End If
 
         Catch er As Exception
@@ -75,6 +76,7 @@ Public Class ExcludedFiles
             bformatter.Serialize(stream, array)
             stream.Close()
         Catch er As Exception
+            ExclutionSaveFailed = True
 
         End Try
     End Sub
@@ -132,8 +134,8 @@ Public Class ExcludedFiles
                     If ExcludeFolderBrowserDialog.SelectedPath <> "" Then
                         ' Folders are stored with a trailing backslash, so "C:\Temp" becomes
                         ' "C:\Temp\". The duplicate check uses the same form.
-                        If Not ExcludeFilesList.Items.Contains(ExcludeFolderBrowserDialog.SelectedPath + "\") Then
-                            ExcludeFilesList.Items.Add(ExcludeFolderBrowserDialog.SelectedPath + "\")
+                        If Not ExcludeFilesList.Items.Contains(ExcludeFolderBrowserDialog.SelectedPath.TrimEnd("\"c) + "\") Then
+                            ExcludeFilesList.Items.Add(ExcludeFolderBrowserDialog.SelectedPath.TrimEnd("\"c) + "\")
                             ExcludeFiles_Save.Enabled = True
                         End If
                     End If
@@ -184,6 +186,7 @@ Public Class ExcludedFiles
 
         ' This switches on the Tag rather than the option value, so items are written to the list
         ' they were loaded from.
+        ExclutionSaveFailed = False
         Select Case ExcludeFilesList.Tag
             Case "Directories"
                 DirectoriesExclutionList.Clear()
@@ -204,6 +207,10 @@ Public Class ExcludedFiles
                 Next
                 SaveExclutionDataList("Exclude_Files_Extension.dat", FilesExtentionExclutionList)
         End Select
+        If ExclutionSaveFailed Then
+            MsgBox("The exclusion list could not be saved.")
+            Exit Sub
+        End If
         ExcludeFiles_Save.Enabled = False
         ' This tag makes the closing handler show the restart notice.
         ExcludeFiles_Save.Tag = "Reboot"
@@ -258,15 +265,14 @@ Public Class ExcludedFiles
                 ExcludeFolderBrowserDialog.ShowNewFolderButton = False
                 If ExcludeFolderBrowserDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     If ExcludeFolderBrowserDialog.SelectedPath <> "" Then
-                        If Not ExcludeFilesList.Items.Contains(ExcludeFolderBrowserDialog.SelectedPath) Then
-                            ExcludeFilesList.Items.Add(ExcludeFolderBrowserDialog.SelectedPath)
+                        If Not ExcludeFilesList.Items.Contains(ExcludeFolderBrowserDialog.SelectedPath.TrimEnd("\"c) + "\") Then
+                            ExcludeFilesList.Items.Add(ExcludeFolderBrowserDialog.SelectedPath.TrimEnd("\"c) + "\")
                             ExcludeFiles_Save.Enabled = True
                         End If
                     End If
                 End If
             Case "Specific File"
-                ExcludeOpenFileDialog.ShowDialog()
-                If ExcludeOpenFileDialog.FileName <> "" Then
+                If ExcludeOpenFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK AndAlso ExcludeOpenFileDialog.FileName <> "" Then
                     If Not ExcludeFilesList.Items.Contains(ExcludeOpenFileDialog.FileName) Then
                         ExcludeFilesList.Items.Add(ExcludeOpenFileDialog.FileName)
                         ExcludeFiles_Save.Enabled = True
