@@ -37,6 +37,7 @@ Public Class FileDuplicator
     Private ShowWizard As Boolean = False
     Private CurrentFile As Integer
     Private totalFileCount As Integer
+    Public Shared CancelRequested As Boolean = False
     ''' <summary>
     ''' Steps run in this order: copy partition layout, rescan, give letters to unlettered source
     ''' volumes, rescan, format target volumes, copy each volume, copy hives, change disk signature,
@@ -47,6 +48,7 @@ Public Class FileDuplicator
 
         Dim SourceDrive As SOLROTIA.DataType.DiskDrive = parameters.Source
         Dim TargetDrive As SOLROTIA.DataType.DiskDrive = parameters.Target
+        CancelRequested = False
 
         Try
             ' Removal policy is switched to Performance for the copy and set back from
@@ -111,6 +113,12 @@ Public Class FileDuplicator
         Application.DoEvents()
         Me.drivesList = SOLROTIA.DataType.DiskDrive.GetDiskDrives(SOLROTIA.DataType.Enums.ProductsType.EzClone, True)
         For Each drive As SOLROTIA.DataType.DiskDrive In Me.drivesList
+            If drive.Guid = SourceDrive.Guid Then
+                SourceDrive = drive
+                Exit For
+            End If
+        Next
+        For Each drive As SOLROTIA.DataType.DiskDrive In Me.drivesList
             If drive.Guid = TargetDrive.Guid Then
                 TargetDrive = drive
                 Exit For
@@ -143,7 +151,7 @@ Public Class FileDuplicator
             CurrentFile = 0
             totalFileCount = 0
 
-            If sourceDriveLetter <> "" Then
+            If sourceDriveLetter <> "" AndAlso targetDriveLetter <> "" Then
                 Me.EzFilesDuplicator.WorkerSupportsCancellation = True
                 ' Argument format is "source@target". The DoWork handler splits it on '@'.
                 Me.EzFilesDuplicator.RunWorkerAsync(String.Format("{0}@{1}", sourceDriveLetter, targetDriveLetter))
@@ -154,9 +162,27 @@ Public Class FileDuplicator
                     parameters.FileInProgress = FileInProgress
                     parameters.ProgressStatus = String.Format("File: {0} Out Of {1}", CurrentFile, totalFileCount)
 
-                    ' On cancel this returns at once, so added drive letters stay and the removal
-                    ' policy is not restored.
+                    ' On cancel the worker is stopped, added drive letters are removed and the
+                    ' removal policy is restored before returning.
                     If parameters.Cancelled Then
+                        CancelRequested = True
+                        Me.EzFilesDuplicator.CancelAsync()
+                        Do While Me.EzFilesDuplicator.IsBusy
+                            Application.DoEvents()
+                        Loop
+                        For Each drive As String In arr
+                            Try
+                                Dim driveInfo() As String = drive.Split("@")
+                                Status = DLEdit(1, driveInfo(0).Substring(0, 1), driveInfo(1))
+                            Catch ex As Exception
+
+                            End Try
+                        Next
+                        Try
+                            SOLROTIA.DataType.DiskDrive.SetDriveRemovalPolicy(TargetDrive, Me.OriginalTagetDriveRemovalPolicy)
+                        Catch ex As Exception
+
+                        End Try
                         Me.EzFilesDuplicator.Dispose()
                         Return True
                     End If
@@ -251,13 +277,6 @@ Public Class FileDuplicator
             For Each mydir As String In System.IO.Directory.GetDirectories(SourceVol)
                 Try
                     GetAllFilesInSubDirectories(DuplicationProgress, FileInProgress, mydir, TargetVol, "Duplication", CurrentFile, totalFileCount)
-                    For Each file As String In System.IO.Directory.GetFiles(mydir)
-                        Try
-                            StartFileDuplication(DuplicationProgress, FileInProgress, file, TargetVol, CurrentFile, totalFileCount)
-                        Catch ex As Exception
-                            Continue For
-                        End Try
-                    Next
                 Catch ex As Exception
                     WriteToLog("DuplicateAllFiles(2): " & ex.Message)
                     Continue For
@@ -313,6 +332,9 @@ Public Class FileDuplicator
     Private Sub StartFileDuplication(ByRef DuplicationProgress As Integer, ByRef FileInProgress As String, ByVal SourceFile As String, ByVal TargetVol As String, ByRef CurrentFile As Integer, ByRef totalFileCount As Integer)
         ' Case-insensitive match anywhere in the path, so every file under a recycle bin folder is
         ' skipped.
+        If CancelRequested Then
+            Return
+        End If
         If SourceFile.ToLower().Contains("recycle.bin") Then
             Return
         End If
@@ -340,11 +362,10 @@ Public Class FileDuplicator
                 TargetFile = TargetFile.Replace(".LOG", "")
             End If
             Dim att As System.IO.FileAttributes = System.IO.File.GetAttributes(SourceFile) ' Remember to check for Hidden File!
-            ' A hidden file adds one to both the count and the total. For example, 5 copied out of
-            ' 10 with one hidden gives 5 × 100 / 11 = 45.45, stored as 45.
+            ' A hidden file adds one to the count and to HiddenFilesCopied. The total already
+            ' includes it.
             If (att And System.IO.FileAttributes.Hidden) <> 0 Then
                 Me.HiddenFilesCopied += 1
-                totalFilesCount += 1
                 FilesCopied += 1
             Else
                 FilesCopied += 1
@@ -440,6 +461,7 @@ Public Class FileDuplicator
     ''' nothing. File and subfolder errors are logged and the walk continues.
     ''' </summary>
     Private Sub GetAllFilesInSubDirectories(ByRef DuplicationProgress As Integer, ByRef FileInProgress As String, ByVal subDirectory As String, ByVal TargetVol As String, ByVal Fun As String, ByRef CurrentFile As Integer, ByRef totalFileCount As Integer)
+        If CancelRequested Then Return
         If System.IO.Directory.Exists(subDirectory) Then
             Dim targetDir As String = subDirectory.Replace(subDirectory.Substring(0, 3), TargetVol)
             If Not System.IO.Directory.Exists(targetDir) Then
@@ -605,8 +627,9 @@ Public Class FileDuplicator
                 End If
             Next
 
-            If bootVolume = "" OrElse targetvol = "" Then Return
-            BackupRegitryKey(targetvol)
+            If bootVolume <> "" AndAlso targetvol <> "" Then
+                BackupRegitryKey(targetvol)
+            End If
         Catch ex As Exception
             WriteToLog("Error in System State Backup: " & ex.Message)
         End Try
