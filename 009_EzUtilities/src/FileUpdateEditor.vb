@@ -54,7 +54,7 @@ Public Class FileUpdateEditor
         TSItem = CType(sender, ToolStripMenuItem)
         Dim Args() As String
         ' Tag format is "Action@Name": Args(0) is the action, Args(1) the selected file name.
-        Args = TSItem.Tag.ToString.Split("@")
+        Args = TSItem.Tag.ToString.Split(New Char() {"@"c}, 2)
         Dim List As SOLROTIA.DataType.DataTypes.EzUpdatesInfo
         List = LBUdateFileList.Tag
         Select Case Args(0)
