@@ -434,6 +434,8 @@ Partial Public Class FilesOpertaion
 
         Catch ex As Exception
 
+        Finally
+            If SR IsNot Nothing Then SR.Close()
         End Try
     End Sub
 
