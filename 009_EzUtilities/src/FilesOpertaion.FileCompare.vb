@@ -47,6 +47,7 @@ Partial Public Class FilesOpertaion
         Dim TargetFile As String = ""
 
         LogFile.WriteLine("File Search Start At -> " & Now & vbCrLf)
+        Try
 
         'Get Files in Root Folder
         For Each CurrentFile As String In Directory.GetFiles(Task.Folder1)
@@ -75,7 +76,6 @@ Partial Public Class FilesOpertaion
                     Task.TBActivty.Text = CurrentFile
                     Application.DoEvents()
                     TargetFile = CurrentFile.Replace(CurrentFile.Substring(0, 3), Task.Folder2.Substring(0, 3))
-                    If Not File.Exists(TargetFile) Then LogFile.WriteLine(TargetFile)
                 Next
 
             Catch ex As Exception
@@ -92,7 +92,9 @@ Partial Public Class FilesOpertaion
             Wow64RevertWow64FsRedirection(oldValue)
         End If
 
-        LogFile.Close()
+        Finally
+            LogFile.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -497,9 +499,12 @@ Partial Public Class FilesOpertaion
             If ViewInfo.Offset > ViewInfo.MaxCapacity Then Exit Sub
             If ViewInfo.Offset < ViewInfo.MaxCapacity Then
                 ViewInfo.DataSizeToView = ViewInfo.MaxCapacity - ViewInfo.Offset
-            Else
+            ElseIf ViewInfo.Offset >= ViewInfo.DataSize Then
                 ViewInfo.Offset = ViewInfo.Offset - ViewInfo.DataSize
                 ViewInfo.DataSizeToView = ViewInfo.DataSize
+            Else
+                ViewInfo.Offset = 0
+                ViewInfo.DataSizeToView = ViewInfo.MaxCapacity
             End If
         Else
             ViewInfo.DataSizeToView = ViewInfo.DataSize
@@ -529,14 +534,14 @@ Partial Public Class FilesOpertaion
         Dim UDR As UltraDataRow
         UDS = ViewInfo.UDSHexData
         Value = ViewInfo.Offset
-        ' With DataSizeToView 512, 511 / 16 = 31.94, which is rounded to 32 rows. With 24, 23 / 16
-        ' = 1.44, which gives 1 row.
+        ' With DataSizeToView 512 this gives 32 rows. With 24 it gives 2 rows, the last one
+        ' partial.
         Datasize = CInt(ViewInfo.DataSizeToView - 1)
         Columns = 16
         ' A row is always 16 bytes. GridSize 0 to 3 splits it into 16, 8, 4 or 2 cells of 1, 2, 4
         ' or 8 bytes.
         ViewInfo.Columns = Columns >> ViewInfo.GridSize
-        TotalRows = Datasize / Columns
+        TotalRows = (Datasize + Columns) \ Columns
         ViewInfo.AsciiData = ""
         UDS.Rows.Clear()
         For RowIndex = 0 To TotalRows - 1
@@ -559,6 +564,7 @@ Partial Public Class FilesOpertaion
                 ' The incoming offset argument is overwritten. Buffer indices start at the
                 ' buffer's first byte, so row 3 begins at index 48.
                 offset = CULng(RowIndex * Columns)
+                If offset + ((iColumns + 1) << ViewInfo.GridSize) > ViewInfo.DataSizeToView Then Exit For
                 Select Case ViewInfo.GridSize
                     Case 0
                         ByteIndex = Buffer(offset + iColumns)
