@@ -631,6 +631,7 @@ Partial Public Class FilesOpertaion
         If cls_Cell.Column.Key = "Offset" Then ' is address column then 
 
             e.Cancel = True
+            Exit Sub
 
         End If
 
