@@ -103,9 +103,13 @@ Partial Public Class FilesOpertaion
         book.id = CStr(x.Tag)
         book.rowIndex = row.Index
         book.cellIndex = x.Column.Index
-        ' The cell text is parsed as base 16. It must be hex that fits in 32 bits, or Convert
-        ' throws.
-        book.value = Convert.ToUInt32(CStr(x.Value), 16)
+        ' The cell text is parsed as base 16. A value past 32 bits cancels the menu.
+        Try
+            book.value = Convert.ToUInt32(CStr(x.Value), 16)
+        Catch ex As OverflowException
+            e.Cancel = True
+            Exit Sub
+        End Try
 
         ' The menu items below carry only the view in Tag, so the clicked cell's bookmark is kept
         ' on the view.
@@ -335,7 +339,7 @@ Partial Public Class FilesOpertaion
 
     Private Sub LBFile2BookMarks_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LBFile2BookMarks.DoubleClick
 
-        Dim viewInfo As VolumeInformation = CType(LBFile2BookMarks.Tag, VolumeInformation)
+        Dim viewInfo As VolumeInformation = ViewInfo2
 
         HighLightSelectedBookMark(viewInfo)
     End Sub
@@ -625,12 +629,17 @@ Partial Public Class FilesOpertaion
 
         Me.FileToolStripMenuItem.Tag = Category
 
-        key1 = key1.OpenSubKey("Software\SOLROTIA\HexEditor\Recent Files\", True)
+        key1 = key1.OpenSubKey("Software\SOLROTIA\HexEditor\Recent Files\", False)
+        If key1 Is Nothing Then Exit Sub
 
-        Dim subKey As RegistryKey = key1.OpenSubKey(Category, True)
+        Dim subKey As RegistryKey = key1.OpenSubKey(Category, False)
 
         ' With no key for this category, the menu stays empty because it was cleared above.
-        If subKey Is Nothing Then Exit Sub
+        If subKey Is Nothing Then
+            key1.Close()
+            Exit Sub
+        End If
+        subKey.Close()
 
         key2 = key1.OpenSubKey(Category, False)
 
