@@ -54,8 +54,12 @@ Partial Public Class FilesOpertaion
         Dim SourceExtension As String = Path.GetExtension(SourceFile)
         ' Only the bare file name is preset; the folder comes from the dialog itself.
         Dim TargetFile As String = String.Format("{0}{1}{2}", SourceFileName, "_Duplicated_", SourceExtension)
+        Dim PreviousTargetFile As String = SaveFileDialog1.FileName
         SaveFileDialog1.FileName = TargetFile
-        If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.Cancel Then Return
+        If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+            SaveFileDialog1.FileName = PreviousTargetFile
+            Return
+        End If
         CBDuplicatedFile.Text = SaveFileDialog1.FileName
         Application.DoEvents()
         Dim TargetFileExists As Boolean = File.Exists(SaveFileDialog1.FileName)
@@ -252,6 +256,11 @@ Partial Public Class FilesOpertaion
             TargetFile = file.Replace(DisposePath, TargetFolder.Substring(0, 3))
             Directory.CreateDirectory(Path.GetDirectoryName(TargetFile))
             IsFileDuplicated = DuplicateFile(SourceFile, TargetFile, AddressOf FileDuplication_Progress)
+            If IsFileDuplicated = 38 Then
+                System.IO.File.Copy(SourceFile, TargetFile, True)
+            ElseIf IsFileDuplicated <> 0 Then
+                MsgBox("Error Duplicating -> " & SourceFile & " -> " & IsFileDuplicated)
+            End If
         Next
         subFolders = Directory.GetDirectories(SourceFolder)
         For Each folder In subFolders
@@ -280,6 +289,11 @@ Partial Public Class FilesOpertaion
             TargetFile = file.Replace(DisposePath, TargetFolder.Substring(0, 3))
             Directory.CreateDirectory(Path.GetDirectoryName(TargetFile))
             IsFileDuplicated = DuplicateFile(SourceFile, TargetFile, AddressOf FileDuplication_Progress)
+            If IsFileDuplicated = 38 Then
+                System.IO.File.Copy(SourceFile, TargetFile, True)
+            ElseIf IsFileDuplicated <> 0 Then
+                MsgBox("Error Duplicating -> " & SourceFile & " -> " & IsFileDuplicated)
+            End If
         Next
         subFolders = Directory.GetDirectories(SourceFolder)
         For Each folder As String In subFolders
