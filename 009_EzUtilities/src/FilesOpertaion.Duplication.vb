@@ -253,6 +253,7 @@ Partial Public Class FilesOpertaion
     Private WithEvents EzFileCopy As System.ComponentModel.BackgroundWorker
     Private WithEvents EzDiskCopy As System.ComponentModel.BackgroundWorker
     Private WithEvents DataMigrationWorker As System.ComponentModel.BackgroundWorker
+    Private _fileCopyError As Exception
 
     Private Sub UBStart_VolumeDuplication()
         Dim sourceVol As String
@@ -308,6 +309,7 @@ Partial Public Class FilesOpertaion
         End Try
 
         'Start
+        _fileCopyError = Nothing
         EzFileCopy.RunWorkerAsync(String.Format("{0}@{1}", CBSourceVolume.Text, _
                                   Me.CBBackupVolume.Text))
         ' This loop runs on the UI thread and polls the fields the worker updates. DoEvents keeps
@@ -330,8 +332,13 @@ Partial Public Class FilesOpertaion
             Application.DoEvents()
 
         End While
-        frmEzbMsgBox.ShowEzbMsgBox("Duplication Successfully Completed", _
-            frmEzbMsgBox.EzbMsgBoxButtons.OKOnly, "Volume Duplication")
+        If _fileCopyError IsNot Nothing Then
+            frmEzbMsgBox.ShowEzbMsgBox("Duplication failed: " & _fileCopyError.Message, _
+                frmEzbMsgBox.EzbMsgBoxButtons.OKOnly, "Volume Duplication")
+        Else
+            frmEzbMsgBox.ShowEzbMsgBox("Duplication Successfully Completed", _
+                frmEzbMsgBox.EzbMsgBoxButtons.OKOnly, "Volume Duplication")
+        End If
         PanelVolumeDuplicationProgress.Visible = False
         UBStart.Text = "Duplicate"
 
@@ -367,7 +374,7 @@ Partial Public Class FilesOpertaion
 
 
     Private Sub CBDuplicateVolume1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        ViewInfo1.ugr = ugrFile2
+        ViewInfo1.ugr = ugrFile1
         ViewInfo1.UDSHexData = UDSHexData_1
         ViewInfo1.buffer = DiskDataBuffer_A
         ViewInfo1.ListBox = LBDriveInfo_1
@@ -407,6 +414,10 @@ Partial Public Class FilesOpertaion
         Duplicator.DuplicateAllFiles(DuplicationProgress, FileInProgress, SourceVol, Target, ShowWizard, CurrentFile, totalFileCount)
     End Sub
 
+    Private Sub EzFileCopy_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles EzFileCopy.RunWorkerCompleted
+        _fileCopyError = e.Error
+    End Sub
+
     Public Function GetPerferncenValue(ByVal Preference As String, ByVal Name As String) As String
         Dim K As RegistryKey = Registry.LocalMachine
         Dim sValue As String
@@ -416,9 +427,8 @@ Partial Public Class FilesOpertaion
         sSubKey = Registry.LocalMachine
         Try
             ' read value
-            If (Not (K.OpenSubKey("Software\SOLROTIA\HexEditor\\Preferences", False) Is Nothing)) Then
-
-                sSubKey = K.OpenSubKey("Software\SOLROTIA\HexEditor\\Preferences", True)
+            sSubKey = K.OpenSubKey("Software\SOLROTIA\HexEditor\\Preferences", False)
+            If (Not (sSubKey Is Nothing)) Then
                 ' A missing value gives Nothing, which CStr turns into an empty string, so callers
                 ' can call ToLower on the result.
                 sValue = CStr(sSubKey.GetValue(Name))
