@@ -25,7 +25,7 @@ Partial Public Class FilesOpertaion
             Case Enums.RequestPhase.CreateImage
                 ProgressStatus = String.Format("Creating image of volume - ({0})", vl)
             Case Enums.RequestPhase.Restore
-                ProgressStatus = String.Format("Creating image of volume - ({0})", vl)
+                ProgressStatus = String.Format("Restoring volume - ({0})", vl)
         End Select
 
        
