@@ -26,10 +26,10 @@ Public Class FormatVolume
 
                 Case Windows.Forms.DialogResult.Cancel
 
-                    Exit Function
+                    Return Windows.Forms.DialogResult.Cancel
                 Case Else
 
-                    Exit Function
+                    Return Windows.Forms.DialogResult.Cancel
             End Select
             Hide()
             Volume.PartionFormat = CBSystemType.Text
@@ -43,15 +43,22 @@ Public Class FormatVolume
             Do Until FormatingVolume.IsBusy = False
                 Application.DoEvents()
             Loop
+            Return Windows.Forms.DialogResult.OK
 
         End If
+        Return Windows.Forms.DialogResult.Cancel
     End Function
 
  
     Private WithEvents FormatingVolume As New BackgroundWorker
     Private Sub SubFormatingVolume_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles FormatingVolume.DoWork
         Dim Volume As Volume = e.Argument
-        FormatVolume(Volume, AddressOf Me.FormatingVolumeProgress)
+        e.Result = FormatVolume(Volume, AddressOf Me.FormatingVolumeProgress)
+    End Sub
+    Private Sub SubFormatingVolume_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles FormatingVolume.RunWorkerCompleted
+        If e.Error IsNot Nothing OrElse CType(e.Result, ReturnCodes) <> ReturnCodes.SUCCESS Then
+            MsgBox("The volume could not be formatted.", MsgBoxStyle.Critical, Text)
+        End If
     End Sub
     ''' <summary>
     ''' This is called on the worker thread, so any control update here needs Invoke.
@@ -79,7 +86,7 @@ Public Class FormatVolume
     ''' the /V:"..." argument early.
     ''' </summary>
     Public Function FormatVolume(ByRef Volume As Utilities.Volume, ByVal progressCallback As UpdateFormatProgressDlgt) As ReturnCodes
-        Dim procInfo As New Process
+        Using procInfo As New Process
         Dim outputStr As String = ""
         Dim line As String = ""
         Dim cutString As String
@@ -191,6 +198,7 @@ Public Class FormatVolume
             Return ReturnCodes.FAILURE
 
         End If
+        End Using
     End Function
 
     Private Sub BOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BOk.Click
