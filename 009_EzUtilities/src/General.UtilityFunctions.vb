@@ -104,7 +104,7 @@ Partial Public Class General
                 Dim Vd As New VhdWizard
                 Vd.Show()
             Case "Explorer"
-                Process.Start("F:\")
+                Process.Start("explorer.exe")
 
             Case "Request Feature"
 
@@ -137,9 +137,12 @@ Partial Public Class General
                 End If
 
                 Dim binaryFormatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-                Dim fileStream As System.IO.FileStream = New System.IO.FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.ReadWrite)
-                Dr = CType(binaryFormatter.Deserialize(fileStream), List(Of SOLROTIA.DataType.DiskDrive))
-                fileStream.Close()
+                Dim fileStream As System.IO.FileStream = New System.IO.FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read)
+                Try
+                    Dr = CType(binaryFormatter.Deserialize(fileStream), List(Of SOLROTIA.DataType.DiskDrive))
+                Finally
+                    fileStream.Close()
+                End Try
 
         End Select
 
@@ -176,7 +179,7 @@ Partial Public Class General
         CBBackupVolume.Items.Clear()
         For Each Drivde As System.IO.DriveInfo In DriveInfo.GetDrives()
 
-            MsgBox("vol " & Drivde.Name)
+            WriteToLog("vol " & Drivde.Name)
 
             If Drivde.DriveType <> System.IO.DriveType.CDRom AndAlso Drivde.DriveType <> System.IO.DriveType.Removable Then
 
@@ -199,6 +202,8 @@ Partial Public Class General
             WriteToLog(Now & "System State ->  Wow64DisableWow64FsRedirection")
             Wow64DisableWow64FsRedirection(lngOldValue)
         End If
+
+        Try
 
         For Each File As String In Directory.GetFiles(SourceVol)
             Try
@@ -224,10 +229,12 @@ Partial Public Class General
             End Try
         Next
 
+        Finally
         If IsWow64 Then
             WriteToLog(Now & "System State ->  Wow64RevertWow64FsRedirection")
             Wow64RevertWow64FsRedirection(lngOldValue)
         End If
+        End Try
 
     End Sub
 
