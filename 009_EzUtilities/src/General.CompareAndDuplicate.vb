@@ -9,6 +9,8 @@ Imports System.Math
 Partial Public Class General
     Inherits System.Windows.Forms.Form
 
+    Private FailedFilesToolTip As New ToolTip()
+
     Public Sub ComapreAllFiles(ByVal SourceVol As String, ByVal TargetVol As String)
 
         TotalFilesCopied = 0
@@ -36,7 +38,7 @@ Partial Public Class General
                 StartFileCompare(s, TargetVol)
 
             Catch ex As Exception
-
+                WriteToLog("ComapreAllFiles(1): " & ex.Message)
             End Try
 
         Next s
@@ -47,18 +49,8 @@ Partial Public Class General
 
                 GetAllFilesInSubDirectories(d, TargetVol, "Compare")
 
-                Dim f As String
-                For Each f In Directory.GetFiles(d)
-                    Try
-                        StartFileCompare(f, TargetVol)
-                    Catch ex As Exception
-
-                    End Try
-
-                Next f
-
             Catch ex As Exception
-
+                WriteToLog("ComapreAllFiles(2): " & ex.Message)
             End Try
         Next d
 
@@ -108,7 +100,6 @@ Partial Public Class General
 
     Private Sub GetListOfAllMissingFiles(ByVal Direction As String, ByVal SourceVol As String, ByVal TargetVol As String)
         Dim sw As StreamWriter = Nothing
-        Dim wow64 As Long
 
         Dim TargetFileName As String = ""
 
@@ -121,6 +112,7 @@ Partial Public Class General
         End Select
 
 
+        Try
         ''-----------------------------------
         '' Wrtes the start time of the file search
         sw.WriteLine("File Search Start At -> " & Now() & vbNewLine)
@@ -147,30 +139,15 @@ Partial Public Class General
             Try
                 SearchAllFilesInSubDirectories(d, TargetVol, sw)
 
-                Dim f As String
-                For Each f In Directory.GetFiles(d)
-                    TargetFileName = f.Replace(f.Substring(0, 3), TargetVol.Substring(0, 3))
-
-                    If System.IO.File.Exists(TargetFileName) = False Then
-                        sw.WriteLine(TargetFileName)
-                    End If
-
-
-                Next f
-
             Catch ex As Exception
                 sw.WriteLine(TargetFileName)
                 sw.WriteLine(ex.Message)
             End Try
         Next d
 
-
-        If IsWow64 = True Then
-            WriteToLog(Now & "System State ->  Wow64RevertWow64FsRedirection")
-            Wow64RevertWow64FsRedirection(wow64)
-        End If
-
-        sw.Close()
+        Finally
+            sw.Close()
+        End Try
 
     End Sub
 
@@ -207,7 +184,8 @@ Partial Public Class General
             Try
                 SearchAllFilesInSubDirectories(d, TargetVol, LogFile)
             Catch ex As Exception
-
+                LogFile.WriteLine(d)
+                LogFile.WriteLine(ex.Message)
             End Try
         Next d
 
@@ -248,7 +226,7 @@ Partial Public Class General
         End Try
 
         Try
-            If File.GetAttributes(SorceFile) = FileAttributes.Hidden Then
+            If (File.GetAttributes(SorceFile) And FileAttributes.Hidden) = FileAttributes.Hidden Then
                 LogHiddenFile(SorceFile)
                 TotalHiddenFiles += 1
                 LabelHiddenFiles.Text = TotalHiddenFiles
@@ -554,7 +532,7 @@ Partial Public Class General
     Private Sub ListBoxFailedFiles_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBoxFailedFiles.SelectedIndexChanged
         Dim FileName As String
 
-        Dim ToolTip1 As New ToolTip()
+        Dim ToolTip1 As ToolTip = FailedFilesToolTip
 
         FileName = ListBoxFailedFiles.SelectedItem
 
@@ -639,14 +617,19 @@ Partial Public Class General
 
         'Open the file to read from.
         tr = File.OpenText(OpenFileDialog1.FileName)
+        Try
         LBSkippedFiles.Items.Clear()
 
         Do While tr.Peek <> -1
             TargetFileName = tr.ReadLine
-            LBSkippedFiles.Items.Add(TargetFileName.Replace(TargetFileName.Substring(0, 3), CBFilePath.Text.Substring(0, 3)))
+            If TargetFileName.Length >= 3 AndAlso Not TargetFileName.StartsWith("File Search Start At -> ") Then
+                LBSkippedFiles.Items.Add(TargetFileName.Replace(TargetFileName.Substring(0, 3), CBFilePath.Text.Substring(0, 3)))
+            End If
         Loop
 
-        tr.Close()
+        Finally
+            tr.Close()
+        End Try
 
         If LBSkippedFiles.Items.Count = 0 Then Exit Sub
 
