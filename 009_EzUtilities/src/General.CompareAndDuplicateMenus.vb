@@ -75,7 +75,7 @@ Partial Public Class General
 
     Private Sub CBConfigurationFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBConfigurationFile.Click
         Dim binFormatter As New BinaryFormatter
-        Dim fs As FileStream
+        Dim fs As FileStream = Nothing
         Dim config As ConfigurationSetting.EzConfiguration
         OpenFileDialog1.CheckFileExists = True
         OpenFileDialog1.CheckPathExists = True
@@ -90,8 +90,11 @@ Partial Public Class General
             fs = New FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.ReadWrite)
             config = binFormatter.Deserialize(fs)
 
-            fs.Close()
         Catch ex As Exception
+            MsgBox("Error Reading Configuration File -> " & ex.Message)
+            Exit Sub
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
         LBConfigurationItems.Items.Clear()
@@ -165,6 +168,7 @@ Partial Public Class General
             Case "Folder Path"
                 If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
                 CBFile1.Items.Add(FolderBrowserDialog1.SelectedPath)
+                CBTargetVolume.Items.Clear()
                 For Each chooseDrive In DriveInfo.GetDrives
                     If chooseDrive.DriveType = DriveType.Fixed Then
                         If chooseDrive.Name <> FolderBrowserDialog1.SelectedPath.Substring(0, 3) Then
@@ -318,7 +322,7 @@ Partial Public Class General
         Dim OldState As Long
 
         TotalFilesCopied = 0
-        srcVol = SourcePath.Substring(0, 3)
+        srcVol = TargetPath.Substring(0, 3)
         If IsWow64 Then
             WriteToLog(Now & "System State ->  Wow64DisableWow64FsRedirection")
             Wow64DisableWow64FsRedirection(OldState)
@@ -466,7 +470,7 @@ Partial Public Class General
 
         For Each fileI As String In Directory.GetFiles(Source)
             Dim fileI_ As String = fileI
-            Dim fileT As String = fileI.Replace(PathSouce, Target.Substring(0, 3))
+            Dim fileT As String = fileI.Replace(PathSouce, Target.TrimEnd("\"c) & "\")
             Directory.CreateDirectory(Path.GetDirectoryName(fileT))
 
             Status = DuplicateFile(fileI_, fileT, AddressOf FileDuplication_Progress)
@@ -482,7 +486,7 @@ Partial Public Class General
 
     Private Sub DulicateCurrentFolder(ByVal SourceFolder As String, ByVal TargetFolder As String, ByVal DisposePath As String)
 
-        Dim TargetFolder_ As String = SourceFolder.Replace(DisposePath, TargetFolder.Substring(0, 3))
+        Dim TargetFolder_ As String = SourceFolder.Replace(DisposePath, TargetFolder.TrimEnd("\"c) & "\")
 
 
         If Directory.Exists(TargetFolder_) = False Then
@@ -495,11 +499,11 @@ Partial Public Class General
 
         For Each File As String In Directory.GetFiles(SourceFolder)
             Dim file_ As String = File
-            Dim copTo As String = File.Replace(DisposePath, TargetFolder.Substring(0, 3))
+            Dim copTo As String = File.Replace(DisposePath, TargetFolder.TrimEnd("\"c) & "\")
             Directory.CreateDirectory(Path.GetDirectoryName(copTo))
 
             Status = DuplicateFile(file_, copTo, AddressOf FileDuplication_Progress)
-            ListBoxFailedFiles_.Items.Add(copTo)
+            If Status <> 0 Then ListBoxFailedFiles_.Items.Add(copTo)
 
 
         Next
@@ -550,6 +554,7 @@ Partial Public Class General
 
                 Items = strs.ReadLine.ToString()
                 AllNames = Items.Split("@"c)
+                If AllNames.Length < 2 Then Continue While
                 source = AllNames(0)
                 target = AllNames(1)
                 If Path.GetFileName(source) = "TaskInfo.dat" Then Continue While
