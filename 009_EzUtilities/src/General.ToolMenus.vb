@@ -52,7 +52,7 @@ Partial Public Class General
         Target = OpenFileDialog1.FileName
 
         ' The first file chosen is the one whose lines are checked. Lines it holds that
-        ' TargetList.Contains does not report are listed.
+        ' TargetList does not contain are listed.
         LoadList(UserError, Source)
         LoadList(TargetList, Target)
 
@@ -63,7 +63,7 @@ Partial Public Class General
 
         For Each s In UserError
 
-            If TargetList.Contains(s) = False Then
+            If TargetList.Cast(Of Object)().Contains(s) = False Then
                 Me.ListBoxFailedFiles_.Items.Add(s)
                 wFile.WriteLine(s)
 
