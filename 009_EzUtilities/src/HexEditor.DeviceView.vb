@@ -479,7 +479,7 @@ Partial Public Class HexEditor
 
         'plugins
         Dim plugindir As String = AppPath + "Plugins"
-        If Not IO.File.Exists(plugindir) Then
+        If Not IO.Directory.Exists(plugindir) Then
             Exit Sub
         End If
         Dim plugs() As PluginServices.AvailablePlugin
@@ -688,6 +688,7 @@ Partial Public Class HexEditor
                 Catch ex As Exception
 
                     MsgBox(ex.Message)
+                    Exit Sub
 
 
                 End Try
@@ -717,7 +718,7 @@ Partial Public Class HexEditor
 
         ' Paging stops when the next page would run past MaxCapacity, so the view never moves
         ' beyond the device or file size.
-        If ViewInfo.Offset + ViewInfo.DataSizeToView > ViewInfo.MaxCapacity Then
+        If ViewInfo.Offset + ViewInfo.DataSizeToView >= ViewInfo.MaxCapacity Then
 
             Exit Sub
         End If
@@ -984,13 +985,13 @@ exitLoop:
         Dim ValueNames As String
         Dim FileName As String
         Try
-            ' The key is opened for writing, which needs write access to HKLM; a failure here is
-            ' caught below.
-            key = key.OpenSubKey("Software\SOLROTIA\HexEditor\Recent Files\", True)
-            If key.OpenSubKey(Category, True) Is Nothing Then
+            ' The key is opened read-only; a failure here is caught below.
+            key = key.OpenSubKey("Software\SOLROTIA\HexEditor\Recent Files\", False)
+            SubKey = key.OpenSubKey(Category, False)
+            If SubKey Is Nothing Then
+                key.Close()
                 Exit Sub
             End If
-            SubKey = key.OpenSubKey(Category, False)
 
             cnt = 0
             For Each ValueNames In SubKey.GetValueNames
