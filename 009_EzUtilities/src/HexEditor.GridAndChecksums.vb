@@ -17,9 +17,10 @@ Partial Public Class HexEditor
 
     ''' <summary>
     ''' Copies the active row's and cell's own colors into the active appearances so highlighting
-    ''' isn't masked. Both an active row and an active cell must exist.
+    ''' isn't masked. Does nothing unless both an active row and an active cell exist.
     ''' </summary>
     Private Sub ugrHexEditor_AfterSelectChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.AfterSelectChangeEventArgs) Handles ugrHexEditor.AfterSelectChange
+        If Me.ugrHexEditor.ActiveRow Is Nothing OrElse Me.ugrHexEditor.ActiveCell Is Nothing Then Exit Sub
         Me.ugrHexEditor.DisplayLayout.Override.ActiveRowAppearance.BackColor = Me.ugrHexEditor.ActiveRow.Appearance.BackColor
         Me.ugrHexEditor.DisplayLayout.Override.ActiveCellAppearance.BackColor = Me.ugrHexEditor.ActiveCell.Appearance.BackColor
         Me.ugrHexEditor.DisplayLayout.Override.ActiveRowAppearance.ForeColor = Me.ugrHexEditor.ActiveRow.Appearance.ForeColor
@@ -69,7 +70,7 @@ Partial Public Class HexEditor
                 column = CStr(Myrow.Cells("AsciiData").Value)
                 Dim arr As Char()
                 arr = column.ToCharArray
-                Dim val As String = Convert.ToString(arr)
+                Dim val As String = New String(arr)
                 Myrow.Cells("AsciiData").Value = val
 
         End Select
@@ -79,6 +80,9 @@ Partial Public Class HexEditor
     End Sub
 
     Private Sub ugrHexEditor_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles ugrHexEditor.InitializeLayout
+        If Me.ugrHexEditor.ContextMenuStrip IsNot Nothing Then
+            Me.ugrHexEditor.ContextMenuStrip.Dispose()
+        End If
         Me.ugrHexEditor.ContextMenuStrip = New Windows.Forms.ContextMenuStrip
         Me.ugrHexEditor.ContextMenuStrip.Items.Clear()
         ' A placeholder item so the strip has content. The Opening handler replaces all items each
@@ -216,9 +220,13 @@ Partial Public Class HexEditor
         ThisBookMark.id = CStr(MyC.Tag)
         ThisBookMark.rowIndex = Myrow.Index
         ThisBookMark.cellIndex = MyC.Column.Index
-        ' The cell text is parsed as base 16. Text that isn't hex digits makes Convert throw
-        ' FormatException.
-        ThisBookMark.value = Convert.ToUInt32(CStr(MyC.Value), 16)
+        ' The cell text is parsed as base 16. Text that isn't hex digits cancels the menu.
+        Try
+            ThisBookMark.value = Convert.ToUInt32(CStr(MyC.Value), 16)
+        Catch ex As Exception
+            e.Cancel = True
+            Exit Sub
+        End Try
         ' Stored on every opening, before any item is chosen, so the Add and Delete handlers act
         ' on the cell that was under the pointer when the menu opened.
         ViewInfo.PendingBookmark = ThisBookMark
@@ -347,15 +355,14 @@ Partial Public Class HexEditor
         Dim MyC As HexEditorBookMarks = CType(Marking.Tag, HexEditorBookMarks)
         ViewInfo.BlockMarking.EndLocation.RowIndex = MyC.ugr.rowIndex
         ViewInfo.BlockMarking.EndLocation.CellIndex = MyC.ugr.cellIndex
-        ' location is the end row times the end cell, so the test below depends only on the two
-        ' marks and not on the cell. Every byte cell in rows Start to End turns yellow when
-        ' StartRow*StartCell <= EndRow*EndCell. Example: start (1,3) gives 3, end (4,2) gives 8,
-        ' so rows 1 to 4 are painted.
-        Dim location As Integer = ViewInfo.BlockMarking.EndLocation.RowIndex * ViewInfo.BlockMarking.EndLocation.CellIndex
+        ' location is the cell's position in the view, row times MaxColumns plus the cell index.
+        ' Every byte cell from the start mark through the end mark turns yellow.
+        Dim location As Integer
         For Each Row As UltraGridRow In ugrHexEditor.Rows
             If Row.Index >= ViewInfo.BlockMarking.StartLocation.RowIndex AndAlso Row.Index <= ViewInfo.BlockMarking.EndLocation.RowIndex Then
                 For Each Cell As UltraGridCell In Row.Cells
-                    If location >= (ViewInfo.BlockMarking.StartLocation.RowIndex * ViewInfo.BlockMarking.StartLocation.CellIndex) AndAlso location <= (ViewInfo.BlockMarking.EndLocation.RowIndex * ViewInfo.BlockMarking.EndLocation.CellIndex) Then
+                    location = Row.Index * ViewInfo.MaxColumns + Cell.Column.Index
+                    If location >= (ViewInfo.BlockMarking.StartLocation.RowIndex * ViewInfo.MaxColumns + ViewInfo.BlockMarking.StartLocation.CellIndex) AndAlso location <= (ViewInfo.BlockMarking.EndLocation.RowIndex * ViewInfo.MaxColumns + ViewInfo.BlockMarking.EndLocation.CellIndex) Then
                         If Cell.Column.Key = "Offset" Then
                             Continue For
                         ElseIf Cell.Column.Key = "AsciiData" Then
