@@ -67,11 +67,15 @@ Partial Public Class HexEditor
         ViewInfo.buffer = Me.DiskDataBuffer
         ViewInfo.UDSHexData = Me.UDSHexDataMain
         ViewInfo.ListBox = Me.LBDriveInfo
-        ViewInfo.Offset -= ViewInfo.DataSizeToView
-        ' "/" yields a Double and CULng rounds to the nearest whole number, banker's style,
-        ' instead of truncating: offset 768 with 512-byte blocks gives 1.5, stored as block 2.
+        If ViewInfo.Offset >= ViewInfo.DataSizeToView Then
+            ViewInfo.Offset -= ViewInfo.DataSizeToView
+        Else
+            ViewInfo.Offset = 0
+        End If
+        ' "/" yields a Double, which is floored before CULng converts it: offset 768 with
+        ' 512-byte blocks gives 1.5, stored as block 1.
         ' Offset 4096 with a 1024-byte view steps back to 3072, block 6.
-        ViewInfo.Block = CULng(ViewInfo.Offset / ViewInfo.DataSize)
+        ViewInfo.Block = CULng(Math.Floor(ViewInfo.Offset / ViewInfo.DataSize))
         GoTo_a_Block(ViewInfo)
     End Sub
     Private Sub Main_ButtonGoToStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Main_ButtonGoToStart.Click
@@ -119,7 +123,7 @@ Partial Public Class HexEditor
             Case "Go to address"
                 Select Case Me.UosBlockVsOffset.Value
                     Case "Block"
-                        AddressOffset = CULng(NudGoToAdrressNumber.Value * 512)
+                        AddressOffset = CULng(NudGoToAdrressNumber.Value * ViewInfo.DataSize)
                     Case "Offset"
 
                 End Select
@@ -128,7 +132,7 @@ Partial Public Class HexEditor
                 ' place and 5120 reloads.
                 If AddressOffset < ViewInfo.Offset OrElse AddressOffset >= ViewInfo.Offset + ViewInfo.DataSizeToView Then
                     'Load new data and select offset
-                    ViewInfo.Block = CULng(AddressOffset / 512)
+                    ViewInfo.Block = CULng(Math.Floor(AddressOffset / ViewInfo.DataSize))
                     ViewInfo.Offset = AddressOffset
                     ViewDeviceData(ViewInfo, CType(Me.DriveToolStripMenuItem.Tag, DiskDrive))
                 End If
@@ -214,18 +218,20 @@ Partial Public Class HexEditor
     ''' becomes block 8.
     ''' </summary>
     Private Sub UosBlockVsOffset_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UosBlockVsOffset.ValueChanged
+        ' The form's load sets Block before any view gives a block size; 512 stands in until then.
+        Dim BlockSize As UInteger = If(ViewInfo.DataSize = 0UI, 512UI, ViewInfo.DataSize)
         Select Case Me.UosBlockVsOffset.Value
             Case "Block"
 
-                Me.NudGoToAdrressNumber.Maximum = ViewInfo.MaxCapacity
-                Me.NudGoToAdrressNumber.Value = Me.NudGoToAdrressNumber.Value / 512
+                Me.NudGoToAdrressNumber.Value = Me.NudGoToAdrressNumber.Value / BlockSize
+                Me.NudGoToAdrressNumber.Maximum = CDec(Math.Floor(ViewInfo.MaxCapacity / BlockSize))
                 Me.NudGoToAdrressNumber.Increment = 1
             Case "Offset"
                 ' Maximum is raised before Value is multiplied, since NumericUpDown throws when
                 ' Value is set above Maximum.
-                Me.NudGoToAdrressNumber.Maximum = ViewInfo.MaxCapacity * 512
+                Me.NudGoToAdrressNumber.Maximum = ViewInfo.MaxCapacity
                 Me.NudGoToAdrressNumber.Increment = 512
-                Me.NudGoToAdrressNumber.Value = Me.NudGoToAdrressNumber.Value * 512
+                Me.NudGoToAdrressNumber.Value = Me.NudGoToAdrressNumber.Value * BlockSize
 
         End Select
     End Sub
@@ -240,9 +246,9 @@ Partial Public Class HexEditor
         Me.LBDriveInfo.Items.Add(String.Format("View  Size: {0}{1} (0x{2})", vbTab, Format(ViewInfo.DataSizeToView), Hex(ViewInfo.DataSizeToView)))
         Me.LBDriveInfo.Items.Add(String.Format("Offset: {0}{0}{1} (0x{2})", vbTab, Format(ViewInfo.Offset, "000000000#"), Hex(ViewInfo.Offset)))
         Me.LBDriveInfo.Items.Add(String.Format("Block: {0}{0}{1} (0x{2})", vbTab, Format(ViewInfo.Offset / ViewInfo.DataSize, "000000000#"), Hex(ViewInfo.Offset / ViewInfo.DataSize)))
-        ' CInt throws OverflowException once capacity divided by block size passes
-        ' Integer.MaxValue; 1 TiB with 512-byte blocks gives 2,147,483,648, one past the limit.
-        Dim MaxBlocks As Integer = CInt(ViewInfo.MaxCapacity / ViewInfo.DataSize)
+        ' The block count is held as a Long; 1 TiB with 512-byte blocks gives 2,147,483,648,
+        ' one past Integer.MaxValue.
+        Dim MaxBlocks As Long = CLng(ViewInfo.MaxCapacity / ViewInfo.DataSize)
         Me.LBDriveInfo.Items.Add(String.Format("Max Blocks: {0}{1} (0x{2})", vbTab, Format(MaxBlocks, "000000000#"), Hex(MaxBlocks)))
         Me.LBDriveInfo.Items.Add(String.Format("Capacity: {0}{0}{1}", vbTab, ViewInfo.drive.Capacity_Str))
         ' DoEvents lets the list repaint before control returns to the caller.
