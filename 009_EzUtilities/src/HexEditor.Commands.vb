@@ -15,6 +15,7 @@ Partial Public Class HexEditor
 
         ' Each layout initialisation replaces the grid's context menu with a new one holding a
         ' single placeholder item.
+        If ugrCompareFiles.ContextMenuStrip IsNot Nothing Then ugrCompareFiles.ContextMenuStrip.Dispose()
         ugrCompareFiles.ContextMenuStrip = New System.Windows.Forms.ContextMenuStrip
         ugrCompareFiles.ContextMenuStrip.Items.Clear()
         ugrCompareFiles.ContextMenuStrip.Items.Add("Dummy")
@@ -168,9 +169,8 @@ Partial Public Class HexEditor
 
                 ElseIf Block = True Then
                     ' In block mode Address counts 512-byte blocks, so 3 becomes 1536. The product
-                    ' is calculated as Integer before widening, so Address must stay at or below
-                    ' 4,194,303.
-                    offset = Address * 512
+                    ' is calculated as ULong.
+                    offset = CULng(Address) * 512
                 End If
                 ' Reloads the device only when the target lies outside the range now shown, from
                 ' Offset up to but not including Offset + DataSizeToView.
@@ -516,7 +516,7 @@ Partial Public Class HexEditor
         Next
         Dim apoint As Integer
         apoint = Amount \ ViewInfo.DataSizeToView
-        If Amount < ViewInfo.Offset OrElse Amount > ViewInfo.Offset + ViewInfo.DataSizeToView Then
+        If Amount < ViewInfo.Offset OrElse Amount >= ViewInfo.Offset + ViewInfo.DataSizeToView Then
             ViewInfo.Offset = Amount \ ViewInfo.DataSizeToView
             ViewInfo.Offset = ViewInfo.Offset * ViewInfo.DataSizeToView
             ViewInfo.Block = ViewInfo.Offset \ ViewInfo.DataSize
