@@ -82,7 +82,7 @@ Partial Public Class HexEditor
             CurrentBlock = GoToOfssetFrom \ ViewInfo.DataSizeToView
             ' The block is reloaded only when the hit lies outside the window already shown.
             ' Otherwise only the cell highlight moves.
-            If GoToOfssetFrom < ViewInfo.Offset OrElse GoToOfssetFrom > ViewInfo.Offset + ViewInfo.DataSizeToView Then
+            If GoToOfssetFrom < ViewInfo.Offset OrElse GoToOfssetFrom >= ViewInfo.Offset + ViewInfo.DataSizeToView Then
                 ' Rounds the target down to the start of its view window. With DataSizeToView 512
                 ' and target 1300, Offset becomes 1024. With DataSize 512, Block becomes 2.
                 ViewInfo.Offset = GoToOfssetFrom \ ViewInfo.DataSizeToView
@@ -238,8 +238,8 @@ Partial Public Class HexEditor
         If ButtonSelected = EzMsgBox.frmEzbMsgBox.EzbMsgBoxResult.Yes Then
 
             Try
-                ' The list is cleared before the delete. If the delete fails, the exception is
-                ' swallowed and the list stays empty while the file remains.
+                ' The list is cleared before the delete. If the delete fails, the error is
+                ' shown and the list stays empty while the file remains.
                 LBBookMarks.Items.Clear()
                 Dim str2 As String = String.Format("{0}{1}", SOLROTIA.DataType.GlobalFunctions.GetIntallDir("Software\SOLROTIA\HexEditor\"), "HexEdittorBookMarks.dat")
                 ' File.Delete does not throw when the file is already absent.
@@ -260,7 +260,7 @@ Partial Public Class HexEditor
 
 
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
         End If
 
