@@ -62,7 +62,7 @@ Partial Public Class HexEditor_Functions
 
         ' Modal. The dialog closes through UBGoToAdrress_Click (OK) or through FormClosed
         ' (Cancel).
-        Me.ShowDialog()
+        If Me.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
         ' Block and Offset both receive the same number; BlockvsOffset decides which one is meant.
         GoTorequest.BlockvsOffset = UosBlockVsOffset.CheckedIndex
@@ -84,12 +84,11 @@ Partial Public Class HexEditor_Functions
         'displyed section of the drive then 
         If SelectedOffset < ViewInfo.Offset OrElse _
         SelectedOffset >= ViewInfo.Offset + ViewInfo.DataSizeToView Then
-            ' The "/" is floating-point division and CULng rounds half to even, so an offset
-            ' inside a block can name the next one. 1000 / 512 = 1.95 gives block 2, 768 (1.5)
-            ' gives 2, and 1280 (2.5) gives 2.
-            ViewInfo.Block = CULng(SelectedOffset / 512)
+            ' The "\" is integer division, so an offset inside a block names that block.
+            ' 1000 gives block 1, 768 gives 1, and 1280 gives 2.
+            ViewInfo.Block = CULng(SelectedOffset \ 512)
             ViewInfo.Offset = SelectedOffset
-            ' Offset holds the exact target byte, while Block holds the rounded block number.
+            ' Offset holds the exact target byte, while Block holds the truncated block number.
             ViewDeviceData(ViewInfo, PhysicalDrive)
         End If
 
@@ -579,7 +578,7 @@ Partial Public Class HexEditor_Functions
         Me.grpSequence.ContextMenuStrip = New ContextMenuStrip
         Me.grpSequence.ContextMenuStrip.Items.Clear()
         DiskGroup.GroupBox = Me.grpSequence
-        DiskGroup.GroupBox.Text = String.Format("Sequence # {0}", Index)
+        DiskGroup.GroupBox.Text = "Sequence # 1"
         DiskGroup.GroupBox.Expanded = True
 
         DiskGroup.Container = DirectCast(Me.grpSequence.Controls(0), UltraExpandableGroupBoxPanel)
@@ -697,13 +696,17 @@ Partial Public Class HexEditor_Functions
         TBSequenceToFindClone.Name = String.Format("TBSequenceToFind{0}", Index)
 
         UBNextClone.Appearance = DirectCast(UBNext.Appearance.Clone, Infragistics.Win.Appearance)
+        UBNextClone.Appearance.ForeColor = Color.Empty
         UBNextClone.Size = UBNext.Size
         UBNextClone.Location = UBNext.Location
-        UBNextClone.Text = UBNext.Text
+        UBNextClone.Text = "Next"
         ' This clone's Next button adds the group after this one.
         UBNextClone.Tag = Index + 1
         AddHandler UBNextClone.Click, AddressOf Me.UBNext_Click
 
+        For Each item In CBSequenceDataSize.Items
+            CBSequenceDataSizeClone.Items.Add(item)
+        Next
         CBSequenceDataSizeClone.Size = CBSequenceDataSize.Size
         CBSequenceDataSizeClone.Location = CBSequenceDataSize.Location
         CBSequenceDataSizeClone.DropDownStyle = CBSequenceDataSize.DropDownStyle
