@@ -261,6 +261,7 @@ Public Class Journaling
         Dim SelectedDate As Date = CDate(Me.UltraMonthViewMulti1.Tag)
         CBRestorePointDate.Enabled = False
         ListPoint.Clear()
+        UserSelectedDate.Clear()
         ' A list control's Items can't be changed while it has a DataSource, so each source is
         ' dropped before Items.Clear.
         CBRestorePointDate.DataSource = Nothing
@@ -275,7 +276,7 @@ Public Class Journaling
                 UserSelectedDate.Add(RestorePoint)
                 Dim dir As String
                 For Each dir In Directory.GetDirectories(RestorePoint.Path)
-                    CBFileName.Items.Add(Path.GetFileName(dir))
+                    If Not CBFileName.Items.Contains(Path.GetFileName(dir)) Then CBFileName.Items.Add(Path.GetFileName(dir))
                 Next
             End If
         Next
