@@ -28,24 +28,27 @@ Public Class Messanger
         Dim FS As IO.FileStream = Nothing
         If IO.File.Exists(Path) Then
             Try
-                FS = New IO.FileStream(Path, IO.FileMode.Open, IO.FileAccess.ReadWrite)
+                FS = New IO.FileStream(Path, IO.FileMode.Open, IO.FileAccess.Read)
                 MessagesList = BF.Deserialize(FS)
                 FS.Close()
             Catch ex As Exception
                 If FS IsNot Nothing Then FS.Close()
+                MsgBox(ex.Message)
+                btnNext.Enabled = False
             End Try
         End If
     End Sub
     Private Sub SaveMesagesList(ByVal Path As String)
         Dim BF As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
-        Dim FS As IO.FileStream
+        Dim FS As IO.FileStream = Nothing
         Dim COL As New Collection
         Try
             FS = New IO.FileStream(Path, IO.FileMode.Create, IO.FileAccess.ReadWrite)
             BF.Serialize(FS, MessagesList)
             FS.Close()
         Catch ex As Exception
-
+            If FS IsNot Nothing Then FS.Close()
+            Throw
         End Try
     End Sub
     Private Sub CBMessageID_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBMessageID.SelectedIndexChanged
@@ -66,11 +69,11 @@ Public Class Messanger
         End Select
         Select Case MessagesList.Item(CBMessageID.SelectedIndex).MessageType
             Case DataTypes.MessagesTypes.Advisory
-                CBMessageType.SelectedText = DataTypes.MessagesTypes.Advisory.ToString
+                CBMessageType.Text = DataTypes.MessagesTypes.Advisory.ToString
             Case DataTypes.MessagesTypes.Comercial
-                CBMessageType.SelectedText = DataTypes.MessagesTypes.Comercial.ToString
+                CBMessageType.Text = DataTypes.MessagesTypes.Comercial.ToString
             Case DataTypes.MessagesTypes.Fraud
-                CBMessageType.SelectedText = DataTypes.MessagesTypes.Fraud.ToString
+                CBMessageType.Text = DataTypes.MessagesTypes.Fraud.ToString
         End Select
         Select Case MessagesList.Item(CBMessageID.SelectedIndex).EcxectionTime
             Case DataTypes.EcxecutionSchedules.Immediately
@@ -78,9 +81,9 @@ Public Class Messanger
             Case DataTypes.EcxecutionSchedules.Scheduled
                 OsMessageExceutionTime.Value = DataTypes.EcxecutionSchedules.Scheduled.ToString
             Case DataTypes.EcxecutionSchedules.ApplicationClosing
-                OsMessageExceutionTime.Value = DataTypes.EcxecutionSchedules.ApplicationClosing.ToString
+                OsMessageExceutionTime.Value = "Application Closing"
             Case DataTypes.EcxecutionSchedules.ApplicationStartup
-                OsMessageExceutionTime.Value = DataTypes.EcxecutionSchedules.ApplicationStartup.ToString
+                OsMessageExceutionTime.Value = "Application Startup"
         End Select
 
     End Sub
@@ -131,10 +134,27 @@ Public Class Messanger
                     Case "Application Closing"
                         WM.EcxectionTime = DataTypes.EcxecutionSchedules.ApplicationClosing
                 End Select
+                Select Case CBMessageType.Text
+                    Case DataTypes.MessagesTypes.Advisory.ToString
+                        WM.MessageType = DataTypes.MessagesTypes.Advisory
+                    Case DataTypes.MessagesTypes.Comercial.ToString
+                        WM.MessageType = DataTypes.MessagesTypes.Comercial
+                    Case DataTypes.MessagesTypes.Fraud.ToString
+                        WM.MessageType = DataTypes.MessagesTypes.Fraud
+                End Select
                 If IsNewMessageQualigied() Then
                     MessagesList.Add(WM)
-                    SaveMesagesList(SOLROTIA.DataType.GlobalModeul.MessagePath)
-                    CBMessageID.Items.Add(WM.MessageID)
+                    Try
+                        SaveMesagesList(SOLROTIA.DataType.GlobalModeul.MessagePath)
+                    Catch ex As Exception
+                        MessagesList.RemoveAt(MessagesList.Count - 1)
+                        MsgBox(ex.Message)
+                        Exit Sub
+                    End Try
+                    CBMessageID.Items.Clear()
+                    For Each Message As SOLROTIA.DataType.DataTypes.WebMessages In MessagesList
+                        CBMessageID.Items.Add(Message.MessageID)
+                    Next
                     CBMessageID.SelectedIndex = CBMessageID.Items.Count - 1
                 Else
                     MsgBox("All fileds must be intialized")
