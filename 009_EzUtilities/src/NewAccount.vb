@@ -22,9 +22,8 @@ Public Class NewAccount
     End Sub
     Public Sub StartAddingFeature(ByRef Feature As Feature)
         PanelAddNewFeature.BringToFront()
-        Me.ShowDialog()
-        ' The values are read after the dialog returns, whatever way it was closed. The result of
-        ' ShowDialog is not checked.
+        If Me.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        ' The values are read after the dialog returns, only when it was closed with OK.
         Feature.Name = TBNewFeature.Text
         Feature.status = False
         ' The setting is matched against the exact item text. Anything other than "Enable" stores
@@ -36,7 +35,8 @@ Public Class NewAccount
     End Sub
     Public Sub StartAddingMenu(ByRef Menu As Menu)
         PanelAddMenu.BringToFront()
-        Me.ShowDialog()
+        Menu.Name = ""
+        If Me.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         Menu.Name = TBNewMenu.Text
         Menu.status = False
         If CBMenuSetting.Text = "Enable" Then
@@ -67,12 +67,14 @@ Public Class NewAccount
         If System.IO.File.Exists(AllowedFeatursList) Then
 
             Try
-                Dim stream As New FileStream(AllowedFeatursList, FileMode.Open, FileAccess.ReadWrite)
-                ' On success this replaces the whole list held by the form. If the file is missing
-                ' or unreadable, the current list is kept.
-                OemAccounts = CType(formatter.Deserialize(stream), List(Of OemAccount))
-                stream.Close()
+                Using stream As New FileStream(AllowedFeatursList, FileMode.Open, FileAccess.ReadWrite)
+                    ' On success this replaces the whole list held by the form. If the file is
+                    ' missing, the current list is kept.
+                    OemAccounts = CType(formatter.Deserialize(stream), List(Of OemAccount))
+                End Using
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                Exit Sub
             End Try
         End If
 
@@ -95,13 +97,15 @@ Public Class NewAccount
         OemAccounts.Item(OemIndex).License_Type.Item(LicenseTypeIndex).BuildType.Add(NewBuildSubAccount)
 
         Try
+            Dim buffer As New MemoryStream()
+            formatter.Serialize(buffer, OemAccounts)
             ' FileMode.Create truncates the file, so the complete list is written back each time.
-            Dim stream As New FileStream(AllowedFeatursList, FileMode.Create, FileAccess.Write)
-
-            formatter.Serialize(stream, OemAccounts)
-            stream.Close()
+            Using stream As New FileStream(AllowedFeatursList, FileMode.Create, FileAccess.Write)
+                buffer.WriteTo(stream)
+            End Using
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
 
         Me.Close()
