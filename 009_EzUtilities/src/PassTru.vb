@@ -81,6 +81,7 @@ Public Class PassTru
     Private Sub LoadATACommands()
 
         ' Add ATA Standard Commands to the Commands Combo Box
+        Me.CBCommands.Items.Clear()
         Me.CBCommands.Items.Add(SOLROTIA.DataType.Enums.ATACommands.Identify_Device.ToString.Replace("_", " "))
         Me.CBCommands.Items.Add(SOLROTIA.DataType.Enums.ATACommands.Set_Features.ToString.Replace("_", " "))
         Me.CBCommands.Items.Add(SOLROTIA.DataType.Enums.ATACommands.Enter_Sleep_Mode.ToString.Replace("_", " "))
@@ -105,6 +106,7 @@ Public Class PassTru
     Private Sub SendCommand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendCommand.Click
 
         ' Relies on CBDrivesList items being added in drivesList order.
+        If CBDrivesList.SelectedIndex < 0 Then Exit Sub
         Dim DrivePath As String = Me.drivesList(CBDrivesList.SelectedIndex).SymbolicName
 
         Dim CommandPacket As New SOLROTIA.DataType.DataTypes.PassTruPacket
@@ -142,6 +144,7 @@ Public Class PassTru
                         BuildCommandATATaskRegisters(TaskRegisters)
 
                         Dim Status As Integer = SATA_ATA_PassThru(DrivePath, TaskRegisters, Buffer(0))
+                        If Status = 0 Then
                         Select Case Me.osDisplayMode.Value
 
                             Case "Text"
@@ -151,6 +154,7 @@ Public Class PassTru
                                 DisplayIDBuffer_Hex(512, Buffer)
 
                         End Select
+                        End If
 
                 End Select
 
@@ -299,7 +303,7 @@ Public Class PassTru
         ' ATA strings put the first character of each word in its high byte, so Index+1 is read
         ' before Index. For example, bytes 'D','W' at 20,21 give "WD". A zero byte ends the string
         ' early, and space padding is kept.
-        For Word = 0 To 10
+        For Word = 0 To 9
             If (0 = Buffer(Index + 1)) Then Exit For
             SerialNumber = SerialNumber + Convert.ToChar(Buffer(Index + 1))
             If (0 = Buffer(Index)) Then Exit For
@@ -332,7 +336,7 @@ Public Class PassTru
 
         ' Index 54 is word 27, the start of the model field. The same high-byte-first order
         ' applies as for the serial.
-        For Word = 0 To 20
+        For Word = 0 To 19
             If (0 = Buffer(Index + 1)) Then Exit For
             ModelNumber = ModelNumber + Convert.ToChar(Buffer(Index + 1))
             If (0 = Buffer(Index)) Then Exit For
@@ -347,7 +351,7 @@ Public Class PassTru
         ' Index 46 is word 23. Each field resets Index, so the listing order need not follow word
         ' order.
         RomVersion = ""
-        For Word = 0 To 8
+        For Word = 0 To 3
             If (0 = Buffer(Index + 1)) Then Exit For
             RomVersion = RomVersion + Convert.ToChar(Buffer(Index + 1))
             If (0 = Buffer(Index)) Then Exit For
@@ -810,10 +814,10 @@ Public Class PassTru
 
         ' Maximum is set before Value because NumericUpDown throws ArgumentOutOfRangeException for
         ' a Value outside its range. For example, Capacity 500107862016 gives 976773168 sectors,
-        ' so Maximum is 976773173 and Value is 976773152. A drive under 16 sectors gives a
-        ' negative Value below the Minimum of 0.
+        ' so Maximum is 976773173 and Value is 976773152. A drive under 16 sectors starts at
+        ' the Minimum instead.
         Me.NPassTruLba.Maximum = (drivesList(CBDrivesList.SelectedIndex).Capacity / 512) + 5
-        Me.NPassTruLba.Value = (drivesList(CBDrivesList.SelectedIndex).Capacity / 512) - 16
+        Me.NPassTruLba.Value = Math.Max(Me.NPassTruLba.Minimum, (drivesList(CBDrivesList.SelectedIndex).Capacity / 512) - 16)
         Select Case drivesList(CBDrivesList.SelectedIndex).BusType
 
             ' BusType must match these strings exactly, including the leading and trailing spaces.
