@@ -162,12 +162,12 @@ Public Class Prefernces
         Dim ColorEditor5 As Infragistics.Win.UltraWinEditors.UltraColorPicker
 
         Dim MaxSearchEditor As Infragistics.Win.UltraWinEditors.UltraNumericEditor
-        If EzBackup.OpenSubKey(HexEditorPreference, False) Is Nothing Then
+        DuplicatorKey = EzBackup.OpenSubKey(HexEditorPreference, False)
+        If DuplicatorKey Is Nothing Then
             Exit Sub
         End If
         LoadPreferncesSetting()
         LoadPreferncesColorSetting()
-        DuplicatorKey = EzBackup.OpenSubKey(HexEditorPreference, False)
 
         For Each Row In ugrPrefernces.Rows
             Description = Row.Cells("Description").Value
@@ -188,7 +188,7 @@ Public Class Prefernces
                     NumericsEditors.MaxValue = 100
                     NumericsEditors.Value = GetPrfencesValue(DuplicatorKey, Row.Cells("Description").Value)
 
-                Case "Data Erasering Mode"
+                Case "Data Erasering Mode", "Data Erasing Mode"
                     Row.Cells("Options").ValueList = ErasingModes
                     Row.Cells("Options").Value = GetPrfencesValue(DuplicatorKey, Row.Cells("Description").Value)
 
@@ -278,8 +278,8 @@ Public Class Prefernces
         Dim EzBackup As Microsoft.Win32.RegistryKey = Registry.LocalMachine
 
         UDSPrefernces.Rows.Clear()
-        If Not EzBackup.OpenSubKey(HexEditorPreference, False) Is Nothing Then
-            EzRegKey = EzBackup.OpenSubKey(HexEditorPreference, False)
+        EzRegKey = EzBackup.OpenSubKey(HexEditorPreference, False)
+        If Not EzRegKey Is Nothing Then
             Dim SubKeys() As String = EzRegKey.GetValueNames()
 
             Dim keyname As String
@@ -291,8 +291,8 @@ Public Class Prefernces
 
                 End Try
             Next
+            EzRegKey.Close()
         End If
-        EzRegKey.Close()
 
     End Sub
     Private Sub LoadPreferncesColorSetting()
@@ -300,8 +300,8 @@ Public Class Prefernces
         Dim EzBackup As Microsoft.Win32.RegistryKey = Registry.LocalMachine
 
 
-        If Not EzBackup.OpenSubKey(HexEditorPreferenceColors, False) Is Nothing Then
-            EzRegKey = EzBackup.OpenSubKey(HexEditorPreferenceColors, False)
+        EzRegKey = EzBackup.OpenSubKey(HexEditorPreferenceColors, False)
+        If Not EzRegKey Is Nothing Then
             Dim SubKeys() As String = EzRegKey.GetValueNames()
 
             Dim keyname As String
@@ -313,8 +313,8 @@ Public Class Prefernces
 
                 End Try
             Next
+            EzRegKey.Close()
         End If
-        EzRegKey.Close()
 
     End Sub
     ''' <summary>
@@ -356,8 +356,8 @@ Public Class Prefernces
         Dim EzBackup As Microsoft.Win32.RegistryKey = Registry.LocalMachine
         Dim ColorPrefernce As Microsoft.Win32.RegistryKey = Registry.LocalMachine
 
-        If Not EzBackup.OpenSubKey(HexEditorPreference, False) Is Nothing Then
-            EzRegKey = EzRegKey.OpenSubKey(HexEditorPreference, True)
+        EzRegKey = EzRegKey.OpenSubKey(HexEditorPreference, True)
+        If Not EzRegKey Is Nothing Then
             ColorPrefernce = ColorPrefernce.OpenSubKey(HexEditorPreferenceColors, True)
             Dim Row As Infragistics.Win.UltraWinGrid.UltraGridRow
             Dim MaxSearch As Integer
@@ -405,6 +405,10 @@ Public Class Prefernces
                         Call EzRegKey.SetValue(Row.Cells("Description").Value, Row.Cells("Options").Text)
                 End Select
             Next
+            EzRegKey.Close()
+            If Not ColorPrefernce Is Nothing Then
+                ColorPrefernce.Close()
+            End If
         End If
 
         LoadPreferencesValues()
@@ -530,7 +534,7 @@ Public Class Prefernces
     Private Sub SetInstallInformation()
         Dim RegistryKey As Microsoft.Win32.RegistryKey = Registry.LocalMachine
         If RegistryKey.OpenSubKey(GlobalModeul.ProductKey_KEY, False) Is Nothing Then
-            RegistryKey = RegistryKey.OpenSubKey(GlobalModeul.ProductKey_KEY, True)
+            RegistryKey = RegistryKey.CreateSubKey(GlobalModeul.ProductKey_KEY)
             RegistryKey.SetValue("Install Time", Now)
             RegistryKey.SetValue("Check Upgrades", "Yes")
             RegistryKey.SetValue("OS Version", " Major(" & Environment.OSVersion.Version.Major & ") Minor(" & Environment.OSVersion.Version.Minor & ")")
@@ -595,7 +599,7 @@ Public Class Prefernces
             RegistryKey.CreateSubKey("Preferences")
             RegistryKey.Close()
         End If
-        PrefernsKey = RegistryKey.OpenSubKey(GlobalModeul.ProductKey_KEY & "Preferences", False)
+        PrefernsKey = PrefernsKey.OpenSubKey(GlobalModeul.ProductKey_KEY & "Preferences", False)
         Dim Row As Infragistics.Win.UltraWinGrid.UltraGridRow
         For Each Row In ugrPrefernces.Rows
             If PrefernsKey.GetValue(Row.Cells("Description").Value) <> Row.Cells("Options").Text Then
@@ -615,11 +619,11 @@ Public Class Prefernces
         Dim PrefernsKey As Microsoft.Win32.RegistryKey = Registry.LocalMachine
         Dim ShareValue As String
 
-        If RegistryKey.OpenSubKey(regkey, True) Is Nothing Then
+        If RegistryKey.OpenSubKey(regkey, False) Is Nothing Then
             Return ""
         End If
         Try
-            RegistryKey = RegistryKey.OpenSubKey(regkey, True)
+            RegistryKey = RegistryKey.OpenSubKey(regkey, False)
             If RegistryKey.OpenSubKey(SubKey) Is Nothing Then
                 RegistryKey.Close()
                 Return ""
@@ -658,6 +662,7 @@ Public Class Prefernces
             RegistryKey.DeleteValue(value)
             RegistryKey.Close()
         Catch ex As Exception
+            If Not RegistryKey Is Nothing Then RegistryKey.Close()
 
         End Try
 
@@ -681,10 +686,10 @@ Public Class Prefernces
         Dim DuplicatorKey As Microsoft.Win32.RegistryKey = Registry.LocalMachine
         Dim EzBackup As Microsoft.Win32.RegistryKey = Registry.LocalMachine
         Dim PrefernceValue As String = ""
-        If EzBackup.OpenSubKey(HexEditorPreference, False) Is Nothing Then
+        DuplicatorKey = EzBackup.OpenSubKey(HexEditorPreference, False)
+        If DuplicatorKey Is Nothing Then
             Return PrefernceValue
         End If
-        DuplicatorKey = EzBackup.OpenSubKey(HexEditorPreference, False)
         Try
 
             PrefernceValue = GetPrfencesValue(DuplicatorKey, Reference)
@@ -698,10 +703,10 @@ Public Class Prefernces
         Dim DuplicatorKey As Microsoft.Win32.RegistryKey = Registry.LocalMachine
         Dim EzBackup As Microsoft.Win32.RegistryKey = Registry.LocalMachine
         Dim PrefernceValue As String = ""
-        If EzBackup.OpenSubKey(HexEditorPreferenceColors, False) Is Nothing Then
+        DuplicatorKey = EzBackup.OpenSubKey(HexEditorPreferenceColors, False)
+        If DuplicatorKey Is Nothing Then
             Return PrefernceValue
         End If
-        DuplicatorKey = EzBackup.OpenSubKey(HexEditorPreferenceColors, False)
         Try
 
             PrefernceValue = GetPrfencesValue(DuplicatorKey, Reference)
@@ -720,7 +725,8 @@ Public Class Prefernces
     End Sub
 
     ''' <summary>
-    ''' Compares each row's displayed text with the value under HexEditorPreference and stops at the
+    ''' Compares each row's displayed text with the value under HexEditorPreference, or under
+    ''' HexEditorPreferenceColors when it is absent there, and stops at the
     ''' first difference, so the user is asked at most once. Yes saves every row, not only the
     ''' changed one. The form closes whatever the answer. A missing registry value reads as Nothing,
     ''' which the VB string &lt;&gt; treats as equal to an empty cell.
@@ -733,6 +739,9 @@ Public Class Prefernces
         For Each row In ugrPrefernces.Rows
             CurrentValue = row.Cells("Options").Text
             CurrentRegistryValue = GetCurrentReferenceValue(row.Cells("Description").Value)
+            If CurrentRegistryValue Is Nothing Then
+                CurrentRegistryValue = GetCurrentColorValue(row.Cells("Description").Value)
+            End If
             If CurrentRegistryValue <> CurrentValue Then
                 result = EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox("Would you like to save changes?", EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.YesNoCancel, "Prefernces", Nothing)
 
