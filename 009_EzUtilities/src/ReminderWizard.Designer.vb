@@ -468,7 +468,7 @@ Partial Class ReminderWizard
         'Survey_No
         '
         Me.Survey_No.ButtonStyle = Infragistics.Win.UIElementButtonStyle.Borderless
-        Me.Survey_No.DialogResult = System.Windows.Forms.DialogResult.Yes
+        Me.Survey_No.DialogResult = System.Windows.Forms.DialogResult.No
         Me.Survey_No.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Survey_No.Location = New System.Drawing.Point(199, 129)
         Me.Survey_No.Name = "Survey_No"
