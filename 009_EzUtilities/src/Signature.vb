@@ -186,6 +186,7 @@ Public Class Signature
         info &= "Interfface" & vbTab & sig.BackupDrive_InterfaceType & vbNewLine
         info &= "Disk ID" & vbTab & sig.BackupDrive_DiskID & vbNewLine
         info &= vbNewLine
+        drive = New DiskDrive()
         For Each item As DiskDrive In drivesList
             If item.ProductID = sig.BackupDrive_ProductID Then
                 drive = item
@@ -362,7 +363,7 @@ Public Class Signature
         ' between.
         CBVolumesList.SelectedIndex = -1
         Application.DoEvents()
-        CBVolumesList.SelectedIndex = 0
+        CBVolumesList.SelectedIndex = index
 
     End Sub
 
@@ -371,9 +372,12 @@ Public Class Signature
     End Sub
 
     Private Sub UBModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBModify.Click
-        ' The Tag stays Nothing until a drive has been chosen in CBUtilityDriveList, and then
-        ' drive.Index fails.
+        ' The Tag stays Nothing until a drive has been chosen in CBUtilityDriveList; until then
+        ' nothing is done.
         Dim drive As DiskDrive = CBUtilityDriveList.Tag
+        If drive Is Nothing Then
+            Exit Sub
+        End If
         MsgBox("Index ->" & drive.Index)
         ' The signature is changed by Index before the disk is reloaded by DiskIndex. The reload
         ' result is shown as it is returned.
