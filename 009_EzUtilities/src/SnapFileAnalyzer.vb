@@ -32,8 +32,16 @@ Public Class SnapFileAnalyzer
         If IO.File.Exists(CBSnapFile.Text.Replace(".snp", ".vhd")) Then CBVhdFile.Text = CBSnapFile.Text.Replace(".snp", ".vhd")
         If IO.File.Exists(CBSnapFile.Text.Replace(".snp", ".ezlog")) Then
             EzLogFile = CBSnapFile.Text.Replace(".snp", ".ezlog")
-            LoadEzCatalog(EzLogFile)
+            Try
+                LoadEzCatalog(EzLogFile)
+            Catch ex As Exception
+                Snapcatalog = New Catalog
+                MsgBox("Error - " & ex.Message)
+            End Try
+        Else
+            Snapcatalog = New Catalog
         End If
+        UDSSnapData.Rows.Clear()
 
         Dim DataType As VhdDataType = VhdDataType.HeaderFooter
         Dim LBA As Long = 0
@@ -215,6 +223,9 @@ Public Class SnapFileAnalyzer
         Dim row As UltraGrid.UltraGridRow = CType(MenuItem.Tag, UltraGrid.UltraGridRow)
         Dim VhdFile As String = row.Cells("Description").Value
         DisMountIt(VhdFile)
+        For Each item As SOLROTIA.DataType.VhdFiles.ImageFile In SOLROTIA.DataType.GlobalFunctions.mountedImages
+            If item.FullPath = VhdFile Then MsgBox("Error - Un Mount failed") : Exit Sub
+        Next
         row.Cells("Description").Value = ""
     End Sub
     Private Sub MountIt(ByVal VhdFile As String)
@@ -246,9 +257,8 @@ Public Class SnapFileAnalyzer
             If item.FullPath = VhFile Then
 
                 Dim returned As Integer = VirtualDisk.DetachVirtualDisk(item.VhdHandle, VirtualDisk.DETACH_VIRTUAL_DISK_FLAG.DETACH_VIRTUAL_DISK_FLAG_NONE, 0)
-                VirtualDisk.CloseHandle(item.VhdHandle)
-
                 If returned = 0 Then
+                    VirtualDisk.CloseHandle(item.VhdHandle)
                     SOLROTIA.DataType.GlobalFunctions.mountedImages.Remove(item)
                     Exit For
                 End If
@@ -320,6 +330,7 @@ Public Class SnapFileAnalyzer
         Dim DynamicBuffer(0 To 1024) As Byte
         Dim Entry As UInteger = CType(row.Cells("Entry Data").Value, UInteger)
         LBBlocksOffsets.Items.Clear()
+        If Snapcatalog.WriteAttempt Is Nothing Then Exit Sub
         For s As Integer = 1 To Snapcatalog.WriteAttempt.Count
             If Snapcatalog.WriteAttempt(s - 1).FilePosition = Entry Then
                 Dim BitMapPositionOffset As UInteger
@@ -328,7 +339,7 @@ Public Class SnapFileAnalyzer
                 VhdBlocks = Snapcatalog.WriteAttempt(s - 1).Blocks
                 Dim BitMapStatus As UInteger
                 BitMapStatus = Snapcatalog.WriteAttempt(s - 1).Status
-                LBBlocksOffsets.Items.Add(String.Format("Offset: {0}  BitMap: {1}  Blocks:{2}  Status:{3}", Hex(BitMapPositionOffset), Hex(BitMapPositionOffset / 8), VhdBlocks, BitMapStatus))
+                LBBlocksOffsets.Items.Add(String.Format("Offset: {0}  BitMap: {1}  Blocks:{2}  Status:{3}", Hex(BitMapPositionOffset), Hex(BitMapPositionOffset \ 8), VhdBlocks, BitMapStatus))
             End If
         Next
         LBBlocksOffsets.Tag = row
@@ -397,6 +408,7 @@ Public Class SnapFileAnalyzer
     Private Sub LoadEzCatalog(ByVal EzLog As String)
 
         Dim EzSnap As IO.BinaryReader = New IO.BinaryReader(System.IO.File.OpenRead(EzLog))
+        Try
         Dim TotalBytes As Integer = 0
         Snapcatalog.WriteAttempt = New List(Of WriteAttempt)
         Snapcatalog.Header.Reserved = New Byte(0 To 453 - 1) {}
@@ -458,7 +470,9 @@ Public Class SnapFileAnalyzer
             Snapcatalog.WriteAttempt.Add(Temp)
         Next
 
-        EzSnap.Close()
+        Finally
+            EzSnap.Close()
+        End Try
     End Sub
 
     Private Sub LBBlocksOffsets_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LBBlocksOffsets.SelectedValueChanged
