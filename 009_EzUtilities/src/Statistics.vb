@@ -10,20 +10,25 @@ Public Class Statistics
         CBUserID.Items.Clear()
         CBStatisticDate.Items.Clear()
         Users.Clear()
+        Dim failedFiles As New List(Of String)
         For Each strFile As String In Directory.GetFiles(MyPath)
             If strFile.ToLower.Contains("statistics.dat") Then
-                Dim fs As FileStream = New FileStream(strFile, FileMode.Open, FileAccess.ReadWrite)
                 Try
-                    myUser = bf.Deserialize(fs)
+                    Using fs As FileStream = New FileStream(strFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                        myUser = bf.Deserialize(fs)
+                        fs.Close()
+                    End Using
                     Dim fileNames() As String = Path.GetFileName(strFile).Split("_")
                     myUser.UserId = fileNames(0)
                     Users.Add(myUser)
-                    fs.Close()
                 Catch ex As Exception
-
+                    failedFiles.Add(Path.GetFileName(strFile))
                 End Try
             End If
         Next
+        If failedFiles.Count > 0 Then
+            Windows.Forms.MessageBox.Show("The following statistics files could not be read:" & Environment.NewLine & String.Join(Environment.NewLine, failedFiles.ToArray()))
+        End If
         For Each MYell As LogsWizard.WebServices.EzBackupUsers.Statistic In Users
             If Not MYell.UserId = "" Then
                 CBUserID.Items.Add(MYell.UserId)
@@ -117,17 +122,18 @@ Public Class Statistics
         OpenFileDialog1.Filter = "DAT files (*.dat)|*.dat"
 
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Dim fs As FileStream = New FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.ReadWrite)
             Try
-                myUser = bf.Deserialize(fs)
-                Users.Add(myUser)
-                fs.Close()
+                Using fs As FileStream = New FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                    myUser = bf.Deserialize(fs)
+                    fs.Close()
+                End Using
 
                 CBUserID.Items.Add(myUser.UserId)
+                Users.Add(myUser)
                 CBUserID.SelectedIndex = Users.Count - 1
 
             Catch ex As Exception
-
+                Windows.Forms.MessageBox.Show("The statistics file could not be loaded: " & ex.Message)
             End Try
 
         End If
