@@ -53,8 +53,7 @@ Public Class Structures
         NewNode2 = New UltraTreeNode
         DriveLetterList = New ArrayList
         Dim HardDrivesInSystem As DiskDrive() = Nothing
-        ' Only the first drive is read, and the ArrayList read below has no Try, so an empty
-        ' result throws there.
+        ' Only the first drive is read, and an empty result leaves the tree empty.
         HardDrivesInSystem = SOLROTIA.DataType.DiskDrive.GetDiskDrives(ProductsType.DupliDisk5, True)
 
         Dim S As New System.Text.StringBuilder()
@@ -67,6 +66,11 @@ Public Class Structures
 
         tree.Nodes.Clear()
 
+        If HardDrivesInSystem Is Nothing OrElse HardDrivesInSystem.Length = 0 Then
+            Me.Show()
+            Exit Sub
+        End If
+
         ' Only public fields are listed, in an order reflection does not guarantee.
         For Each field As System.Reflection.FieldInfo In T.GetFields
 
@@ -75,9 +79,10 @@ Public Class Structures
                 DriveLetterList = field.GetValue(HardDrivesInSystem(0))
             Else
                 Try
-                    ' If the field is Nothing, value keeps the previous field's text.
+                    ' If the field is Nothing, value is left empty.
                     value = field.GetValue(HardDrivesInSystem(0)).ToString
                 Catch ex As Exception
+                    value = ""
                 End Try
             End If
 
