@@ -585,7 +585,8 @@ Partial Public Class EzBackupSwap
 
     ''' <summary>
     ''' A rotation conflicts with another of the same frequency on the same WeekDay whose reminder
-    ''' time is close to it. Only "Weekly" and "Monthly" are checked; other frequencies always pass.
+    ''' time is less than two hours from it. Only "Weekly" and "Monthly" are checked; other
+    ''' frequencies always pass. A weekly rotation's own saved entry (same non-empty ID) is skipped.
     ''' </summary>
     Private Function CheckForRotationConflicts(ByVal Rotation As DataTypes.DayDriveRotation) As Boolean
 
@@ -599,7 +600,7 @@ Partial Public Class EzBackupSwap
                 For Each item In RotationDrivesList
 
 
-                    If item.Frequency = "Weekly" Then
+                    If item.Frequency = "Weekly" AndAlso (item.ID = "" OrElse item.ID <> Rotation.ID) Then
 
                         If item.WeekDay = Rotation.WeekDay Then
 
@@ -611,7 +612,7 @@ Partial Public Class EzBackupSwap
                                 Minutes = item.ReminderTime - Rotation.ReminderTime
                             End If
 
-                            If Minutes.Hours < 2 Then
+                            If Minutes.TotalHours < 2 Then
 
                                 frmEzbMsgBox.ShowEzbMsgBox(String.Format("Rotation Number {0} run time should be at least 2 hour later than Rotation Number {1}.", 1, 2), frmEzbMsgBox.EzbMsgBoxButtons.OK, "Rotation Editor", Me)
                                 Return False
@@ -640,7 +641,7 @@ Partial Public Class EzBackupSwap
                                 Minutes = item.ReminderTime - Rotation.ReminderTime
                             End If
 
-                            If Minutes.Hours < 2 Then
+                            If Minutes.TotalHours < 2 Then
 
                                 frmEzbMsgBox.ShowEzbMsgBox(String.Format("Rotation Number {0} run time should be at least 2 hour later than Rotation Number {1}.", 1, 2), frmEzbMsgBox.EzbMsgBoxButtons.OK, "Rotation Editor", Me)
                                 Return False
