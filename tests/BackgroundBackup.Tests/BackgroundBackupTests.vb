@@ -79,6 +79,12 @@ Public Class BackgroundBackupTests
         Loop
     End Sub
 
+    ' The latest start on the service's calendar: a schedule that has run waits there for its next run.
+    Private Shared Function NextReminder() As Date
+        Dim calendar = GetType(FormService).GetProperty("ScheduleCalendar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Return CType(calendar, Infragistics.Win.UltraWinSchedule.UltraCalendarInfo).Appointments.Select(Function(a) a.StartDateTime).DefaultIfEmpty().Max()
+    End Function
+
     Private Shared Function TrayText() As String
         Dim tray = GetType(FormService).Assembly.GetType("BackgroundBackup.Scheduler").
             GetProperty("mNotify", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
@@ -137,18 +143,32 @@ Public Class BackgroundBackupTests
         Assert.Equal("A", File.ReadAllText(volume & src & "a.txt"))
         Assert.Equal("Success", SavedSchedule().Status)
 
-        ' Relabelled: a refused task stays in the running list; nothing is copied or saved.
+        ' Relabelled: a refused task leaves the running list; nothing is copied or saved.
         File.WriteAllText("disk0.img.info", "letter1=F" & vbLf & "label1=Other" & vbLf)
         File.Delete(volume & src & "a.txt")
         SaveDueSchedule(src & "job.ezbjoblist")
         FormService.RunningTasks.Clear()
 
-        StartServiceUntil(Function() FormService.RunningTasks.Count > 0)
+        StartServiceUntil(Function() NextReminder() > Now)
 
-        Assert.Single(FormService.RunningTasks)
+        Assert.Empty(FormService.RunningTasks)
         Assert.False(File.Exists(volume & src & "a.txt"))
         Assert.Equal("Ready", SavedSchedule().Status)
         FormService.RunningTasks.Clear()
+    End Sub
+
+    ' A "*--Documents" line copies the source volume's documents, saved web archives (.mhtml) too.
+    <Fact>
+    Public Sub DocumentsLine_CopiesWebArchives()
+        Dim src As String = NewFolder(), target As String = NewFolder()
+        File.WriteAllText(src & "page.mhtml", "M")
+        File.WriteAllLines(src & "job.ezbjoblist", {"*--Documents"})
+        Dim task As DT.EzBackupTask = FormService.CreateBackupTask("Test", Nothing, DT.CopyType.NewAndModifiedFiles, New DiskDrive(0, src), New DiskDrive(1, target))
+        task.SelectedFileList = src & "job.ezbjoblist"
+        FormService.StartBackupTask(task)
+        FormService.RunningTasks.Clear()
+
+        Assert.Equal("M", File.ReadAllText(target & src.Substring(1) & "page.mhtml"))
     End Sub
 
     ' Guest volumes: the first run copies every file, the next only the new and the modified ones.
