@@ -201,6 +201,23 @@ Public Class RalreViaTests
         Assert.Equal("Monday", saved.Single().WeekDay)
     End Sub
 
+    ' Notes edited on a saved rotation are saved, its day and time unchanged.
+    <Fact>
+    Public Sub RotationEditor_SavesEditedNotesOfASavedRotation()
+        Dim f = Open("Rotation Editor")
+        Dim grid As UltraGrid = Mem(f, "ugrRotationDrives")
+        DoubleClickEmptyRow(grid)
+        grid.Rows(0).Cells("Time").Value = New Date(2030, 1, 7, 9, 0, 0)
+        PickDayAndSave(grid, 0, "Friday")
+        CType(Mem(f, "TBRottionNotes"), TextBox).Text = "Spare drive"
+        GetType(DataGridView).GetMethod("OnCellClick", All).Invoke(grid, {New DataGridViewCellEventArgs(CType(grid, DataGridView).Columns("#").Index, 0)})
+
+        Dim saved As New List(Of DT.DayDriveRotation)
+        DiskDrive.LoadRotationList(saved)
+        Assert.Equal("Spare drive", saved.Single().Notes)
+        Assert.False(Saw("should be at least 2 hour later"))
+    End Sub
+
     <Fact>
     Public Sub DueRotation_ShowsTheReminder_AndRotateNowOpensTheEditor()
         ' Two rotations due in 2 s and one due in an hour: both due ones show their reminder, the other none.
