@@ -779,6 +779,7 @@ Public Class DiskDrive
 
         If Me.DriveLetter <> "" Then
             Try
+                Drive = FSys.GetDrive(Me.DriveLetter)
                 readyStatus = Drive.IsReady
             Catch ex As Exception
             End Try
