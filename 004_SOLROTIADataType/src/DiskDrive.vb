@@ -16,8 +16,7 @@ Public Class DiskDrive
     Public m_SerialNumber As String
     Public m_InterfaceType As String
     ''' <summary>
-    ''' Holds bytes for physical and adapter disks. AddNewMapDrives stores whole gibibytes here
-    ''' instead.
+    ''' Holds bytes.
     ''' </summary>
     Public m_Capacity As ULong
     Public m_BytePerSector As UInteger
@@ -1511,9 +1510,7 @@ Public Class DiskDrive
                 ' The unique name has the form \\?\Volume{GUID}\, so dropping ten characters
                 ' and the backslashes leaves "{GUID}".
                 Disk.m_ProductID = GetVolumeUniqueName(Name).Remove(0, 10).Replace("\", "")
-                ' Stored in whole gibibytes, not bytes: 2,199,023,255,552 / 1,073,741,824 =
-                ' 2048.
-                Disk.m_Capacity = FSys.GetDrive(Name).TotalSize / 1073741824
+                Disk.m_Capacity = FSys.GetDrive(Name).TotalSize
                 Disk.m_DriveLetters.Add(Name)
                 Disk.m_VolumeSerialNumber.Add(GetCurrentVolumeSerialNumber(Name))
                 Disk.m_VendorModelNumber = " "
