@@ -1537,8 +1537,8 @@ Public Class DiskDrive
     End Sub
 
     ''' <summary>
-    ''' Posts a consistency-check message when DeviceName equals the configured source or backup
-    ''' symbolic name. It does nothing without a valid configuration, and errors are swallowed.
+    ''' Posts a consistency-check message and returns True when DeviceName equals the configured
+    ''' source or backup symbolic name. It does nothing without a valid configuration, and errors are swallowed.
     ''' </summary>
     Public Shared Function IsAConfigurationDriveVolumeChanged(ByVal DeviceName As String) As Boolean
         Dim NotifyManger As Notification
@@ -1552,8 +1552,10 @@ Public Class DiskDrive
             Select Case DeviceName
                 Case Current_Configuration.SourceDriveSymbolicName
                     NotifyManger.SendEzBackupMessage("Configuration", "Source Consistency Check")
+                    Return True
                 Case Current_Configuration.BackupDriveSymbolicName
                     NotifyManger.SendEzBackupMessage("Configuration", "Backup Consistency Check")
+                    Return True
             End Select
         Catch ex As Exception
         End Try
