@@ -2110,12 +2110,10 @@ Public Class DiskDrive
 
                 For Each suKey As String In subKey2.GetSubKeyNames
                     subKeyS = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(SubKey & "\" & suKey)
-                    ' A channel without ParentIdPrefix yields Nothing. The ToLower call below
-                    ' then throws and ends the whole scan.
                     subKeyKey = subKeyS.GetValue("ParentIdPrefix")
 
                     subKeyS.Close()
-                    If tempKeyName.ToLower.Contains(subKeyKey.ToLower) Then
+                    If subKeyKey IsNot Nothing AndAlso tempKeyName.ToLower.Contains(subKeyKey.ToLower) Then
                         Disk.DeviceHardwareId = "@PCIIDE\IDEChannel" & "\" & suKey
                         Exit For
                     End If
