@@ -1953,10 +1953,14 @@ Public Class DiskDrive
                                 mySysInfo.Devices(Device).EzTocuhId = IndentifyEzTouchDevice(mySysInfo.Devices(Device).vid, mySysInfo.Devices(Device).pid)
                                 ' Check if EzTouch Was Pressed
                                 IsEzTouchPressed(mySysInfo.Devices(Device).EzTocuhId, Device)
+                                subKey2R.Close()
+                                subKeyR.Close()
                                 Exit Sub
                             End If
                         Next
+                        subKey2R.Close()
                     Next
+                    subKeyR.Close()
 
                 End If
             Next
@@ -2051,11 +2055,14 @@ Public Class DiskDrive
                                 Disk.m_pid = words(1).Replace("pid_", "")
                                 Disk.m_EzTouchId = IndentifyEzTouchDevice(Disk.m_vid, Disk.m_pid)
                                 result = IsEzTouchPressed_A(Disk.EzTouchId, Disk.SymbolicName)
+                                subKey2R.Close()
+                                subKeyR.Close()
                                 Exit Sub
                             End If
-                            subKey2R.Close()
                         Next
+                        subKey2R.Close()
                     Next
+                    subKeyR.Close()
 
                 End If
             Next
@@ -2409,12 +2416,12 @@ Public Class DiskDrive
         ' Requests write access to the key. Failures are not caught in this method.
         swapKey = swapKey.OpenSubKey("Software\SOLROTIA\EzBackup 5.0\", True)
 
-        If swapKey.OpenSubKey(SubKey) Is Nothing Then
+        subkey2 = swapKey.OpenSubKey(SubKey)
+        If subkey2 Is Nothing Then
             swapKey.Close()
             Return "None"
         End If
 
-        subkey2 = swapKey.OpenSubKey(SubKey)
         Dim results As String = subkey2.GetValue(value)
 
         ' A missing value also reads as "None", the same as a missing subkey.
@@ -2453,7 +2460,8 @@ Public Class DiskDrive
         If regkey Is Nothing Then
             Return ""
         End If
-        Return regkey.GetValue(Name)
+        GetDriveInfo = regkey.GetValue(Name)
+        regkey.Close()
     End Function
 
     Public Function GetDeviceRegistryValue_(ByVal Device As String, ByVal Name As String)
@@ -2590,10 +2598,10 @@ Public Class DiskDrive
                 End If
                 SubKey = "SYSTEM\CurrentControlSet\Enum\" & tempKeyName & "\Device Parameters\Classpnp"
 
-                If Microsoft.Win32.Registry.LocalMachine.OpenSubKey(SubKey, False) Is Nothing Then
+                subKey2 = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(SubKey, False)
+                If subKey2 Is Nothing Then
                     Return Enums.OptimizeDriveFor.QuickRemoval
                 End If
-                subKey2 = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(SubKey)
                 Result = subKey2.GetValue("UserRemovalPolicy")
                 subKey2.Close()
 
