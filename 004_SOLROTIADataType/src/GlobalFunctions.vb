@@ -168,10 +168,11 @@ Public Class GlobalFunctions
         Dim file As Byte() = New Byte(32) {}
         Dim Regkey As RegistryKey
         Dim FileName As String = ""
-        Regkey = Registry.LocalMachine
-        If (RegResult.OpenSubKey(ModifiedFilesPath, False) Is Nothing) Then
+        Regkey = RegResult.OpenSubKey(ModifiedFilesPath, False)
+        If (Regkey Is Nothing) Then
             Return ""
         Else
+            Regkey.Close()
             Regkey = RegResult.OpenSubKey(ModifiedFilesPath, True)
             FileName = CStr(Regkey.GetValue(FileType))
             Regkey.Close()
@@ -225,13 +226,15 @@ Public Class GlobalFunctions
         sFile = appdir & "EzBackupScheulesList.dat"
 
 
+        Dim fStream As FileStream = Nothing
         Try
             Dim binFormatter As New BinaryFormatter
-            Dim fStream As New FileStream(sFile, FileMode.Open, FileAccess.ReadWrite)
+            fStream = New FileStream(sFile, FileMode.Open, FileAccess.ReadWrite)
             Schedules = CType(binFormatter.Deserialize(fStream), List(Of DataTypes.Schedule))
             fStream.Close()
 
         Catch ex As System.Exception
+            If fStream IsNot Nothing Then fStream.Close()
             If File.Exists(sFile) Then
                 File.Delete(sFile)
             End If
@@ -541,7 +544,7 @@ Public Class GlobalFunctions
 
 
         Dim binFormatter As New BinaryFormatter
-        Dim fStream As FileStream
+        Dim fStream As FileStream = Nothing
         Dim restoredFeatureList As New Collection
         If File.Exists(Path) Then
             Try
@@ -549,6 +552,7 @@ Public Class GlobalFunctions
                 Coupons = CType(binFormatter.Deserialize(fStream), List(Of DataTypes.Coupons))
                 fStream.Close()
             Catch ex As Exception
+                If fStream IsNot Nothing Then fStream.Close()
             End Try
         End If
 
@@ -792,8 +796,8 @@ Public Class GlobalFunctions
         RegResult = RegResult.OpenSubKey("Software\SOLROTIA\EzBackup 5.0\", True)
         If RegResult.GetValue("Shared User Name") Is Nothing Then
             RegResult.SetValue("Shared User Name", uName)
-            RegResult.Close()
         End If
+        RegResult.Close()
         Try
 
 
