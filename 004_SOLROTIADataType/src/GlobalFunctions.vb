@@ -1101,7 +1101,7 @@ Public Class GlobalFunctions
 
         End Try
 
-        If GlobalModeul.IsWow64 Then GlobalModeul.Wow64DisableWow64FsRedirection(val)
+        If GlobalModeul.IsWow64 Then GlobalModeul.Wow64RevertWow64FsRedirection(val)
     End Sub
 
 #Region "FTP"
