@@ -537,7 +537,7 @@ Public Class Notification
             ' A failure to write the log only goes to debug output.
             Debug.WriteLine(ex.Message)
         End Try
-        If IsWow64 Then Wow64DisableWow64FsRedirection(OldValue) '11/2/2016
+        If IsWow64 Then Wow64RevertWow64FsRedirection(OldValue) '11/2/2016
     End Sub
 
 End Class
