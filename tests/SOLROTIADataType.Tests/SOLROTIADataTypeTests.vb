@@ -114,6 +114,16 @@ Public Class SOLROTIADataTypeTests
     End Sub
 
     <Fact>
+    Public Sub Accounts_AddOverAnUnreadableFile_SavesTheAccount()
+        CCAcountManager.FTPAccountsPath = NewFolder() & "FTPAcounts.dat"
+        File.WriteAllText(CCAcountManager.FTPAccountsPath, "not a list of accounts")
+        Dim a As DT.CCAccount
+        a.Volume = "X:\" : a.SiteName = "first"
+        CCAcountManager.Add(a)
+        Assert.Equal("first", Assert.Single(ReadFile(Of List(Of DT.CCAccount))(CCAcountManager.FTPAccountsPath)).SiteName)
+    End Sub
+
+    <Fact>
     Public Sub Statistics_CreateAddSaveRead()
         GlobalModeul.StatsticsFile = NewFolder() & "Statistics.dat"
         Using reg As RegistryKey = ProductRegKey().CreateSubKey("EzRegistration")
