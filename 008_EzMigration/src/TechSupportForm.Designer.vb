@@ -206,7 +206,6 @@ Partial Class TechSupportForm
         Appearance8.BackColorDisabled = System.Drawing.Color.Gray
         Me.btnOK.Appearance = Appearance8
         Me.btnOK.ButtonStyle = Infragistics.Win.UIElementButtonStyle.WindowsVista
-        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnOK.Enabled = False
         Me.btnOK.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnOK.Location = New System.Drawing.Point(135, 270)
