@@ -167,6 +167,17 @@ Public Class EzMigrationTests
         Assert.Equal("ann@example.com", r.GetValue("Email"))
     End Sub
 
+    ' OK with a name cleared after a valid e-mail keeps the registration open until it is complete.
+    <Fact>
+    Public Sub StartUp_Registration_OkWithANameCleared_StaysOpen()
+        Registry.LocalMachine.OpenSubKey(Key, True).DeleteSubKeyTree("EzRegistration")
+        Start("txtFirstName=Ann;txtLastName=Lee;txtEmailAddress=ann@example.com;txtFirstName=", "btnOK", "txtFirstName=Ann", "btnOK", "btnDemo")
+
+        Assert.Equal({"TechSupportForm.btnOK", "TechSupportForm.btnOK", "ActivationDialog.btnDemo"}, Clicked)
+        Assert.Contains("Please make sure all fields are completed and the email address is valid.", Shown)
+        Assert.Equal("Ann Lee", Registry.LocalMachine.OpenSubKey(Key & "\EzRegistration").GetValue("Name"))
+    End Sub
+
     ' After a copy that needs a reboot the program is set to start again with 0; started so, it
     ' takes that entry away and asks whether to manage the target's partitions now.
     <Fact>
@@ -247,6 +258,29 @@ Public Class EzMigrationTests
             Assert.Equal("Program (3.1.0.0)", Ctl(Of Control)(f, "lblUpdate0").Text)
         Finally
             IO.Directory.Delete(offered, True)
+        End Try
+    End Sub
+
+    ' A download the server no longer holds is reported as an error, not as installed.
+    <Fact>
+    Public Sub Help_CheckForUpdates_FailedDownloadIsReported()
+        Dim product As String = "EzMigrationTest" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim offered As String = IO.Path.Combine(ServerData, "ftp", product)
+        IO.Directory.CreateDirectory(IO.Path.Combine(offered, "3.1.0.0", "Help"))
+        IO.File.WriteAllText(IO.Path.Combine(offered, "3.1.0.0", "Help", "Readme.txt"), "new help")
+        Call <VersionInformation xmlns="http://updates.example/webservices/EzUpdate"><Product Name=<%= product %> LatestVersion="3.0.0.0">
+                 <Versions><Version Number="3.0.0.0"><Components><Component Name="Help" Version="3.0.0.0"/></Components></Version></Versions>
+             </Product></VersionInformation>.Save(IO.Path.Combine(GlobalModule.ApplicationDataPath, "CurrentVersionInformation.xml"))
+        Try
+            Dim w As MainWindow = Start("btnDemo")
+            Inv(w, "btnCheckForUpdates_Click", w, EventArgs.Empty)
+            Dim f As UpdateForm = Application.OpenForms.OfType(Of UpdateForm).First()
+            IO.Directory.Delete(offered, True)
+            Ctl(Of Button)(f, "btnInstallUpdates").PerformClick()
+            Assert.Contains(Shown, Function(s) s.StartsWith("Error downloading update: "))
+            Assert.DoesNotContain("Updates installed successfully.", Shown)
+        Finally
+            If IO.Directory.Exists(offered) Then IO.Directory.Delete(offered, True)
         End Try
     End Sub
 
