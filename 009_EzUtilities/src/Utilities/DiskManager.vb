@@ -896,7 +896,7 @@ Namespace Utilities
                                                     If drive.DeviceLayOut.DriveLetter(volume - 1) = String.Empty AndAlso SourceDriveInfo.DeviceLayOut.DriveLetter(volume - 1) = String.Empty Then
                                                         'Don't wait for it to get a drive letter if it doesn't already have one
                                                     ElseIf drive.DeviceLayOut.DriveLetter(volume - 1) = String.Empty Then
-                                                        Exit For
+                                                        Exit Select
                                                     End If
                                                 End If
                                             Next
@@ -939,7 +939,7 @@ Namespace Utilities
                                                     If drive.DeviceLayOut.DriveLetter(volume - 1) = String.Empty AndAlso SourceDriveInfo.DeviceLayOut.DriveLetter(volume - 1) = String.Empty Then
                                                         'Don't wait for it to get a drive letter if it doesn't already have one
                                                     ElseIf drive.DeviceLayOut.DriveLetter(volume - 1) = String.Empty Then
-                                                        Exit For
+                                                        Exit Select
                                                     End If
                                                 End If
                                             Next
