@@ -178,6 +178,31 @@ Public Class EzUtilitiesTests
         End Try
     End Sub
 
+    ' Duplicator > Volume: each file of the volume "S:/" is copied to "T:/" once and counted once, a
+    ' hidden file too, so the count ends at the volume's file total and the progress at 100.
+    <Fact>
+    Public Sub FileDuplicator_CopiesAndCountsEachFileOnce()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "dup-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(root, "S:", "docs"))
+        File.WriteAllText(Path.Combine(root, "S:", "a.txt"), "alpha")
+        File.WriteAllText(Path.Combine(root, "S:", ".hidden"), "h")
+        File.WriteAllText(Path.Combine(root, "S:", "docs", "b.txt"), "beta")
+        Dim here As String = Directory.GetCurrentDirectory()
+        Directory.SetCurrentDirectory(root)
+        Try
+            Dim progress, current, total As Integer
+            Dim inProgress As String = ""
+            Using copier As New EzUtilities.FileDuplicator
+                copier.DuplicateAllFiles(progress, inProgress, "S:/", "T:/", False, current, total)
+                Assert.Equal(3, copier.FilesCopied)
+            End Using
+            Assert.Equal({3, 3, 100}, {current, total, progress})
+            Assert.Equal("beta", File.ReadAllText(Path.Combine(root, "T:", "docs", "b.txt")))
+        Finally
+            Directory.SetCurrentDirectory(here)
+        End Try
+    End Sub
+
     ' Hex editor on a file: Next shows the file's second 512-byte block (offset labels and bytes),
     ' and a bookmark set on a byte is kept in the bookmarks file and given back to the file's view.
     <Fact>
