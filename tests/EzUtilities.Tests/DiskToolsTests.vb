@@ -226,6 +226,18 @@ Public Class DiskToolsTests
         End Using
     End Sub
 
+    ' Product Selector: with the Backup category, whose product lines start unselected, Configure
+    ' sends nothing until a line is picked (and does not fail).
+    <Fact>
+    Public Sub ProductSelector_ConfigureWaitsForAProductLine()
+        Using selector As New EzUtilities.DupliDisk5_Products_Selector
+            selector.Show()
+            CType(Friendly(selector, "CBCategory"), ComboBox).SelectedItem = "Backup"
+            Assert.Equal(-1, CType(Friendly(selector, "CBProductLine"), ComboBox).SelectedIndex)
+            Click(selector, "BtnConfigure_Click")
+        End Using
+    End Sub
+
     ' VHD Support: the restore point of the registry's last image path lists its image C.vhd (a fixed
     ' VHD of one partition) as volume C:; Mount Image on its row's menu gives its volume the next free
     ' letter and the row's UnMount takes the disk away again.
