@@ -602,15 +602,6 @@ Partial Public Class FilesOpertaion
             ' one.
             Try
                 CompareAllFilesInSubDirectories(Task, subDir, Task.Folder2.Substring(0, 3), "Compare")
-                For Each file As String In Directory.GetFiles(subDir)
-                    Try
-                        TBCurrentFile.Text = file
-                        StartFileCompare(Task, file, vol)
-
-                    Catch ex As Exception
-
-                    End Try
-                Next
             Catch ex As Exception
 
             End Try
