@@ -216,13 +216,6 @@ Partial Public Class General
         For Each Folder As String In Directory.GetDirectories(SourceVol)
             Try
                 GetAllFilesInSubDirectories(Folder, TargetVol, "Duplication")
-                For Each FIle2 As String In Directory.GetFiles(Folder)
-                    Try
-                        StartFileDuplication(FIle2, TargetVol)
-                    Catch ex As Exception
-                        WriteToLog("DuplicateAllFiles(2): " & ex.Message)
-                    End Try
-                Next
 
             Catch ex As Exception
                 WriteToLog("DuplicateAllFiles(3): " & ex.Message)
