@@ -645,7 +645,12 @@ Partial Public Class FilesOpertaion
         bm.rowIndex = cls_Row.Index
         bm.cellIndex = cls_Cell.Column.Index
         ' Cell text is parsed as hex; e.g. "FF" gives 255.
-        bm.value = Convert.ToUInt32(cls_Cell.Value, 16)
+        Try
+            bm.value = Convert.ToUInt32(cls_Cell.Value, 16)
+        Catch ex As OverflowException
+            e.Cancel = True
+            Exit Sub
+        End Try
         ' Stored on the shared ViewInfo1 whichever menu action follows.
         ViewInfo1.PendingBookmark = bm
 
