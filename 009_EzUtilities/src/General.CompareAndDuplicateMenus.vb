@@ -474,6 +474,7 @@ Partial Public Class General
             Directory.CreateDirectory(Path.GetDirectoryName(fileT))
 
             Status = DuplicateFile(fileI_, fileT, AddressOf FileDuplication_Progress)
+            If Status <> 0 Then ListBoxFailedFiles_.Items.Add(fileT)
         Next
 
         For Each FolderI As String In Directory.GetDirectories(Source)
