@@ -198,18 +198,15 @@ Public Class OemManger
     End Function
     Private Sub ReadOemList()
         Dim ObjFormat As New BinaryFormatter
-        Dim ObjFileStream As FileStream
         Dim AccountDetails As New Collection
         Dim OemInfo As New OemAccount
         ' On a missing file or a failed read, OemAccounts keeps its previous contents. A
         ' successful read replaces the list instance.
         If File.Exists(AllowedFeatursList) Then
             Try
-                ObjFileStream = New FileStream(AllowedFeatursList, FileMode.Open, FileAccess.ReadWrite)
-                Me.OemAccounts = CType(ObjFormat.Deserialize(ObjFileStream), List(Of OemAccount))
-                ObjFileStream.Close()
+                Me.OemAccounts = CType(ObjFormat.Deserialize(New MemoryStream(File.ReadAllBytes(AllowedFeatursList))), List(Of OemAccount))
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
@@ -628,17 +625,15 @@ Public Class OemManger
 #Region "Custom Sub"
     Private Sub SaveOemAccount(Optional ByVal ReLoad As Boolean = False)
         Dim ObjFormat As New BinaryFormatter
-        Dim ObjFileStream As FileStream
         Dim AccountDetails As New Collection
         Try
-            ' FileMode.Create truncates an existing file, so each save writes the whole account
-            ' list.
-            ObjFileStream = New FileStream(AllowedFeatursList, FileMode.Create, FileAccess.ReadWrite)
-            ObjFormat.Serialize(ObjFileStream, Me.OemAccounts)
-            ObjFileStream.Close()
+            ' The whole account list is written each time, once it has been serialized.
+            Dim buffer As New MemoryStream()
+            ObjFormat.Serialize(buffer, Me.OemAccounts)
+            File.WriteAllBytes(AllowedFeatursList, buffer.ToArray())
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
         ' ReLoad rereads the file and rebuilds the combos through LoadOemList.
