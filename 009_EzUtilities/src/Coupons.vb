@@ -10,19 +10,19 @@ Public Class Coupons
 
     Public CouponPath As String = EzBackupCouponsList
     ''' <summary>
-    ''' FileMode.Create truncates the file. Errors are swallowed, so a failed save is not reported
-    ''' to the caller.
+    ''' The file is rewritten only once the list has been serialized. A failed save is shown to the
+    ''' user, not reported to the caller.
     ''' </summary>
     Private Sub SaveOemAccount(Optional ByVal ReLoad As Boolean = False)
         Dim formatter As New BinaryFormatter
-        Dim fs As FileStream
         Dim Sb As New Collection
 
         Try
-            fs = New FileStream(AllowedFeatursList, IO.FileMode.Create, IO.FileAccess.ReadWrite)
-            formatter.Serialize(fs, OemAccounts)
-            fs.Close()
+            Dim buffer As New MemoryStream()
+            formatter.Serialize(buffer, OemAccounts)
+            File.WriteAllBytes(AllowedFeatursList, buffer.ToArray())
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -123,13 +123,11 @@ Public Class Coupons
     ''' </summary>
     Private Sub ReadOemList()
         Dim formatter As New BinaryFormatter
-        Dim fs As FileStream
         If File.Exists(AllowedFeatursList) Then
             Try
-                fs = New FileStream(AllowedFeatursList, IO.FileMode.Open, IO.FileAccess.ReadWrite)
-                OemAccounts = formatter.Deserialize(fs)
-                fs.Close()
+                OemAccounts = formatter.Deserialize(New MemoryStream(File.ReadAllBytes(AllowedFeatursList)))
             Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
