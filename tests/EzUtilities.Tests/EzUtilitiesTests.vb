@@ -203,6 +203,31 @@ Public Class EzUtilitiesTests
         End Try
     End Sub
 
+    ' Functions > Volume Compare: a file of a top-level folder that differs, and one that is missing
+    ' on the target, are each logged once.
+    <Fact>
+    Public Sub VolumeCompare_LogsEachFileOfAFolderOnce()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "cmp-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(root, "S:", "docs"))
+        Directory.CreateDirectory(Path.Combine(root, "T:", "docs"))
+        File.WriteAllBytes(Path.Combine(root, "S:", "docs", "b.bin"), New Byte() {1, 2, 3, 4})
+        File.WriteAllBytes(Path.Combine(root, "T:", "docs", "b.bin"), New Byte() {1, 2, 9, 4})
+        File.WriteAllText(Path.Combine(root, "S:", "docs", "c.txt"), "gamma")
+        Dim here As String = Directory.GetCurrentDirectory()
+        Directory.SetCurrentDirectory(root)
+        Try
+            File.WriteAllText(EzUtilities.GlobalModule.CompareErrors, "")
+            Using menu As New EzUtilities.General
+                menu.ComapreAllFiles("S:/", "T:/")
+            End Using
+            Dim count = Function(log As String, name As String) File.ReadAllLines(log).Count(Function(l) l.Contains(name))
+            Assert.Equal(1, count(EzUtilities.GlobalModule.CompareErrors, "b.bin"))
+            Assert.Equal(1, count(EzUtilities.GlobalModule.TargetMissingFiles, "c.txt"))
+        Finally
+            Directory.SetCurrentDirectory(here)
+        End Try
+    End Sub
+
     ' Hex editor on a file: Next shows the file's second 512-byte block (offset labels and bytes),
     ' and a bookmark set on a byte is kept in the bookmarks file and given back to the file's view.
     <Fact>

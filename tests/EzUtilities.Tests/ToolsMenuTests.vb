@@ -164,6 +164,38 @@ Public Class ToolsMenuTests
         End Using
     End Sub
 
+    ' Files Compare on a first run, before any recent file is kept: the tool opens with an empty
+    ' recent list.
+    <Fact>
+    Public Sub FilesCompare_OpensBeforeAnyRecentFile()
+        Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree("Software\SOLROTIA\HexEditor\Recent Files", False)
+        Try
+            Using files As New EzUtilities.FilesOpertaion
+                files.FileOpertion("Files Compare")
+                Assert.Empty(CType(T.Friendly(files, "RecentCompare"), ToolStripMenuItem).DropDownItems)
+            End Using
+        Finally
+            Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\SOLROTIA\HexEditor\Recent Files").Close()
+        End Try
+    End Sub
+
+    ' Files Compare, File > Open > First File: a 24-byte file shows in two rows, the second holding
+    ' its last 8 bytes; an empty file opens with nothing to show. The view starts as in a new program.
+    <Fact>
+    Public Sub FilesCompare_ShowsASmallFileWhole()
+        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\SOLROTIA\HexEditor\Recent Files").Close()
+        EzUtilities.FilesOpertaion.ViewInfo1 = Nothing
+        Using files As New EzUtilities.FilesOpertaion
+            files.FileOpertion("Files Compare")
+            Dim load = Sub(file As String) files.GetType().GetMethod("LoadFirstFile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(files, New Object() {file, "Compare"})
+            load(NewFile(24))
+            Dim rows = CType(T.Friendly(files, "UDSHexData_1"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Rows
+            Assert.Equal(2, rows.Count)
+            Assert.Equal((23 * 7).ToString("X2"), rows(1)("7"))
+            load(NewFile(0))
+        End Using
+    End Sub
+
     Private Shared Function SaveSchedule(type As String) As DT.Schedule
         Dim schedule As New DT.Schedule With {.ID = Guid.NewGuid().ToString(), .Valid = True, .IsEnabled = True, .Type = type, .Frequency = "Daily", .NextRun = Now.AddDays(1)}
         Using fs As New FileStream(SOLROTIA.DataType.GlobalModeul.AppPath & "EzBackupScheulesList.dat", FileMode.Create)
