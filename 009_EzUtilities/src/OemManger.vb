@@ -326,6 +326,7 @@ Public Class OemManger
     Private Sub ugrFeatures_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles ugrFeatures.InitializeLayout
         ' A new strip with one placeholder item is created on each layout initialization. The
         ' Opening handler replaces all items before the strip is shown.
+        If Me.ugrFeatures.ContextMenuStrip IsNot Nothing Then Me.ugrFeatures.ContextMenuStrip.Dispose()
         Me.ugrFeatures.ContextMenuStrip = New ContextMenuStrip
 
         Me.ugrFeatures.ContextMenuStrip.Items.Clear()
