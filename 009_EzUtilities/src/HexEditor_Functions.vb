@@ -48,14 +48,14 @@ Partial Public Class HexEditor_Functions
 
         UosBlockVsOffset.Tag = GoTorequest
 
-        ' Index 0 is "Offset" and 1 is "Block", following the designer item order. The byte limit
-        ' is Capacity * 512, so Capacity is counted in 512-byte blocks: 1000 blocks allow offsets
-        ' up to 512000.
+        ' Index 0 is "Offset" and 1 is "Block", following the designer item order. Capacity is
+        ' counted in bytes, so it is the byte limit and Capacity \ 512 the block limit: 512000 bytes
+        ' allow blocks up to 1000.
         Select Case UosBlockVsOffset.CheckedIndex
             Case 0
-                Me.NudStartOffset.Maximum = PhysicalDrive.Capacity * 512
-            Case 1
                 Me.NudStartOffset.Maximum = PhysicalDrive.Capacity
+            Case 1
+                Me.NudStartOffset.Maximum = PhysicalDrive.Capacity \ 512
         End Select
 
         Me.UBGoToAdrress.Text = "Go Now"
@@ -74,7 +74,7 @@ Partial Public Class HexEditor_Functions
         Select Case UosBlockVsOffset.CheckedIndex
             Case 0
                 SelectedOffset = GoTorequest.Offset
-                Me.NudStartOffset.Maximum = PhysicalDrive.Capacity * 512
+                Me.NudStartOffset.Maximum = PhysicalDrive.Capacity
             Case 1
                 ' Blocks are 512 bytes here, so block 3 is byte offset 1536.
                 SelectedOffset = GoTorequest.Block * 512
@@ -306,9 +306,9 @@ Partial Public Class HexEditor_Functions
    
     ''' <summary>
     ''' Does nothing until GoToAddress has stored ViewInfo in GBGoToOffset.Tag. The limits match
-    ''' GoToAddress: Capacity for blocks and Capacity * 512 for bytes. Lowering Maximum below the
+    ''' GoToAddress: Capacity \ 512 for blocks and Capacity for bytes. Lowering Maximum below the
     ''' current value pulls the value down to it; byte offset 1536 becomes 1000 after switching to
-    ''' Block with Capacity 1000.
+    ''' Block with Capacity 512000.
     ''' </summary>
     Private Sub UosBlockVsOffset_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UosBlockVsOffset.ValueChanged
         If Me.GBGoToOffset.Tag Is Nothing Then
@@ -322,11 +322,11 @@ Partial Public Class HexEditor_Functions
             Case "Block"
 
                 Me.NudStartOffset.Maximum = CDbl(ViewInfo.MaxCapacity / ViewInfo.DataSize)
-                Me.NudStartOffset.Maximum = PhysicalDrive.Capacity
+                Me.NudStartOffset.Maximum = PhysicalDrive.Capacity \ 512
             Case "Offset"
 
                 Me.NudStartOffset.Maximum = ViewInfo.MaxCapacity - (ViewInfo.DataSizeToView)
-                Me.NudStartOffset.Maximum = PhysicalDrive.Capacity * 512
+                Me.NudStartOffset.Maximum = PhysicalDrive.Capacity
         End Select
 
         ' The changed copy is stored back in Tag, so the Tag holds the new choice whether
