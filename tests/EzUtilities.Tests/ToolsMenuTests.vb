@@ -63,6 +63,17 @@ Public Class ToolsMenuTests
         End Using
     End Sub
 
+    ' Hex editor, Previous on the file's first page: the view stays at the start.
+    <Fact>
+    Public Sub HexEditor_PreviousOnTheFirstPageStaysAtTheStart()
+        Using hex As New EzUtilities.HexEditor
+            EzUtilities.HexEditor.ViewInfo = FileView(hex, NewFile(2048))
+            Click(hex, "Main_ButtonGoToPrevious_Click")
+            Assert.Equal(0UL, EzUtilities.HexEditor.ViewInfo.Offset)
+            Assert.Equal("0x0000000000", CType(T.Friendly(hex, "UDSHexDataMain"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Rows(0)("Offset"))
+        End Using
+    End Sub
+
     ' Hex editor, Get Checksum of the complete file: each digest is the file's own.
     <Fact>
     Public Sub HexEditor_ChecksumsOfTheCompleteFile()
@@ -366,6 +377,21 @@ Public Class ToolsMenuTests
                 Dim tree = CType(T.Friendly(view, "UTBuffer_ID"), Infragistics.Win.UltraWinTree.UltraTree)
                 Dim symbolic = tree.Nodes.Cast(Of Infragistics.Win.UltraWinTree.UltraTreeNode)().Single(Function(n) n.Text = "SymbolicName")
                 Assert.Contains("disk0.img", symbolic.Nodes(0).Text)
+            End Using
+        End Using
+    End Sub
+
+    ' Show Drives List Structure with no disk attached: the view opens with an empty tree.
+    <Fact>
+    Public Sub DrivesListStructure_ShowsAnEmptyTreeWithNoDisk()
+        Dim disks As String = Path.Combine(Path.GetTempPath(), "ds" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(disks)
+        Environment.SetEnvironmentVariable("EZIMAGE_DISKS", disks)
+        Using menu As New EzUtilities.General
+            Dim before = Application.OpenForms.OfType(Of EzUtilities.Structures)().ToList()
+            Click(menu, "ShwoDrivesListStructureToolStripMenuItem_Click")
+            Using view As EzUtilities.Structures = Application.OpenForms.OfType(Of EzUtilities.Structures)().Except(before).Single()
+                Assert.Equal(0, CType(T.Friendly(view, "UTBuffer_ID"), Infragistics.Win.UltraWinTree.UltraTree).Nodes.Count)
             End Using
         End Using
     End Sub
