@@ -8,7 +8,7 @@ Module FileTypeExtensions
     Private ReadOnly VIDEO_FILE_EXTS As String() = {".mpeg", ".mpg", ".mpe", ".mv1", ".m1v", ".mp2", ".mpv2", ".mp2v", ".m2v", ".mpa", ".m4v", ".avi", ".av", ".wmv", ".wvx", ".wm", ".wmd", ".wmx", ".wmz", ".mov", ".rm", ".swf", ".qt", ".qtm", ".qts", ".dvr-ms", ".asf", ".asx", ".3gp", ".3g2", ".mp4", ".rm"}
     Private ReadOnly EMAIL_FILE_EXTS As String() = {".ost", ".pst", ".eml", ".mbx", ".toc", ".idx", ".mbs", ".mbox", ".msg", ".snm", ".ccm", ".mmf", ".mim", ".mme", ".mime", ".oab", ".pab", ".sig"}
     Private ReadOnly NO_FILE_EXTS As String() = {}
-    Private ReadOnly DOCUMENT_FILE_EXTS As String() = {".aspx", ".accdb", ".chm", ".csv", ".css", ".doc", ".docx", ".docm", ".dot", ".dotm", ".dotx", ".dif", ".dic", ".htm", ".html", ".jc", ".mhmtl", ".mht", ".ppt",
+    Private ReadOnly DOCUMENT_FILE_EXTS As String() = {".aspx", ".accdb", ".chm", ".csv", ".css", ".doc", ".docx", ".docm", ".dot", ".dotm", ".dotx", ".dif", ".dic", ".htm", ".html", ".jc", ".mhtml", ".mht", ".ppt",
         ".pptx", ".pot", ".pps", ".ps", ".potx", ".pptm", ".ppsx", ".ppsm", ".potm", ".ppam", ".ppa", ".pub", ".one", ".onepkg", ".rtf", ".slk", ".thmx", ".wps", ".wpd", ".xls", ".xlsx", ".xsn", ".xsf", ".xml", ".xps",
         ".xlb", ".xltm", ".xlsm", ".xlt", ".xlam", ".xla"}
 
