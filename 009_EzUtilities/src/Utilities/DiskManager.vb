@@ -1490,13 +1490,12 @@ Namespace Utilities
 
                 'The volume system identity query here and set the volume's SystemID
                 Dim offset As Integer = Interop.GetDeviceMemberOffset(DeviceInfo.PartitionID) - 4
-                ' The four bytes are read from highest to lowest address, and each is written with
-                ' Hex without padding. For example, 0A 00 B1 2C at offset..offset+3 gives
-                ' "2CB10A".
-                diskInfo.Disks(device).PartitionID = Hex(_Buffer(offset + 3)) & _
-                                                     Hex(_Buffer(offset + 2)) & _
-                                                     Hex(_Buffer(offset + 1)) & _
-                                                     Hex(_Buffer(offset))
+                ' The four bytes are read from highest to lowest address, each as two hex digits.
+                ' For example, 0A 00 B1 2C at offset..offset+3 gives "2CB1000A".
+                diskInfo.Disks(device).PartitionID = _Buffer(offset + 3).ToString("X2") & _
+                                                     _Buffer(offset + 2).ToString("X2") & _
+                                                     _Buffer(offset + 1).ToString("X2") & _
+                                                     _Buffer(offset).ToString("X2")
 
                 'The physical disk's product identifier query here and set the device's
                 'ProductID (i.e "QUANTUM - FIREBALL lct04 15" - 4.0 GB)
@@ -1626,10 +1625,10 @@ Namespace Utilities
 
                 'The volume system identity query here and set the volume's SystemID
                 Dim offset As Integer = Interop.GetDeviceMemberOffset(DeviceInfo.PartitionID) - 4
-                diskInfo.Disks(device).PartitionID = Hex(_Buffer(offset + 3)) & _
-                                                     Hex(_Buffer(offset + 2)) & _
-                                                     Hex(_Buffer(offset + 1)) & _
-                                                     Hex(_Buffer(offset))
+                diskInfo.Disks(device).PartitionID = _Buffer(offset + 3).ToString("X2") & _
+                                                     _Buffer(offset + 2).ToString("X2") & _
+                                                     _Buffer(offset + 1).ToString("X2") & _
+                                                     _Buffer(offset).ToString("X2")
 
 
                 'The physical disk's product identifier query here and set the device's
