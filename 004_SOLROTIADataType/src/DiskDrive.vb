@@ -2299,7 +2299,7 @@ Public Class DiskDrive
         ' Get the Partitions ID 32 bit HEX
         idx = GetDeviceMemberOffset(DupliDisk5.DeviceInfo.PartitionID) - 4
 
-        mySysInfo.Devices(Device).PartitionID = Hex(Buffer(idx + 3)) & Hex(Buffer(idx + 2)) & Hex(Buffer(idx + 1)) & Hex(Buffer(idx))
+        mySysInfo.Devices(Device).PartitionID = Buffer(idx + 3).ToString("X2") & Buffer(idx + 2).ToString("X2") & Buffer(idx + 1).ToString("X2") & Buffer(idx).ToString("X2")
 
         idx = GetDeviceMemberOffset(DupliDisk5.DeviceInfo.productid) - 4 ' Zero based index
 
