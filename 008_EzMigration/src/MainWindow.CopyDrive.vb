@@ -217,6 +217,17 @@ Partial Public Class MainWindow
         Return False
     End Function
 
+    ''' <summary>
+    ''' Sets the target back to the removal policy it had before the copy. Failures are ignored.
+    ''' </summary>
+    Private Shared Sub RestoreRemovalPolicy(ByVal tDrive As SOLROTIA.DataType.DiskDrive)
+        Try
+            SOLROTIA.DataType.DiskDrive.SetDriveRemovalPolicy(tDrive, tDrive.OriginalPolicy)
+        Catch ex As Exception
+            'Don't care what happened to it
+        End Try
+    End Sub
+
     Private Sub DataMigrationWorker_DoWork(ByVal sender As Object, _
                               ByVal e As System.ComponentModel.DoWorkEventArgs) Handles DataMigrationWorker.DoWork
 
@@ -242,13 +253,10 @@ Partial Public Class MainWindow
             End If
         Next
 
-        Dim OldDriveSetting As SOLROTIA.DataType.Enums.OptimizeDriveFor
-
         ' A target set for best performance is switched to best removal for the copy, and failures
         ' are ignored. OriginalPolicy is restored after the result is handled.
         Try
             If tDrive.RemovalPolicy = SOLROTIA.DataType.Enums.OptimizeDriveFor.BestPerformance Then
-                OldDriveSetting = SOLROTIA.DataType.Enums.OptimizeDriveFor.BestPerformance
                 SOLROTIA.DataType.DiskDrive.SetDriveRemovalPolicy(tDrive, SOLROTIA.DataType.Enums.OptimizeDriveFor.BestRemoval)
             End If
         Catch ex As Exception
@@ -273,11 +281,7 @@ Partial Public Class MainWindow
                 FileClose()
             End If
         Catch ex As Exception
-            Try
-                SOLROTIA.DataType.DiskDrive.SetDriveRemovalPolicy(tDrive, CType(tDrive.OriginalPolicy, SOLROTIA.DataType.Enums.OptimizeDriveFor))
-            Catch policyEx As Exception
-                'Don't care what happened to it
-            End Try
+            RestoreRemovalPolicy(tDrive)
             StopProgressMonitor()
             Exit Sub
         End Try
@@ -346,12 +350,7 @@ Partial Public Class MainWindow
 
             End If
 
-            Try
-                OldDriveSetting = tDrive.OriginalPolicy
-                SOLROTIA.DataType.DiskDrive.SetDriveRemovalPolicy(tDrive, OldDriveSetting)
-            Catch ex As Exception
-                'Don't care what happened to it
-            End Try
+            RestoreRemovalPolicy(tDrive)
 
 
             StopProgressMonitor()
@@ -386,11 +385,7 @@ Partial Public Class MainWindow
             End If
 
         Catch ex As Exception
-            Try
-                SOLROTIA.DataType.DiskDrive.SetDriveRemovalPolicy(tDrive, CType(tDrive.OriginalPolicy, SOLROTIA.DataType.Enums.OptimizeDriveFor))
-            Catch policyEx As Exception
-                'Don't care what happened to it
-            End Try
+            RestoreRemovalPolicy(tDrive)
 
             WriteToLog("Error occurred while copying drive " & Me.btnSourceDisk.Tag.DiskIndex & " to " & Me.btnDestinationDisk.Tag.DiskIndex & ": " & vbNewLine & ex.ToString())
             DisplayNotice(Me, AppResources.Messages.MigrationFailed & " Error Code: " & reval)
