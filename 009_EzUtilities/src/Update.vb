@@ -64,11 +64,12 @@ Partial Public Class Updates_Manager
             Next
 
         End If
+        If Directory.Exists(UpdatesPath) = False Then UpdatesPath = Me.CBUpdatesPath.Text
         If Me.CB_Comapre_Versions.SelectedIndex = -1 Then
             Exit Sub
         End If
         Me.LabelTarget.Text = $"{Me.CB_Compare_TargetLocation.Text} Files"
-        Dim sourcePath As String = $"{UpdatesPath}Versions\{Me.CB_Comapre_Versions.Text}\{Me.CB_Compare_UpdateType.Text} Files"
+        Dim sourcePath As String = $"{Me.CB_Compare_TargetLocation.Tag}Versions\{Me.CB_Comapre_Versions.Text}\{Me.CB_Compare_UpdateType.Text} Files"
         Me.UTree_Compare_Local.Tag = sourcePath
         PopulateVestionPath(sourcePath, Me.UTree_Compare_Local)
     End Sub
@@ -77,7 +78,7 @@ Partial Public Class Updates_Manager
         If Me.CB_Comapre_Versions.SelectedIndex = -1 Then
             Exit Sub
         End If
-        Dim sourcePath As String = $"{Me.CB_Compare_SourceLocation.Tag}Updates\Versions\{Me.CB_Comapre_Versions.Text}\{Me.CB_Compare_UpdateType.Text} Files"
+        Dim sourcePath As String = $"{Me.CB_Compare_SourceLocation.Tag}Versions\{Me.CB_Comapre_Versions.Text}\{Me.CB_Compare_UpdateType.Text} Files"
         Dim localPath As String = $"{Me.CB_Compare_TargetLocation.Tag}Versions\{Me.CB_Comapre_Versions.Text}\{Me.CB_Compare_UpdateType.Text} Files"
         Me.UTree_Compare_FTP.Tag = sourcePath
         Me.UTree_Compare_Local.Tag = localPath
@@ -97,6 +98,7 @@ Partial Public Class Updates_Manager
         Me.BtnCompare.Enabled = False
         Me.NextVersionMissingFiles.Clear()
         Me.PriviousVersionMissingFiles.Clear()
+        Me.TBUnComparedFiles.Clear()
 
         Me.UnMatchedversionFiles.Clear()
         Me.UnMatchedSizeFiles.Clear()
@@ -125,7 +127,7 @@ Partial Public Class Updates_Manager
     Private Sub CollectAllFiles_A(ByVal FilesPath As String, ByVal SourcePath As String, ByVal TargetPath As String)
         Dim OldFilePath As String = ""
         Dim NewFilePath As String = ""
-        For Each fileName As String In Directory.GetFiles(FilesPath)
+        For Each fileName As String In Directory.GetFileSystemEntries(FilesPath)
             If ShouldweExcludeThisFile(fileName) Then Continue For
             If Directory.Exists(fileName) Then
                 GetLisOfAllFilesInCurrrentDirectory_A(fileName, SourcePath, TargetPath)
@@ -157,7 +159,7 @@ Partial Public Class Updates_Manager
         If ShouldweExcludeThisFolder(folder) Then Exit Sub
         Dim OldFilePath As String
         Dim NewFilePath As String
-        For Each fileName As String In Directory.GetFiles(folder)
+        For Each fileName As String In Directory.GetFileSystemEntries(folder)
             If ShouldweExcludeThisFile(fileName) Then Continue For
             If Directory.Exists(fileName) Then
                 GetLisOfAllFilesInCurrrentDirectory_A(fileName, SourcePath, TargetPath)
@@ -397,6 +399,7 @@ Partial Public Class Updates_Manager
             Try
                 updateHistoryFile = CType(serializer.Deserialize(InStream), SOLROTIA.DataType.DataTypes.UpdateHistory)
             Catch ex As Exception
+                MessageBox.Show(ex.Message, "Update History", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             InStream.Close()
 
