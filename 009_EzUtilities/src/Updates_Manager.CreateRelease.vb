@@ -201,6 +201,7 @@ Partial Public Class Updates_Manager
         Directory.CreateDirectory(CStr(CBNextVersion.Tag))
 
         Dim streamWriter As StreamWriter = File.CreateText(CType(CBNextVersion.Tag, String) + "ModifiedFilesList.txt")
+        Try
         streamWriter.WriteLine("Un Matched versions" + vbCrLf)
         For Each vFilePath As String In UnMatchedversionFiles
             Dim Version As FileVersionInfo = FileVersionInfo.GetVersionInfo(vFilePath)
@@ -308,7 +309,9 @@ Partial Public Class Updates_Manager
 
 
 
-        streamWriter.Close()
+        Finally
+            streamWriter.Close()
+        End Try
 
         UpdateInfo.CurrentVer.Assembly = CBNextVersion.Text
         UpdateInfo.CurrentVer.Build = TBBuildNumber.Text
@@ -459,14 +462,15 @@ Partial Public Class Updates_Manager
         Dim IsMatchedOrNot As Boolean = False
         Dim ModifiedFilesFileName As String = AppPath + "ModifiedList.dat"
         Dim binForm As New BinaryFormatter
-        Dim readStream As FileStream
+        Dim readStream As FileStream = Nothing
         If File.Exists(ModifiedFilesFileName) Then
             Try
                 readStream = New FileStream(ModifiedFilesFileName, FileMode.Open, FileAccess.ReadWrite)
                 FilesList = CType(binForm.Deserialize(readStream), DataTypes.EzUpdatesInfo)
-                readStream.Close()
             Catch ex As Exception
 
+            Finally
+                If readStream IsNot Nothing Then readStream.Close()
             End Try
         End If
     End Sub
