@@ -12,6 +12,8 @@ Imports SOLROTIA.Updates_Upgardes
 Partial Public Class Updates_Manager
     Inherits System.Windows.Forms.Form
 
+    Private Shared CopyFilesFailed As Boolean
+
 
 
 #Region "Updates"
@@ -52,6 +54,7 @@ Partial Public Class Updates_Manager
         BtnUpdate.Enabled = False
         ActivityIndicator.Enabled = True
 
+        Try
         Dim VersionFolder As String
         Dim VersionName As String
         Dim ModifiedFilesFile As String
@@ -97,8 +100,12 @@ Partial Public Class Updates_Manager
         SaveModifiedFilesList(LastModifyFilesPath, EzUpdateInfo)
 
         MsgBox(String.Format("Modified Files for version {0} was succesfully updated", VersionName))
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
         BtnUpdate.Enabled = True
         ActivityIndicator.Enabled = False
+        End Try
 
     End Sub
 
@@ -135,7 +142,7 @@ Partial Public Class Updates_Manager
             SaveGlobalFilesList(UpdatesPath + "Versions\", upHistory)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -153,7 +160,8 @@ Partial Public Class Updates_Manager
         Try
             FilesList = formatter.Deserialize(dataStream)
         Catch ex As Exception
-
+            dataStream.Close()
+            Throw
         End Try
 
 
@@ -178,7 +186,12 @@ Partial Public Class Updates_Manager
         OpenFileDialog1.ShowDialog()
         If OpenFileDialog1.FileName <> "" Then
             Dim FilesList As New EzUpdatesInfo
-            LoadModifiedFilesList(Path.GetDirectoryName(OpenFileDialog1.FileName) + "\", FilesList)
+            Try
+                LoadModifiedFilesList(Path.GetDirectoryName(OpenFileDialog1.FileName) + "\", FilesList)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                Return
+            End Try
             Dim fileUpdateEditor As New FileUpdateEditor
             Dim MoveFilesToUpdateFolder As Boolean = False
             Dim SaveMode As DialogResult
@@ -324,6 +337,7 @@ Partial Public Class Updates_Manager
         End If
 
         index = 0
+        CopyFilesFailed = False
         PanelUpdateProgress.Enabled = True
         UltraProgressBar1.Minimum = 0
         UltraProgressBar1.Maximum = 100
@@ -336,6 +350,7 @@ Partial Public Class Updates_Manager
             While (CopyFiles.IsBusy)
                 Application.DoEvents()
             End While
+            If CopyFilesFailed Then Exit For
 
             index += 1
             UltraProgressBar1.Value = (index * 100) / FilesToUpLoad.Count
@@ -345,7 +360,7 @@ Partial Public Class Updates_Manager
 
         CBFTPUpdates.Tag = String.Format("{0}{1}Versions\{2}\{3} Files\", CBFTPUpdates.Text, "Updates\", CBLoaderVersions.Text, CBLoaderType.Text)
         PopulateVestionPath(CBFTPUpdates.Text, UTreeFTPUpdates)
-        MsgBox(String.Format("Uploade of {0} Version {1} completed succesfully.)", CBLoaderType.Text, CBLoaderVersions.Text))
+        If Not CopyFilesFailed Then MsgBox(String.Format("Uploade of {0} Version {1} completed succesfully.)", CBLoaderType.Text, CBLoaderVersions.Text))
 
         LblUpdateFile.Visible = False
         ActivityIndicator.Enabled = False
@@ -391,6 +406,7 @@ Partial Public Class Updates_Manager
         Try
             File.Copy(args(0), args(1), True)
         Catch ex As Exception
+            CopyFilesFailed = True
             MsgBox(ex.Message)
         End Try
     End Sub
