@@ -61,7 +61,7 @@ Module VhdSupport
         If snapTag = "" Then
             Return False
         End If
-        Dim snapIndexPath As String
+        Dim snapIndexPath As String = IO.Path.ChangeExtension(snapTag, IO.Path.GetExtension(SNAPSHOT_INDEX_SEARCH_PATTERN))
 
         Return IsSnapshotClosed(snapIndexPath, selectedSnapIndex)
     End Function
