@@ -121,8 +121,11 @@ Partial Public Class VhdWizard
     ' entries, and the scan below keeps it from being added twice.
     If Request.MountPoint <> "" Then
       UnMountVhdFiles.Visible = True
-      UnMountVhdFiles.DropDownItems.Add(Request.MountPoint)
-      AddHandler UnMountVhdFiles.DropDownItems(UnMountVhdFiles.DropDownItems.Count - 1).Click, AddressOf UnMountVolumes
+      Dim insertAt As Integer = UnMountVhdFiles.DropDownItems.Count
+      If insertAt > 0 AndAlso UnMountVhdFiles.DropDownItems(insertAt - 1).Text = "All" Then insertAt -= 1
+      Dim newItem As New ToolStripMenuItem(Request.MountPoint)
+      UnMountVhdFiles.DropDownItems.Insert(insertAt, newItem)
+      AddHandler newItem.Click, AddressOf UnMountVolumes
     End If
     If UnMountVhdFiles.DropDownItems.Count > 1 Then
       Dim allListed As Boolean = False
@@ -165,7 +168,7 @@ Partial Public Class VhdWizard
     Return Request.MountPoint
   End Function
 
-  Public Sub VirtualVhdFunctions(ByVal Command As String, ByVal Request As SOLROTIA.DataType.VhdFiles.MountRequest)
+  Public Sub VirtualVhdFunctions(ByVal Command As String, ByRef Request As SOLROTIA.DataType.VhdFiles.MountRequest)
     Dim driveLetter As Char
     Dim vhdHandle As IntPtr
     Dim openParameters As VirtualDisk.OPEN_VIRTUAL_DISK_PARAMETERS
@@ -193,7 +196,7 @@ Partial Public Class VhdWizard
           attachParameters.Version = VirtualDisk.ATTACH_VIRTUAL_DISK_VERSION.ATTACH_VIRTUAL_DISK_VERSION_1
           attachOverlapped = New VirtualDisk.OVERLAPPED
           ' With the permanent lifetime flag, the disk stays attached after the handle is closed.
-          ' Only DetachVirtualDisk in mnuUnmountImage_Click removes it.
+          ' Only DetachVirtualDisk (mnuUnmountImage_Click, or closing the form) removes it.
           status = VirtualDisk.AttachVirtualDisk(vhdHandle, IntPtr.Zero, VirtualDisk.ATTACH_VIRTUAL_DISK_FLAG.ATTACH_VIRTUAL_DISK_FLAG_PERMANENT_LIFETIME, 0, attachParameters, IntPtr.Zero)
           If status = 0 Then
             pathSize = 261
@@ -380,6 +383,8 @@ Partial Public Class VhdWizard
         ' driveLetter is a string like "F:\"; passing it to the Char parameter keeps only its
         ' first character.
         status = MountVhd(Request.FileName, driveLetter)
+      Case Else
+        status = -1
     End Select
     If status = 0 Then
       mountedImage.FullPath = Request.FileName
@@ -562,6 +567,12 @@ Partial Public Class VhdWizard
       driveLetter = Convert.ToChar(drive.Substring(0, 1))
       If IsThatVolumeMountedByEzMount(driveLetter, lpBuffer) = 0 Then
         i = UnMountVhd(driveLetter)
+      End If
+    Next
+    For Each item As SOLROTIA.DataType.VhdFiles.ImageFile In GlobalFunctions.mountedImages
+      If item.VhdHandle <> IntPtr.Zero Then
+        VirtualDisk.DetachVirtualDisk(item.VhdHandle, VirtualDisk.DETACH_VIRTUAL_DISK_FLAG.DETACH_VIRTUAL_DISK_FLAG_NONE, 0)
+        VirtualDisk.CloseHandle(item.VhdHandle)
       End If
     Next
     GlobalFunctions.mountedImages.Clear()
@@ -838,7 +849,7 @@ Partial Public Class VhdWizard
     ' Volumes are reordered by the letters in this list. For each letter, only the first matching
     ' volume is kept. Volumes with an empty letter are appended afterwards in their original
     ' order.
-    Dim sItems As String = "C,D,E,F,G,H,I,J,K,L,M,N,O,P,Q,R,S,T,U,V,W,X,U,Z"
+    Dim sItems As String = "C,D,E,F,G,H,I,J,K,L,M,N,O,P,Q,R,S,T,U,V,W,X,Y,Z"
     Dim arrItems() As String = sItems.Split(",")
     Dim I As Integer
     Dim Item As VolumesList
@@ -979,6 +990,7 @@ Partial Public Class VhdWizard
     End If
     ' A missing value comes back as Nothing. A missing key returns "".
     value = regKey.GetValue(Name)
+    regKey.Close()
     Return value
   End Function
   Public Function GetImageSnapshotStatus(ByVal imageOrSnapshotFilePath As String) As String
@@ -1028,6 +1040,34 @@ Partial Public Class VhdWizard
     parts = FileRoot.Split("@")
     DriveLetter = Convert.ToChar(parts(1).Substring(0, 1))
     Status = MountVhd(parts(0), parts(1))
+    If Status <> 0 Then
+      Throw New IOException("Error Mount :" & Status)
+    End If
+    Dim mountedImage As SOLROTIA.DataType.VhdFiles.ImageFile
+    mountedImage.FullPath = parts(0)
+    mountedImage.MountPoint = DriveLetter & ":\"
+    e.Result = mountedImage
+  End Sub
+
+  Private Sub mountVhdFile_Completed(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles mountVhdFile.RunWorkerCompleted
+    If e.Error IsNot Nothing Then
+      WriteToLog("Error mounting image file: " & e.Error.ToString())
+      MsgBox("Error mounting image file: " & e.Error.Message)
+      Return
+    End If
+    Dim mountedImage As SOLROTIA.DataType.VhdFiles.ImageFile = CType(e.Result, SOLROTIA.DataType.VhdFiles.ImageFile)
+    GlobalFunctions.mountedImages.Add(mountedImage)
+    Dim insertAt As Integer = UnMountVhdFiles.DropDownItems.Count
+    Dim hasAll As Boolean = insertAt > 0 AndAlso UnMountVhdFiles.DropDownItems(insertAt - 1).Text = "All"
+    If hasAll Then insertAt -= 1
+    Dim newItem As New ToolStripMenuItem(mountedImage.MountPoint)
+    UnMountVhdFiles.DropDownItems.Insert(insertAt, newItem)
+    AddHandler newItem.Click, AddressOf UnMountVolumes
+    UnMountVhdFiles.Visible = True
+    If Not hasAll AndAlso UnMountVhdFiles.DropDownItems.Count > 1 Then
+      UnMountVhdFiles.DropDownItems.Add("All")
+      AddHandler UnMountVhdFiles.DropDownItems(UnMountVhdFiles.DropDownItems.Count - 1).Click, AddressOf UnMountVolumes
+    End If
   End Sub
 
   Sub GetListOfAllMountedVolumes()
