@@ -15,11 +15,12 @@ Public Class HexIt
         Dim Length As Integer
         Dim FileInfo As New FileInfo(FileName)
         Dim Reader As BinaryReader = New BinaryReader(File.OpenRead(FileName))
+        Dim Writer As StreamWriter = Nothing
+        Try
         If File.Exists(outputfile) Then
             File.Delete(outputfile)
         End If
         Dim SAddress As String
-        Dim Writer As StreamWriter
         Writer = File.CreateText(outputfile)
         SAddress = SetLinarAddress("Extended Liniar Address", LiniarAddress, offset)
         Writer.WriteLine(SAddress)
@@ -40,6 +41,9 @@ Public Class HexIt
             Else
                 Length = FileInfo.Length - NumberOfBytesRead
             End If
+            If offset + Length > UInt16.MaxValue + 1 Then
+                Length = UInt16.MaxValue + 1 - offset
+            End If
             Bytesread = Reader.Read(ReadBuffer, 0, Length)
 
             SAddress = ConvertBufferToHex(ReadBuffer, offset, Length, Writer)
@@ -48,14 +52,16 @@ Public Class HexIt
 
             offset = offset + Length
             NumberOfBytesRead += Length
-            If Length < 1024 Then
+            If Length < 1024 AndAlso NumberOfBytesRead >= FileInfo.Length Then
                 SAddress = ":00000001FF"
                 Writer.WriteLine(SAddress)
-                Writer.Close()
-                Reader.Close()
                 Exit Do
             End If
         Loop While 1
+        Finally
+            If Writer IsNot Nothing Then Writer.Close()
+            Reader.Close()
+        End Try
     End Sub
     Private Function SetLinarAddress(ByVal type As String, ByVal LiniarAddrss As UInt32, ByVal offset As UInt32) As String
         SetLinarAddress = ""
