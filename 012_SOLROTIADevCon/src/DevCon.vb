@@ -67,11 +67,11 @@ Public Class DevCon
         Server2008
     End Enum
     ''' <summary>
-    ''' The ID is returned unchanged, so the *Instance wrappers pass it to devcon as given.
+    ''' The ID is returned with InstanceIdPrefix in front, so devcon treats it as an instance ID.
     ''' </summary>
     Private Shared ReadOnly Property Instance(ByVal deviceInstanceID As String) As String
         Get
-            Return deviceInstanceID
+            Return InstanceIdPrefix & deviceInstanceID
         End Get
     End Property
     Private Shared Function RunDevCon(ByVal command As DevConCommands, Optional ByVal parameter As String = "") As DevConReturnCodes
@@ -93,14 +93,20 @@ Public Class DevCon
         Try
             devconApp.Start()
         Catch ex As Exception
+            devconApp.Dispose()
+            Return DevConReturnCodes.Failure
         End Try
-        ' Standard output is read to the end before waiting, so devcon cannot block on a full
-        ' output pipe while this process waits for it to exit.
-        log("DevCon " + devconApp.StartInfo.Arguments + "> " & devconApp.StandardOutput.ReadToEnd)
-        devconApp.WaitForExit(5000)
-        ' The exit code is cast straight to DevConReturnCodes, so codes 0 to 3 map onto the values
-        ' declared above.
-        Return devconApp.ExitCode
+        Try
+            ' Standard output is read to the end before waiting, so devcon cannot block on a full
+            ' output pipe while this process waits for it to exit.
+            log("DevCon " + devconApp.StartInfo.Arguments + "> " & devconApp.StandardOutput.ReadToEnd)
+            devconApp.WaitForExit(5000)
+            ' The exit code is cast straight to DevConReturnCodes, so codes 0 to 3 map onto the values
+            ' declared above.
+            Return devconApp.ExitCode
+        Finally
+            devconApp.Dispose()
+        End Try
     End Function
     ''' <summary>
     ''' A non-empty Guid is returned as is and diskIndex is then ignored.
