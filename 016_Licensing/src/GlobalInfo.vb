@@ -102,6 +102,8 @@ Module GlobalInfo
     ''' </summary>
     Public Sub WriteToLog(ByVal sText As String) 'Writes to log file
         Dim i As Int32
+        Dim fRead As IO.StreamReader = Nothing
+        Dim fWrite As IO.StreamWriter = Nothing
 
         Try
             ' A leftover temp file from an interrupted run would otherwise be appended to and end
@@ -110,9 +112,7 @@ Module GlobalInfo
                 IO.File.Delete("TmpFile.txt")
             End If
 
-            Dim fRead As IO.StreamReader
             Dim LineIn As String
-            Dim fWrite As IO.StreamWriter
 
             fWrite = IO.File.AppendText("TmpFile.txt")
             ' WriteLine plus vbCrLf leaves an empty line after every entry.
@@ -140,6 +140,12 @@ Module GlobalInfo
 
             Rename("TmpFile.txt", CurrentFeatureSet.Logging.MainLog)
         Catch ex As Exception
+            If fRead IsNot Nothing Then
+                fRead.Close()
+            End If
+            If fWrite IsNot Nothing Then
+                fWrite.Close()
+            End If
         End Try
 
     End Sub
@@ -211,7 +217,15 @@ Module GlobalInfo
 
     Public Sub LaunchURL(ByVal url As String)
         ' SetForegroundWindow is given the handle of the process just started.
-        ActivateWindow(Process.Start("IExplore", url).MainWindowHandle)
+        Dim browser As Process = Process.Start("IExplore", url)
+        If browser IsNot Nothing Then
+            Try
+                browser.WaitForInputIdle()
+                browser.Refresh()
+                ActivateWindow(browser.MainWindowHandle)
+            Catch ex As InvalidOperationException
+            End Try
+        End If
 
     End Sub
 
@@ -337,7 +351,9 @@ Module GlobalInfo
 
         regwrite = Microsoft.Win32.Registry.LocalMachine
         reg = Microsoft.Win32.Registry.LocalMachine
-        If reg.OpenSubKey(EzWatchPath, False) IsNot Nothing Then
+        Dim existing As Microsoft.Win32.RegistryKey = reg.OpenSubKey(EzWatchPath, False)
+        If existing IsNot Nothing Then
+            existing.Close()
             regwrite = reg.OpenSubKey(EzWatchPath, True)
             regwrite.SetValue("WatchFiles", value)
             regwrite.SetValue("DeleteFiles", value)
