@@ -46,8 +46,8 @@ Public Class EzMessages
         Me.MessageLink.Tag = MyMessage.Link.Url
         Me.Tag = MyMessage
         Call SetWindowsProperties()
-        Call FadeUp()
         Me.Show()
+        Call FadeUp()
 
     End Sub
 
