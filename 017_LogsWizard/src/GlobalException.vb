@@ -8,8 +8,8 @@ Public Class GlobalException
     Public ExceptionFilePath As String = SOLROTIA.DataType.GlobalModeul.AppPath & "Exception.txt"
     Public Request_Application As String
     ''' <summary>
-    ''' Matches the ThreadExceptionEventHandler signature plus an optional product name. The empty
-    ''' Catch means a failure while filling or showing the dialog is not reported.
+    ''' Matches the ThreadExceptionEventHandler signature plus an optional product name. If filling
+    ''' or showing the dialog fails, the Catch shows the original error in a message box.
     ''' </summary>
     Public Sub HandleMyException(ByVal sender As Object, _
                              ByVal e As System.Threading.ThreadExceptionEventArgs, Optional ByVal application As String = "EzBackup 5.0")
@@ -37,12 +37,13 @@ Public Class GlobalException
             '
             Me.ShowDialog()
         Catch ex As Exception
+            MsgBox("Unhandled Exception:" & ControlChars.CrLf & ControlChars.CrLf & e.Exception.ToString())
         End Try
     End Sub
     Private Sub SendGlobalException_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendGlobalException.Click
         Dim Support As New LogsWizard.Support
         Dim EzSupport As New LogsWizard.WebServices.EzBackupUsers.ExceptionLoging()
-        ' If the lookups fail, both stay empty and the file names start with "--DateString-".
+        ' If the lookups fail, both stay empty and the file names start with "--" and the time.
         Dim userID As String = "", userName As String = ""
         Try
             userID = GlobalFunctions.GetUserID(SOLROTIA.DataType.GlobalModeul.LicenseSystem.ProductType)
@@ -61,13 +62,13 @@ Public Class GlobalException
 
                 ConfigurationSetting.Load(CurrentConfig)
                 ' AppPath is joined without a separator. For example, user "u1" and ID "42" give
-                ' AppPath & "u1-42-DateString-" & ConfigurationFile.
-                configurationPath = String.Format("{0}{1}-{2}-DateString-{3}", SOLROTIA.DataType.GlobalModeul.AppPath, userName,
-              userID, GlobalModeul.ConfigurationFile)
+                ' AppPath & "u1-42-" & Date_time & "-" & ConfigurationFile.
+                configurationPath = String.Format("{0}{1}-{2}-{3}-{4}", SOLROTIA.DataType.GlobalModeul.AppPath, userName,
+              userID, Date_time, GlobalModeul.ConfigurationFile)
 
                 'Now lets check the CurrentConfig file.
                 If System.IO.File.Exists(CurrentConfig.CurrentConfigurationPath) Then
-                    ' Overwrite is on because the name holds no time, so an earlier report's copy
+                    ' Overwrite is on in case a copy with the same name
                     ' can already exist.
                     System.IO.File.Copy(CurrentConfig.CurrentConfigurationPath, configurationPath, True)
                 ElseIf IO.File.Exists(AppPath & "EzConfiguration.dat") Then
@@ -89,7 +90,7 @@ Public Class GlobalException
                 ' Deleted only after the deposit has read it.
                 If IO.File.Exists(configurationPath) Then IO.File.Delete(configurationPath)
         End Select
-        configurationPath = String.Format("{0}{1}-{2}-DateString-Exception.txt", AppPath, userName, userID)
+        configurationPath = String.Format("{0}{1}-{2}-{3}-Exception.txt", AppPath, userName, userID, Date_time)
         ' SaveException swallows write errors, so the file may be missing when deposited.
         SaveException(configurationPath, Me.errorMessage)
         fileName = String.Format("\LogSupport\{0}\Exceptions\{1}", Me.Request_Application, Path.GetFileName(configurationPath))
@@ -107,15 +108,17 @@ Public Class GlobalException
         Dim assm As Assembly
 
         Dim exe As String = ""
-        assm = Assembly.LoadFrom(AppPath & Me.Request_Application)
-        EzSupport.EzBackupAssembly = assm.GetName().Version.ToString()
+        If IO.File.Exists(EzSuppotFile) Then
+            assm = Assembly.LoadFrom(AppPath & Me.Request_Application)
+            EzSupport.EzBackupAssembly = assm.GetName().Version.ToString()
 
-        Dim myFileVersionInfo As FileVersionInfo = _
-            FileVersionInfo.GetVersionInfo(EzSuppotFile)
+            Dim myFileVersionInfo As FileVersionInfo = _
+                FileVersionInfo.GetVersionInfo(EzSuppotFile)
 
 
-        ' The assembly version and the file version are read separately and can differ.
-        EzSupport.EzBackupBuild = myFileVersionInfo.FileVersion
+            ' The assembly version and the file version are read separately and can differ.
+            EzSupport.EzBackupBuild = myFileVersionInfo.FileVersion
+        End If
 
         EzSupport.ComponentsVerstions = GlobalFunctions.GetComponenetVersions()
 
@@ -123,7 +126,11 @@ Public Class GlobalException
         ' Date only, with the time of day dropped.
         EzSupport.ExceptionDate = Now.Date
 
-        EzBackupUsers.LogException(EzSupport)
+        Try
+            EzBackupUsers.LogException(EzSupport)
+        Catch ex As Exception
+            MsgBox("SendGlobalException_Click   " & ex.Message)
+        End Try
         ' Both buttons return OK, so the caller cannot tell whether the report was sent.
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
