@@ -175,9 +175,10 @@ Public Class LogSupportManager
         Dim datetimeStr As String = DateTime.Now.ToString(BACKUP_LOG_DATETIME_FORMAT)
         ' The file name is the first and last name joined by a space, then the timestamp:
         ' Logs_<first> <last>_<timestamp>.zip.
-        zipFileName = LOGS_FOLDER & "Logs_" & UserInformation.FirstName & " " & UserInformation.LastName & "_" & datetimeStr & ".zip"
+        zipFileName = LOGS_FOLDER & "Logs_" & SafeFileNamePart(UserInformation.FirstName) & " " & SafeFileNamePart(UserInformation.LastName) & "_" & datetimeStr & ".zip"
 
         Dim zip As New ZipForge()
+        Dim archiveClosed As Boolean = False
         zip.FileName = zipFileName
         ' FileMode.Create replaces any archive of the same name. Names differ only to the second.
         zip.OpenArchive(System.IO.FileMode.Create)
@@ -279,6 +280,7 @@ Public Class LogSupportManager
 
             ' The archive must be closed before upload so the zip file on disk is complete.
             zip.CloseArchive()
+            archiveClosed = True
 
             _Status = "Sending " & AppName & " logs to SOLROTIA..."
             SendLogSupportPackage(_LogSupportPackage, zipFileName)
@@ -292,6 +294,10 @@ Public Class LogSupportManager
         Catch exception As IOException
             MsgBox(exception.Message)
             Throw exception
+        Finally
+            If Not archiveClosed Then
+                zip.CloseArchive()
+            End If
         End Try
 
     End Sub
@@ -496,8 +502,8 @@ Public Class LogSupportManager
     End Sub
 
     ''' <summary>
-    ''' Only the two listed products map to an executable. Any other product queries AppPath with an
-    ''' empty file name.
+    ''' Only the two listed products map to an executable. Any other product returns an empty
+    ''' build number.
     ''' </summary>
     Private Function GetEzMigrationBuildNumber(ByVal Product As SOLROTIA.DataType.Enums.ProductsType) As String
         Dim file As String = ""
@@ -510,9 +516,19 @@ Public Class LogSupportManager
             Case Else
         End Select
 
+        If file = "" Then
+            Return String.Empty
+        End If
 
         Dim CurrentFileVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(AppPath & file)
         Return CurrentFileVersionInfo.FileVersion
+    End Function
+
+    Private Function SafeFileNamePart(ByVal value As String) As String
+        For Each c As Char In Path.GetInvalidFileNameChars()
+            value = value.Replace(c, "_"c)
+        Next
+        Return value
     End Function
 
     ''' <summary>
