@@ -67,10 +67,10 @@ Public Class Support
         Dim UserName() As String
         If LocMachineRegyKey.OpenSubKey(GlobalKey & "EzRegistration", False) Is Nothing Then Exit Sub
         Try
-            LocMachineKey = LocMachineKey.OpenSubKey(GlobalKey & "EzRegistration", True)
+            LocMachineKey = LocMachineKey.OpenSubKey(GlobalKey & "EzRegistration", False)
             UserName = LocMachineKey.GetValue("Name").ToString.Split(" ")
             txtFirstName.Text = UserName(0)
-            txtLastName.Text = UserName(1)
+            If UserName.Length > 1 Then txtLastName.Text = UserName(1)
             txtEmailAddress.Text = LocMachineKey.GetValue("Email")
 
             Try
@@ -116,7 +116,13 @@ Public Class Support
                 System.Windows.Forms.Application.DoEvents()
             End While
             _TimerProgress.Dispose()
-            MsgBox(String.Format("{0} Logs successfully sent", ApplicationName))
+            If _SendLogsError Is Nothing Then
+                MsgBox(String.Format("{0} Logs successfully sent", ApplicationName))
+            Else
+                MsgBox(String.Format("{0} Logs could not be sent", ApplicationName))
+            End If
+        Else
+            _TimerProgress.Dispose()
         End If
 
         Me.Close()
@@ -132,6 +138,10 @@ Public Class Support
         Dim WithZipFiles As Boolean = CType(e.Argument, Boolean)
         _LogSupportManager.SendLogsToSupport(CType(Me.Tag, Enums.ProductsType), WithZipFiles)
 
+    End Sub
+    Dim _SendLogsError As Exception
+    Private Sub SendLoggedData_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles SendLoggedData.RunWorkerCompleted
+        _SendLogsError = e.Error
     End Sub
 #Region "Internet test"
 
@@ -174,7 +184,7 @@ Public Class Support
             Case Enums.ProductsType.EzDuplicator
                 GlobalKey = "Software\SOLROTIA\EzDuplicator\"
                 ExeApplication = "EzDuplicator.exe"
-                ApplicationName = "EzDulicator"
+                ApplicationName = "EzDuplicator"
             Case Enums.ProductsType.DupliDisk
                 GlobalKey = DupliDisk5_KEY
                 ExeApplication = "DupliDisk-5.exe"
@@ -201,7 +211,7 @@ Public Class Support
         If Not IsInternetConnectionAvailable() Then Return ""
 
         If LocMachineRegyKey.OpenSubKey(GlobalKey & "EzRegistration", False) Is Nothing Then Return ""
-        LocMachineKey = LocMachineKey.OpenSubKey(GlobalKey & "EzRegistration", True)
+        LocMachineKey = LocMachineKey.OpenSubKey(GlobalKey & "EzRegistration", False)
 
         Try
             Dim UserInfo As New WebServices.EzSupport.UserInfo
@@ -266,13 +276,14 @@ Public Class Support
     'Deposit Files To Ftp , in the subdirectory if specified
     Private Function SendConfigurationSetting(ByVal FilepPATH As String, Optional ByVal subdirectory As String = "") As Boolean
 
+        Dim ScriptFile As String = "DownloadScript" & New Random().Next(10000).ToString & Date.Now.ToString("hhmmssffff")
+        Dim sw As StreamWriter = Nothing
         Try
             ' Line breaks would start new commands in the ftp script
             Dim SafeSubdirectory As String = Replace(Replace(subdirectory, vbCr, ""), vbLf, "")
             Dim SafeFilePath As String = Replace(Replace(FilepPATH, vbCr, ""), vbLf, "")
             'Create A Ftp Script File
-            Dim ScriptFile As String = "DownloadScript" & New Random().Next(10000).ToString & Date.Now.ToString("hhmmssffff")
-            Dim sw As StreamWriter = File.CreateText(ScriptFile)
+            sw = File.CreateText(AppPath & ScriptFile)
             sw.WriteLine(Me.FTP_BEGIN)
             sw.WriteLine(Me.FTP_BINARY_MODE_ON)
             sw.WriteLine(Me.FTP_CD & Me.FTP_PUT_PATH & SafeSubdirectory)
@@ -296,9 +307,15 @@ Public Class Support
             myFTPClientProcess.StartInfo.RedirectStandardOutput = True
             myFTPClientProcess.Start()
             myFTPClientProcess.WaitForExit()
-            File.Delete(ScriptFile)
+            File.Delete(AppPath & ScriptFile)
+            Return True
         Catch ex As Exception
-
+            If sw IsNot Nothing Then sw.Close()
+            Try
+                File.Delete(AppPath & ScriptFile)
+            Catch
+            End Try
+            Return False
         End Try
 
     End Function
@@ -310,7 +327,7 @@ Public Class Support
         If Not IsInternetConnectionAvailable() Then Exit Sub
 
         If LocMachineRegyKey.OpenSubKey(GlobalKey & "EzRegistration", False) Is Nothing Then Exit Sub
-        LocMachineKey = LocMachineKey.OpenSubKey(GlobalKey & "EzRegistration", True)
+        LocMachineKey = LocMachineKey.OpenSubKey(GlobalKey & "EzRegistration", False)
         Try
 
             Dim UserName As String = LocMachineKey.GetValue("Name")
@@ -462,8 +479,12 @@ Public Class Support
             Dim LocMachineRegyKey As RegistryKey = Registry.LocalMachine
 
             If Not LocMachineRegyKey.OpenSubKey(GlobalKey & "EzRegistration", False) Is Nothing Then
-                LocMachineKey = LocMachineKey.OpenSubKey(GlobalKey & "EzRegistration", True)
-                LocMachineKey.SetValue("Phone Number", txtPhoneNumber.Text)
+                Try
+                    LocMachineKey = LocMachineKey.OpenSubKey(GlobalKey & "EzRegistration", True)
+                    LocMachineKey.SetValue("Phone Number", txtPhoneNumber.Text)
+                    LocMachineKey.Close()
+                Catch ex As Exception
+                End Try
             End If
         End If
     End Sub
