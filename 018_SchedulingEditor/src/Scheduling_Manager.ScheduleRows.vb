@@ -113,6 +113,7 @@ Partial Public Class Scheduling_Manager
             Next
         Catch ex As Exception
         End Try
+        Return True
     End Function
 
     Private Sub GetTaskListFiles()
@@ -334,16 +335,16 @@ Partial Public Class Scheduling_Manager
     Public Function GetRegistryValue(ByVal regkey As String, ByVal SubKey As String, ByVal value As String) As String
         Dim RegKey1 As RegistryKey = Registry.LocalMachine
         Dim PDateKey As RegistryKey = Registry.LocalMachine
-        ' The key is opened with write access even though it is only read.
-        If RegKey1.OpenSubKey(regkey, True) Is Nothing Then Return "" 'enter for first time
+        ' The key is opened read-only because it is only read.
+        RegKey1 = RegKey1.OpenSubKey(regkey, False) 'this the application preferences 
+        If RegKey1 Is Nothing Then Return "" 'enter for first time
         Try
-            RegKey1 = RegKey1.OpenSubKey(regkey, True) 'this the application preferences 
-            If RegKey1.OpenSubKey(SubKey) Is Nothing Then 'this mean that this user defualts was not set for first time 
+            'access to the directory opened by this user 
+            PDateKey = RegKey1.OpenSubKey(SubKey)
+            If PDateKey Is Nothing Then 'this mean that this user defualts was not set for first time 
                 RegKey1.Close()
                 Return ""
             End If
-            'access to the directory opened by this user 
-            PDateKey = RegKey1.OpenSubKey(SubKey)
             Dim regvalue As String = PDateKey.GetValue(value)
             If regvalue Is Nothing Then regvalue = ""
             PDateKey.Close()
