@@ -187,7 +187,7 @@ Partial Public Class Scheduling_Manager
 
 
         If Not GetCurrentPrefernceValue("Allow Backup to other locations as well as the Backup Device") Then
-            ugrScheduls.DisplayLayout.Bands(0).Columns("Backup To..").Style = UltraWinGrid.ColumnStyle.Edit
+            ugrScheduls.DisplayLayout.Bands(0).Columns("Backup To..").Style = UltraWinGrid.ColumnStyle.DropDownList
         End If
 
 
@@ -298,7 +298,7 @@ Partial Public Class Scheduling_Manager
                 BackupTypes.ValueListItems.Add("Selected Files")
 
                 For Each Schedul In Schedules
-                    If Schedul.Type = "System Shutdown" Then
+                    If Schedul.Frequency = "System Shutdown" Then
                         SchList.Add(Schedul)
                     End If
                 Next
