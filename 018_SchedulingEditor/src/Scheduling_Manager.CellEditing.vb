@@ -363,6 +363,9 @@ Partial Public Class Scheduling_Manager
                 Exit For
             End If
         Next
+        If Permision = "Add" AndAlso GlobalModule.BackupMode <> SOLROTIA.DataType.GlobalModeul.BackupModes.Normal AndAlso GlobalModule.BackupMode <> SOLROTIA.DataType.GlobalModeul.BackupModes.ImageCloudBackup Then
+            Me.FrequencyValues.ValueListItems.Add("System Shutdown")
+        End If
         If EzTouchRun = "Add" Then
             Me.FrequencyValues.ValueListItems.Add("EzTouch Button Pressed")
         End If
