@@ -18,12 +18,13 @@ Partial Public Class Scheduling_Manager
 
     Private Sub ReLoadBackupLocations(ByVal AccountType As Enums.BackupLocations)
 
-        ' For Not_Selected no new root is added, so MasterNode keeps its previous reference.
+        ' For Not_Selected no new root is added, so MasterNode is set to Nothing.
         UTreeSites.Nodes.Clear()
         Try
 
             Select Case AccountType
                 Case Enums.BackupLocations.Not_Selected
+                    MasterNode = Nothing
                     GBCCLocation.Text = "Backup Locations"
                 Case Enums.BackupLocations.Local_Volume
                     MasterNode = UTreeSites.Nodes.Add("Local Devices")
@@ -70,9 +71,9 @@ Partial Public Class Scheduling_Manager
             MsgBox("ReLoadBackupLocations (2)  " & ex.Message)
         End Try
 
-        MasterNode.Expanded = True
+        If MasterNode IsNot Nothing Then MasterNode.Expanded = True
         Try
-            If MasterNode.Nodes.Count > 0 Then
+            If MasterNode IsNot Nothing AndAlso MasterNode.Nodes.Count > 0 Then
                 Dim Node As UltraTreeNode
                 For Each Node In MasterNode.Nodes
                     ' Only the first child matches, so the first location is always activated.
@@ -97,7 +98,7 @@ Partial Public Class Scheduling_Manager
 
         Me.BtnEdit.Text = "Edit"
         ' With no locations of this type, the edit button offers to create one.
-        If MasterNode.Nodes.Count = 0 Then Me.BtnEdit.Text = "New Location"
+        If MasterNode Is Nothing OrElse MasterNode.Nodes.Count = 0 Then Me.BtnEdit.Text = "New Location"
     End Sub
 
     Private Sub RemoveCurrentBackupVolumeFromGuestVolume(ByVal tree As UltraTree, ByVal arow As UltraGridRow)
@@ -215,6 +216,7 @@ Partial Public Class Scheduling_Manager
         ' The grey colour marks the row as busy. ClickCell ignores clicks on grey rows, and every
         ' path below restores the original colour.
         row.Appearance.BackColor = Color.LightGray
+        Try
         If row.Cells("Details").Value = "Should be saved" Then
             Schedule.Status = "Ready"
         End If
@@ -284,8 +286,8 @@ Partial Public Class Scheduling_Manager
             Me.ugrScheduls.Rows(row_index).Cells("Details").Appearance.FontData.Bold = DefaultableBoolean.False
             Me.ugrScheduls.Rows(row_index).Cells("Details").Appearance.ForeColor = Color.Black
             Me.ugrScheduls.Rows(row_index).Cells("Details").Value = "Ready"
-            ' Any error while reading or adjusting the Next Run cell is ignored. Schedule.NextRun
-            ' keeps whatever it held at that point.
+            ' Any error while reading or adjusting the Next Run cell is reported and the schedule
+            ' is not saved.
             Try
 
                 If Schedule.Evnent = False Then
@@ -312,11 +314,9 @@ Partial Public Class Scheduling_Manager
                         Schedule.Hours = Me.GetNextHour(ugrScheduls.Rows(row_index).Cells("Days").Value)
                         Dim ts As TimeSpan
                         ts = Schedule.NextRun - Now
-                        ' TimeSpan.Hours is only the hour component, not the total. A gap of 24 h
-                        ' 30 min gives 0 and a gap of 25 h 10 min gives 1. Any negative gap is
-                        ' also below 1, so the interval is added whenever the next run is less
-                        ' than an hour ahead within its day.
-                        If ts.Hours < 1 Then
+                        ' TotalHours is the whole gap. Any negative gap is also below 1, so the
+                        ' interval is added whenever the next run is less than an hour ahead.
+                        If ts.TotalHours < 1 Then
                             Schedule.NextRun = Schedule.NextRun.AddHours(Schedule.Hours)
 
                         End If
@@ -341,7 +341,8 @@ Partial Public Class Scheduling_Manager
 
 
             Catch ex As Exception
-
+                MsgBox("SaveCurrentSchedule  " & ex.Message)
+                Return False
             End Try
 
             ' Only schedules of the same backup type must be an hour apart. Any failed check
@@ -375,7 +376,9 @@ Partial Public Class Scheduling_Manager
             End If
         End If
 
+        Finally
         row.Appearance.BackColor = OrglColor
+        End Try
         Return ScheduleSaved
     End Function
 
@@ -437,10 +440,10 @@ Partial Public Class Scheduling_Manager
 
                                 End If
 
-                                ' Hours is the hour component of the gap, so two runs 40 minutes
-                                ' apart conflict, and so do runs 24 h 20 min apart. Runs exactly
+                                ' TotalHours is the whole gap, so two runs 40 minutes apart
+                                ' conflict, while runs 24 h 20 min apart do not. Runs exactly
                                 ' one hour apart pass.
-                                If tmpAdjTime.Hours < 1 Then
+                                If tmpAdjTime.TotalHours < 1 Then
 
 
                                     ' i counts every schedule in GlobalModule.Schedules, of any
