@@ -64,9 +64,8 @@ Partial Public Class Scheduling_Manager
                 ugrScheduls.ContextMenuStrip.Items.Add("-")
                 ugrScheduls.ContextMenuStrip.Items.Add("Save", My.Resources.save3, New EventHandler(AddressOf SaveSchedule_Click)).Tag = CurrentSchduleRow
             Else
-                ' The grid row index is used directly as a position in GlobalModule.Schedules, so
-                ' the grid must list schedules in the same order as that list.
-                If GlobalModule.Schedules(CurrentSchduleRow.Index).IsEnabled = True Then
+                ' The enabled state is read from the schedule that matches the row's ID tag.
+                If CurrentSchedule.IsEnabled = True Then
                     ugrScheduls.ContextMenuStrip.Items.Add("-")
                     ugrScheduls.ContextMenuStrip.Items.Add("Disable", My.Resources.Disable, New EventHandler(AddressOf DisableSchedule_Click)).Tag = CurrentSchduleRow
                 Else
@@ -139,11 +138,14 @@ Partial Public Class Scheduling_Manager
                     UDScheduls.Rows.Remove(UDScheduls.Rows.Item(SchduleRecord.Index))
                     CurrentTree.Dispose()
                     Try
-                        ' Counter is the grid position of the matched row, and it is used as an
-                        ' index into GlobalModule.Schedules, so this relies on the grid rows and
-                        ' the list being in the same order.
-                        CurrentSchdule = GlobalModule.Schedules(Counter)
-                        GlobalModule.Schedules.Remove(CurrentSchdule)
+                        ' The stored schedule is found by its ID, so the grid order does not
+                        ' matter here.
+                        For Each Sch As SOLROTIA.DataType.DataTypes.Schedule In GlobalModule.Schedules
+                            If Sch.ID = CurrentSchdule.ID Then
+                                GlobalModule.Schedules.Remove(Sch)
+                                Exit For
+                            End If
+                        Next
                     Catch ex As Exception
 
                     End Try
@@ -221,13 +223,12 @@ Partial Public Class Scheduling_Manager
 
     Private Function CurrentSchduleBackupLocationIsValid(ByVal schid As String) As Boolean
         Dim cursch As SOLROTIA.DataType.DataTypes.Schedule = GetScheduleByID(schid)
-        ' An account type of 0 is accepted only inside this loop, so when CCAccounts is empty the
-        ' result is False even for type 0.
-        For Each Account As SOLROTIA.DataType.DataTypes.CCAccount In CCAccounts
-            If cursch.FTPAccount.AccoutType = 0 Then
-                Return True
+        ' An account type of 0 is accepted even when CCAccounts is empty.
+        If cursch.FTPAccount.AccoutType = 0 Then
+            Return True
 
-            End If
+        End If
+        For Each Account As SOLROTIA.DataType.DataTypes.CCAccount In CCAccounts
             If Account.SiteID = cursch.FTPAccount.SiteID Then
                 Return True
 
@@ -270,9 +271,9 @@ Partial Public Class Scheduling_Manager
         End If
         Dim binfmt As New BinaryFormatter
         Try
-            Dim fstrm As New FileStream(FileName, FileMode.Open, FileAccess.ReadWrite)
-            GlobalModule.Schedules = binfmt.Deserialize(fstrm)
-            fstrm.Close()
+            Using fstrm As New FileStream(FileName, FileMode.Open, FileAccess.ReadWrite)
+                GlobalModule.Schedules = binfmt.Deserialize(fstrm)
+            End Using
         Catch ex As System.Exception
 
         End Try
