@@ -32,7 +32,7 @@ Partial Public Class Scheduling_Manager
             ' the name nor marks the row.
             If Me.TBJobListName.Focused Then
                 If ContainsInvalidFileNameChars(TBJobListName.Text) Then
-                    TBJobListName.Text = TBJobListName.Text.Remove(TBJobListName.Text.Length - 1, 1)
+                    TBJobListName.Text = String.Concat(TBJobListName.Text.Split(IO.Path.GetInvalidFileNameChars()))
                     TBJobListName.SelectionStart = TBJobListName.TextLength
                 End If
 
@@ -120,11 +120,13 @@ Partial Public Class Scheduling_Manager
                     UpdateScheduleList()
                     LoadAllScheduls()
                     LoadSchedulesEditor(0)
-                    ' Success returns here. If anything in the Try throws, control falls through
-                    ' to the plain delete prompt.
+                    ' Success returns here. If anything in the Try throws, the error is shown,
+                    ' the grid is reloaded from the saved file and the sub returns.
                     Exit Sub
                 Catch ex As Exception
-
+                    EzbMsgBox("Could not delete joblist '" + FileName + "'." + vbCrLf + ex.Message, MessageBoxButtons.OK)
+                    LoadSchedulesEditor(0)
+                    Exit Sub
                 End Try
 
             End If
@@ -137,7 +139,7 @@ Partial Public Class Scheduling_Manager
             Try
                 File.Delete(m_ListFilesDir & FileName & ".ezbjoblist")
             Catch ex As Exception
-
+                EzbMsgBox("Could not delete joblist '" + FileName + "'." + vbCrLf + ex.Message, MessageBoxButtons.OK)
             End Try
         End If
 
