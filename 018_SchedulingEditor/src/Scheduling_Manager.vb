@@ -140,7 +140,7 @@ Partial Public Class Scheduling_Manager
 
                             End If
                         Catch ex As Exception
-                            SiteNOde = Sites.Nodes.Add("Error - " & CCAccount.SiteID)
+                            SiteNOde = MasterNode.Nodes.Add("Error - " & CCAccount.SiteID)
                         End Try
                         ' The node Tag carries the SiteID.
                         SiteNOde.Tag = CCAccount.SiteID
@@ -163,13 +163,13 @@ Partial Public Class Scheduling_Manager
         Dim formatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
         Try
 
-            Dim Rstream As New FileStream(Path, FileMode.Open, FileAccess.ReadWrite)
+            Using Rstream As New FileStream(Path, FileMode.Open, FileAccess.ReadWrite)
 
             ' Accounts is passed ByRef, so the field passed in is replaced by the deserialized
             ' list. Any other reference to the old list no longer sees it. If the read fails, the
             ' exception is swallowed and the previous contents stay.
             Accounts = CType(formatter.Deserialize(Rstream), List(Of CCAccount))
-            Rstream.Close()
+            End Using
         Catch ex As Exception
 
 
@@ -201,7 +201,7 @@ Partial Public Class Scheduling_Manager
 
     ''' <summary>
     ''' FileMode.Create truncates the file, so the whole list is rewritten on every save. Errors are
-    ''' swallowed and the caller is not told.
+    ''' reported to the user in a message box.
     ''' </summary>
     Private Sub SaveAccounts()
         Dim formatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
@@ -213,6 +213,7 @@ Partial Public Class Scheduling_Manager
             formatter.Serialize(MyStream, CCAccounts)
             MyStream.Close()
         Catch ex As Exception
+            MsgBox("SaveAccounts  " & ex.Message)
 
         End Try
     End Sub
@@ -274,11 +275,8 @@ Partial Public Class Scheduling_Manager
                 If CCAccount.SiteName Is Nothing Then Continue For
                 Try
 
-                    ' The account is found by a case-insensitive substring match of its site name
-                    ' against the node path, not by the node's Tag. Every path under the root
-                    ' contains "sites", so an account named "site" matches any node there. The
-                    ' first matching account in list order wins.
-                    If NodeAddress.Contains(CCAccount.SiteName.ToLower) Then
+                    ' The account is found by the SiteID that LoadAccount stored in the node's Tag.
+                    If CCAccount.SiteID = CStr(SelectedNode.Tag) Then
                         Select Case CCAccount.AccoutType
 
                             Case Enums.BackupLocations.FTPNetwork
