@@ -66,7 +66,7 @@ Module WinAPI
   Public Const CSIDL_PRINTERS As Int32 = 4          '< logical "Printers and Faxes" desktop folder in Win98
   Public Const CSIDL_PRINTHOOD As Int32 = 27        '< printer connections (persistent mapping)
   Public Const CSIDL_PROFILE As Int32 = 40          '< <username>
-  Public Const CSIDL_PROGRAM_FILES As Int32 = 42
+  Public Const CSIDL_PROGRAM_FILES As Int32 = 38
   Public Const CSIDL_PROGRAM_FILES_COMMON As Int32 = 43
   Public Const CSIDL_PROGRAM_FILES_COMMONX86 As Int32 = 44
   Public Const CSIDL_PROGRAM_FILESX86 As Int32 = 42
@@ -150,6 +150,8 @@ Module WinAPI
       ByVal uFlags As UInteger _
       ) As IntPtr
 
+  Private Declare Function DestroyIcon Lib "user32" (ByVal hIcon As IntPtr) As Boolean
+
   Public Const SHGFI_ICON As UInt32 = &H100
   Public Const SHGFI_LARGEICON As UInt32 = &H0
   Public Const SHGFI_SMALLICON As UInt32 = &H1
@@ -167,7 +169,9 @@ Module WinAPI
     ' SHGFI_SMALLICON only has an effect together with SHGFI_ICON. The icon comes from sfi.hIcon;
     ' the return value psI is not consulted.
     psI = SHGetFileInfo(path, 0UI, sfi, System.Convert.ToUInt32(System.Runtime.InteropServices.Marshal.SizeOf(sfi)), WinAPI.SHGFI_ICON Or WinAPI.SHGFI_SMALLICON)
-    Return System.Drawing.Icon.FromHandle(sfi.hIcon)
+    Dim ico As System.Drawing.Icon = CType(System.Drawing.Icon.FromHandle(sfi.hIcon).Clone(), System.Drawing.Icon)
+    DestroyIcon(sfi.hIcon)
+    Return ico
   End Function
   Public Function GetLargeIconForPath(ByVal path As String) As System.Drawing.Icon
     Dim sfi As New WinAPI.SHFileInfo
@@ -186,7 +190,9 @@ Module WinAPI
     Dim psI As IntPtr
     ' SHGFI_LARGEICON is 0, so SHGFI_ICON alone returns the large icon.
     psI = SHGetFileInfo(path, 0UI, sfi, System.Convert.ToUInt32(System.Runtime.InteropServices.Marshal.SizeOf(sfi)), WinAPI.SHGFI_ICON)
-    Return System.Drawing.Icon.FromHandle(sfi.hIcon)
+    Dim ico As System.Drawing.Icon = CType(System.Drawing.Icon.FromHandle(sfi.hIcon).Clone(), System.Drawing.Icon)
+    DestroyIcon(sfi.hIcon)
+    Return ico
   End Function
 
 #Region " File Version Info "
@@ -333,7 +339,7 @@ Module WinAPI
       End If
 
       'Move string to field
-      lstrcpy(tString, pValue)
+      tString.Append(Marshal.PtrToStringAnsi(pValue))
       Dim sTmp As String = tString.ToString
       ' Only the text before the first null character is kept.
       Dim iPos As Int32 = InStr(sTmp, vbNullChar)
