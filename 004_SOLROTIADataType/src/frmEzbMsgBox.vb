@@ -172,7 +172,7 @@ Partial Public Class frmEzbMsgBox
     MsgBox.UpdateMessage(Prompt)
     MsgBox.UpdateButtons(Buttons)
     Dim ret_val As EzbMsgBoxResult = MsgBox.ShowDialog(True)
-    ret_val = MsgBox.DialogResult
+    If ret_val = EzbMsgBoxResult.None Then ret_val = MsgBox.DialogResult
     MsgBox.Close()
     Return ret_val
 
@@ -335,7 +335,7 @@ Partial Public Class frmEzbMsgBox
     ' Manual is needed or the CenterParent start position would replace the Location set here when
     ' the form is shown.
     StartPosition = FormStartPosition.Manual
-    Dim new_location As Point = mScheduling_Manager.Location
+    Dim new_location As Point = Point.Empty
     new_location.Offset(mScheduling_Manager.Left, mScheduling_Manager.Top)
     ' Adds half the size difference, e.g. an 800 x 600 window and a 370 x 130 box give (215, 235),
     ' before the fixed (-34, 8) nudge.
@@ -371,8 +371,8 @@ Partial Public Class frmEzbMsgBox
       End If
     End If
 
-    ' Stays None when a button's own DialogResult closed the box; both callers re-read
-    ' DialogResult afterwards.
+    ' Stays None when a button's own DialogResult closed the box; both callers then read
+    ' DialogResult instead.
     Return EzbMsgBoxDlgResult
 
   End Function
@@ -407,7 +407,8 @@ Partial Public Class frmEzbMsgBox
     MsgBox.SetLocationRelativeToMainWnd()
     MsgBox.StartCountdown()
     Dim ret_val As EzbMsgBoxResult = MsgBox.ShowDialog(False)
-    ret_val = MsgBox.DialogResult
+    MsgBox.msgBoxTimer.Dispose()
+    If ret_val = EzbMsgBoxResult.None Then ret_val = MsgBox.DialogResult
     MsgBox.Close()
     Return ret_val
 
