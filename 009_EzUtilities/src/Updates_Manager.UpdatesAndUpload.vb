@@ -546,7 +546,7 @@ Partial Public Class Updates_Manager
                 For Each Drive As DriveInfo In DriveInfo.GetDrives()
                     SourcePath = Drive.Name + "EzBackupUpdates\EzBackup 5.0\"
                     If Directory.Exists(SourcePath) Then
-                        CB_Compare_SourceLocation.Tag = SourcePath
+                        CB_Compare_SourceLocation.Tag = SourcePath + "Updates\"
 
                         Exit For
                     End If
