@@ -315,6 +315,28 @@ Public Class EzUtilitiesTests
         End Using
     End Sub
 
+    ' Updates Wizard, Compare Versions: Compare goes down the source version's folders to their files
+    ' and reports each difference once, however often it runs.
+    <Fact>
+    Public Sub UpdatesWizard_CompareReportsFilesOfSubfoldersOnce()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "upd-" & Guid.NewGuid().ToString("N")) & "/"
+        For Each side In {"new/", "released/"}
+            Directory.CreateDirectory(root & side & "EzBackup 5.0/Drivers")
+            File.WriteAllText(root & side & "EzBackup 5.0/Drivers/disk.cfg", side)
+        Next
+        Using wizard As New EzUtilities.Updates_Manager
+            wizard.Show()
+            Dim source = CType(Friendly(wizard, "UTree_Compare_FTP"), Infragistics.Win.UltraWinTree.UltraTree)
+            source.Tag = root & "new/"
+            CType(Friendly(wizard, "UTree_Compare_Local"), Infragistics.Win.UltraWinTree.UltraTree).Tag = root & "released/"
+            wizard.PopulateVestionPath(root & "new/", source)
+            For i = 1 To 2
+                GetType(EzUtilities.Updates_Manager).GetMethod("BtnCompare_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {Nothing, EventArgs.Empty})
+            Next
+            Assert.Equal("Size -> " & root & "new/EzBackup 5.0/Drivers/disk.cfg" & vbNewLine, CType(Friendly(wizard, "TBUnComparedFiles"), TextBox).Text)
+        End Using
+    End Sub
+
     ' The Editors menu opens its tools.
     <Theory>
     <InlineData("HexEditorToolStripMenuItem_Click", "HexEditor")>
