@@ -337,6 +337,24 @@ Public Class EzUtilitiesTests
         End Using
     End Sub
 
+    ' Updates Wizard, Update: releases without EzBackup.exe have no release date; Update says so
+    ' and can be pressed again.
+    <Fact>
+    Public Sub UpdatesWizard_UpdateWithoutReleaseDateSaysSoAndStaysUsable()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "upd-" & Guid.NewGuid().ToString("N")) & "/"
+        For Each version In {"5.0.7", "5.0.8"}
+            Directory.CreateDirectory(root & "updates/Versions/" & version & "/Released Files/EzBackup 5.0")
+        Next
+        Using wizard As New EzUtilities.Updates_Manager
+            wizard.UpdatesPath = root & "updates/"
+            wizard.Show()
+            GetType(EzUtilities.Updates_Manager).GetMethod("UpdateToolStripMenuItem_Click_1", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {Nothing, EventArgs.Empty})
+            Dim opened As List(Of String) = FormsOpenedBy(Sub() GetType(EzUtilities.Updates_Manager).GetMethod("BtnUpdate_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {Nothing, EventArgs.Empty}))
+            Assert.Contains("Date", Assert.Single(opened))
+            Assert.True(CType(Friendly(wizard, "BtnUpdate"), Control).Enabled)
+        End Using
+    End Sub
+
     ' The Editors menu opens its tools.
     <Theory>
     <InlineData("HexEditorToolStripMenuItem_Click", "HexEditor")>
