@@ -315,17 +315,22 @@ Public Class EzUtilitiesTests
         End Using
     End Sub
 
-    ' Updates Wizard, Compare Versions: Compare goes down the source version's folders to their files
-    ' and reports each difference once, however often it runs.
+    ' Updates Wizard, Compare Versions: with no drive holding the target location it lists the updates
+    ' root's versions; Compare goes down the source version's folders to their files and reports each
+    ' difference once, however often it runs.
     <Fact>
     Public Sub UpdatesWizard_CompareReportsFilesOfSubfoldersOnce()
         Dim root As String = Path.Combine(Path.GetTempPath(), "upd-" & Guid.NewGuid().ToString("N")) & "/"
+        Directory.CreateDirectory(root & "updates/Versions/5.0.7")
         For Each side In {"new/", "released/"}
             Directory.CreateDirectory(root & side & "EzBackup 5.0/Drivers")
             File.WriteAllText(root & side & "EzBackup 5.0/Drivers/disk.cfg", side)
         Next
         Using wizard As New EzUtilities.Updates_Manager
+            wizard.UpdatesPath = root & "updates/"
             wizard.Show()
+            GetType(EzUtilities.Updates_Manager).GetMethod("CompareVersionsToolStripMenuItem_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {Nothing, EventArgs.Empty})
+            Assert.Equal("5.0.7", CType(Friendly(wizard, "CB_Comapre_Versions"), ComboBox).Text)
             Dim source = CType(Friendly(wizard, "UTree_Compare_FTP"), Infragistics.Win.UltraWinTree.UltraTree)
             source.Tag = root & "new/"
             CType(Friendly(wizard, "UTree_Compare_Local"), Infragistics.Win.UltraWinTree.UltraTree).Tag = root & "released/"
