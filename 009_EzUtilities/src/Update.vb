@@ -253,7 +253,7 @@ Partial Public Class Updates_Manager
             Exit Sub
         End If
 
-        If UpdatesPath = "" Then Exit Sub
+        If UpdatesPath = "" Then UpdatesPath = Me.CBUpdatesPath.Text : Exit Sub
         FTPUpdates = $"{UpdatesPath}Versions\"
         Dim versionFolder As String
         Me.CBLoaderType.SelectedIndex = 0
