@@ -32,7 +32,7 @@ Namespace Utilities
         Private Shared ReadOnly DISKPART_ALT_PATH As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles), "Resource Kit" & Path.DirectorySeparatorChar & "diskpart.exe")
         ''' <summary>
         ''' The root of the system directory without its separator. For example,
-        ''' "C:\Windows\system32" gives "C:". The layout builders compare "letter:" against this.
+        ''' "C:\Windows\system32" gives "C:". The layout builders compare "letter:\" or "letter:" against this.
         ''' </summary>
         Private Shared ReadOnly SYSTEM_VOLUME As String = Path.GetPathRoot(Path.GetFullPath(Environment.SystemDirectory & "\..")).Replace(Path.DirectorySeparatorChar, "")
 
@@ -222,7 +222,7 @@ Namespace Utilities
                     drive.Volumes(volumeNumber).SectorsPerCluster = volumeData.SectorsPerCluster
                     ' In VB a Nothing letter compares equal to String.Empty, so volumes with no
                     ' letter are never marked as the system volume.
-                    drive.Volumes(volumeNumber).IsSystemVolume = volumeData.DriveLetter <> String.Empty AndAlso Environment.SystemDirectory.Contains(volumeData.DriveLetter & ":")
+                    drive.Volumes(volumeNumber).IsSystemVolume = volumeData.DriveLetter <> String.Empty AndAlso Environment.SystemDirectory.StartsWith(volumeData.DriveLetter, StringComparison.OrdinalIgnoreCase)
                     drive.Volumes(volumeNumber).SizeGB = volumeData.TotalSizeGB
                     drive.Volumes(volumeNumber).SizeMB = volumeData.TotalSizeMB
                     drive.Volumes(volumeNumber).UsedSpaceGB = volumeData.TotalUsedGB
@@ -1773,6 +1773,7 @@ Namespace Utilities
                 ' The count is a single byte, and only 27 volume slots exist (0 to 26), so the
                 ' loop must not exceed that.
                 volumes = SetDeviceInfo(0)
+                diskInfo.Disks(device).DiskLayout.Units = volumes
 
                 For index As Integer = 1 To volumes
 
@@ -1808,7 +1809,7 @@ Namespace Utilities
                     End If
 
                     'check can move, set to string for drive letter but don't allow system volume
-                    If volumeInfo(6) = 1 AndAlso Not (volume.DriveLetter & ":").Equals(SYSTEM_VOLUME) Then
+                    If volumeInfo(6) = 1 AndAlso Not volume.DriveLetter.Equals(SYSTEM_VOLUME & "\") Then
                         volume.CanMove = True
                     End If
 
@@ -1822,7 +1823,7 @@ Namespace Utilities
                     End If
 
                     ' Expansion follows the same system-volume rule as moving.
-                    If volumeInfo(5) = 1 AndAlso Not (volume.DriveLetter & ":").Equals(SYSTEM_VOLUME) Then
+                    If volumeInfo(5) = 1 AndAlso Not volume.DriveLetter.Equals(SYSTEM_VOLUME & "\") Then
                         volume.CanExpand = True
                     End If
 
