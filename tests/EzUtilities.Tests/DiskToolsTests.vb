@@ -240,7 +240,7 @@ Public Class DiskToolsTests
 
     ' VHD Support: the restore point of the registry's last image path lists its image C.vhd (a fixed
     ' VHD of one partition) as volume C:; Mount Image on its row's menu gives its volume the next free
-    ' letter and the row's UnMount takes the disk away again.
+    ' letter and the row's UnMount takes the disk away again; so do EzMount and its UnMount entry.
     <Fact>
     Public Sub VhdSupport_ListsMountsAndUnmountsAnImage()
         Dim dir As String = NewDisks({16, 8, "E"})
@@ -271,7 +271,18 @@ Public Class DiskToolsTests
             Assert.Equal("UnMount  (D:)", menu.Items(0).Text)
             ClosingDialogs(Sub() menu.Items(0).PerformClick())
             Assert.False(File.Exists(dir & "vhd-C.vhd.img"))
+            ' EzMount: the file picked in the dialog is mounted and listed under UnMount, which takes it away.
+            EzUtilitiesTests.Answering("DialogForm",
+                Sub(f)
+                    CType(f.ActiveControl, ComboBox).Text = point & "/C.vhd"
+                    f.AcceptButton.PerformClick()
+                End Sub,
+                Sub() Click(wizard, "EzMountToolStripMenuItem_Click"))
+            Dim unmount As ToolStripMenuItem = CType(Friendly(wizard, "UnMountVhdFiles"), ToolStripMenuItem)
+            Assert.Equal("D:\", Assert.Single(unmount.DropDownItems.Cast(Of ToolStripItem)()).Text)
+            unmount.DropDownItems(0).PerformClick()
         End Using
+        Assert.False(File.Exists(dir & "vhd-C.vhd.img"))
     End Sub
 
     ' Snap Merger: the snapshot C.snp (a dynamic VHD of 2 MB blocks, block 1 with sectors 0 and 5
