@@ -1291,7 +1291,13 @@ Public Class GlobalFunctions
         Dim cProcess As Process
 
         cProcess = Process.Start("IExplore", url)
-        GlobalModeul.ActivateWindow(cProcess.MainWindowHandle)
+        If cProcess Is Nothing Then Exit Sub
+        Try
+            cProcess.WaitForInputIdle()
+            cProcess.Refresh()
+            GlobalModeul.ActivateWindow(cProcess.MainWindowHandle)
+        Catch ex As InvalidOperationException
+        End Try
 
     End Sub
     Public Shared Function ReaderIsInstalled() As Boolean
