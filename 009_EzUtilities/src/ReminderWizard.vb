@@ -226,7 +226,7 @@ Public Class ReminderWizard
 
     Public Sub LaunchURL(ByVal url As String)
         ' Starts Internet Explorer with the URL and brings its main window to the foreground.
-        ActivateWindow(System.Diagnostics.Process.Start("IExplore", url).MainWindowHandle)
+        SOLROTIA.DataType.GlobalFunctions.LaunchURL(url)
     End Sub
     Private Sub ReminderWizardContinue_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
