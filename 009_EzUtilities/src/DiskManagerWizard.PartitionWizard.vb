@@ -522,7 +522,7 @@ Partial Public Class DiskManagerWizard
     End Sub
 
     Private Sub lnkWebSite_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkWebSite.LinkClicked
-        ActivateWindow(Process.Start("IExplore", "www.vendor.example").MainWindowHandle)
+        GlobalFunctions.LaunchURL("www.vendor.example")
     End Sub
 
     Private Sub LabelAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelAbout.Click
