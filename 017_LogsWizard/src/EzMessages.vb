@@ -115,7 +115,7 @@ Public Class EzMessages
         If target.Scheme <> Uri.UriSchemeHttp AndAlso target.Scheme <> Uri.UriSchemeHttps Then
             Exit Sub
         End If
-        ActivateWindow(System.Diagnostics.Process.Start("IExplore", target.AbsoluteUri).MainWindowHandle)
+        SOLROTIA.DataType.GlobalFunctions.LaunchURL(target.AbsoluteUri)
     End Sub
     Public Function IsInternetConnectionAvailable() As Boolean
         Dim HttpWebRequest1 As System.Net.WebRequest
