@@ -41,4 +41,15 @@ Public Class DevConTests
         Assert.Equal(DevCon.ReturnCodes.FAILURE, DevCon.ReloadDiskDrive(0, "STORAGE\EZIMAGE\NONE.IMG"))
     End Sub
 
+    <Fact>
+    Public Sub ScanDiskDrive_WithoutTheTool_Fails()
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Disks)
+        Try
+            Assert.Equal(DevCon.ReturnCodes.FAILURE, DevCon.ScanDiskDrive())
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+    End Sub
+
 End Class
