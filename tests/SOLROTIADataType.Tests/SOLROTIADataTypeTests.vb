@@ -228,6 +228,29 @@ Public Class SOLROTIADataTypeTests
     End Sub
 
     <Fact>
+    Public Sub MessageBox_WithAnOwner_ShowsOverTheOwner()
+        Dim box As Drawing.Rectangle
+        Dim timer As New Timer With {.Interval = 300}
+        AddHandler timer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If TypeOf f Is EzMsgBox.frmEzbMsgBox Then
+                        timer.Stop()
+                        box = f.Bounds
+                        CType(f.Controls.Find("btnOK", True)(0), IButtonControl).PerformClick()
+                    End If
+                Next
+            End Sub
+        Using owner As New Form With {.StartPosition = FormStartPosition.Manual, .Bounds = New Drawing.Rectangle(500, 400, 300, 200)}
+            owner.Show()
+            timer.Start()
+            EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox("Done.", EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.OK, "Test", owner)
+            timer.Stop()
+            Assert.True(owner.Bounds.Contains(box.X + box.Width \ 2, box.Y + box.Height \ 2), box.ToString())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SystemDPI_FontAdjustSize_RunsOnAForm()
         Using f As New Form
             Dim label As New Label With {.Font = New Drawing.Font("Verdana", 9.0!)}
