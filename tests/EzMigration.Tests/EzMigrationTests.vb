@@ -17,9 +17,12 @@ Public Class EzMigrationTests
     WithEvents DialogTimer As New Timer With {.Interval = 200}
 
     ' Mono keeps HKLM in files: this test domain gets a store of its own, so the keys below
-    ' meet no other test's.
+    ' meet no other test's. The Windows-tool stand-ins (devcon: a disk is reloaded after a
+    ' partition change) go on PATH, as for a start of the program.
     Shared Sub New()
         Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", IO.Path.Combine(IO.Path.GetTempPath(), "EzMigration.Tests.registry"))
+        Dim tools As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/Tools"))
+        Environment.SetEnvironmentVariable("PATH", tools & IO.Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
     End Sub
 
     ' What the installer leaves: the trial licence file in the program folder, the program's key
