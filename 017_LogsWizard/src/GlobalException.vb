@@ -131,7 +131,7 @@ Public Class GlobalException
         Catch ex As Exception
             MsgBox("SendGlobalException_Click   " & ex.Message)
         End Try
-        ' Both buttons return OK, so the caller cannot tell whether the report was sent.
+        ' Send returns OK, Don't Send returns Cancel.
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
 
@@ -151,7 +151,7 @@ Public Class GlobalException
 
     End Sub
     Private Sub DoNotSendGlobalException_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DoNotSendGlobalException.Click
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
 
     Private Sub LinkLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkLabel1.Click
