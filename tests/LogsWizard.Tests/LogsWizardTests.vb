@@ -137,7 +137,7 @@ Public Class LogsWizardTests
         Assert.Contains(id, File.ReadAllText(logged.Last()))
         Assert.Contains("U17", File.ReadAllText(logged.Last()))
         Assert.Contains("EzBackup.exe - 5.0.0.0", File.ReadAllText(logged.Last()))
-        Assert.Contains(id, File.ReadAllText(Path.Combine(Data, "ftp", "LogSupport", "EzMigration.exe", "Exceptions", "Ann Lee-U17-DateString-Exception.txt")))
+        Assert.Contains(id, File.ReadAllText(Directory.GetFiles(Path.Combine(Data, "ftp", "LogSupport", "EzMigration.exe", "Exceptions"), "Ann Lee-U17-????-??-?? ??-??-??-Exception.txt").Max()))
     End Sub
 
     <Fact>
