@@ -149,7 +149,7 @@ Public Class LogsWizardTests
                     End Sub)
             dlg.HandleMyException(Me, New Threading.ThreadExceptionEventArgs(New Exception("x")), "EzMigration.exe")
         End Using
-        Assert.Equal(DialogResult.OK, dlg.DialogResult)
+        Assert.Equal(DialogResult.Cancel, dlg.DialogResult)
         Assert.Equal(before, Received("EzBackupUsers-LogException").Length)
     End Sub
 
