@@ -98,6 +98,24 @@ Public Class LogsWizardTests
         Assert.Contains("EzMigration Logs successfully sent", Boxes)
     End Sub
 
+    ' Without the program's Boot folder the collection fails, and the user is told so.
+    <Fact>
+    Public Sub SendLogs_FailedCollectionIsNotReportedAsSent()
+        Register()
+        Directory.Delete(AppPath & "Boot", True)
+        Dim form As New LogsWizard.Support, clicked As Boolean
+        Try
+            Using Drive(Sub(f)
+                            If f Is form AndAlso Not clicked Then clicked = True : C(f, "btnOK").PerformClick()
+                        End Sub)
+                form.Start(Enums.ProductsType.EzMigration)
+            End Using
+        Finally
+            Directory.CreateDirectory(AppPath & "Boot")
+        End Try
+        Assert.Contains("EzMigration Logs could not be sent", Boxes)
+    End Sub
+
     <Theory>
     <InlineData("", "555-123-4567", "ann@example.com")>
     <InlineData("Ann", "12", "ann@example.com")>
