@@ -51,7 +51,7 @@ Partial Class GlobalException
         '
         Appearance2.BackColor = System.Drawing.Color.Gainsboro
         Me.DoNotSendGlobalException.Appearance = Appearance2
-        Me.DoNotSendGlobalException.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.DoNotSendGlobalException.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.DoNotSendGlobalException.Location = New System.Drawing.Point(236, 240)
         Me.DoNotSendGlobalException.Name = "DoNotSendGlobalException"
         Me.DoNotSendGlobalException.Size = New System.Drawing.Size(105, 35)
