@@ -43,10 +43,11 @@ Partial Public Class GlobalException
                     "we have created an error report that you can send to help us improve our product." & vbCrLf & _
                     "SOLROTIA will treat this report as confidential and anonymous."
                 ExceptionForm.LinkLabel1.Tag = ErrorMessage
-                ' Show is non-modal, so this returns at once. The empty Catch keeps a failure here
-                ' from raising a second exception.
+                ' Show is non-modal, so this returns at once. If filling or showing the form fails,
+                ' the Catch shows the original error in a message box.
                 ExceptionForm.Show()
             Catch ex As Exception
+                MsgBox("Unhandled Exception:" & vbCrLf & vbCrLf & e.Exception.ToString())
             End Try
         End Sub
 
