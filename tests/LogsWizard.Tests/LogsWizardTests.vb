@@ -98,6 +98,23 @@ Public Class LogsWizardTests
         Assert.Contains("EzMigration Logs successfully sent", Boxes)
     End Sub
 
+    ' The hex editor's Send Logs sends as EzDiskEditor, a product with no executable of its own.
+    <Fact>
+    Public Sub SendLogs_FromTheHexEditorUploadsTheLogs()
+        Dim before As Integer = Received("Support-SendNotifyEmailToSOLROTIA").Length
+        Dim form As New LogsWizard.Support, clicked As Boolean
+        Using Drive(Sub(f)
+                        If f IsNot form OrElse clicked Then Return
+                        clicked = True
+                        C(f, "txtFirstName").Text = "Ann" : C(f, "txtLastName").Text = "Lee"
+                        C(f, "txtEmailAddress").Text = "ann@example.com" : C(f, "txtPhoneNumber").Text = "555-123-4567"
+                        C(f, "btnOK").PerformClick()
+                    End Sub)
+            form.Start(Enums.ProductsType.EzDiskEditor)
+        End Using
+        Assert.Equal(before + 1, Received("Support-SendNotifyEmailToSOLROTIA").Length)
+    End Sub
+
     ' Without the program's Boot folder the collection fails, and the user is told so.
     <Fact>
     Public Sub SendLogs_FailedCollectionIsNotReportedAsSent()
