@@ -619,17 +619,17 @@ Public Class Prefernces
         Dim PrefernsKey As Microsoft.Win32.RegistryKey = Registry.LocalMachine
         Dim ShareValue As String
 
-        If RegistryKey.OpenSubKey(regkey, False) Is Nothing Then
+        RegistryKey = RegistryKey.OpenSubKey(regkey, False)
+        If RegistryKey Is Nothing Then
             Return ""
         End If
         Try
-            RegistryKey = RegistryKey.OpenSubKey(regkey, False)
-            If RegistryKey.OpenSubKey(SubKey) Is Nothing Then
+            PrefernsKey = RegistryKey.OpenSubKey(SubKey)
+            If PrefernsKey Is Nothing Then
                 RegistryKey.Close()
                 Return ""
 
             End If
-            PrefernsKey = RegistryKey.OpenSubKey(SubKey)
             ShareValue = PrefernsKey.GetValue(value)
             If ShareValue Is Nothing Then
                 ShareValue = ""
