@@ -129,6 +129,9 @@ Public Class SchedulingEditorTests
         Assert.Contains(Shown, Function(s) s.Contains("run time should be at least 1 hour later than Schedule Number 1"))
         Assert.False(Inv(f, "SaveCurrentSchedule", AddSchedule(f, "Selected Files", at.AddMinutes(40)), False)) ' no job list named yet
         Assert.Single(Saved)
+        ' A day and 20 minutes apart is more than an hour, though the hour parts are the same.
+        Assert.True(Inv(f, "SaveCurrentSchedule", AddSchedule(f, "Image Backup", at.AddDays(1).AddMinutes(20)), False))
+        Assert.Equal(2, Saved.Count)
         f.Dispose()
     End Sub
 
@@ -153,6 +156,10 @@ Public Class SchedulingEditorTests
         Assert.Equal(at.AddDays(7), Inv(trigger, "NextRunTime", New Schedule With {.Frequency = "Weekly", .Time = at}, at))
         Assert.Equal(at, f.CalulateNextRun("Weekly", at.AddMilliseconds(700)))
         Assert.Equal(Date.MinValue, f.CalulateNextRun("System Shutdown", at))
+        ' The Frequency list offers System Shutdown while no other row uses it.
+        Inv(f, "ShouldweRemovedAnyEvnetOptionFromList", AddSchedule(f, "Image Backup", Now.AddHours(3)))
+        Dim values As Infragistics.Win.ValueList = Mem(f, "FrequencyValues")
+        Assert.Contains("System Shutdown", values.ValueListItems.Cast(Of Infragistics.Win.ValueListItem).Select(Function(v) v.DisplayText))
         f.Dispose()
     End Sub
 
