@@ -56,7 +56,7 @@ Partial Public Class Scheduling_Manager
                                 child = MasterNode.Nodes.Add(accont.SiteName)
                             End If
                         Catch ex As Exception
-                            child = Sites.Nodes.Add("Error - " & accont.SiteID)
+                            child = MasterNode.Nodes.Add("Error - " & accont.SiteID)
                         End Try
 
 
