@@ -117,29 +117,7 @@ Partial Public Class VhdWizard
     ElseIf windowsVersion.Major = 6 AndAlso windowsVersion.Minor = 1 Then
       VirtualVhdFunctions("Mount", Request)
     End If
-    ' The new mount point gets its own UnMount entry. "All" is added once there are at least two
-    ' entries, and the scan below keeps it from being added twice.
-    If Request.MountPoint <> "" Then
-      UnMountVhdFiles.Visible = True
-      Dim insertAt As Integer = UnMountVhdFiles.DropDownItems.Count
-      If insertAt > 0 AndAlso UnMountVhdFiles.DropDownItems(insertAt - 1).Text = "All" Then insertAt -= 1
-      Dim newItem As New ToolStripMenuItem(Request.MountPoint)
-      UnMountVhdFiles.DropDownItems.Insert(insertAt, newItem)
-      AddHandler newItem.Click, AddressOf UnMountVolumes
-    End If
-    If UnMountVhdFiles.DropDownItems.Count > 1 Then
-      Dim allListed As Boolean = False
-      For i As Integer = 0 To UnMountVhdFiles.DropDownItems.Count - 1
-        If UnMountVhdFiles.DropDownItems(i).Text = "All" Then
-          allListed = True
-          Exit For
-        End If
-      Next
-      If Not allListed Then
-        UnMountVhdFiles.DropDownItems.Add("All")
-        AddHandler UnMountVhdFiles.DropDownItems(UnMountVhdFiles.DropDownItems.Count - 1).Click, AddressOf UnMountVolumes
-      End If
-    End If
+    ListUnMountEntry(Request.MountPoint)
     advisoryForm.Close()
   End Sub
 
@@ -1057,16 +1035,32 @@ Partial Public Class VhdWizard
     End If
     Dim mountedImage As SOLROTIA.DataType.VhdFiles.ImageFile = CType(e.Result, SOLROTIA.DataType.VhdFiles.ImageFile)
     GlobalFunctions.mountedImages.Add(mountedImage)
-    Dim insertAt As Integer = UnMountVhdFiles.DropDownItems.Count
-    Dim hasAll As Boolean = insertAt > 0 AndAlso UnMountVhdFiles.DropDownItems(insertAt - 1).Text = "All"
-    If hasAll Then insertAt -= 1
-    Dim newItem As New ToolStripMenuItem(mountedImage.MountPoint)
-    UnMountVhdFiles.DropDownItems.Insert(insertAt, newItem)
-    AddHandler newItem.Click, AddressOf UnMountVolumes
-    UnMountVhdFiles.Visible = True
-    If Not hasAll AndAlso UnMountVhdFiles.DropDownItems.Count > 1 Then
-      UnMountVhdFiles.DropDownItems.Add("All")
-      AddHandler UnMountVhdFiles.DropDownItems(UnMountVhdFiles.DropDownItems.Count - 1).Click, AddressOf UnMountVolumes
+    ListUnMountEntry(mountedImage.MountPoint)
+  End Sub
+
+  Private Sub ListUnMountEntry(ByVal mountPoint As String)
+    ' The new mount point gets its own UnMount entry. "All" is added once there are at least two
+    ' entries, and the scan below keeps it from being added twice.
+    If mountPoint <> "" Then
+      UnMountVhdFiles.Visible = True
+      Dim insertAt As Integer = UnMountVhdFiles.DropDownItems.Count
+      If insertAt > 0 AndAlso UnMountVhdFiles.DropDownItems(insertAt - 1).Text = "All" Then insertAt -= 1
+      Dim newItem As New ToolStripMenuItem(mountPoint)
+      UnMountVhdFiles.DropDownItems.Insert(insertAt, newItem)
+      AddHandler newItem.Click, AddressOf UnMountVolumes
+    End If
+    If UnMountVhdFiles.DropDownItems.Count > 1 Then
+      Dim allListed As Boolean = False
+      For i As Integer = 0 To UnMountVhdFiles.DropDownItems.Count - 1
+        If UnMountVhdFiles.DropDownItems(i).Text = "All" Then
+          allListed = True
+          Exit For
+        End If
+      Next
+      If Not allListed Then
+        UnMountVhdFiles.DropDownItems.Add("All")
+        AddHandler UnMountVhdFiles.DropDownItems(UnMountVhdFiles.DropDownItems.Count - 1).Click, AddressOf UnMountVolumes
+      End If
     End If
   End Sub
 
