@@ -110,7 +110,6 @@ Partial Public Class Scheduling_Manager
 
         Dim CurrentTree As UltraTree
         Dim RowsArray As New ArrayList
-        Dim Counter As Integer = 0
         ' Flagged rows are removed without a prompt and without touching the data file.
         If CurrentSchduleRow.Cells("Job #").Tag = True Then
             CurrentTree = CurrentSchduleRow.Cells("Backup Type").Tag
@@ -138,20 +137,14 @@ Partial Public Class Scheduling_Manager
                     UDScheduls.Rows.Remove(UDScheduls.Rows.Item(SchduleRecord.Index))
                     CurrentTree.Dispose()
                     Try
-                        ' The stored schedule is found by its ID, so the grid order does not
-                        ' matter here.
-                        For Each Sch As SOLROTIA.DataType.DataTypes.Schedule In GlobalModule.Schedules
-                            If Sch.ID = CurrentSchdule.ID Then
-                                GlobalModule.Schedules.Remove(Sch)
-                                Exit For
-                            End If
-                        Next
+                        ' Schdule is the stored schedule found by its ID, so the grid order does
+                        ' not matter here.
+                        GlobalModule.Schedules.Remove(Schdule)
                     Catch ex As Exception
 
                     End Try
                     Exit For
                 End If
-                Counter += 1
             Next
 
             ' FileMode.Create truncates the file, so it always holds exactly the current in-memory
