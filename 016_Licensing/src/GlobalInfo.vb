@@ -43,7 +43,6 @@ Module GlobalInfo
 
     Public Declare Function EzSpySendCommand Lib "EzImage" Alias "EzSpySendCommand" (ByVal Command As SOLROTIA.DataType.Enums.Spy_COMMANDs, ByVal NextFilePath As String) As Integer
 
-    Public Declare Function ActivateWindow Lib "user32" Alias "SetForegroundWindow" (ByVal hWnd As IntPtr) As Boolean ' Used in Launching a URL
     Public ReadOnly Property AppPath() As String
 
         Get
@@ -217,15 +216,7 @@ Module GlobalInfo
 
     Public Sub LaunchURL(ByVal url As String)
         ' SetForegroundWindow is given the handle of the process just started.
-        Dim browser As Process = Process.Start("IExplore", url)
-        If browser IsNot Nothing Then
-            Try
-                browser.WaitForInputIdle()
-                browser.Refresh()
-                ActivateWindow(browser.MainWindowHandle)
-            Catch ex As InvalidOperationException
-            End Try
-        End If
+        SOLROTIA.DataType.GlobalFunctions.LaunchURL(url)
 
     End Sub
 
