@@ -119,17 +119,17 @@ Module Module1
         If System.IO.File.Exists(Apppath & "EzBackup.exe") Then
 
 
-            Dim autoIt As New Process
-            autoIt.StartInfo.Arguments = ""
-            autoIt.StartInfo.CreateNoWindow = True
-            autoIt.StartInfo.FileName = Apppath & "EzBackup.exe"
-            autoIt.StartInfo.RedirectStandardOutput = True
-            autoIt.StartInfo.UseShellExecute = False
-            autoIt.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-            autoIt.StartInfo.RedirectStandardInput = False
-            autoIt.StartInfo.WorkingDirectory = Apppath
+            Dim EzBackupApp As New Process
+            EzBackupApp.StartInfo.Arguments = ""
+            EzBackupApp.StartInfo.CreateNoWindow = True
+            EzBackupApp.StartInfo.FileName = Apppath & "EzBackup.exe"
+            EzBackupApp.StartInfo.RedirectStandardOutput = True
+            EzBackupApp.StartInfo.UseShellExecute = False
+            EzBackupApp.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
+            EzBackupApp.StartInfo.RedirectStandardInput = False
+            EzBackupApp.StartInfo.WorkingDirectory = Apppath
             ' The End that follows stops this program at once, so later arguments are not handled.
-            autoIt.Start()
+            EzBackupApp.Start()
 
             End
 
@@ -145,16 +145,16 @@ Module Module1
         If System.IO.File.Exists(FullFilename) Then
 
             Try
-                Dim autoIt As New Process
-                autoIt.StartInfo.Arguments = ""
-                autoIt.StartInfo.CreateNoWindow = True
-                autoIt.StartInfo.FileName = FullFilename
-                autoIt.StartInfo.RedirectStandardOutput = True
-                autoIt.StartInfo.UseShellExecute = False
-                autoIt.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-                autoIt.StartInfo.RedirectStandardInput = False
-                autoIt.StartInfo.WorkingDirectory = Path.GetDirectoryName(FullFilename)
-                autoIt.Start()
+                Dim UpgradeInstaller As New Process
+                UpgradeInstaller.StartInfo.Arguments = ""
+                UpgradeInstaller.StartInfo.CreateNoWindow = True
+                UpgradeInstaller.StartInfo.FileName = FullFilename
+                UpgradeInstaller.StartInfo.RedirectStandardOutput = True
+                UpgradeInstaller.StartInfo.UseShellExecute = False
+                UpgradeInstaller.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
+                UpgradeInstaller.StartInfo.RedirectStandardInput = False
+                UpgradeInstaller.StartInfo.WorkingDirectory = Path.GetDirectoryName(FullFilename)
+                UpgradeInstaller.Start()
 
                 End
 
