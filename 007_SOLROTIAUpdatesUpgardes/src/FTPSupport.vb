@@ -201,8 +201,7 @@ Public Class FTPSupport
                 Throw ex
             End Try
         End If
-        Dim result As String = BpsToString(bps)
-        Return result
+        Return BpsToString(bps)
     End Function
 
     Private Shared Function BpsToString(ByVal bps As Double) As String
@@ -215,7 +214,6 @@ Public Class FTPSupport
             bps /= 1024
             x += 1
         End While
-        Dim sRate As String = String.Format("{0:0.00} {1}/sec", bps, sUnits(x))
         Return String.Format("{0:0.00} {1}/sec", bps, sUnits(x))
 
 

@@ -340,8 +340,7 @@ Public Class UpadteReminder
     End Function
 
     Private Sub UBUdateOpenFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBUdateOpenFiles.Click
-        Dim s As Object = UBUdateOpenFiles.Tag
-        Select Case s
+        Select Case UBUdateOpenFiles.Tag
             Case "Close"
                 Me.Close()
             Case "Installer"

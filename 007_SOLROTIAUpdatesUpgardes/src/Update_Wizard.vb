@@ -53,8 +53,7 @@ Public Class UpgradeWizard
             UpadteReminder.PanelStartUpgarde.BringToFront()
             UpadteReminder.PBUpgardeWizard.Visible = True
             ' Only Cancel stops the upgrade. Every other dialog result goes on to copy files.
-            Dim dr = UpadteReminder.ShowUpgrades(Installedver, UPgradeVer)
-            Select Case dr
+            Select Case UpadteReminder.ShowUpgrades(Installedver, UPgradeVer)
                 Case Windows.Forms.DialogResult.Cancel
                     UpadteReminder.Close()
                     Exit Sub
