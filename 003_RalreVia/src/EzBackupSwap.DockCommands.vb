@@ -483,13 +483,13 @@ Partial Public Class EzBackupSwap
 
     Public Sub DownLoadFile_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles DownLoadFile.DoWork
         Dim ret As String = ""
-        Dim ByTmp As String = CType(e.Argument, String)
-        Dim dataArr() As String = ByTmp.Split("@")
-        Dim LocalPath As String = dataArr(0)
-        Dim RemotePaht As String = dataArr(1)
+        Dim Paths As String = CType(e.Argument, String)
+        Dim dataArr() As String = Paths.Split("@")
+        Dim RemotePath As String = dataArr(0)
+        Dim LocalPath As String = dataArr(1)
         Dim Result As GlobalModeul.ReturnCodes
 
-        Result = CInt(FTPSupport.FTP_Download(LocalPath, RemotePaht, CurrentFtpConnection))
+        Result = CInt(FTPSupport.FTP_Download(RemotePath, LocalPath, CurrentFtpConnection))
         e.Result = Result
     End Sub
     Private Function ConvertTohex(ByVal HigeByte As Char, ByVal LowByte As Char) As Byte
