@@ -627,11 +627,11 @@ Partial Public Class Scheduling_Manager
 
         Dim SourceVolume As Infragistics.Win.UltraWinTree.UltraTreeNode = RootNode.Nodes.Add("Source Device", "Source Device Volumes")
         LoadSourceDriveFileTree(SourceVolume)
-        Dim SourceVolumes As Infragistics.Win.UltraWinTree.UltraTreeNode = RootNode.Nodes.Add("Selected Files Guest Volumes", "Guest Volumes")
-        SourceVolumes.Override.NodeAppearance.ForeColor = Color.Blue
-        SourceVolumes.Override.NodeAppearance.FontData.Bold = Infragistics.Win.DefaultableBoolean.True
+        Dim GuestVolumes As Infragistics.Win.UltraWinTree.UltraTreeNode = RootNode.Nodes.Add("Selected Files Guest Volumes", "Guest Volumes")
+        GuestVolumes.Override.NodeAppearance.ForeColor = Color.Blue
+        GuestVolumes.Override.NodeAppearance.FontData.Bold = Infragistics.Win.DefaultableBoolean.True
 
-        LoadAllPosibleGuestVolumes(SourceVolumes, arow)
+        LoadAllPosibleGuestVolumes(GuestVolumes, arow)
         RootNode.Expanded = True
     End Sub
     ''' <summary>
