@@ -279,17 +279,17 @@ Partial Public Class Scheduling_Manager
         ' The list is reloaded from disk first, so in-memory changes that were never written to
         ' the file are replaced by the saved copy whenever the file exists.
         LoadSchedulesRecords()
-        Dim Schedules As New List(Of SOLROTIA.DataType.DataTypes.Schedule)
+        Dim AccountSchedules As New List(Of SOLROTIA.DataType.DataTypes.Schedule)
         Dim Counter As Integer = 0
         For Each schd As SOLROTIA.DataType.DataTypes.Schedule In GlobalModule.Schedules
             If schd.FTPAccount.SiteID = acct.SiteID Then
-                Schedules.Add(schd)
+                AccountSchedules.Add(schd)
             End If
 
         Next
 
         Dim SchedulesIndexs As String = ""
-        For Each CurrentSchd As SOLROTIA.DataType.DataTypes.Schedule In Schedules
+        For Each CurrentSchd As SOLROTIA.DataType.DataTypes.Schedule In AccountSchedules
             ' Indexes are shown 1-based with a trailing separator, e.g. schedules with Index 0 and
             ' 2 give "1, 3, ".
             SchedulesIndexs &= CurrentSchd.Index + 1 & ", "
@@ -304,7 +304,7 @@ Partial Public Class Scheduling_Manager
             Return False
         End If
         Counter = 0
-        For Each CurrentSchd As SOLROTIA.DataType.DataTypes.Schedule In Schedules
+        For Each CurrentSchd As SOLROTIA.DataType.DataTypes.Schedule In AccountSchedules
             If CurrentSchd.FTPAccount.SiteID = acct.SiteID Then
                 ' Remove followed by Add moves each disabled schedule to the end of
                 ' GlobalModule.Schedules, so the list order changes after this loop.
