@@ -378,7 +378,7 @@ Partial Public Class Scheduling_Manager
 
 
     Private Sub ugrScheduls_AfterCellListCloseUp(ByVal sender As Object, ByVal e As CellEventArgs) Handles ugrScheduls.AfterCellListCloseUp
-        Dim l As SOLROTIA.DataType.Enums.BackupLocations
+        Dim BackupLocation As SOLROTIA.DataType.Enums.BackupLocations
         Dim ActiveRow As UltraGridRow
         Dim NextRun As New UltraDateTimeEditor
         Dim NextRunDay As New UltraDateTimeEditor
@@ -500,22 +500,22 @@ Partial Public Class Scheduling_Manager
                         ' ReLoadBackupLocations and the final panel check.
                         Return
                     Case SOLROTIA.DataType.Enums.BackupLocations.Remote.ToString
-                        l = SOLROTIA.DataType.Enums.BackupLocations.Remote
+                        BackupLocation = SOLROTIA.DataType.Enums.BackupLocations.Remote
                         Me.PanelCCFTP.Enabled = True
 
                         Me.PanelLocalDevices.BringToFront()
                     Case SOLROTIA.DataType.Enums.BackupLocations.Ozio.ToString
 
-                        l = SOLROTIA.DataType.Enums.BackupLocations.Ozio
+                        BackupLocation = SOLROTIA.DataType.Enums.BackupLocations.Ozio
                         Me.PanelSites.BringToFront()
                         Me.PanelCCFTP.Enabled = True
 
                 End Select
                 ' Remove the users choice from the lis of guest volues.
                 'Build new list, (we may need to add it back once the value changes back to local and is on this list)
-                AdjusteGuestVolumes(r, l)
+                AdjusteGuestVolumes(r, BackupLocation)
                 ' Here we are going to check the destination type combo box and show the correct combo box...
-                Me.ReLoadBackupLocations(l)
+                Me.ReLoadBackupLocations(BackupLocation)
 
 
         End Select
