@@ -34,8 +34,8 @@ Partial Public Class Scheduling_Manager
 
     Private Sub ugrScheduls_InitializeLayout(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles ugrScheduls.InitializeLayout
 
-        Dim Date1 As New UltraDateTimeEditor
-        Dim Date2 As New UltraDateTimeEditor
+        Dim NextRunEditor As New UltraDateTimeEditor
+        Dim LastRunEditor As New UltraDateTimeEditor
 
         AccountLoaders(Nothing)
 
@@ -58,20 +58,20 @@ Partial Public Class Scheduling_Manager
 
         ' Next Run is editable with spin and drop-down buttons and wraps when spun past a field's
         ' end. Last Run below gets no buttons and does not wrap.
-        Date1.SpinWrap = True
-        Date1.MaskInput = "{LOC}mm/dd/yyyy hh:mm tt"
-        Date1.FormatString = "MMMM/dd/yyyy hh:mm tt"
-        Date1.SpinButtonDisplayStyle = Infragistics.Win.ButtonDisplayStyle.Always
-        Date1.DropDownButtonDisplayStyle = Infragistics.Win.ButtonDisplayStyle.Always
+        NextRunEditor.SpinWrap = True
+        NextRunEditor.MaskInput = "{LOC}mm/dd/yyyy hh:mm tt"
+        NextRunEditor.FormatString = "MMMM/dd/yyyy hh:mm tt"
+        NextRunEditor.SpinButtonDisplayStyle = Infragistics.Win.ButtonDisplayStyle.Always
+        NextRunEditor.DropDownButtonDisplayStyle = Infragistics.Win.ButtonDisplayStyle.Always
 
         e.Layout.Bands(0).Columns("Next Run").Width = 150
 
 
-        Date2.SpinWrap = False
-        Date2.MaskInput = "{LOC}mm/dd/yyyy hh:mm tt"
-        Date2.FormatString = "MMMM/dd/yyyy hh:mm tt"
-        Date2.SpinButtonDisplayStyle = Infragistics.Win.ButtonDisplayStyle.Never
-        Date2.DropDownButtonDisplayStyle = Infragistics.Win.ButtonDisplayStyle.Never
+        LastRunEditor.SpinWrap = False
+        LastRunEditor.MaskInput = "{LOC}mm/dd/yyyy hh:mm tt"
+        LastRunEditor.FormatString = "MMMM/dd/yyyy hh:mm tt"
+        LastRunEditor.SpinButtonDisplayStyle = Infragistics.Win.ButtonDisplayStyle.Never
+        LastRunEditor.DropDownButtonDisplayStyle = Infragistics.Win.ButtonDisplayStyle.Never
 
         e.Layout.Bands(0).Columns("Last Run").Width = 130
 
@@ -123,9 +123,9 @@ Partial Public Class Scheduling_Manager
         ugrScheduls.DisplayLayout.Bands(0).Columns("Backup To..").Style = ColumnStyle.DropDownList
 
 
-        ugrScheduls.DisplayLayout.Bands(0).Columns("Next Run").EditorComponent = Date1
+        ugrScheduls.DisplayLayout.Bands(0).Columns("Next Run").EditorComponent = NextRunEditor
 
-        ugrScheduls.DisplayLayout.Bands(0).Columns("Last Run").EditorComponent = Date2
+        ugrScheduls.DisplayLayout.Bands(0).Columns("Last Run").EditorComponent = LastRunEditor
 
         e.Layout.Bands(0).Columns("Last Run").Width = 130
 
