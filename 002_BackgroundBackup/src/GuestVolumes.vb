@@ -142,8 +142,8 @@ Public Module GuestVolumes
     '          in the current restore point
     '*****************************************************************************
     Public Function GetLatestGuestVolumeBackupOfFile(ByVal SourceFile As String, ByRef BackupTask As DataTypes.EzBackupTask) As String
-        Dim result As String = ""
-        Dim results As String = ""
+        Dim CurrentPath As String = ""
+        Dim BackupPath As String = ""
         Dim Parse() As String
         ' Restore points are tried in list order and the first existing copy wins. An empty list
         ' returns "".
@@ -156,20 +156,20 @@ Public Module GuestVolumes
                 ' changes every occurrence of the fourth segment, not only the fourth segment
                 ' itself.
                 Parse = BackupTask.GuestVolumesPath.Split("\")
-                results = String.Format(BackupTask.GuestVolumesPath.Replace(Parse(3), line(0)))   
-                results = results.Replace("*", SourceFile.Substring(0, 1) & "-" & FSys.GetDrive(SourceFile.Substring(0, 3)).SerialNumber)
-                results += SourceFile.Remove(0, 3)
+                BackupPath = String.Format(BackupTask.GuestVolumesPath.Replace(Parse(3), line(0)))   
+                BackupPath = BackupPath.Replace("*", SourceFile.Substring(0, 1) & "-" & FSys.GetDrive(SourceFile.Substring(0, 3)).SerialNumber)
+                BackupPath += SourceFile.Remove(0, 3)
                 ' This is the path in the current restore point, returned when no copy exists.
-                result = results.Replace(line(0), BackupTask.CurrentRestorPoint.Replace("\", ""))
+                CurrentPath = BackupPath.Replace(line(0), BackupTask.CurrentRestorPoint.Replace("\", ""))
             Catch ex As Exception
                 ' Any failure ends the whole search, not just the check for this restore point.
                 Return "" ' Invalid restore point
             End Try
-            If FSys.FileExists(results) Then ' We have one to use
-                Return results
+            If FSys.FileExists(BackupPath) Then ' We have one to use
+                Return BackupPath
             End If
         Next
-        Return result ' No more backups found
+        Return CurrentPath ' No more backups found
     End Function
 
 
