@@ -334,24 +334,24 @@ Partial Public Class Scheduling_Manager
     ''' </summary>
     Public Function GetRegistryValue(ByVal regkey As String, ByVal SubKey As String, ByVal value As String) As String
         Dim RegKey1 As RegistryKey = Registry.LocalMachine
-        Dim PDateKey As RegistryKey = Registry.LocalMachine
+        Dim SubRegKey As RegistryKey = Registry.LocalMachine
         ' The key is opened read-only because it is only read.
         RegKey1 = RegKey1.OpenSubKey(regkey, False) 'this the application preferences 
         If RegKey1 Is Nothing Then Return "" 'enter for first time
         Try
             'access to the directory opened by this user 
-            PDateKey = RegKey1.OpenSubKey(SubKey)
-            If PDateKey Is Nothing Then 'this mean that this user defualts was not set for first time 
+            SubRegKey = RegKey1.OpenSubKey(SubKey)
+            If SubRegKey Is Nothing Then 'this mean that this user defualts was not set for first time 
                 RegKey1.Close()
                 Return ""
             End If
-            Dim regvalue As String = PDateKey.GetValue(value)
+            Dim regvalue As String = SubRegKey.GetValue(value)
             If regvalue Is Nothing Then regvalue = ""
-            PDateKey.Close()
+            SubRegKey.Close()
             RegKey1.Close()
             Return regvalue
         Catch ex As Exception
-            PDateKey.Close()
+            SubRegKey.Close()
             RegKey1.Close()
             Return ""
         End Try
