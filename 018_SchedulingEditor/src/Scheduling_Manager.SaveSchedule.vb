@@ -585,15 +585,15 @@ Partial Public Class Scheduling_Manager
         ' The row's file-selection tree is kept in the Tag of its Backup Type cell.
         Dim tree As UltraTree = arow.Cells("Backup Type").Tag
         If Schedule.Type = "Selected Files" Then
-            Dim Joblistform As String = appPath & "JobLists\" & TBJobListName.Text & ".ezbjoblist"
+            Dim JobListPath As String = appPath & "JobLists\" & TBJobListName.Text & ".ezbjoblist"
             ' The job list file is written before it is checked. A list with no lines still leaves
             ' its file on disk, and Schedule.JobList still points to it.
-            tree.SaveAsBinary(Joblistform)
-            GenerateJobListFile(tree, Joblistform)
-            Schedule.JobList = Joblistform
+            tree.SaveAsBinary(JobListPath)
+            GenerateJobListFile(tree, JobListPath)
+            Schedule.JobList = JobListPath
 
             Dim Joblistfile() As String
-            Joblistfile = System.IO.File.ReadAllLines(Joblistform)
+            Joblistfile = System.IO.File.ReadAllLines(JobListPath)
             ' Zero lines means no files were selected, and the schedule is not saved.
             If Joblistfile.Length = 0 Then
                 MsgBox("No Files where selected")
