@@ -110,8 +110,7 @@ Partial Public Class Scheduling_Manager
         ' This reset must come after LoadJobListToTreeView. The AfterCheck handler is already
         ' attached, so restoring the saved choices flags the row as changed. Clearing the flag
         ' here leaves a freshly loaded row marked as unchanged.
-        Dim Cell As UltraGridCell = row.Cells("Job #")
-        Cell.Tag = False
+        row.Cells("Job #").Tag = False
 
         row.Cells("Job #").Appearance.Image = Nothing
         Return tree
@@ -175,8 +174,7 @@ Partial Public Class Scheduling_Manager
     ''' Only Daily changes the cell style, and every other frequency leaves the Days cell as it is.
     ''' </summary>
     Private Sub AdjustCellsValueLists(ByVal sch As Schedule, ByVal row As Integer)
-        Dim Frequnecy As String = sch.Frequency
-        Select Case Frequnecy
+        Select Case sch.Frequency
 
             Case "Daily"
                 Me.ugrScheduls.Rows(row).Cells("Days").Style = ColumnStyle.Edit

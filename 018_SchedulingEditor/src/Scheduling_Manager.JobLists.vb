@@ -255,8 +255,7 @@ Partial Public Class Scheduling_Manager
     ''' </summary>
     Private Sub RecordJobListItemsFromNode(ByRef listStream As StreamWriter, ByRef node As Infragistics.Win.UltraWinTree.UltraTreeNode)
         If node.CheckedState = CheckState.Checked Then
-            Dim nodePath As String = node.Key
-            listStream.WriteLine(nodePath)
+            listStream.WriteLine(node.Key)
         ElseIf node.CheckedState = CheckState.Indeterminate Then
             For Each child In node.Nodes
                 RecordJobListItemsFromNode(listStream, child)

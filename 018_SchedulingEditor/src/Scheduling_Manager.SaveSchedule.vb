@@ -123,7 +123,6 @@ Partial Public Class Scheduling_Manager
 
     Public Function CalulateNextRun(ByVal Frequency As String, ByVal Time As Date) As Date
         Dim runtime As Date
-        Dim tmpAdjTime As String
         Select Case Frequency
             Case "Hourly"
                 runtime = Time
@@ -135,8 +134,7 @@ Partial Public Class Scheduling_Manager
         ' The date goes through text ("M" month-day, year, long time) and CDate parses it back.
         ' This drops fractions of a second and relies on the current culture reading its own
         ' format. A frequency other than the three listed leaves runtime at the Date default.
-        tmpAdjTime = String.Format(runtime.ToString("M") & runtime.ToString(", yyyy ") & runtime.ToLongTimeString)
-        Return CDate(tmpAdjTime)
+        Return CDate(String.Format(runtime.ToString("M") & runtime.ToString(", yyyy ") & runtime.ToLongTimeString))
     End Function
 
 #End Region

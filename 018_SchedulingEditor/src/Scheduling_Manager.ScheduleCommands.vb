@@ -128,8 +128,7 @@ Partial Public Class Scheduling_Manager
                 If Schdule.ID = CurrentSchdule.ID Then
                     ' The prompt shows the 1-based row number, e.g. the first row asks "Delete
                     ' Schedule 1?".
-                    Dim MsgStr As String = String.Format("Delete Schedule {0}?", SchduleRecord.Index + 1)
-                    If MsgBox(MsgStr, MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+                    If MsgBox(String.Format("Delete Schedule {0}?", SchduleRecord.Index + 1), MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                         Exit Sub
                     End If
                     CurrentTree = SchduleRecord.Cells("Backup Type").Tag
@@ -396,8 +395,7 @@ Partial Public Class Scheduling_Manager
             e.Cancel = True
             Return
         End If
-        Dim ColName As String = e.Cell.Column.Key
-        Select Case ColName
+        Select Case e.Cell.Column.Key
             Case "Frequency"
                 ShouldweRemovedAnyEvnetOptionFromList(SchduleRow)
         End Select

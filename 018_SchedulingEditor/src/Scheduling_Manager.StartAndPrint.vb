@@ -280,8 +280,7 @@ Partial Public Class Scheduling_Manager
 
     Private Sub IsEzTouchPreferanceEnabled()
         If GetCurrentPrefernceValue("Enable EzTouch Support") = False Then
-            Dim s As String = String.Format("The EzTouch support Preference must be enabled.{0}Go to Edit->Preferences to Enabled this feature", vbCrLf)
-            EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox(s, EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.OKOnly, "EzBackup", Nothing)
+            EzMsgBox.frmEzbMsgBox.ShowEzbMsgBox(String.Format("The EzTouch support Preference must be enabled.{0}Go to Edit->Preferences to Enabled this feature", vbCrLf), EzMsgBox.frmEzbMsgBox.EzbMsgBoxButtons.OKOnly, "EzBackup", Nothing)
         End If
 
     End Sub

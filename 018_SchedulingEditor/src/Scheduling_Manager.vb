@@ -72,12 +72,9 @@ Partial Public Class Scheduling_Manager
     ''' </summary>
     Public Sub AccountLoaders(Optional ByVal NodeToBeSelect As UltraTreeNode = Nothing)
         '' to load the  Accounts data Base
-        Dim Myst As String = ""
         CBServerType.SelectedIndex = 0
 
-        Myst = FTPAccountsPath
-
-        If Not System.IO.File.Exists(Myst) Then
+        If Not System.IO.File.Exists(FTPAccountsPath) Then
             StartFTPAccountsFile()
         End If
         UTreeSites.Nodes.Clear()
@@ -400,8 +397,7 @@ Partial Public Class Scheduling_Manager
     ''' </summary>
     Private Sub UTreeSites_BeforeSelect(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinTree.BeforeSelectEventArgs) Handles UTreeSites.BeforeSelect
         Try
-            Dim SelectedNode As SelectedNodesCollection = UTreeSites.SelectedNodes
-            SelectedNode.Item(0).Override.NodeAppearance.BackColor = Color.White
+            UTreeSites.SelectedNodes.Item(0).Override.NodeAppearance.BackColor = Color.White
 
         Catch ex As Exception
 
