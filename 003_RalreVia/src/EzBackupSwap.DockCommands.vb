@@ -215,10 +215,9 @@ Partial Public Class EzBackupSwap
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     Private Sub HelpToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles HelpToolStripButton.Click
-        Dim MyNameSpace As String = "Home Screen"
         Dim resourcemanager As New System.Resources.ResourceManager(GetType(EzBackupSwap))
         Dim help As New HelpTopic
-        help.ShowHelpTapic(MyNameSpace, resourcemanager, Me)
+        help.ShowHelpTapic("Home Screen", resourcemanager, Me)
 
     End Sub
     ''' <summary>
