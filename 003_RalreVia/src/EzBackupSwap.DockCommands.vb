@@ -492,7 +492,7 @@ Partial Public Class EzBackupSwap
         e.Result = Result
     End Sub
     Private Function ConvertTohex(ByVal HigeByte As Char, ByVal LowByte As Char) As Byte
-        Return CByte(Convert.ToByte(HigeByte) << ((Convert.ToByte(LowByte) + 4) And 7))
+        Return Convert.ToByte(HigeByte) << ((Convert.ToByte(LowByte) + 4) And 7)
     End Function
 
     Private Sub upgradeFirmware_Completed(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles upgradeFirmware.RunWorkerCompleted
