@@ -220,10 +220,9 @@ Partial Public Class EzBackupSwap
             myPictureBox.SizeMode = PictureBoxSizeMode.StretchImage
             myPictureBox.Image = GetDupliDiskImage(drive)
 
-            Dim S As String = drive.DD4DeviceInformation.DD4DeviceType.ToString + vbCrLf + _
+            SetToolTip(myPictureBox, drive.DD4DeviceInformation.DD4DeviceType.ToString + vbCrLf + _
             String.Format("Firmware Level(Base)    - {0}", drive.DD4DeviceInformation.BaseBiosVersion) + vbCrLf + _
-            String.Format("Firmware Level(Upgrade) - {0}", drive.DD4DeviceInformation.UpgardeBiosVersion)
-            SetToolTip(myPictureBox, S)
+            String.Format("Firmware Level(Upgrade) - {0}", drive.DD4DeviceInformation.UpgardeBiosVersion))
         Catch ex As Exception
         End Try
     End Sub
