@@ -298,15 +298,12 @@ Module Scheduling
         End Try
     End Sub
     Private Sub ParseSchedule(ByVal i As Integer, ByVal schedLine As String)
-        Dim s As String
         Dim columns() As String
         Dim col As Integer
         Dim ColString As String
 
-        s = schedLine
-
         'Check for valid schedule data
-        columns = s.Split(New Char() {ControlChars.Tab, ControlChars.Cr})
+        columns = schedLine.Split(New Char() {ControlChars.Tab, ControlChars.Cr})
         If columns.Length <> EzBackup_Schedule.Num_Elements Then
             ScheduleList(i).IsValidData = False
             Exit Sub

@@ -422,10 +422,9 @@ Partial Public Class Scheduling_Manager
 
 
     Public Sub ShowHelpTopic(ByVal Topic As String)
-        Dim ShowFromThisKeyWord As String = "Home Screen"
         Dim ht As New DataType.HelpTopic
         Dim rm As New Resources.ResourceManager(GetType(Scheduling_Manager))
-        ht.ShowHelpTopic(ShowFromThisKeyWord, rm, Me)
+        ht.ShowHelpTopic("Home Screen", rm, Me)
     End Sub
 
 
