@@ -391,14 +391,14 @@ Partial Public Class Scheduling_Manager
                         If schedul.Type = "New/Modified Files" Then
                             If Schedule.ID <> schedul.ID Then
 
-                                Dim tmpAdjTime As TimeSpan
+                                Dim TimeApart As TimeSpan
                                 If Schedule.NextRun < schedul.NextRun Then
-                                    tmpAdjTime = schedul.NextRun - Schedule.NextRun
+                                    TimeApart = schedul.NextRun - Schedule.NextRun
                                 Else
-                                    tmpAdjTime = Schedule.NextRun - schedul.NextRun
+                                    TimeApart = Schedule.NextRun - schedul.NextRun
                                 End If
 
-                                If tmpAdjTime.Hours < 1 Then
+                                If TimeApart.Hours < 1 Then
 
 
                                     Dim msg As String = String.Format("Schedule Number {0} time should be at least 1 hour later than Schedule Number {1}.", Schedule.Index + 1.0, i)
@@ -430,18 +430,18 @@ Partial Public Class Scheduling_Manager
                     For Each schedul In GlobalModule.Schedules
                         If Schedule.ID <> schedul.ID Then
                             If schedul.Type = BackupType Then
-                                Dim tmpAdjTime As TimeSpan
+                                Dim TimeApart As TimeSpan
                                 If Schedule.NextRun < schedul.NextRun Then
-                                    tmpAdjTime = schedul.NextRun - Schedule.NextRun
+                                    TimeApart = schedul.NextRun - Schedule.NextRun
                                 Else
-                                    tmpAdjTime = Schedule.NextRun - schedul.NextRun
+                                    TimeApart = Schedule.NextRun - schedul.NextRun
 
                                 End If
 
                                 ' TotalHours is the whole gap, so two runs 40 minutes apart
                                 ' conflict, while runs 24 h 20 min apart do not. Runs exactly
                                 ' one hour apart pass.
-                                If tmpAdjTime.TotalHours < 1 Then
+                                If TimeApart.TotalHours < 1 Then
 
 
                                     ' i counts every schedule in GlobalModule.Schedules, of any
