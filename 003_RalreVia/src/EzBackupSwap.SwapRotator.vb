@@ -604,15 +604,15 @@ Partial Public Class EzBackupSwap
 
                         If item.WeekDay = Rotation.WeekDay Then
 
-                            Dim Minutes As TimeSpan
+                            Dim TimeApart As TimeSpan
                             'Check the time difference between 
                             If item.ReminderTime < Rotation.ReminderTime Then
-                                Minutes = Rotation.ReminderTime - item.ReminderTime
+                                TimeApart = Rotation.ReminderTime - item.ReminderTime
                             Else
-                                Minutes = item.ReminderTime - Rotation.ReminderTime
+                                TimeApart = item.ReminderTime - Rotation.ReminderTime
                             End If
 
-                            If Minutes.TotalHours < 2 Then
+                            If TimeApart.TotalHours < 2 Then
 
                                 frmEzbMsgBox.ShowEzbMsgBox(String.Format("Rotation Number {0} run time should be at least 2 hour later than Rotation Number {1}.", 1, 2), frmEzbMsgBox.EzbMsgBoxButtons.OK, "Rotation Editor", Me)
                                 Return False
@@ -633,15 +633,15 @@ Partial Public Class EzBackupSwap
                     If item.Frequency = "Monthly" Then
                         If item.WeekDay = Rotation.WeekDay Then
 
-                            Dim Minutes As TimeSpan
+                            Dim TimeApart As TimeSpan
                             'Check the time difference between 
                             If item.ReminderTime < Rotation.ReminderTime Then
-                                Minutes = Rotation.ReminderTime - item.ReminderTime
+                                TimeApart = Rotation.ReminderTime - item.ReminderTime
                             Else
-                                Minutes = item.ReminderTime - Rotation.ReminderTime
+                                TimeApart = item.ReminderTime - Rotation.ReminderTime
                             End If
 
-                            If Minutes.TotalHours < 2 Then
+                            If TimeApart.TotalHours < 2 Then
 
                                 frmEzbMsgBox.ShowEzbMsgBox(String.Format("Rotation Number {0} run time should be at least 2 hour later than Rotation Number {1}.", 1, 2), frmEzbMsgBox.EzbMsgBoxButtons.OK, "Rotation Editor", Me)
                                 Return False
