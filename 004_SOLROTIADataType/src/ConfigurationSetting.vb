@@ -863,7 +863,7 @@ Public Class ConfigurationSetting
         If Not Sig.Platform_Independent_Flags.IsValid() Then Return False
 
         Configuration.Initialization_Date = Sig.Initialization_Date
-        Configuration.ImageType = DirectCast(Sig.ImageBackupType, Enums.DedicationModes)
+        Configuration.ImageType = Sig.ImageBackupType
         Configuration.User_Computer_ID = Sig.User_Computer_ID
         Configuration.User = Sig.UserName
         Configuration.BackupMode = Sig.BackupMode
@@ -909,7 +909,7 @@ Public Class ConfigurationSetting
 
         Dim sourceDrive As New DiskDrive
         Configuration.Initialization_Date = sig.Initialization_Date
-        Configuration.ImageType = DirectCast(sig.ImageBackupType, Enums.DedicationModes)
+        Configuration.ImageType = sig.ImageBackupType
         Configuration.User_Computer_ID = sig.User_Computer_ID
         Configuration.User = "Recoverd Signature"
         Configuration.BackupMode = sig.BackupMode
