@@ -102,13 +102,13 @@ Public Class Notification
         hdevNotify = Win32.RegisterDeviceNotification(Handle, devBroadcastDeviceInterfacebuffer, Win32.DEVICE_NOTIFY_ALL_INTERFACE_CLASSES)
         MyApplication = Application
         Marshal.PtrToStructure(devBroadcastDeviceInterfacebuffer, devBroadcastDeviceInterface)
-        Dim a As Integer
-        Dim b As IntPtr
-        a = hdevNotify.ToInt32
-        b = IntPtr.Zero
+        Dim registeredHandle As Integer
+        Dim noHandle As IntPtr
+        registeredHandle = hdevNotify.ToInt32
+        noHandle = IntPtr.Zero
         ' A zero handle means registration failed. EnabeNotification is then not set, so WndProc
         ' keeps skipping WM_DEVICECHANGE.
-        If a = b.ToInt32 Then
+        If registeredHandle = noHandle.ToInt32 Then
             MessageBox.Show(Win32.GetLastError.ToString)
         Else
             EnabeNotification = True
@@ -269,24 +269,24 @@ Public Class Notification
     End Sub
     ''' <summary>
     ''' Each halving moves one bit towards zero, so for a single set bit the count is the letter
-    ''' index, with bit 0 as A. For example, mask 4 gives pom 2, then 1, then 0, so cnt is 2 and the
-    ''' letter is C.
+    ''' index, with bit 0 as A. For example, mask 4 gives shiftedMask 2, then 1, then 0, so
+    ''' letterIndex is 2 and the letter is C.
     ''' </summary>
     Private Function DriveMaskToLetter(ByVal mask As Integer) As String
         Dim letters As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZ"
-        Dim cnt As Integer
-        Dim pom As Integer
+        Dim letterIndex As Integer
+        Dim shiftedMask As Integer
 
-        pom = mask / 2
-        cnt = 0
+        shiftedMask = mask / 2
+        letterIndex = 0
 
-        While pom <> 0
-            pom = pom / 2
-            cnt = cnt + 1
+        While shiftedMask <> 0
+            shiftedMask = shiftedMask / 2
+            letterIndex = letterIndex + 1
         End While
 
-        If cnt < letters.Length Then
-            DriveMaskToLetter = letters.Substring(cnt, 1)
+        If letterIndex < letters.Length Then
+            DriveMaskToLetter = letters.Substring(letterIndex, 1)
         Else
             DriveMaskToLetter = "?"
         End If
@@ -487,22 +487,22 @@ Public Class Notification
     ''' The same message goes to both windows found by title, as "Requester@Message".
     ''' </summary>
     Public Sub SendEzBackupMessage(ByVal Requester As String, ByVal Message As String)
-        Dim Msgsrt As New COPYDATASTRUCT
-        Dim form2hnd As IntPtr = Me.Handle
+        Dim copyData As New COPYDATASTRUCT
+        Dim senderHandle As IntPtr = Me.Handle
         Dim retval As IntPtr
-        Dim h As IntPtr = FindWindow(0, "EzBackup 5.0")
-        Dim myForm1HRef As New HandleRef(Me, h)
-        Dim h1 As IntPtr = FindWindow(0, "EzDuplicator")
-        Dim myForm1HRef1 As New HandleRef(Me, h1)
-        Me.Text = h.ToInt32.ToString
+        Dim ezBackupWindow As IntPtr = FindWindow(0, "EzBackup 5.0")
+        Dim ezBackupWindowRef As New HandleRef(Me, ezBackupWindow)
+        Dim ezDuplicatorWindow As IntPtr = FindWindow(0, "EzDuplicator")
+        Dim ezDuplicatorWindowRef As New HandleRef(Me, ezDuplicatorWindow)
+        Me.Text = ezBackupWindow.ToInt32.ToString
         Dim sendmsg As IntPtr
-        Msgsrt.lpData = Requester & "@" & Message
+        copyData.lpData = Requester & "@" & Message
         ' cbData is the character count plus one. For example, "Configuration@Update Drives List"
         ' is 32 characters, so cbData is 33.
-        Msgsrt.cbData = Msgsrt.lpData.Length + 1
-        sendmsg = SendMessage(myForm1HRef, WM_COPYDATA, form2hnd, Msgsrt)
+        copyData.cbData = copyData.lpData.Length + 1
+        sendmsg = SendMessage(ezBackupWindowRef, WM_COPYDATA, senderHandle, copyData)
 
-        retval = SendMessage(myForm1HRef1, WM_COPYDATA, form2hnd, Msgsrt)
+        retval = SendMessage(ezDuplicatorWindowRef, WM_COPYDATA, senderHandle, copyData)
 
         ' This keeps the form reachable until the synchronous sends have returned.
         System.GC.KeepAlive(Me)
