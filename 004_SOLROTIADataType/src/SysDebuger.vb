@@ -153,7 +153,7 @@ Public Class SysDebuger
   ''' </summary>
   Private Sub GetDeviceMemoryMap(ByRef Device As DupliDisk5.Marvell88F6192)
     Dim Buffer(512) As UInt32
-    Dim Buffer1(2048) As Byte
+    Dim byteBuffer(2048) As Byte
     Dim NumberOfWindows As Integer = 0
 
     Try
@@ -162,7 +162,7 @@ Public Class SysDebuger
       For Each Component As DupliDisk5.Component In Device.Components
         If Component.Name = "Sheeva CPU" Then
           For Each reg As DupliDisk5.MvRegister In Component.Registers
-            Dim newm As String = reg.Name
+            Dim registerName As String = reg.Name
             If reg.Name.Contains("Window") Then
               ' Slot Index * 2 holds the address and Index * 2 + 1 the value to be filled. With
               ' 513 slots, an Index above 255 throws; the message box shows it and the method
@@ -180,11 +180,11 @@ Public Class SysDebuger
 
     Dim disk As New DupliDisk5
 
-    Array.Clear(Buffer1, 0, Buffer1.Length - 1)
+    Array.Clear(byteBuffer, 0, byteBuffer.Length - 1)
 
-    DupliDisk5.CopyUlongBufferToByteBuffer(Buffer(0), Buffer1(0), 128)
-    disk.ReadBuffer(DupliDisk5.Buffers.Registers, Buffer1(0), Nothing)
-    DupliDisk5.CopyByteBufferToULongBuffer(Buffer1(0), Buffer(0), 128)
+    DupliDisk5.CopyUlongBufferToByteBuffer(Buffer(0), byteBuffer(0), 128)
+    disk.ReadBuffer(DupliDisk5.Buffers.Registers, byteBuffer(0), Nothing)
+    DupliDisk5.CopyByteBufferToULongBuffer(byteBuffer(0), Buffer(0), 128)
 
     Dim ComponentIndex As Integer = GetMvComponentIndex(Device, "Sheeva CPU")
 
@@ -212,21 +212,21 @@ Public Class SysDebuger
 
         For i = 0 To Device.Components(ComponentIndex).Registers.Count - 1
 
-          Dim newm As String = Device.Components(ComponentIndex).Registers(i).Name
+          Dim registerName As String = Device.Components(ComponentIndex).Registers(i).Name
 
           ' String.Contains is ordinal and case-sensitive, so names must spell "Control", "Base",
           ' "Remap Low" and "Remap High" exactly.
-          If System.Text.RegularExpressions.Regex.IsMatch(newm, String.Format("Window{0}(?!\d)", index1)) Then
-            If newm.Contains("Control") Then
+          If System.Text.RegularExpressions.Regex.IsMatch(registerName, String.Format("Window{0}(?!\d)", index1)) Then
+            If registerName.Contains("Control") Then
               ' A window takes its address and description from its Control register.
               Window.Address = Device.Components(ComponentIndex).Registers(i).Adress
               Window.ControlReg = Device.Components(ComponentIndex).Registers(i).value
               Window.Description = Device.Components(ComponentIndex).Registers(i).Name
-            ElseIf newm.Contains("Base") Then
+            ElseIf registerName.Contains("Base") Then
               Window.BaseReg = Device.Components(ComponentIndex).Registers(i).value
-            ElseIf newm.Contains("Remap Low") Then
+            ElseIf registerName.Contains("Remap Low") Then
               Window.ReMapLowReg = Device.Components(ComponentIndex).Registers(i).value
-            ElseIf newm.Contains("Remap High") Then
+            ElseIf registerName.Contains("Remap High") Then
               Window.ReMapHighReg = Device.Components(ComponentIndex).Registers(i).value
             End If
           End If
@@ -937,7 +937,7 @@ Public Class SysDebuger
 
     ' row.Index is used as a position in Marvell88F6192.Windows, so the grid rows must be in that
     ' list's order.
-    Dim pa = Marvell88F6192.Windows(row.Index).BaseReg
+    Dim baseReg = Marvell88F6192.Windows(row.Index).BaseReg
 
   End Sub
 #End Region
@@ -1090,7 +1090,7 @@ Public Class SysDebuger
   End Sub
 
   Private Sub EresaerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EresaerToolStripMenuItem.Click
-    Dim buff1(512), buffer(16) As Byte
+    Dim replyBuffer(512), buffer(16) As Byte
     Dim Target As Byte = 0
     Dim Status As Enums.EzImageStatus
     Dim StatusValue As Integer = 0
@@ -1122,7 +1122,7 @@ Public Class SysDebuger
 
     Dim disk As New DupliDisk5
 
-    StatusValue = disk.SendDD5Command(buffer, buff1(0), 0, 0)
+    StatusValue = disk.SendDD5Command(buffer, replyBuffer(0), 0, 0)
 
     ' A non-zero return from SendDD5Command ends the handler before the reply is read.
     If StatusValue Then
@@ -1132,14 +1132,14 @@ Public Class SysDebuger
     Offset = DupliDisk5.GetUtiltyBufferMemberOffset(DupliDisk5.UtilityMemberInfo.Eraser_Status)
 
     ' The status byte sits at utility member 37, and the 32 target bytes start at member 43.
-    Status = buff1(Offset)
+    Status = replyBuffer(Offset)
 
     StatusValue = Status
 
     Offset = DupliDisk5.GetUtiltyBufferMemberOffset(43)
 
     For X = 0 To 31
-      ActualTargets(X) = buff1(Offset + X)
+      ActualTargets(X) = replyBuffer(Offset + X)
     Next
 
   End Sub
@@ -1158,7 +1158,7 @@ Public Class SysDebuger
   Private Sub UpdateRegistersStructure(ByVal RegType As DupliDisk5.mv6192MemberInfo, ByVal Header As String)
     Dim DataAddress(512) As UInt32
     Dim buffer(2048) As Byte
-    Dim X As Integer = 0
+    Dim offset As Integer = 0
     Dim disk As New DupliDisk5
 
     Array.Clear(buffer, 0, buffer.Length - 1)
@@ -1177,16 +1177,16 @@ Public Class SysDebuger
     DupliDisk5.CopyUlongBufferToByteBuffer(DataAddress(0), buffer(0), 128)
     disk.ReadBuffer(DupliDisk5.Buffers.Registers, buffer(0), Nothing)
 
-    X = DupliDisk5.Getmv6192MemberOffset(RegType)
+    offset = DupliDisk5.Getmv6192MemberOffset(RegType)
 
-    Dim RegisterOffset As UInt32 = ConvertToLong(buffer(X), buffer(X + 1), buffer(X + 2), buffer(X + 3))
+    Dim RegisterOffset As UInt32 = ConvertToLong(buffer(offset), buffer(offset + 1), buffer(offset + 2), buffer(offset + 3))
 
-    X += 4
+    offset += 4
 
-    Dim AddressSpace As Integer = ConvertToLong(buffer(X), buffer(X + 1), buffer(X + 2), buffer(X + 3))
+    Dim AddressSpace As Integer = ConvertToLong(buffer(offset), buffer(offset + 1), buffer(offset + 2), buffer(offset + 3))
     LblViewType.Text = Header
 
-    X += 4
+    offset += 4
     UdsRegisters.Rows.Clear()
     Dim value As UInt32
     ' Row addresses step by 4 from the start, so a start of &H10600 with a count of 3 gives
@@ -1196,9 +1196,9 @@ Public Class SysDebuger
       Dim row As UltraDataRow = UdsRegisters.Rows.Add
       row("#") = UgrRegisters.Rows.Count
       row("offset") = String.Format("0x{0}", Format(RegisterOffset, "X8"))
-      value = ConvertToLong(buffer(X), buffer(X + 1), buffer(X + 2), buffer(X + 3))
+      value = ConvertToLong(buffer(offset), buffer(offset + 1), buffer(offset + 2), buffer(offset + 3))
       row("Value") = String.Format("0x{0}", Format(value, "X8"))
-      X += 4
+      offset += 4
       RegisterOffset += 4
     Next
   End Sub
@@ -1216,33 +1216,33 @@ Public Class SysDebuger
   Private Sub GetMemoryWindows()
 
     Dim buffer(1024) As Byte
-    Dim X As Integer = 0
+    Dim offset As Integer = 0
     Dim disk As New DupliDisk5
     disk.ReadBuffer(DupliDisk5.Buffers.Registers, buffer(0), Nothing)
-    X = DupliDisk5.Getmv6192MemberOffset(DupliDisk5.mv6192MemberInfo.Windows)
-    Dim RegisterOffset As UInt32 = ConvertToLong(buffer(X), buffer(X + 1), buffer(X + 2), buffer(X + 3))
+    offset = DupliDisk5.Getmv6192MemberOffset(DupliDisk5.mv6192MemberInfo.Windows)
+    Dim RegisterOffset As UInt32 = ConvertToLong(buffer(offset), buffer(offset + 1), buffer(offset + 2), buffer(offset + 3))
 
-    X += 4
+    offset += 4
 
-    Dim AddressSpace As Integer = ConvertToLong(buffer(X), buffer(X + 1), buffer(X + 2), buffer(X + 3))
+    Dim AddressSpace As Integer = ConvertToLong(buffer(offset), buffer(offset + 1), buffer(offset + 2), buffer(offset + 3))
     Label2.Text = "Windows Maping"
 
-    X += 4
+    offset += 4
     LBMemoryMap.Items.Clear()
 
 
     For i = 0 To AddressSpace - 1
-      Dim ControlReg As UInt32 = ConvertToLong(buffer(X), buffer(X + 1), buffer(X + 2), buffer(X + 3))
-      X += 4
-      Dim Base As UInt32 = ConvertToLong(buffer(X), buffer(X + 1), buffer(X + 2), buffer(X + 3))
-      X += 4
-      Dim RemapL As UInt32 = ConvertToLong(buffer(X), buffer(X + 1), buffer(X + 2), buffer(X + 3))
-      X += 4
-      Dim RemapH As UInt32 = ConvertToLong(buffer(X), buffer(X + 1), buffer(X + 2), buffer(X + 3))
+      Dim ControlReg As UInt32 = ConvertToLong(buffer(offset), buffer(offset + 1), buffer(offset + 2), buffer(offset + 3))
+      offset += 4
+      Dim Base As UInt32 = ConvertToLong(buffer(offset), buffer(offset + 1), buffer(offset + 2), buffer(offset + 3))
+      offset += 4
+      Dim RemapL As UInt32 = ConvertToLong(buffer(offset), buffer(offset + 1), buffer(offset + 2), buffer(offset + 3))
+      offset += 4
+      Dim RemapH As UInt32 = ConvertToLong(buffer(offset), buffer(offset + 1), buffer(offset + 2), buffer(offset + 3))
 
       LBMemoryMap.Items.Add(String.Format("Window({0} at 0x{5}) - Control Reg: 0x{1} Base Reg: 0x{2} ReMap Low: {3} ReMap High: {4}", i, Format(ControlReg, "X8"), Format(Base, "X8"), Format(RemapL, "X8"), Format(RemapH, "X8"), Format(RegisterOffset, "X5")))
 
-      X += 4
+      offset += 4
       ' Each window spans four 32-bit registers, so its address advances by 16. A start of &H20000
       ' lists windows at 20000, 20010 and 20020.
       RegisterOffset += 16
