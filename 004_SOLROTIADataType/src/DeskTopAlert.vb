@@ -18,7 +18,7 @@ Imports Infragistics.Win.UltraWinSchedule
 Public Class DeskTopAlert
     Private scheduleOwner As Owner = Nothing
     Private calendarLook As UltraCalendarLook = Nothing
-    Public Shared a As Misc.UltraDesktopAlert
+    Public Shared AlertControl As Misc.UltraDesktopAlert
     Private Shared _notifySound As System.IO.Stream = Nothing
     Private Shared ReadOnly linkFormatString As String = "<a><span style=""font-weight:{1}_x003B_"">{0}</span><br/></a>"
     ''' <summary>
@@ -31,7 +31,7 @@ Public Class DeskTopAlert
         Dim LineColor2 As Color = Color.Red
         ' The alert control is shared, so buttons left from an earlier alert are removed first. It
         ' must be assigned before this is called.
-        a.AlertButtons.Clear()
+        AlertControl.AlertButtons.Clear()
         Dim showWindowInfo As New UltraDesktopAlertShowWindowInfo
         ' Formats the owner name with bold markup, so the caption below wraps an already
         ' formatted name inside the green template.
@@ -40,17 +40,17 @@ Public Class DeskTopAlert
         showWindowInfo.Text = FormatLink(Alert.Subject, Alert.Description, LineColor1, LineColor2)
         showWindowInfo.Data = Alert.Description
         showWindowInfo.Sound = NotifySound
-        a.Show(showWindowInfo)
+        AlertControl.Show(showWindowInfo)
     End Sub
 
     Private Shared ReadOnly Property NotifySound() As System.IO.Stream
         Get
             Dim resName As String = String.Format("{0}.{1}.{2}", "EzBackup", "NOTIFY", "WAV")
-            Dim esm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
+            Dim executingAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
 
             ' Builds the stream once and rewinds it on every read. Returns Nothing if no
             ' resource has exactly this name, and the lookup is case-sensitive.
-            If _notifySound Is Nothing Then _notifySound = esm.GetManifestResourceStream(resName)
+            If _notifySound Is Nothing Then _notifySound = executingAssembly.GetManifestResourceStream(resName)
             If _notifySound IsNot Nothing Then _notifySound.Position = 0
 
 
@@ -59,7 +59,7 @@ Public Class DeskTopAlert
     End Property
 
     Private Sub DeskAlertAddButton(ByVal Button As String)
-        Dim alertButton As Infragistics.Win.Misc.UltraDesktopAlertButton = a.AlertButtons.Add(Button)
+        Dim alertButton As Infragistics.Win.Misc.UltraDesktopAlertButton = AlertControl.AlertButtons.Add(Button)
         Select Case Button
             Case "delete"
                 alertButton.ToolTipText = "Delete this Appointment"
@@ -80,10 +80,10 @@ Public Class DeskTopAlert
         Dim colorString2 As String
         ' Example: Color.Red gives &HFFFF0000, masked to &HFF0000, written as "ff0000". The
         ' template supplies the leading '#'.
-        Dim v As Integer = line1ForeColor.ToArgb() And &HFFFFFF  'discard first byte (Alpha)
-        colorString1 = v.ToString("x6")     'get hex string (6 characters)
-        v = line2ForeColor.ToArgb() And &HFFFFFF  'discard first byte (Alpha)
-        colorString2 = v.ToString("x6")     'get hex string (6 characters)
+        Dim rgb As Integer = line1ForeColor.ToArgb() And &HFFFFFF  'discard first byte (Alpha)
+        colorString1 = rgb.ToString("x6")     'get hex string (6 characters)
+        rgb = line2ForeColor.ToArgb() And &HFFFFFF  'discard first byte (Alpha)
+        colorString2 = rgb.ToString("x6")     'get hex string (6 characters)
         Return String.Format(linkFormatStringMultiLine, line1Text, line2Text, colorString1, colorString2)
     End Function
 
