@@ -133,8 +133,8 @@ Public Class GlobalFunctions
                 If ln.Contains(":") Then
 
                     'retrive the drive letter
-                    Dim str As String = ln.Substring(ln.IndexOf(":") - 1, 2)
-                    NetUseDrives.Add(str & "\")
+                    Dim driveLetter As String = ln.Substring(ln.IndexOf(":") - 1, 2)
+                    NetUseDrives.Add(driveLetter & "\")
 
                 End If
 
@@ -559,12 +559,12 @@ Public Class GlobalFunctions
     End Sub
     Public Shared Function GetComponenetVersions() As String
         Dim ebkFileVer As String
-        Dim ifo As System.Diagnostics.FileVersionInfo
+        Dim fileVersionInfo As System.Diagnostics.FileVersionInfo
         Dim FVersion As GlobalModeul.EzImageVersions
         Dim mlist As New List(Of GlobalModeul.ModuleVersion)
         ebkFileVer = GlobalModeul.AppPath & "EzBackup.exe"
-        ifo = System.Diagnostics.FileVersionInfo.GetVersionInfo(ebkFileVer)
-        Dim ver As String = "EzBackup.exe - " & ifo.FileVersion
+        fileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(ebkFileVer)
+        Dim ver As String = "EzBackup.exe - " & fileVersionInfo.FileVersion
 
         If GlobalModeul.GetEzImageVersion(FVersion) = GlobalModeul.ReturnCodes.SUCCESS Then
             ver &= "  EzImage.dll - " & FVersion.Dll.Version
