@@ -851,7 +851,7 @@ Public Class DiskDrive
         Dim TemperStr As New System.Text.StringBuilder(256)
         Dim textStr As New System.Text.StringBuilder(256)
         Dim myIndicator As New Signature.EzBackupSignature
-        Dim PartitionStyle As Integer = 0
+        Dim guidsResult As Integer = 0
         Dim MyPointer As Integer = 0
         Dim Pointer As Integer
         Dim Buffer(260) As Byte
@@ -863,7 +863,7 @@ Public Class DiskDrive
                 ' New Byte(SizeAllocate) holds SizeAllocate + 1 bytes.
                 BufferLen = GetStorageDevicesGuids(Buffer(0), SizeOfMyPointer, 0, SizeAllocate)
                 Buffer = New Byte(SizeAllocate) {}
-                PartitionStyle = GetStorageDevicesGuids(Buffer(0), SizeOfMyPointer, SizeAllocate, SizeAllocate)
+                guidsResult = GetStorageDevicesGuids(Buffer(0), SizeOfMyPointer, SizeAllocate, SizeAllocate)
             Catch ex As Exception
                 WriteToLog("GetDiskDrives ->(4)" & ex.Message)
             End Try
