@@ -646,7 +646,6 @@ Public Class BCD
         Dim dataLine As StreamReader
         Dim ChangeAscilFileWriter As StreamWriter
         Dim MatchingVolume As String
-        Dim temp As String
         Dim Configuration As String
         Dim Limit As Integer
         Dim rspfile_num As Integer

@@ -7,8 +7,6 @@ Public Class CCAcountManager
     Private Shared CCAccounts As New List(Of CCAccount)
 
     Public Shared Sub LoadAccounts()
-        Dim s As String = ""
-        s = FTPAccountsPath
         ReadAccountsData(FTPAccountsPath, CCAccounts)
     End Sub
 
@@ -58,7 +56,6 @@ Public Class CCAcountManager
     Private Shared Sub SaveAccounts()
         Dim Format As New BinaryFormatter
         Dim FS As FileStream = Nothing
-        Dim tmp As New Microsoft.VisualBasic.Collection
         Try
             ' FileMode.Create truncates the file, so the whole list is rewritten each save.
             FS = New FileStream(FTPAccountsPath, FileMode.Create, FileAccess.ReadWrite)
