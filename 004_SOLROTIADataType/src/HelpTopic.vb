@@ -20,11 +20,10 @@ Public Class HelpTopic
                 Dim reStartProc As System.Windows.Forms.DialogResult
                 reStartProc = frmEzbMsgBox.ShowEzbMsgBox("Adobe Acrobat Reader is required to view the manual. Would you like to download it now?", frmEzbMsgBox.EzbMsgBoxButtons.YesNo, "Adobe Acrobat Reader download", owner)
 
-                ' 7 and 6 are the DialogResult values No and Yes. Any other result falls
-                ' through to open the viewer anyway.
-                If reStartProc = 7 Then
+                ' Any other result falls through to open the viewer anyway.
+                If reStartProc = DialogResult.No Then
                     Exit Sub
-                ElseIf reStartProc = 6 Then
+                ElseIf reStartProc = DialogResult.Yes Then
                     'Try to go to site     http://www.adobe.com/products/acrobat/readstep2.html
                     If IsInternetConnectionAvailable() Then
                         LaunchURL("http://www.adobe.com/products/acrobat/readstep2.html")
