@@ -529,7 +529,7 @@ Partial Public Class frmEzbMsgBox
 
 
     Dim sdpi As New SOLROTIA.DataType.SystemDPI()
-    sdpi.FontAdjustSize(CType(Me, Form))
+    sdpi.FontAdjustSize(Me)
   End Sub
 
 #End Region
