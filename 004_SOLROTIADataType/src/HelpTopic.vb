@@ -17,13 +17,13 @@ Public Class HelpTopic
         If Not (AcroBatReaderIsInstalled()) Then
 
             Try
-                Dim reStartProc As System.Windows.Forms.DialogResult
-                reStartProc = frmEzbMsgBox.ShowEzbMsgBox("Adobe Acrobat Reader is required to view the manual. Would you like to download it now?", frmEzbMsgBox.EzbMsgBoxButtons.YesNo, "Adobe Acrobat Reader download", owner)
+                Dim downloadAnswer As System.Windows.Forms.DialogResult
+                downloadAnswer = frmEzbMsgBox.ShowEzbMsgBox("Adobe Acrobat Reader is required to view the manual. Would you like to download it now?", frmEzbMsgBox.EzbMsgBoxButtons.YesNo, "Adobe Acrobat Reader download", owner)
 
                 ' Any other result falls through to open the viewer anyway.
-                If reStartProc = DialogResult.No Then
+                If downloadAnswer = DialogResult.No Then
                     Exit Sub
-                ElseIf reStartProc = DialogResult.Yes Then
+                ElseIf downloadAnswer = DialogResult.Yes Then
                     'Try to go to site     http://www.adobe.com/products/acrobat/readstep2.html
                     If IsInternetConnectionAvailable() Then
                         LaunchURL("http://www.adobe.com/products/acrobat/readstep2.html")
