@@ -110,8 +110,8 @@ Public Class dd5_env
     Private Sub SaveEnvInformation(ByVal EnvironmentInfo As List(Of String))
         Dim st, tmpsize, q, ebuf_idx, envcnt As Integer
         Dim dd5 As New DupliDisk5
-        Dim EnvLen As UInt32 = &H80000UI     ' start of part 2 of flash memory
-        Dim opsize As UInt32 = EnvLen
+        Dim SegmentAddress As UInt32 = &H80000UI     ' start of part 2 of flash memory
+        Dim EnvStartAddress As UInt32 = SegmentAddress
         Dim buf(4095) As Byte
 
         For r As Integer = 0 To buf.Length - 1 : buf(r) = 0 : Next
@@ -137,12 +137,12 @@ Public Class dd5_env
         Dim toggle As Boolean = False
         ' Send the Environment information to DD5 memory
         For q = 1 To 8
-            st = dd5.FlashFunctions(DupliDisk5.DD5_FlashSupports_Sub.SaveEnv, buf((q - 1) * 512), EnvLen, CType(512, UInt32), DupliDisk5.FlashAreaType.Base_Flash_Area_Env, False)
-            EnvLen += 512
+            st = dd5.FlashFunctions(DupliDisk5.DD5_FlashSupports_Sub.SaveEnv, buf((q - 1) * 512), SegmentAddress, CType(512, UInt32), DupliDisk5.FlashAreaType.Base_Flash_Area_Env, False)
+            SegmentAddress += 512
         Next
 
         ' Now update the Mgr with the correct length 
-        st = dd5.FlashFunctions(DupliDisk5.DD5_FlashSupports_Sub.SaveEnv, buf(0), opsize, CType(512, UInt32), DupliDisk5.FlashAreaType.Base_Flash_Area_Env, True)
+        st = dd5.FlashFunctions(DupliDisk5.DD5_FlashSupports_Sub.SaveEnv, buf(0), EnvStartAddress, CType(512, UInt32), DupliDisk5.FlashAreaType.Base_Flash_Area_Env, True)
     End Sub
 #End Region
 
