@@ -510,10 +510,10 @@ Partial Public Class frmEzbMsgBox
 
   Private Sub frmEzbMsgBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picMsgBoxTitle.MouseDown, lblTitle.MouseDown
     If e.Button = MouseButtons.Left Then
-      Dim lop_off_band As New Point(e.X, e.Y)
+      Dim grabPoint As New Point(e.X, e.Y)
       ' Keeps the grab point in form coordinates so MouseMove can subtract it and the window does
       ' not jump under the cursor.
-      mouse_offset = Me.PointToClient(CType(sender, Control).PointToScreen(lop_off_band))
+      mouse_offset = Me.PointToClient(CType(sender, Control).PointToScreen(grabPoint))
     End If
   End Sub
 
