@@ -484,58 +484,58 @@ Imports SOLROTIA.Win32.Win32API.Constants
         Dim Index, StartLine, LineWidth As Integer
         Dim DeviceLayOutA As New DeviceLayOut
         ' TmpBuffer is not read by this function.
-        Dim DeviceInfo1(16384), TmpBuffer(512) As Byte
+        Dim LayoutBuffer(16384), TmpBuffer(512) As Byte
         Dim strMsg As String = ""
         Try
             ' The last argument is the buffer's upper bound, 16384, one less than its 16385
             ' bytes. Failures are ignored here as well, which leaves an all-zero buffer and an
             ' empty layout.
-            GlobalModeul.SetElteRaDeviceLayOut_A(DeviceInfo, DeviceInfo1(0), DeviceInfo1.Length - 1)
+            GlobalModeul.SetElteRaDeviceLayOut_A(DeviceInfo, LayoutBuffer(0), LayoutBuffer.Length - 1)
         Catch ex As Exception
         End Try
         Try
-            DeviceLayOutA.Units = DeviceInfo1(0)
-            StartLine = DeviceInfo1(2) + DeviceInfo1(3) * 256
-            LineWidth = DeviceInfo1(4) + DeviceInfo1(5) * 256
+            DeviceLayOutA.Units = LayoutBuffer(0)
+            StartLine = LayoutBuffer(2) + LayoutBuffer(3) * 256
+            LineWidth = LayoutBuffer(4) + LayoutBuffer(5) * 256
             If DeviceLayOutA.Units <> 0 Then
                 ReDim DeviceLayOutA.m_UnitInfo(DeviceLayOutA.Units - 1)
                 For Index = 1 To DeviceLayOutA.Units '   4 line pro Unit definiert
                     Dim OffsetValue As Integer
                     OffsetValue = StartLine + (Index - 1) * LineWidth
-                    DeviceLayOutA.m_UnitInfo(Index - 1).m_LayoutSize = GlobalModeul.GetDiskVolumeData_A(DeviceInfo1(0), Index - 1, GlobalModeul.VolumeDataType.LayoutWidth)
-                    DeviceLayOutA.SystemID(Index - 1) = GetSystemType(DeviceInfo1(OffsetValue + 2))
+                    DeviceLayOutA.m_UnitInfo(Index - 1).m_LayoutSize = GlobalModeul.GetDiskVolumeData_A(LayoutBuffer(0), Index - 1, GlobalModeul.VolumeDataType.LayoutWidth)
+                    DeviceLayOutA.SystemID(Index - 1) = GetSystemType(LayoutBuffer(OffsetValue + 2))
                     DeviceLayOutA.DriveLetter(Index - 1) = ""
-                    If DeviceInfo1(OffsetValue) <> 0 Then
-                        DeviceLayOutA.DriveLetter(Index - 1) = Convert.ToChar(DeviceInfo1(OffsetValue)) & ":\"
+                    If LayoutBuffer(OffsetValue) <> 0 Then
+                        DeviceLayOutA.DriveLetter(Index - 1) = Convert.ToChar(LayoutBuffer(OffsetValue)) & ":\"
                         Try
                             DeviceLayOutA.VolumeName(Index - 1) = GlobalModeul.FSys.GetDrive(DeviceLayOutA.DriveLetter(Index - 1)).VolumeName
                         Catch ex As Exception
                         End Try
                     End If
                     Try
-                        DeviceLayOutA.MoveAble(Index - 1) = Convert.ToBoolean(DeviceInfo1(OffsetValue + 7))
-                        DeviceLayOutA.Expabdable(Index - 1) = Convert.ToBoolean(DeviceInfo1(OffsetValue + 6))
-                        DeviceLayOutA.SerialNumber(Index - 1) = GlobalModeul.GetVolumeSerialNumber_A(Index - 1, GlobalModeul.VolumeDataType.SerialNumber, DeviceInfo1(0)).ToString
+                        DeviceLayOutA.MoveAble(Index - 1) = Convert.ToBoolean(LayoutBuffer(OffsetValue + 7))
+                        DeviceLayOutA.Expabdable(Index - 1) = Convert.ToBoolean(LayoutBuffer(OffsetValue + 6))
+                        DeviceLayOutA.SerialNumber(Index - 1) = GlobalModeul.GetVolumeSerialNumber_A(Index - 1, GlobalModeul.VolumeDataType.SerialNumber, LayoutBuffer(0)).ToString
                         Dim SymbolicNameString(256) As Byte
                         Dim DeviceNameStartOffset, GuidStartOffset, SymblicNameStartOffset, Offset As Integer
                         SymblicNameStartOffset = GlobalModeul.GetDeviceLayOutOffset_A(Index - 1, GlobalModeul.VolumeDataType.SymbolinkName)
                         Offset = SymblicNameStartOffset
-                        While DeviceInfo1(Offset) <> 0
-                            DeviceLayOutA.SymbolicName(Index - 1) = DeviceLayOutA.SymbolicName(Index - 1) & Convert.ToChar(DeviceInfo1(Offset))
+                        While LayoutBuffer(Offset) <> 0
+                            DeviceLayOutA.SymbolicName(Index - 1) = DeviceLayOutA.SymbolicName(Index - 1) & Convert.ToChar(LayoutBuffer(Offset))
                             Offset += 1
                         End While
                         DeviceNameStartOffset = GlobalModeul.GetDeviceLayOutOffset_A(Index - 1, GlobalModeul.VolumeDataType.DeviceName)
                         Offset = DeviceNameStartOffset
-                        While DeviceInfo1(Offset) <> 0
-                            DeviceLayOutA.DeviceName(Index - 1) = DeviceLayOutA.DeviceName(Index - 1) & Convert.ToChar(DeviceInfo1(Offset))
+                        While LayoutBuffer(Offset) <> 0
+                            DeviceLayOutA.DeviceName(Index - 1) = DeviceLayOutA.DeviceName(Index - 1) & Convert.ToChar(LayoutBuffer(Offset))
                             Offset += 1
                         End While
 
 
                         GuidStartOffset = GlobalModeul.GetDeviceLayOutOffset_A(Index - 1, GlobalModeul.VolumeDataType.Guid)
                         Offset = GuidStartOffset
-                        While DeviceInfo1(Offset) <> 0
-                            DeviceLayOutA.Guid(Index - 1) = DeviceLayOutA.Guid(Index - 1) & Convert.ToChar(DeviceInfo1(Offset))
+                        While LayoutBuffer(Offset) <> 0
+                            DeviceLayOutA.Guid(Index - 1) = DeviceLayOutA.Guid(Index - 1) & Convert.ToChar(LayoutBuffer(Offset))
                             Offset += 1
                         End While
                     Catch ex As Exception
@@ -543,16 +543,16 @@ Imports SOLROTIA.Win32.Win32API.Constants
                     End Try
 
                     Try
-                        DeviceLayOutA.Size(Index - 1) = GlobalModeul.GetDiskVolumeData_A(DeviceInfo1(0), Index - 1, GlobalModeul.VolumeDataType.Size)
-                        DeviceLayOutA.StartLBA(Index - 1) = GlobalModeul.GetDiskVolumeData_A(DeviceInfo1(0), Index - 1, GlobalModeul.VolumeDataType.StartLba)
-                        DeviceLayOutA.offset(Index - 1) = GlobalModeul.GetDiskVolumeData_A(DeviceInfo1(0), Index - 1, GlobalModeul.VolumeDataType.OffsetLba)
+                        DeviceLayOutA.Size(Index - 1) = GlobalModeul.GetDiskVolumeData_A(LayoutBuffer(0), Index - 1, GlobalModeul.VolumeDataType.Size)
+                        DeviceLayOutA.StartLBA(Index - 1) = GlobalModeul.GetDiskVolumeData_A(LayoutBuffer(0), Index - 1, GlobalModeul.VolumeDataType.StartLba)
+                        DeviceLayOutA.offset(Index - 1) = GlobalModeul.GetDiskVolumeData_A(LayoutBuffer(0), Index - 1, GlobalModeul.VolumeDataType.OffsetLba)
                         DeviceLayOutA.Guid(Index - 1) = GetVolumeGuid(DeviceLayOutA.DriveLetter(Index - 1))
-                        DeviceLayOutA.HiddenSectors(Index - 1) = GlobalModeul.GetDiskVolumeData_A(DeviceInfo1(0), Index - 1, GlobalModeul.VolumeDataType.HiddenSectors)
-                        DeviceLayOutA.TotalClusters(Index - 1) = GlobalModeul.GetDiskVolumeData_A(DeviceInfo1(0), Index - 1, GlobalModeul.VolumeDataType.TotalClusters)
-                        DeviceLayOutA.TotalFreeSpace(Index - 1) = GlobalModeul.GetDiskVolumeData_A(DeviceInfo1(0), Index - 1, GlobalModeul.VolumeDataType.TotalFreeSpace)
-                        DeviceLayOutA.TotalUsedSpace(Index - 1) = GlobalModeul.GetDiskVolumeData_A(DeviceInfo1(0), Index - 1, GlobalModeul.VolumeDataType.TotalUsedSpace)
-                        DeviceLayOutA.SectorsPerCluster(Index - 1) = GlobalModeul.GetDiskVolumeData_A(DeviceInfo1(0), Index - 1, GlobalModeul.VolumeDataType.SectorsPerCluster)
-                        DeviceLayOutA.BytesPerSector(Index - 1) = GlobalModeul.GetDiskVolumeData_A(DeviceInfo1(0), Index - 1, GlobalModeul.VolumeDataType.BytesPerSector)
+                        DeviceLayOutA.HiddenSectors(Index - 1) = GlobalModeul.GetDiskVolumeData_A(LayoutBuffer(0), Index - 1, GlobalModeul.VolumeDataType.HiddenSectors)
+                        DeviceLayOutA.TotalClusters(Index - 1) = GlobalModeul.GetDiskVolumeData_A(LayoutBuffer(0), Index - 1, GlobalModeul.VolumeDataType.TotalClusters)
+                        DeviceLayOutA.TotalFreeSpace(Index - 1) = GlobalModeul.GetDiskVolumeData_A(LayoutBuffer(0), Index - 1, GlobalModeul.VolumeDataType.TotalFreeSpace)
+                        DeviceLayOutA.TotalUsedSpace(Index - 1) = GlobalModeul.GetDiskVolumeData_A(LayoutBuffer(0), Index - 1, GlobalModeul.VolumeDataType.TotalUsedSpace)
+                        DeviceLayOutA.SectorsPerCluster(Index - 1) = GlobalModeul.GetDiskVolumeData_A(LayoutBuffer(0), Index - 1, GlobalModeul.VolumeDataType.SectorsPerCluster)
+                        DeviceLayOutA.BytesPerSector(Index - 1) = GlobalModeul.GetDiskVolumeData_A(LayoutBuffer(0), Index - 1, GlobalModeul.VolumeDataType.BytesPerSector)
                     Catch ex As Exception
                         GlobalFunctions.WriteToLog("GetDeviceLayOut_2 -> " & ex.Message)
                     End Try
@@ -562,7 +562,7 @@ Imports SOLROTIA.Win32.Win32API.Constants
                     Disk.m_DriveLetters.Clear()
                     Disk.m_VolumeSerialNumber.Clear()
                     StartLine = GlobalModeul.GetDeviceLayOutOffset_A(0, GlobalModeul.VolumeDataType.TotalValidPatitions)
-                    Disk.m_TotalValidPartitions = DeviceInfo1(StartLine)
+                    Disk.m_TotalValidPartitions = LayoutBuffer(StartLine)
                     For Index = 1 To DeviceLayOutA.Units
                         If DeviceLayOutA.SystemID(Index - 1) <> "Unallocated " Then
                             Disk.m_DriveLetters.Add(DeviceLayOutA.DriveLetter(Index - 1))
