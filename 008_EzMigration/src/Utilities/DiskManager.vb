@@ -272,7 +272,7 @@ Public Class DiskManager
 
             operation.Volume = Interop.GetTempVolumeIndex()
             operation.Application = 1
-            operation.Device = CByte(diskIndex)
+            operation.Device = diskIndex
             operation.Partition = sourceVolumeID
             operation.CommandCode = EzImageCommands.MoveVolume
             operation.SubCommandCode = 0
@@ -280,7 +280,7 @@ Public Class DiskManager
             ' built, so they must be read after RearrangeVolumeLayout_A.
             operation.NewLBALocation = Interop.GetIntermediateDiskVolumeData(diskIndex, operation.Volume, VolumeDataType.StartLBA)
 
-            newDisk = GetTempDisk(diskIndex, CInt(result))
+            newDisk = GetTempDisk(diskIndex, result)
 
             Return operation
 
