@@ -412,8 +412,8 @@ Public Class DiskManager
             Dim j, d As Integer
             Dim Letter_Buffer() As Byte = New Byte(32) {}
             Dim GuidBuffer() As Byte = New Byte(512) {}
-            Dim driveLetter As String = ""
-            Dim diskspace As UInteger
+            Dim deviceGuid As String = ""
+            Dim bytesPerSector As UInteger
 
             ' GetDeviceMemberOffset reports each member 4 bytes beyond its position in _Buffer, so
             ' every offset is reduced by 4 before indexing.
@@ -469,8 +469,8 @@ Public Class DiskManager
             diskInfo.Disks(device).MaxBlocksPerDisk = Interop.GetDiskCapacity(device)
 
             index = Interop.GetDeviceMemberOffset(DeviceInfo.Device_BytesPerSector) - 4
-            diskspace = DiskManager.ConvertToLong(_Buffer(index), _Buffer(index + 1), _Buffer(index + 2), _Buffer(index + 3))
-            diskInfo.Disks(device).TotalBytesPerDisk = diskInfo.Disks(device).MaxBlocksPerDisk * diskspace
+            bytesPerSector = DiskManager.ConvertToLong(_Buffer(index), _Buffer(index + 1), _Buffer(index + 2), _Buffer(index + 3))
+            diskInfo.Disks(device).TotalBytesPerDisk = diskInfo.Disks(device).MaxBlocksPerDisk * bytesPerSector
 
             ' Capacity uses decimal units. CapacityGB is rounded to the nearest whole number, and
             ' CapacityTB is rounded down, so it becomes non-zero from 1 TB. A 600 GB disk is
@@ -531,11 +531,11 @@ Public Class DiskManager
             d = 0
             ' The GUID text ends at the first zero byte of the 513-byte buffer.
             Do While GuidBuffer(d) <> 0
-                driveLetter = driveLetter & Convert.ToChar(GuidBuffer(d))
+                deviceGuid = deviceGuid & Convert.ToChar(GuidBuffer(d))
                 d += 1
             Loop
 
-            diskInfo.Disks(device).GUID = driveLetter
+            diskInfo.Disks(device).GUID = deviceGuid
 
 
             BuildDiskLayout(diskInfo, device)
