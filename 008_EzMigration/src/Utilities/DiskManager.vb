@@ -907,19 +907,19 @@ Public Class DiskManager
 
         Private Shared Function GetSystemTypeString(ByVal systemType As Byte) As String
             Select Case systemType
-                Case 01
+                Case PartitionsType._FAT12
                     Return "FAT12"
-                Case 04
+                Case PartitionsType._FAT16
                     Return "FAT16"
-                Case 06
+                Case PartitionsType._UnFormated
                     Return "Unformatted"
-                Case 14
+                Case PartitionsType._FAT16_B
                     Return "FAT16"
-                Case 07
+                Case PartitionsType.NTFS
                     Return "NTFS"
-                Case &HB
+                Case PartitionsType.FAT32
                     Return "FAT32"
-                Case &HC
+                Case PartitionsType._FAT32_A
                     Return "FAT32"
                 Case &HDB
                     Return "FAT32"
