@@ -368,7 +368,7 @@ Partial Public Class MainWindow
         Dim RequestImageType = Type.ToString
 
         Select Case Phase
-            Case 3
+            Case SOLROTIA.DataType.Enums.RequestPhase.SizeCalculation
                 ProgressStatus = "Calculating Data Size..."
             Case SOLROTIA.DataType.Enums.RequestPhase.Creating
                 ProgressStatus = String.Format("Creating {0} {1} of volume - ({2})", ImageName, RequestImageType, OriginalDriveLetter)
