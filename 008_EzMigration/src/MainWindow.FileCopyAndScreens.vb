@@ -342,10 +342,10 @@ Partial Public Class MainWindow
     Private Sub EzFileCopy_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles EzFileCopy.DoWork
         Dim DriveString = e.Argument.ToString
         Dim splitDrive() = DriveString.Split("@")
-        Dim SourceDrive = splitDrive(0)
-        Dim TargetGUID = splitDrive(1)
+        Dim SourceDriveLetter = splitDrive(0)
+        Dim TargetDriveLetter = splitDrive(1)
         Dim CopyObject As EzUtilities.FileDuplicator = New EzUtilities.FileDuplicator
-        CopyObject.DuplicateAllFiles(DuplicationProgress, FileInProgress, SourceDrive, TargetGUID, ShowWizard, CurrentFile, totalFileCount)
+        CopyObject.DuplicateAllFiles(DuplicationProgress, FileInProgress, SourceDriveLetter, TargetDriveLetter, ShowWizard, CurrentFile, totalFileCount)
     End Sub
 
     ''' <summary>
