@@ -661,7 +661,7 @@ Partial Public Class MainWindow
       Dim MBSize As Long
 
       volume = CType(volumeLabel.Tag, Volume)
-      Dim bytesPerMB As UInt32 = 8388608
+      Dim bytesPerBlock As UInt32 = 8388608
 
       disk = GetDiskForVolumeLabel(volumeLabel)
       Dim pDisk As SOLROTIA.DataType.DiskDrive = Nothing
@@ -685,13 +685,13 @@ Partial Public Class MainWindow
 
             ' Size is multiplied by BytesPerSector below, so it is taken as a sector count; each
             ' division is rounded to a whole number when stored.
-            Dim numMBs As Long = pDisk.DeviceLayOut.Size(volume.VolumeID) * percent / 100
-            Dim numBytes As Long = numMBs * pDisk.BytesPerSector
-            Dim percentBytes As Long = numBytes / bytesPerMB
+            Dim numSectors As Long = pDisk.DeviceLayOut.Size(volume.VolumeID) * percent / 100
+            Dim numBytes As Long = numSectors * pDisk.BytesPerSector
+            Dim numBlocks As Long = numBytes / bytesPerBlock
             ' 8388608 is 8 × 1,048,576, so the result is the nearest whole multiple of 8 MB.
             ' Example: 2,097,152 sectors of 512 bytes at 50% is 1,048,576 sectors, 536,870,912
             ' bytes, 64 blocks, 512 MB.
-            MBSize = percentBytes * bytesPerMB / 1048576
+            MBSize = numBlocks * bytesPerBlock / 1048576
             Return MBSize
          End If
 
