@@ -315,7 +315,7 @@ Partial Public Class MainWindow
 
             Me.ProgressVisible = False
 
-            Dim t As New ArrayList
+            Dim partitions As New ArrayList
 
             Me.ProgressStatus = "Reconnecting the disk drive"
             WriteToLog(String.Format("Reconnecting the disk drive.....result is: {0}", reval))
@@ -323,7 +323,7 @@ Partial Public Class MainWindow
 
             If reval = DiskManagerCodes.Success OrElse reval = DiskManagerCodes.DuplicationCompletedSuccesfully Then
                 ' The target is brought back online only after a successful copy.
-                DiskPart.DiskPartFunctions(CByte(tDrive.DiskIndex), CStr(0), CByte(0), DiskPart.DiskPart_Functions.OnLine, t)
+                DiskPart.DiskPartFunctions(CByte(tDrive.DiskIndex), CStr(0), CByte(0), DiskPart.DiskPart_Functions.OnLine, partitions)
 
                 'srcDrive contains the original.....
 
