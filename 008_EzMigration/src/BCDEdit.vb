@@ -409,7 +409,7 @@ Public Class BCDEdit
         If hprocess <> 0 Then
             Do
                 Thread.Sleep(10)
-                Dim RetVal2 As Integer = SOLROTIA.Win32.WinFunctions.GetExitCodeProcess(hprocess, lExitCode)
+                SOLROTIA.Win32.WinFunctions.GetExitCodeProcess(hprocess, lExitCode)
                 Application.DoEvents()
             Loop While lExitCode = STILL_ACTIVE
         End If

@@ -20,7 +20,6 @@ Partial Public Class MainWindow
     Private Sub MoveRequestedVolumeToTheRight(ByRef message As String, ByRef title As String, ByRef icon As MessageBoxIcon)
         Dim operation As Utilities.MoveVolumeOperation
         Dim returnCode As Utilities.DiskManagerCodes
-        Dim timeStamp As ULong
         Dim TargetVolume As Volume
         Dim contextVolume As UltraLabel = CType(pnlPartitionManagerContextMenu.Tag, UltraLabel)
 
@@ -32,7 +31,6 @@ Partial Public Class MainWindow
         ' BtnMoveVolumeToTheRight_Click, so that click must have run before this method.
         TargetVolume = CType(_ScrollVolumeLabel.Tag, Volume)
 
-        timeStamp = 0
         operation = New Utilities.MoveVolumeOperation
         ' CType to Byte is checked in Visual Basic, so a volume ID above 255 throws
         ' OverflowException before any move starts.

@@ -2302,7 +2302,7 @@ Public Class DiskManager
         MsgBox(GlobalModule.targetDrive.Guid)
         Try
 
-            Dim test As Integer = SOLROTIA.DevCon.DevCon.ReloadDiskDrive(GlobalModule.targetDrive.DiskIndex, GlobalModule.targetDrive.Guid)
+            SOLROTIA.DevCon.DevCon.ReloadDiskDrive(GlobalModule.targetDrive.DiskIndex, GlobalModule.targetDrive.Guid)
         Catch ex As Exception
             MsgBox(ex.Message)
 
