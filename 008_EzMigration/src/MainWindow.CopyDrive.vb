@@ -274,8 +274,7 @@ Partial Public Class MainWindow
 
             ' If log setup fails, progress stops and the copy is never started.
             If CBEnableEzImageDllLogs.Checked = True Then
-                Dim spath As String = logPath & "EzImage.log"
-                reval = CType(SetLogFilePath(spath), DiskManagerCodes)
+                reval = CType(SetLogFilePath(logPath & "EzImage.log"), DiskManagerCodes)
                 SetLoggingOptions(1, 0)
                 File.WriteAllText(logPath & "EzImage.log", "Starting EzMigration - " & Now & Chr(13) & Chr(10))
                 FileClose()

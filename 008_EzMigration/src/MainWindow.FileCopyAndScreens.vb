@@ -80,9 +80,8 @@ Partial Public Class MainWindow
         ShowWizard = False
         Try
 
-            Dim a = GetPerferncenValue("Preferences", "Show Duplication Wizard")
             ' If the preference is missing, ToLower throws, and ShowWizard stays False.
-            If a.ToLower = "yes" Then
+            If GetPerferncenValue("Preferences", "Show Duplication Wizard").ToLower = "yes" Then
                 ShowWizard = True
             End If
         Catch ex As Exception
