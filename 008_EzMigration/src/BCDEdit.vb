@@ -433,12 +433,12 @@ Public Class BCDEdit
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = "All files (*.*)|*.*"
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Return
-        Dim p_vol As String = """" + OpenFileDialog1.FileName + """"
+        Dim storeFile As String = """" + OpenFileDialog1.FileName + """"
 
         ' The output file name comes from the first character of the source combo text.
         Dim fileName As String = GlobalModule.AppPath + String.Format("BcdData_{0}.txt", CBSourceDevice.Text.Substring(0, 1))
 
-        ReadBCDDataStoreFile(p_vol, fileName)
+        ReadBCDDataStoreFile(storeFile, fileName)
 
         If File.Exists(fileName) Then
             Dim fileReader As StreamReader = File.OpenText(fileName)
