@@ -198,9 +198,9 @@ Partial Public Class MainWindow
 
 #Region " Explorer Bar "
     Private Sub btnCreateNewPartition_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCreateNewPartition.Click
-        Dim l As Volume = CType(sender.Tag, Volume)
+        Dim volume As Volume = CType(sender.Tag, Volume)
         Dim wizard As New DiskManagerWizard
-        DiskManagerWizard.CreateNewPartition(l)
+        DiskManagerWizard.CreateNewPartition(volume)
         LoadPanelManagePartitions()
     End Sub
 
