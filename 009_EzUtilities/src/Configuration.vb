@@ -5,7 +5,7 @@ Imports System.Runtime.Serialization.Formatters.Binary
 
 
 Public Class Configuration
-    Public a As SOLROTIA.DataType.ConfigurationSetting.EzConfiguration = Nothing
+    Public LoadedConfiguration As SOLROTIA.DataType.ConfigurationSetting.EzConfiguration = Nothing
 
     Public Counter As Integer = 0
 
@@ -37,7 +37,7 @@ Public Class Configuration
     Public Sub ViewSpecific(ByVal Configuration As SOLROTIA.DataType.ConfigurationSetting.EzConfiguration)
         Try
 
-            a = Configuration
+            LoadedConfiguration = Configuration
             Me.LoadConfigurationTreeView(Configuration, Me.UTConfiguration)
 
         Catch ex As Exception
@@ -76,9 +76,9 @@ Public Class Configuration
 
             Try
                 InputFileStream = New FileStream(Configuration, FileMode.Open, FileAccess.Read)
-                a = ConfigurationSerializer.Deserialize(InputFileStream)
+                LoadedConfiguration = ConfigurationSerializer.Deserialize(InputFileStream)
                 InputFileStream.Close()
-                Me.LoadConfigurationTreeView(a, Me.UTConfiguration)
+                Me.LoadConfigurationTreeView(LoadedConfiguration, Me.UTConfiguration)
 
             Catch ex As Exception
                 MsgBox(ex.Message)
@@ -268,52 +268,52 @@ Public Class Configuration
             Select Case Element
 
                 Case "IsValidConfiguration"
-                    tree.Nodes.Add(Element, a.IsValidConfiguration.ToString)
+                    tree.Nodes.Add(Element, LoadedConfiguration.IsValidConfiguration.ToString)
 
                 Case "Version"
-                    tree.Nodes.Add(Element, a.Version)
+                    tree.Nodes.Add(Element, LoadedConfiguration.Version)
 
                 Case "User"
-                    tree.Nodes.Add(Element, a.User)
+                    tree.Nodes.Add(Element, LoadedConfiguration.User)
 
                 Case "User_Computer_ID"
-                    tree.Nodes.Add(Element, a.User_Computer_ID)
+                    tree.Nodes.Add(Element, LoadedConfiguration.User_Computer_ID)
 
                 Case "ProductType"
-                    tree.Nodes.Add(Element, a.ProductType.ToString)
+                    tree.Nodes.Add(Element, LoadedConfiguration.ProductType.ToString)
 
 
                 Case "License"
 
                 Case "Initialization_Date"
-                    tree.Nodes.Add(Element, a.Initialization_Date.ToLongDateString)
+                    tree.Nodes.Add(Element, LoadedConfiguration.Initialization_Date.ToLongDateString)
 
                 Case "BackupMode"
-                    tree.Nodes.Add(Element, a.BackupMode.ToString)
+                    tree.Nodes.Add(Element, LoadedConfiguration.BackupMode.ToString)
 
                 Case "ImageType"
-                    tree.Nodes.Add(Element, a.ImageType.ToString)
+                    tree.Nodes.Add(Element, LoadedConfiguration.ImageType.ToString)
 
                 Case "ContainsValidImage"
-                    tree.Nodes.Add(Element, a.ContainsValidImage.ToString)
+                    tree.Nodes.Add(Element, LoadedConfiguration.ContainsValidImage.ToString)
 
                 Case "LastImage_BackupDate"
-                    tree.Nodes.Add(Element, a.LastImage_BackupDate.ToLongDateString)
+                    tree.Nodes.Add(Element, LoadedConfiguration.LastImage_BackupDate.ToLongDateString)
 
                 Case "LastBackupUpdateDate"
-                    tree.Nodes.Add(Element, a.LastBackupUpdateDate.ToLongDateString)
+                    tree.Nodes.Add(Element, LoadedConfiguration.LastBackupUpdateDate.ToLongDateString)
 
                 Case "LastImage_BytesTransferred_MB"
-                    tree.Nodes.Add(Element, a.LastImage_BytesTransferred_MB)
+                    tree.Nodes.Add(Element, LoadedConfiguration.LastImage_BytesTransferred_MB)
 
                 Case "LastImage_TimeTaken_Mins"
-                    tree.Nodes.Add(Element, a.LastImage_TimeTaken_Mins)
+                    tree.Nodes.Add(Element, LoadedConfiguration.LastImage_TimeTaken_Mins)
 
                 Case "LastImage_RestoreDate_IsValid"
-                    tree.Nodes.Add(Element, a.LastImage_RestoreDate_IsValid.ToString)
+                    tree.Nodes.Add(Element, LoadedConfiguration.LastImage_RestoreDate_IsValid.ToString)
 
                 Case "LastImage_RestoreDate"
-                    tree.Nodes.Add(Element, a.LastImage_RestoreDate.ToLongDateString)
+                    tree.Nodes.Add(Element, LoadedConfiguration.LastImage_RestoreDate.ToLongDateString)
 
                 Case "SourceDrive "
 
@@ -324,30 +324,30 @@ Public Class Configuration
                 Case "PreviosBackupDrive "
 
                 Case "SourceDriveIsConsistent"
-                    tree.Nodes.Add(Element, a.SourceDriveIsConsistent.ToString)
+                    tree.Nodes.Add(Element, LoadedConfiguration.SourceDriveIsConsistent.ToString)
 
                 Case "BackupDriveIsConsistent"
-                    tree.Nodes.Add(Element, a.BackupDriveIsConsistent)
+                    tree.Nodes.Add(Element, LoadedConfiguration.BackupDriveIsConsistent)
 
                 Case "SourceDriveSymbolicName"
-                    tree.Nodes.Add(Element & "_", a.SourceDriveSymbolicName)
+                    tree.Nodes.Add(Element & "_", LoadedConfiguration.SourceDriveSymbolicName)
 
                 Case "BackupDriveSymbolicName"
-                    tree.Nodes.Add(Element & "_", a.BackupDriveSymbolicName)
+                    tree.Nodes.Add(Element & "_", LoadedConfiguration.BackupDriveSymbolicName)
 
                 Case "IncrementalVolume"
 
                 Case "ConfigurationFilePath"
-                    tree.Nodes.Add(Element, a.ConfigurationFilePath)
+                    tree.Nodes.Add(Element, LoadedConfiguration.ConfigurationFilePath)
 
                 Case "SharedVolume"
-                    tree.Nodes.Add(Element, a.SharedVolume)
+                    tree.Nodes.Add(Element, LoadedConfiguration.SharedVolume)
 
                 Case "SharedVolumeSerialNumber"
-                    tree.Nodes.Add(Element, a.SharedVolumeSerialNumber)
+                    tree.Nodes.Add(Element, LoadedConfiguration.SharedVolumeSerialNumber)
 
                 Case "WindoswsVersion"
-                    tree.Nodes.Add(Element, a.WindoswsVersion.ToString)
+                    tree.Nodes.Add(Element, LoadedConfiguration.WindoswsVersion.ToString)
 
                 Case "ExactCopy "
 
@@ -365,10 +365,10 @@ Public Class Configuration
         Select Case Element
 
             Case "IsValid"
-                tree.Nodes.Add(SelectedDrive & Element, a.License.IsValid.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.License.IsValid.ToString)
 
             Case "LicenseType"
-                tree.Nodes.Add(SelectedDrive & Element, a.License.LicenseType.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.License.LicenseType.ToString)
         End Select
         Return ""
     End Function
@@ -380,25 +380,25 @@ Public Class Configuration
         Select Case Element
 
             Case "IsValid"
-                tree.Nodes.Add(SelectedDrive & Element, a.IncrementalVolume.IsValid.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.IncrementalVolume.IsValid.ToString)
 
             Case "DriveLetter"
-                tree.Nodes.Add(SelectedDrive & Element, a.IncrementalVolume.DriveLetter)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.IncrementalVolume.DriveLetter)
 
             Case "SerialNumber"
-                tree.Nodes.Add(SelectedDrive & Element, a.IncrementalVolume.SerialNumber)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.IncrementalVolume.SerialNumber)
 
             Case "SymbolicName"
-                tree.Nodes.Add(SelectedDrive & Element, a.IncrementalVolume.SymbolicName)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.IncrementalVolume.SymbolicName)
 
             Case "DeviceName"
-                tree.Nodes.Add(SelectedDrive & Element, a.IncrementalVolume.DeviceName)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.IncrementalVolume.DeviceName)
 
             Case "SharedPath"
-                tree.Nodes.Add(SelectedDrive & Element, a.IncrementalVolume.SharedPath)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.IncrementalVolume.SharedPath)
 
             Case "ImagePath"
-                tree.Nodes.Add(SelectedDrive & Element, a.IncrementalVolume.ImagePath)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.IncrementalVolume.ImagePath)
 
         End Select
 
@@ -413,20 +413,20 @@ Public Class Configuration
             Select Case Element
 
                 Case "SourceDrive"
-                    tree.Nodes.Add(SelectedDrive & Element, a.ExactCopy.SourceDrive.ModelNumber)
+                    tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.ExactCopy.SourceDrive.ModelNumber)
 
 
                 Case "BackupDrive"
-                    tree.Nodes.Add(SelectedDrive & Element, a.ExactCopy.BackupDrive.ModelNumber)
+                    tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.ExactCopy.BackupDrive.ModelNumber)
 
                 Case "Frequency"
-                    tree.Nodes.Add(SelectedDrive & Element, a.ExactCopy.Frequency)
+                    tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.ExactCopy.Frequency)
 
                 Case "DayOfDayWeek"
-                    tree.Nodes.Add(SelectedDrive & Element, a.ExactCopy.DayOfDayWeek)
+                    tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.ExactCopy.DayOfDayWeek)
 
                 Case "ImageType"
-                    tree.Nodes.Add(SelectedDrive & Element, a.ExactCopy.ImageType.ToString)
+                    tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.ExactCopy.ImageType.ToString)
 
             End Select
 
@@ -444,36 +444,36 @@ Public Class Configuration
         Select Case Element
 
             Case "DiskIndex"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).DiskIndex)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).DiskIndex)
 
             Case "EzImageIndex"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).Index)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).Index)
 
             Case "ModelNumber"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).ModelNumber)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).ModelNumber)
 
             Case "VendorModelNumber"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).VendorModelNumber)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).VendorModelNumber)
 
             Case "SerialNumber"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).SerialNumber)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).SerialNumber)
 
             Case "InterfaceType"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).InterfaceType)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).InterfaceType)
 
             Case "Capacity"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).Capacity)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).Capacity)
 
             Case "IsBootable"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).IsBootable.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).IsBootable.ToString)
 
             Case "IsSystemDisk"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).IsSystemDisk.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).IsSystemDisk.ToString)
 
             Case "Volume"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).Volume)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).Volume)
             Case "FirstDriveLetter"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).DriveLetter)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).DriveLetter)
 
             Case "DriveLetters"
                 tree.Nodes.Add(SelectedDrive & Element, Element)
@@ -488,79 +488,79 @@ Public Class Configuration
                 tree.Nodes.Add(SelectedDrive & Element, Element)
 
             Case "IsFixedDisk"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).IsFixedDisk.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).IsFixedDisk.ToString)
 
             Case "MediaIsLoaded"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).MediaIsLoaded.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).MediaIsLoaded.ToString)
 
             Case "IncrementalVolume_SerialNumber"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).IncrementalVolume_SerialNumber)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).IncrementalVolume_SerialNumber)
 
             Case "Removed"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).Removed.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).Removed.ToString)
 
             Case "Sig"
                 tree.Nodes.Add(SelectedDrive & Element, Element)
 
             Case "Virtual"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).Virtual.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).Virtual.ToString)
 
             Case "Type"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).Type.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).Type.ToString)
 
             Case "ProductID"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).ProductID)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).ProductID)
 
             Case "VendorID"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).VendorID)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).VendorID)
 
             Case "DiskID"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).DiskID)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).DiskID)
 
             Case "EzTouchId"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).EzTouchId.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).EzTouchId.ToString)
 
             Case "EzTouchPressed"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).EzTouchPressed.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).EzTouchPressed.ToString)
 
             Case "NoTargetAvalible"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).NoTarget.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).NoTarget.ToString)
 
             Case "RemovalPolicy"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).RemovalPolicy.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).RemovalPolicy.ToString)
 
             Case "OriginalPolicy"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).OriginalPolicy.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).OriginalPolicy.ToString)
 
             Case "BusType"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).BusType)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).BusType)
 
             Case "AdjustedVendorId"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).AdjustedVendorId)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).AdjustedVendorId)
 
             Case "DeviceLayout"
                 tree.Nodes.Add(SelectedDrive & Element, Element)
 
             Case "Guid"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).Guid)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).Guid)
 
             Case "SymbolicName"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).SymbolicName)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).SymbolicName)
 
             Case "PortId"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).PortId)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).PortId)
 
             Case "TotalPartitions"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).TotalValidPartitions)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).TotalValidPartitions)
 
             Case "DiskSignature"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).DiskSignature)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).DiskSignature)
 
             Case "DD4Device"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).IsDD4Device.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).IsDD4Device.ToString)
 
             Case "Rotation"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).IsRotationValid.ToString)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).IsRotationValid.ToString)
 
             Case "DD4DeviceInformation"
                 tree.Nodes.Add(SelectedDrive & Element, Element)
@@ -569,16 +569,16 @@ Public Class Configuration
                 tree.Nodes.Add(SelectedDrive & Element, Element)
 
             Case "DeviceInstanceId"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).DeviceInstanceId)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).DeviceInstanceId)
 
             Case "Vid"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).Vid)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).Vid)
 
             Case "Pid"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).Pid)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).Pid)
 
             Case "TotalValidPartitions"
-                tree.Nodes.Add(SelectedDrive & Element, a.Drive(SelectedDrive).TotalValidPartitions)
+                tree.Nodes.Add(SelectedDrive & Element, LoadedConfiguration.Drive(SelectedDrive).TotalValidPartitions)
 
         End Select
         Return ""
