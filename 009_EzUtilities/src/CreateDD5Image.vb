@@ -529,7 +529,7 @@ Public Class CreateDD5Image
         Dim CurrentVersion As String = String.Format("{0}.0{1}.{2}", NVersion1.Value, NVersion2.Value, NVersion3.Value)
         Dim archive As New ZipForge
         Dim currentrow As UltraGridRow
-        Dim fi As StreamWriter
+        Dim manifest As StreamWriter
         archive.FileName = String.Format("{0}DD5_upgrade_{1}.zip", OutputPah, CurrentVersion)
         archive.OpenArchive(System.IO.FileMode.Create)
         archive.BaseDir = UpgratePah
@@ -538,11 +538,11 @@ Public Class CreateDD5Image
         ' The manifest layout is a title, a timestamp, ":Start", one ":File:<hex name>" line per
         ' converted row, and ":End". It is closed before being added, so the archive gets the
         ' complete text.
-        fi = System.IO.File.CreateText(String.Format("{0}DD5_upgrade_{1}.txt", OutputPah, CurrentVersion))
+        manifest = System.IO.File.CreateText(String.Format("{0}DD5_upgrade_{1}.txt", OutputPah, CurrentVersion))
         Try
-            fi.WriteLine("DupliDisk-5 Upgrade File")
-            fi.WriteLine(String.Format("{0} {1}", Now.ToLongDateString, Now.ToLongTimeString))
-            fi.WriteLine(":Start")
+            manifest.WriteLine("DupliDisk-5 Upgrade File")
+            manifest.WriteLine(String.Format("{0} {1}", Now.ToLongDateString, Now.ToLongTimeString))
+            manifest.WriteLine(":Start")
             ' The tool strip stays disabled until the archive is closed, which blocks another build or
             ' a file type change.
             ToolStrip1.Enabled = False
@@ -555,16 +555,16 @@ Public Class CreateDD5Image
                         ' The offset comes from the offset cell Tag; CUInt turns an unset Tag
                         ' (Nothing) into 0.
                         HI.ProcessBinaryFileToHexFile(currentrow.Cells("File Name").Value, String.Format("{0}\{1}", OutputPah, currentrow.Cells("File Name").Tag), CUInt(currentrow.Cells("Offset").Tag), 0)
-                        fi.WriteLine(String.Format(":{0}{1}", "File:", currentrow.Cells("File Name").Tag))
+                        manifest.WriteLine(String.Format(":{0}{1}", "File:", currentrow.Cells("File Name").Tag))
                         archive.AddFiles(String.Format("{0}\{1}", OutputPah, currentrow.Cells("File Name").Tag))
                     End If
                 End If
             Next
-            fi.WriteLine(":End")
-            fi.Close()
+            manifest.WriteLine(":End")
+            manifest.Close()
             archive.AddFiles(String.Format("{0}DD5_upgrade_{1}.txt", OutputPah, CurrentVersion))
         Finally
-            fi.Close()
+            manifest.Close()
             archive.CloseArchive()
             ToolStrip1.Enabled = True
         End Try
@@ -576,32 +576,32 @@ Public Class CreateDD5Image
         Dim CurrentVersion As String = String.Format("{0}.0{1}.{2}", NVersion1.Value, NVersion2.Value, NVersion3.Value)
         Dim archive As New ZipForge
         Dim currentrow As UltraGridRow
-        Dim fi As StreamWriter
+        Dim manifest As StreamWriter
         archive.FileName = String.Format("{0}DD5_Base_{1}.zip", OutputPah, CurrentVersion)
         archive.OpenArchive(System.IO.FileMode.Create)
 
-        fi = System.IO.File.CreateText(String.Format("{0}DD5_Base_{1}.txt", OutputPah, CurrentVersion))
+        manifest = System.IO.File.CreateText(String.Format("{0}DD5_Base_{1}.txt", OutputPah, CurrentVersion))
         Try
-            fi.WriteLine("DupliDisk-5 Base File")
-            fi.WriteLine(String.Format("{0} {1}", Now.ToLongDateString, Now.ToLongTimeString))
-            fi.WriteLine(":Start")
+            manifest.WriteLine("DupliDisk-5 Base File")
+            manifest.WriteLine(String.Format("{0} {1}", Now.ToLongDateString, Now.ToLongTimeString))
+            manifest.WriteLine(":Start")
             ToolStrip1.Enabled = False
 
             For Each currentrow In Me.UgrFilesUpgrade.Rows
                 If currentrow.Cells("Hex").Text = "True" Then
                     If currentrow.Cells("File Name").Value <> "" Then
                         HI.ProcessBinaryFileToHexFile(currentrow.Cells("File Name").Value, String.Format("{0}\{1}", OutputPah, currentrow.Cells("File Name").Tag), CUInt(currentrow.Cells("Offset").Tag), 0)
-                        fi.WriteLine(String.Format(":{0}{1}", "File:", currentrow.Cells("File Name").Tag))
+                        manifest.WriteLine(String.Format(":{0}{1}", "File:", currentrow.Cells("File Name").Tag))
                         archive.AddFiles(String.Format("{0}\{1}", OutputPah, currentrow.Cells("File Name").Tag))
                     End If
                 End If
 
             Next
-            fi.WriteLine(":End")
-            fi.Close()
+            manifest.WriteLine(":End")
+            manifest.Close()
             archive.AddFiles(String.Format("{0}DD5_Base_{1}.txt", OutputPah, CurrentVersion))
         Finally
-            fi.Close()
+            manifest.Close()
             archive.CloseArchive()
             ToolStrip1.Enabled = True
         End Try
