@@ -8,12 +8,12 @@ Public Class DLEdit
     Public Function AddDriveLetter(ByVal volume As EzUtilities.Utilities.Volume) As DialogResult
         VolumeInfo = volume
 
-        Dim t As New DiskManagerWizard
+        Dim wizard As New DiskManagerWizard
 
 
         Me.Text = "Add Drive letter and path"
         Me.Tag = "Add"
-        t.GetAllAvalibleDriveLetters(Me.CBAvalibleDriveLetters)
+        wizard.GetAllAvalibleDriveLetters(Me.CBAvalibleDriveLetters)
         ' ShowDialog blocks until BOk or BCancel sets DialogResult.
         Return Me.ShowDialog()
     End Function
@@ -21,11 +21,11 @@ Public Class DLEdit
         VolumeInfo = volume
 
 
-        Dim t As New DiskManagerWizard
+        Dim wizard As New DiskManagerWizard
 
         Me.Text = "Change Drive letter and path"
         Me.Tag = "Change"
-        t.GetAllAvalibleDriveLetters(Me.CBAvalibleDriveLetters)
+        wizard.GetAllAvalibleDriveLetters(Me.CBAvalibleDriveLetters)
         Return Me.ShowDialog()
     End Function
 
