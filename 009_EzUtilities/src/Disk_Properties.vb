@@ -99,10 +99,7 @@ Public Class Disk_Properties
         Dim j As Integer
 
         Dim MyPatritions As New DataTable
-        ' In this method _PartitionCount holds the partition count and PartitionCount holds the
-        ' disk signature. The argument order matches ViewProperties, where the same slots are
-        ' named PartitionCount and DiskSignature.
-        Dim _PartitionCount As UInt32
+        Dim PartitionCount As UInt32
 
         MyPatritions.Columns.Clear()
         MyPatritions.Rows.Clear()
@@ -110,7 +107,7 @@ Public Class Disk_Properties
         Dim Buffer(512) As Byte
         Dim ElteRaBuffer As Byte() = New Byte(1024) {}
         Dim DriveLayOut As SOLROTIA.DataType.DataTypes.DRIVE_LAYOUT_INFORMATION = Nothing
-        Dim PartitionCount As UInt32
+        Dim DiskSignature As UInt32
         Dim Offset As UInt32 = 0
 
         Dim Start As Integer
@@ -126,22 +123,22 @@ Public Class Disk_Properties
         ' from the symbolic name. Its signature is also written back to Disk.DiskSignature.
         Select Case Disk.SymbolicName
             Case "ElteRa4P"
-                _PartitionCount = Disk.DeviceLayOut.Units
+                PartitionCount = Disk.DeviceLayOut.Units
                 SOLROTIA.DataType.DiskDrive.ReadDeviceDescriptorInfo(Disk.ElteRaInfo.device, Disk.ElteRaInfo.Adapter, Disk.ElteRaInfo.Channel, Disk.ElteRaInfo.Port, ElteRaBuffer)
-                GetElteRaDriveLayOutInformation(ElteRaBuffer(0), 0, PartitionCount, Buffer(0))
-                Disk.DiskSignature = PartitionCount
+                GetElteRaDriveLayOutInformation(ElteRaBuffer(0), 0, DiskSignature, Buffer(0))
+                Disk.DiskSignature = DiskSignature
             Case Else
-                GetDriveLayOutInformation(Disk.SymbolicName, _PartitionCount, PartitionCount, Offset, Buffer(0))
+                GetDriveLayOutInformation(Disk.SymbolicName, PartitionCount, DiskSignature, Offset, Buffer(0))
         End Select
 
-        Start = CInt(_PartitionCount)
+        Start = CInt(PartitionCount)
 
-        DriveLayOut.Signature = PartitionCount
-        Disk_Signature.Text = PartitionCount
-        DriveLayOut.PartitionCount = _PartitionCount
+        DriveLayOut.Signature = DiskSignature
+        Disk_Signature.Text = DiskSignature
+        DriveLayOut.PartitionCount = PartitionCount
         ' ReDim with an upper bound of N gives N + 1 slots. The loop fills indexes 0 to N - 1, and
         ' the last slot keeps its default value.
-        ReDim DriveLayOut.PartitionEntry(_PartitionCount)
+        ReDim DriveLayOut.PartitionEntry(PartitionCount)
 
         MyPatritions.Columns.Add("Label", GetType(String))
         MyPatritions.Columns.Add("Space", GetType(Int32))
@@ -149,9 +146,9 @@ Public Class Disk_Properties
         For j = 1 To DriveLayOut.PartitionCount
             Select Case Disk.SymbolicName
                 Case "ElteRa4P"
-                    GetElteRaDriveLayOutInformation(ElteRaBuffer(0), j - 1, PartitionCount, Buffer(0))
+                    GetElteRaDriveLayOutInformation(ElteRaBuffer(0), j - 1, DiskSignature, Buffer(0))
                 Case Else
-                    GetDriveLayOutInformation(Disk.SymbolicName, _PartitionCount, PartitionCount, CUInt(j - 1), Buffer(0))
+                    GetDriveLayOutInformation(Disk.SymbolicName, PartitionCount, DiskSignature, CUInt(j - 1), Buffer(0))
             End Select
             PartitionInfo.StartingOffsetLow = ConvertToLong(Buffer(0), Buffer(1), Buffer(2), Buffer(3))
             PartitionInfo.StartingOffsetHigh = ConvertToLong(Buffer(4), Buffer(5), Buffer(6), Buffer(7))
@@ -440,7 +437,7 @@ Public Class Disk_Properties
 
         Dim temp As String
         Dim str As String = ""
-        Dim low As Integer = 0
+        Dim words As Integer = 0
 
         While (True)
 
@@ -457,8 +454,8 @@ Public Class Disk_Properties
             str &= Convert.ToChar(Buffer(offset))
 
             offset += 2
-            low += 1
-            If (low > 10) Then Exit While
+            words += 1
+            If (words > 10) Then Exit While
         End While
 
         addmember_string("Serial Number", 20, str)
@@ -477,7 +474,7 @@ Public Class Disk_Properties
 
         offset = 54
         temp = ""
-        low = 0
+        words = 0
         While (True)
 
             If (Buffer(offset + 1) = 0) Then Exit While
@@ -489,16 +486,16 @@ Public Class Disk_Properties
             temp &= Convert.ToChar(Buffer(offset))
 
             offset += 2
-            low += 1
+            words += 1
             ' Capped at 21 words, so at most 42 characters starting at byte 54.
-            If (low > 20) Then Exit While
+            If (words > 20) Then Exit While
         End While
 
         addmember_string("Serial Number", 54, temp)
 
         offset = 46
         serial = ""
-        low = 0
+        words = 0
         While (True)
 
             If (Buffer(offset + 1) = 0) Then Exit While
@@ -511,9 +508,9 @@ Public Class Disk_Properties
             serial &= Convert.ToChar(Buffer(offset))
 
             offset += 2
-            low += 1
+            words += 1
             ' Capped at 9 words, so at most 18 characters starting at byte 46.
-            If (low > 8) Then Exit While
+            If (words > 8) Then Exit While
         End While
 
         offset = 94
