@@ -264,7 +264,7 @@ Public Class Disk_Properties
 
         ' Fixed widths leave the remainder for the byte columns. With the designer width of 564:
         ' (564 - 240) / 16 = 20.25, and CInt gives 20 pixels per column.
-        Dim _w As Integer = CInt(Me.ugrHexEditor.Width - 240)
+        Dim _w As Integer = Me.ugrHexEditor.Width - 240
         _w = CInt(_w / MaxColumns)
 
         For Each col As Infragistics.Win.UltraWinGrid.UltraGridColumn In Me.ugrHexEditor.DisplayLayout.Bands(0).Columns
@@ -410,27 +410,27 @@ Public Class Disk_Properties
         Dim serial As String
 
 
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("General Data", offset, value)
 
         offset += 2
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Cylinders Per Disk", offset, value)
 
         offset = 6
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Heads Per Disk", offset, value)
 
         offset = 8
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Byte Per Track ", offset, value)
 
         offset = 10
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Byte Per Sector ", offset, value)
 
         offset = 12
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Sectors Per Track", offset, value)
 
         offset = 20
@@ -567,11 +567,11 @@ Public Class Disk_Properties
         addmember_numer("Single Word Dma", offset, value)
 
         offset = 126
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Multi Word Dma", offset, value)
 
         offset = 128
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Advanced PIO", offset, value)
 
         offset = 130
@@ -579,7 +579,7 @@ Public Class Disk_Properties
         addmember_numer("Min Multi Word", offset, value)
 
         offset = 132
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Rec Multi Word", offset, value)
 
         offset = 134
@@ -587,86 +587,86 @@ Public Class Disk_Properties
         addmember_numer("Min PIO With IO", offset, value)
 
         offset = 136
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Min PIO Without IO", offset, value)
 
         offset = 150
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Queue Depth", offset, value)
 
         offset = 152
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Sata Feature Support", offset, value)
 
         offset = 160
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("ATA Mode", offset, value)
 
         offset = 162
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Minor Version", offset, value)
 
         offset = 164
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Command Set SupportA", offset, value)
 
         offset = 166
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Command Set SupportB", offset, value)
 
         offset = 168
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Command Set Exten", offset, value)
 
         offset = 170
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Command Set EnableA", offset, value)
 
         offset = 172
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Command Set EnableB", offset, value)
 
         offset = 174
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Command Set EnableC", offset, value)
 
         offset = 176
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Ultra Dma Modes", offset, value)
 
         offset = 178
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Max Time For Security Earse", offset, value)
 
         offset = 180
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Max Time For Enhanced", offset, value)
 
         offset = 182
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Current Advanced Power Mangment", offset, value)
 
         offset = 184
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Master Password", offset, value)
 
         offset = 186
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Hardwre Reset Result", offset, value)
 
         offset = 200
         bigdata = ConvertToULongLong(Buffer(offset), Buffer(offset + 1), Buffer(offset + 2), Buffer(offset + 3), Buffer(offset + 4), Buffer(offset + 5), Buffer(offset + 6), Buffer(offset + 7))
 
         offset = 188
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Vendor Recomended Acoustic", offset, value)
 
         offset = 256
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("Security Status", offset, value)
 
         offset = 254
-        value = CInt(Buffer(offset) + (Buffer(offset + 1) * 256))
+        value = Buffer(offset) + (Buffer(offset + 1) * 256)
         addmember_numer("RemovableMediaFeatureSetSupport", offset, value)
 
 
