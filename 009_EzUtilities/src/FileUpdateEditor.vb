@@ -66,19 +66,19 @@ Public Class FileUpdateEditor
                 dlg.ShowDialog()
                 ' An empty file name means the dialog was cancelled.
                 If dlg.Filename <> "" Then
-                    Dim ffr As System.Diagnostics.FileVersionInfo
-                    ffr = System.Diagnostics.FileVersionInfo.GetVersionInfo(dlg.Filename)
+                    Dim fileVersion As System.Diagnostics.FileVersionInfo
+                    fileVersion = System.Diagnostics.FileVersionInfo.GetVersionInfo(dlg.Filename)
 
                     Dim fileinfo As New IO.FileInfo(dlg.Filename)
                     Dim v As New SOLROTIA.DataType.DataTypes.EzFilesVersions
                     v.Name = System.IO.Path.GetFileName(dlg.Filename)
-                    v.Version = ffr.FileVersion
+                    v.Version = fileVersion.FileVersion
                     v.RelativeInstallPath = GetRelativePath(dlg.Filename)
 
                     v.CurrentFilePath = System.IO.Path.GetDirectoryName(dlg.FileName)
                     v.LastWriteTime = System.IO.File.GetLastWriteTime(dlg.FileName)
                     v.LastWriteTimeUtc = System.IO.File.GetLastWriteTimeUtc(dlg.FileName)
-                    v.Description = ffr.FileDescription
+                    v.Description = fileVersion.FileDescription
                     v.Size = fileinfo.Length
                     List.ModifiedFilesList.Add(v)
                     LBUdateFileList.Items.Add(System.IO.Path.GetFileName(dlg.FileName))
