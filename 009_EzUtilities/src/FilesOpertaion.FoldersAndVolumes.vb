@@ -240,7 +240,7 @@ Partial Public Class FilesOpertaion
         ' DisposePath is the source's parent path with its trailing separator. For example,
         ' "D:\Data\Photos" gives folder "Photos" and DisposePath "D:\Data\".
         Dim DisposePath As String = SourceFolder.Substring(0, SourceFolder.Length - folder.Length)
-        Dim IsFileDuplicated As Integer
+        Dim duplicateStatus As Integer
         Dim SourceFile As String
         Dim TargetFile As String
         Dim subFolders() As String
@@ -255,11 +255,11 @@ Partial Public Class FilesOpertaion
             ' DisposePath in the path, not just the leading one.
             TargetFile = file.Replace(DisposePath, TargetFolder.Substring(0, 3))
             Directory.CreateDirectory(Path.GetDirectoryName(TargetFile))
-            IsFileDuplicated = DuplicateFile(SourceFile, TargetFile, AddressOf FileDuplication_Progress)
-            If IsFileDuplicated = 38 Then
+            duplicateStatus = DuplicateFile(SourceFile, TargetFile, AddressOf FileDuplication_Progress)
+            If duplicateStatus = 38 Then
                 System.IO.File.Copy(SourceFile, TargetFile, True)
-            ElseIf IsFileDuplicated <> 0 Then
-                MsgBox("Error Duplicating -> " & SourceFile & " -> " & IsFileDuplicated)
+            ElseIf duplicateStatus <> 0 Then
+                MsgBox("Error Duplicating -> " & SourceFile & " -> " & duplicateStatus)
             End If
         Next
         subFolders = Directory.GetDirectories(SourceFolder)
@@ -278,7 +278,7 @@ Partial Public Class FilesOpertaion
         ' TargetFolder, and is created before its files are copied.
         Dim currentfolder As String = SourceFolder.Replace(DisposePath, TargetFolder.Substring(0, 3))
         If Not Directory.Exists(currentfolder) Then Directory.CreateDirectory(currentfolder)
-        Dim IsFileDuplicated As Integer
+        Dim duplicateStatus As Integer
         Dim SourceFile As String
         Dim TargetFile As String
         Dim subFolders() As String
@@ -288,11 +288,11 @@ Partial Public Class FilesOpertaion
             SourceFile = file
             TargetFile = file.Replace(DisposePath, TargetFolder.Substring(0, 3))
             Directory.CreateDirectory(Path.GetDirectoryName(TargetFile))
-            IsFileDuplicated = DuplicateFile(SourceFile, TargetFile, AddressOf FileDuplication_Progress)
-            If IsFileDuplicated = 38 Then
+            duplicateStatus = DuplicateFile(SourceFile, TargetFile, AddressOf FileDuplication_Progress)
+            If duplicateStatus = 38 Then
                 System.IO.File.Copy(SourceFile, TargetFile, True)
-            ElseIf IsFileDuplicated <> 0 Then
-                MsgBox("Error Duplicating -> " & SourceFile & " -> " & IsFileDuplicated)
+            ElseIf duplicateStatus <> 0 Then
+                MsgBox("Error Duplicating -> " & SourceFile & " -> " & duplicateStatus)
             End If
         Next
         subFolders = Directory.GetDirectories(SourceFolder)
