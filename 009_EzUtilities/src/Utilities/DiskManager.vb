@@ -977,7 +977,7 @@ Namespace Utilities
         Private Sub DiskScanning_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles DiskScanning.DoWork
             ' Replaces drivesList wholesale on the worker thread. The UI thread waits on IsBusy
             ' before reading it.
-            drivesList = SOLROTIA.DataType.DiskDrive.GetDiskDrives(CType(3, SOLROTIA.DataType.Enums.ProductsType), True)
+            drivesList = SOLROTIA.DataType.DiskDrive.GetDiskDrives(SOLROTIA.DataType.Enums.ProductsType.EzMigration, True)
         End Sub
         Private Sub TimeoutCounterTimeOut(sender As Object, e As EventArgs)
             ' Stops further ticks and leaves the tag that WaitforDriveLetterAssignment polls for.
