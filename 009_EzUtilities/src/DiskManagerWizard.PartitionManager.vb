@@ -235,7 +235,7 @@ Partial Public Class DiskManagerWizard
     End Function
     Public Shared Function ConvertMBtoGB(ByVal sizeMB As Long) As Double
         ' / always returns Double, so 1536 MB gives 1.5, not 1.
-        ConvertMBtoGB = CType((sizeMB / 1024), Double)
+        ConvertMBtoGB = sizeMB / 1024
 
     End Function
 
