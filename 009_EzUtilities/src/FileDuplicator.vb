@@ -89,7 +89,7 @@ Public Class FileDuplicator
                 Exit For
             End If
         Next
-        Dim arr As New ArrayList
+        Dim addedDriveLetters As New ArrayList
         For i As Integer = 0 To SourceDrive.DeviceLayOut.Units - 1
             Dim dLetter As String = SourceDrive.DeviceLayOut.DriveLetter(i)
             ' "Unallocated " must keep its trailing space to match SystemID.
@@ -103,7 +103,7 @@ Public Class FileDuplicator
                     Status = DLEdit(0, dLetter.Substring(0, 1), deviceName)
                     ' Stored as "X:@device" so the same letter can be removed with DLEdit(1, ...)
                     ' once copying is done.
-                    arr.Add(String.Format("{0}@{1}", dLetter, deviceName))
+                    addedDriveLetters.Add(String.Format("{0}@{1}", dLetter, deviceName))
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
@@ -170,7 +170,7 @@ Public Class FileDuplicator
                         Do While Me.EzFilesDuplicator.IsBusy
                             Application.DoEvents()
                         Loop
-                        For Each drive As String In arr
+                        For Each drive As String In addedDriveLetters
                             Try
                                 Dim driveInfo() As String = drive.Split("@")
                                 Status = DLEdit(1, driveInfo(0).Substring(0, 1), driveInfo(1))
@@ -209,7 +209,7 @@ Public Class FileDuplicator
 
         Try
             ' Try wraps the whole loop, so one failing entry stops removal of the ones after it.
-            For Each drive As String In arr
+            For Each drive As String In addedDriveLetters
                 Dim driveInfo() As String = drive.Split("@")
                 Status = DLEdit(1, driveInfo(0).Substring(0, 1), driveInfo(1))
             Next
