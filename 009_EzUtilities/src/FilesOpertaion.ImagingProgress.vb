@@ -16,16 +16,16 @@ Partial Public Class FilesOpertaion
         ' Static, so the value is kept between callbacks and across operations.
         Static CurrentVolume As Integer = 1
 
-        Dim vl As String
+        Dim driveLetter As String
 
-        vl = ViewInfo1.drive.DeviceLayOut.DriveLetter(Volume)
+        driveLetter = ViewInfo1.drive.DeviceLayOut.DriveLetter(Volume)
         Select Case Phase
             Case Enums.RequestPhase.CalculatingSize
                 ProgressStatus = "Calculating Data Size..."
             Case Enums.RequestPhase.CreateImage
-                ProgressStatus = String.Format("Creating image of volume - ({0})", vl)
+                ProgressStatus = String.Format("Creating image of volume - ({0})", driveLetter)
             Case Enums.RequestPhase.Restore
-                ProgressStatus = String.Format("Restoring volume - ({0})", vl)
+                ProgressStatus = String.Format("Restoring volume - ({0})", driveLetter)
         End Select
 
        
