@@ -373,9 +373,9 @@ Partial Public Class FilesOpertaion
         tt.SetToolTip(Me.PicWeb, "SOLROTIA Website")
         tt.SetToolTip(Me.PicInfo, "Information")
 
-        For Each ddd As ToolStripItem In Me.DataSizeToViewStripMenuItem.DropDownItems
+        For Each sizeItem As ToolStripItem In Me.DataSizeToViewStripMenuItem.DropDownItems
 
-            AddHandler ddd.Click, AddressOf ViewDataSize_Click
+            AddHandler sizeItem.Click, AddressOf ViewDataSize_Click
         Next
 
         Me.DataSizeToViewStripMenuItem.Tag = 512
