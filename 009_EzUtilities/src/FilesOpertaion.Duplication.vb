@@ -54,8 +54,8 @@ Partial Public Class FilesOpertaion
         ' count.
         For Each drive As DiskDrive In drivesList
             VolumeOrdinal = 0
-            For Each ss As String In drive.Volumes
-                If ss = ViewInfo.Volume Then
+            For Each driveVolume As String In drive.Volumes
+                If driveVolume = ViewInfo.Volume Then
                     ViewInfo.drive = drive
                     Found = True
                     Exit For
@@ -464,7 +464,7 @@ Partial Public Class FilesOpertaion
 
     Private Sub CBImageDisk1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim XDrive As DiskDrive
-        Dim sb As DiskManagerWizard
+        Dim wizard As DiskManagerWizard
 
         ViewInfo1.ListBox = LBDisk1
         '- Detecting Selected Physical drive
@@ -487,8 +487,8 @@ Partial Public Class FilesOpertaion
 
         GlobalModule.UpdateDeviceInformation(ViewInfo1, "Duplication")
 
-        sb = New DiskManagerWizard
-        sb.PopulateSelectedDisk_1(ViewInfo1.drive, grpSource, "Source", 10, DupliDisk5.ProductCategories.EzBackup)
+        wizard = New DiskManagerWizard
+        wizard.PopulateSelectedDisk_1(ViewInfo1.drive, grpSource, "Source", 10, DupliDisk5.ProductCategories.EzBackup)
         ' A control collection's string indexer returns Nothing for an unknown key, so these named
         ' controls must exist once PopulateSelectedDisk_1 has filled the group.
         grpSource.Controls("grpContainerSource").Controls("picSource").ContextMenuStrip = Nothing
@@ -513,7 +513,7 @@ Partial Public Class FilesOpertaion
     End Sub
     Private Sub CBImageDisk2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim XDrive As DiskDrive
-        Dim sb As DiskManagerWizard
+        Dim wizard As DiskManagerWizard
 
         '- Detecting Selected Physical drive
         ViewInfo2.ListBox = LBDisk2
@@ -534,8 +534,8 @@ Partial Public Class FilesOpertaion
 
         GlobalModule.UpdateDeviceInformation(ViewInfo2, "Duplication")
 
-        sb = New DiskManagerWizard
-        sb.PopulateSelectedDisk_1(ViewInfo2.drive, grpTarget, "Target", 10, DupliDisk5.ProductCategories.EzBackup)
+        wizard = New DiskManagerWizard
+        wizard.PopulateSelectedDisk_1(ViewInfo2.drive, grpTarget, "Target", 10, DupliDisk5.ProductCategories.EzBackup)
         grpTarget.Controls("grpContainerTarget").Controls("picTarget").ContextMenuStrip = Nothing
         RemoveContextMenuStrip(grpDisk1)
 
