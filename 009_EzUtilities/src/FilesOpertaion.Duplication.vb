@@ -20,7 +20,7 @@ Partial Public Class FilesOpertaion
         Dim viewDrive As DiskDrive
         Dim FileInfo As FileInfo
         Dim FileName As String
-        Dim obj As FilesOpertaion
+        Dim bitMapView As FilesOpertaion
         Dim VolumeOrdinal As Integer
         Dim Found As Boolean
 
@@ -102,10 +102,10 @@ Partial Public Class FilesOpertaion
 
         '-------------------- Assignin values for GridBase ViewrInfo object --------------------
 
-        obj = New FilesOpertaion
+        bitMapView = New FilesOpertaion
         ViewInfo.ugr.Enabled = True
 
-        obj.LoadBitMapData(ViewInfo.buffer, 0, ViewInfo)
+        bitMapView.LoadBitMapData(ViewInfo.buffer, 0, ViewInfo)
         GlobalModule.UpdateLogicalDeviceInfo(ViewInfo)
 
     End Sub
