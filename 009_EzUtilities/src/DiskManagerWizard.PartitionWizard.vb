@@ -301,10 +301,10 @@ Partial Public Class DiskManagerWizard
                 'Here we need to make sure that the information shwon on the Map is updated.
                 SOLROTIA.DataType.DiskDrive.GetDiskDrives(Enums.ProductsType.DCProductType, True) ' Here We init the drive information.
 
-                Dim nff As New SOLROTIA.DataType.Notification
+                Dim notification As New SOLROTIA.DataType.Notification
                 ' Tells other parts of the program that listen for this message that the drive
                 ' list has changed.
-                nff.SendEzBackupMessage("Configuration", "Update Drives List")
+                notification.SendEzBackupMessage("Configuration", "Update Drives List")
 
         End Select
 #End Region
