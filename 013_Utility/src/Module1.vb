@@ -13,7 +13,7 @@ Module Module1
 
         If cmd.Length = 1 Then
             ' Command line includes the application name so just load the main form
-            Dim z As New EzUtilities.Functions
+            Dim utilityFunctions As New EzUtilities.Functions
             EzUtilities.Functions.StartUtilityEditor()
         ElseIf cmd.Length > 1 Then
             ' Element 0, the executable path, is matched too; each "none" argument calls
@@ -21,7 +21,7 @@ Module Module1
             For Each str As String In cmd
                 Select Case str
                     Case "none"
-                        Dim z As New EzUtilities.Functions
+                        Dim utilityFunctions As New EzUtilities.Functions
                         EzUtilities.Functions.StartUtilityEditor()
                         ' Open the editor
                     Case "bcdedit"
