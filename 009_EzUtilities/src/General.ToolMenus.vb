@@ -19,7 +19,7 @@ Partial Public Class General
     Private Sub CopyListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyListToolStripMenuItem.Click
         Dim wFile As IO.StreamWriter
         Dim Source As String
-        Dim UserError = New Collection
+        Dim SourceList = New Collection
 
         Dim Target As String
         Dim TargetList = New Collection
@@ -53,7 +53,7 @@ Partial Public Class General
 
         ' The first file chosen is the one whose lines are checked. Lines it holds that
         ' TargetList does not contain are listed.
-        LoadList(UserError, Source)
+        LoadList(SourceList, Source)
         LoadList(TargetList, Target)
 
         Me.ListBoxFailedFiles_.Items.Clear()
@@ -61,7 +61,7 @@ Partial Public Class General
         '     Create file to write to.
         wFile = System.IO.File.CreateText(AppPath & "Diffrance.txt")
 
-        For Each s In UserError
+        For Each s In SourceList
 
             If TargetList.Cast(Of Object)().Contains(s) = False Then
                 Me.ListBoxFailedFiles_.Items.Add(s)
@@ -104,7 +104,7 @@ Partial Public Class General
 
     Private Sub CopyFileExToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyFileExToolStripMenuItem.Click
         Dim source As String, target As String
-        Dim buffer As Int64
+        Dim OldState As Int64
         Dim Result As String
 
         OpenFileDialog1.CheckFileExists = True
@@ -125,11 +125,11 @@ Partial Public Class General
 
 
         ' A 32-bit process on 64-bit Windows has paths under System32 redirected to SysWOW64.
-        ' Redirection is turned off here so the copy reaches the real path. buffer receives the
+        ' Redirection is turned off here so the copy reaches the real path. OldState receives the
         ' previous state and must be handed back unchanged to the revert call below.
         If IsWow64 = True Then
 
-            Wow64DisableWow64FsRedirection(buffer)
+            Wow64DisableWow64FsRedirection(OldState)
             MsgBox("64")
         End If
 
@@ -155,7 +155,7 @@ Partial Public Class General
         ' disabled above. Both dialog cancels exit before redirection is touched, so they need no
         ' revert.
         If IsWow64 = True Then
-            Wow64RevertWow64FsRedirection(buffer)
+            Wow64RevertWow64FsRedirection(OldState)
         End If
 
 
@@ -185,7 +185,7 @@ Partial Public Class General
     End Sub
 
     Private Sub LogUserToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LogUserToolStripMenuItem.Click
-        Dim Notify As New LogUser
+        Dim UserLogon As New LogUser
         LogUser.RunProcAs("c:\windows\system32\notepad.exe", "")
 
     End Sub
@@ -478,7 +478,7 @@ Partial Public Class General
 
         Dim Manager As New FTPAccountWizard
         Dim Accounts As New List(Of CCAccount)
-        Dim s As New UltraWinTree.UltraTree
+        Dim Tree As New UltraWinTree.UltraTree
         Dim UserSetting As New ConfigurationSetting.CurrentConfigurationInfo
         Dim Node As UltraWinTree.UltraTreeNode
 
@@ -486,13 +486,13 @@ Partial Public Class General
 
         Application.DoEvents()
 
-        Node = Manager.ManageAccount(Accounts, UserSetting, s.ActiveNode, BackupLocations.CCopy, "Edit", "None")
+        Node = Manager.ManageAccount(Accounts, UserSetting, Tree.ActiveNode, BackupLocations.CCopy, "Edit", "None")
 
     End Sub
 
     Private Sub DupliDiskmToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DupliDiskmToolStripMenuItem.Click
-        Dim X As New DupliDisk5_Products_Selector
-        X.Show()
+        Dim Selector As New DupliDisk5_Products_Selector
+        Selector.Show()
 
     End Sub
 

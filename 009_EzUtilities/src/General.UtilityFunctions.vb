@@ -30,8 +30,8 @@ Partial Public Class General
                 Dim Sig As New Signature
                 Sig.Show()
             Case "EzWatch Wizard"
-                Dim Sig As New Watch
-                Sig.Show()
+                Dim WatchWizard As New Watch
+                WatchWizard.Show()
 
             Case "Partition Tools Wizard"
 
