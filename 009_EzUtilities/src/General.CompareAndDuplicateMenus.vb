@@ -318,25 +318,25 @@ Partial Public Class General
 
 
     Public Sub ComapreCurrentFolder(ByVal SourcePath As String, ByVal TargetPath As String)
-        Dim srcVol As String
+        Dim targetVol As String
         Dim OldState As Long
 
         TotalFilesCopied = 0
-        srcVol = TargetPath.Substring(0, 3)
+        targetVol = TargetPath.Substring(0, 3)
         If IsWow64 Then
             WriteToLog(Now & "System State ->  Wow64DisableWow64FsRedirection")
             Wow64DisableWow64FsRedirection(OldState)
         End If
         LabelPhaseNumber.Text = "1"
 
-        GetListOfAllMissingFiles("Source", SourcePath, srcVol)
+        GetListOfAllMissingFiles("Source", SourcePath, targetVol)
         LabelPhaseNumber.Text = "2"
 
-        GetListOfAllMissingFiles("Target", srcVol, SourcePath)
+        GetListOfAllMissingFiles("Target", targetVol, SourcePath)
         LabelPhaseNumber.Text = "3"
         For Each FileI As String In Directory.GetFiles(SourcePath)
             Try
-                StartFileCompare_(FileI, srcVol)
+                StartFileCompare_(FileI, targetVol)
             Catch ex As Exception
 
             End Try
@@ -344,10 +344,10 @@ Partial Public Class General
 
         For Each DirI As String In Directory.GetDirectories(SourcePath)
             Try
-                GetAllFilesInSubDirectories(DirI, srcVol, "Compare")
+                GetAllFilesInSubDirectories(DirI, targetVol, "Compare")
                 For Each FileI As String In Directory.GetFiles(DirI)
                     Try
-                        StartFileCompare_(FileI, srcVol)
+                        StartFileCompare_(FileI, targetVol)
 
                     Catch ex As Exception
 
@@ -547,14 +547,14 @@ Partial Public Class General
 
         Dim AllNames() As String
         Dim strs As StreamReader
-        Dim Items As String
+        Dim Line As String
         Dim ix As Integer = 0
         strs = File.OpenText(List)
         Try
             While strs.Peek <> -1
 
-                Items = strs.ReadLine.ToString()
-                AllNames = Items.Split("@"c)
+                Line = strs.ReadLine.ToString()
+                AllNames = Line.Split("@"c)
                 If AllNames.Length < 2 Then Continue While
                 source = AllNames(0)
                 target = AllNames(1)
