@@ -532,11 +532,9 @@ Partial Public Class General
     Private Sub ListBoxFailedFiles_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBoxFailedFiles.SelectedIndexChanged
         Dim FileName As String
 
-        Dim ToolTip1 As ToolTip = FailedFilesToolTip
-
         FileName = ListBoxFailedFiles.SelectedItem
 
-        ToolTip1.SetToolTip(Me.ListBoxFailedFiles, FileName)
+        FailedFilesToolTip.SetToolTip(Me.ListBoxFailedFiles, FileName)
 
     End Sub
 

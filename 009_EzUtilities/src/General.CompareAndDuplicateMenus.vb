@@ -469,11 +469,10 @@ Partial Public Class General
         PathSouce = Source.Substring(0, Source.Length - filename.Length)
 
         For Each fileI As String In Directory.GetFiles(Source)
-            Dim fileI_ As String = fileI
             Dim fileT As String = fileI.Replace(PathSouce, Target.TrimEnd("\"c) & "\")
             Directory.CreateDirectory(Path.GetDirectoryName(fileT))
 
-            Status = DuplicateFile(fileI_, fileT, AddressOf FileDuplication_Progress)
+            Status = DuplicateFile(fileI, fileT, AddressOf FileDuplication_Progress)
             If Status <> 0 Then ListBoxFailedFiles_.Items.Add(fileT)
         Next
 
@@ -499,11 +498,10 @@ Partial Public Class General
         Dim Status As Integer
 
         For Each File As String In Directory.GetFiles(SourceFolder)
-            Dim file_ As String = File
             Dim copTo As String = File.Replace(DisposePath, TargetFolder.TrimEnd("\"c) & "\")
             Directory.CreateDirectory(Path.GetDirectoryName(copTo))
 
-            Status = DuplicateFile(file_, copTo, AddressOf FileDuplication_Progress)
+            Status = DuplicateFile(File, copTo, AddressOf FileDuplication_Progress)
             If Status <> 0 Then ListBoxFailedFiles_.Items.Add(copTo)
 
 

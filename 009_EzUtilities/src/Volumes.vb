@@ -89,11 +89,10 @@ Public Class Volumes
     Private Sub VolumeLabel_MouseClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Tt As System.Type
         Tt = sender.GetType
-        Dim q As Object = sender.Tag
         Dim v As EzUtilities.Utilities.Volume
         ' The clicked label's Tag must hold an EzUtilities.Utilities.Volume, because its VolumeID
         ' and SymbolicName are read next.
-        v = q
+        v = sender.Tag
 
         Dim str As String
         ' There is one dump file per volume ID, for example "VolumeBitMap_3.hex" under AppPath.
