@@ -94,17 +94,17 @@ Public Class Volumes
         ' and SymbolicName are read next.
         v = sender.Tag
 
-        Dim str As String
+        Dim BitMapFile As String
         ' There is one dump file per volume ID, for example "VolumeBitMap_3.hex" under AppPath.
-        str = AppPath & "VolumeBitMap_" & v.VolumeID & ".hex"
-        Dim res As Integer
+        BitMapFile = AppPath & "VolumeBitMap_" & v.VolumeID & ".hex"
+        Dim DumpStatus As Integer
 
-        res = DumpVolumeBitMap(v.SymbolicName, str)
+        DumpStatus = DumpVolumeBitMap(v.SymbolicName, BitMapFile)
         ' Zero from the dump means success. Any other code is shown to the user and nothing is
         ' loaded.
-        If res = 0 Then
+        If DumpStatus = 0 Then
             ViewInfo.Offset = 0
-            ViewInfo.SymbolicName = str
+            ViewInfo.SymbolicName = BitMapFile
             ViewInfo.ugr = ugrHexEditor
             ViewInfo.UDSHexData = UDSBitMap
             ViewInfo.ugrname = ugrHexEditor.Name
@@ -122,13 +122,13 @@ Public Class Volumes
             ' This reads the first 8192 bytes of the dump, starting at offset 0, into
             ' DiskDataBuffer.
             i = HexEditor.ReadFileData_A(ViewInfo.SymbolicName, ViewInfo.Offset, ViewInfo.buffer(0), ViewInfo.DataSizeToView)
-            Dim ff As FilesOpertaion
-            ff = New FilesOpertaion
-            ff.LoadBitMapData(ViewInfo.buffer, 0, ViewInfo)
+            Dim FileOperation As FilesOpertaion
+            FileOperation = New FilesOpertaion
+            FileOperation.LoadBitMapData(ViewInfo.buffer, 0, ViewInfo)
             UpdateLogicalDeviceInfo(ViewInfo)
             Exit Sub
         Else
-            MsgBox("Error Reading Bit Map -> " + CStr(res))
+            MsgBox("Error Reading Bit Map -> " + CStr(DumpStatus))
         End If
 
     End Sub
