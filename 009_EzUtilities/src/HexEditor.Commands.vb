@@ -180,17 +180,17 @@ Partial Public Class HexEditor
                     Dim drive As DiskDrive = DriveToolStripMenuItem.Tag
                     ViewDeviceData(ViewInfo, drive)
                 End If
-                Dim Temp As String = ""
+                Dim OffsetText As String = ""
                 Select Case ViewInfo.OffsetDisplayMode
                     Case DisplayType.Bytes
                         ' Offset 1536 becomes "0000001536" in byte mode and "0x0000000600" in hex
-                        ' mode. Any other display mode leaves Temp empty.
-                        Temp = Format(offset, "000000000#")
+                        ' mode. Any other display mode leaves OffsetText empty.
+                        OffsetText = Format(offset, "000000000#")
                     Case DisplayType.Hex
-                        Temp = String.Format("0x{0}", Format(offset, "X10"))
+                        OffsetText = String.Format("0x{0}", Format(offset, "X10"))
                 End Select
 
-                HighLightSelectedOffset(Temp)
+                HighLightSelectedOffset(OffsetText)
 
             Case "Serach Value"
                 For Each row As UltraWinGrid.UltraGridRow In ugrHexEditor.Rows
@@ -257,13 +257,13 @@ Partial Public Class HexEditor
 
     End Sub
     Private Sub LoadRecentOpenedFile(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim tmp() As String
+        Dim parts() As String
         Dim item As ToolStripItem = sender
         ' The menu item's Tag is its index in the recent list. The item text holds the path before
         ' the first "@".
-        tmp = RecentFileToolStripMenuItem.DropDownItems.Item(item.Tag).ToString.Split("@")
+        parts = RecentFileToolStripMenuItem.DropDownItems.Item(item.Tag).ToString.Split("@")
 
-        LoadSelectedFile(tmp(0))
+        LoadSelectedFile(parts(0))
 
     End Sub
 
@@ -420,8 +420,8 @@ Partial Public Class HexEditor
 
     Public Sub Clear_Background_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim item As ToolStripMenuItem = sender
-        Dim temp As UltraWinGrid.UltraGridCell = item.Tag
-        Clear_Cell_Background(temp)
+        Dim cell As UltraWinGrid.UltraGridCell = item.Tag
+        Clear_Cell_Background(cell)
 
     End Sub
 
@@ -439,22 +439,22 @@ Partial Public Class HexEditor
 
     Public Sub SearchFor_Previous_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim item As ToolStripMenuItem = sender
-        Dim temp As Infragistics.Win.UltraWinGrid.UltraGridCell = item.Tag
+        Dim cell As Infragistics.Win.UltraWinGrid.UltraGridCell = item.Tag
 
     End Sub
 
 
     Public Sub SearchFor_next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim item As ToolStripMenuItem = sender
-        Dim temp As Infragistics.Win.UltraWinGrid.UltraGridCell = item.Tag
+        Dim cell As Infragistics.Win.UltraWinGrid.UltraGridCell = item.Tag
 
     End Sub
 
     Public Sub SearchFor_All_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim item As ToolStripMenuItem = sender
-        Dim temp As Infragistics.Win.UltraWinGrid.UltraGridCell = item.Tag
+        Dim cell As Infragistics.Win.UltraWinGrid.UltraGridCell = item.Tag
         ' The cell text is parsed as base 16, so "1F" searches for 31.
-        Dim value As Integer = Convert.ToUInt32(temp.Value, 16)
+        Dim value As Integer = Convert.ToUInt32(cell.Value, 16)
         FindValue(Me.ViewInfo, value)
     End Sub
 
