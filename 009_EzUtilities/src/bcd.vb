@@ -42,7 +42,7 @@ Public Class bcd
         Dim TotalRecords As Integer
         Dim VolumeID As String
         Dim BootMgrID As String = ""
-        Dim tmpString As String = ""
+        Dim BcdCommand As String = ""
         Dim SourceReader As IO.StreamReader
 
         IsWow64 = AreWeRunningWindows64Bit()
@@ -177,9 +177,9 @@ Public Class bcd
                             ' {0}{6} joins the target letter with the source drive's store path,
                             ' e.g. "F:" and "\boot\bcd". Each command sends its output to its own
                             ' numbered response file (_0, _1, ...).
-                            tmpString = String.Format("bcdedit /store {0}{6} /set {1} {2} {3} > {4}{5}", BcdPath, BootMgrID, Token, BcdElement, """" & ResponseFilePath & "_" & ResponseFileCounter & """", vbCrLf, SourceBcd)
+                            BcdCommand = String.Format("bcdedit /store {0}{6} /set {1} {2} {3} > {4}{5}", BcdPath, BootMgrID, Token, BcdElement, """" & ResponseFilePath & "_" & ResponseFileCounter & """", vbCrLf, SourceBcd)
                             ResponseFileCounter += 1
-                            builder.Append(tmpString)
+                            builder.Append(BcdCommand)
                         End If
                     End If
                 Catch ex As Exception
@@ -248,18 +248,18 @@ Public Class bcd
         Return ""
     End Function
     Private Function ReadBCDDataStoreFile(ByVal Store As String, ByVal BcdPath As String) As Enums.ReturnCodes
-        Dim TmpSrting As String
+        Dim BcdCommand As String
 
 
         Dim Bcdpro As New Process
         Dim bAlreadyDisabled As Boolean = False
         Dim pv As Long
-        TmpSrting = String.Format("bcdedit.exe /store {0} /enum all > {1}", Store, """" & BcdPath & """")
-        WriteToLog(TmpSrting)
+        BcdCommand = String.Format("bcdedit.exe /store {0} /enum all > {1}", Store, """" & BcdPath & """")
+        WriteToLog(BcdCommand)
         Dim ScriptFile As IO.StreamWriter
         Try
             ScriptFile = IO.File.CreateText(AppPath & "ReadVistaBCDData.bat")
-            ScriptFile.Write(TmpSrting)
+            ScriptFile.Write(BcdCommand)
             ScriptFile.Close()
         Catch ex As Exception
             WriteToLog("Error creating Vista boot settings script: " & ex.ToString)
@@ -313,17 +313,17 @@ Public Class bcd
 
     End Function
     Private Function SaveBCDDataStoreFile(ByVal Store As String, ByVal BcdPath As String) As Enums.ReturnCodes
-        Dim TmpSrting As String
+        Dim BcdCommand As String
 
 
         Dim Bcdpro As New Process
 
-        TmpSrting = String.Format("bcdedit /store {0} /enum all > {1}", Store, """" & BcdPath & """")
+        BcdCommand = String.Format("bcdedit /store {0} /enum all > {1}", Store, """" & BcdPath & """")
 
         Dim ScriptFile As IO.StreamWriter
         Try
             ScriptFile = IO.File.CreateText("ReadVistaBCDData.bat")
-            ScriptFile.Write(TmpSrting)
+            ScriptFile.Write(BcdCommand)
             ScriptFile.Close()
         Catch ex As Exception
             WriteToLog("Error creating Vista boot settings script: " & ex.ToString)
@@ -426,16 +426,16 @@ FoundDrive:
     End Sub
 
     Private Function ReadBCDFile(ByVal Store As String, ByVal BcdPath As String) As ReturnCodes
-        Dim TmpSrting As String
+        Dim BcdCommand As String
 
 
         Dim AppFolder As String = AppPath
         Dim ScriptPath As String = AppFolder & "ReadVistaBCDData.bat"
-        TmpSrting = String.Format("bcdedit /store {0} /enum all > {1}", Store, """" & BcdPath & """")
+        BcdCommand = String.Format("bcdedit /store {0} /enum all > {1}", Store, """" & BcdPath & """")
         Dim ScriptFile As IO.StreamWriter
         Try
             ScriptFile = IO.File.CreateText(ScriptPath)
-            ScriptFile.Write(TmpSrting)
+            ScriptFile.Write(BcdCommand)
             ScriptFile.Close()
         Catch ex As Exception
             WriteToLog("Error creating Vista boot settings script: " & ex.ToString)
