@@ -88,8 +88,7 @@ Public Class HexIt
             count = Math.Min(record, size - i * record)
             ConvertBufferToHex = String.Format("{0}{1}{2}{3}", ":", Format(count, "X2"), ConvertToString(offset), "00")
             For j = 0 To count - 1
-                ' This 16 must match record.
-                b = buffer(i * 16 + j)
+                b = buffer(i * record + j)
                 ConvertBufferToHex = ConvertBufferToHex & Format(b, "X2")
             Next
             ConvertBufferToHex = ConvertBufferToHex & GetChecksum(ConvertBufferToHex)
