@@ -193,7 +193,7 @@ Partial Public Class HexEditor
         End Try
 
         Try
-            Myrow = CType(MyC.Row, UltraGridRow)
+            Myrow = MyC.Row
         Catch ex As Exception
             e.Cancel = True
             Exit Sub

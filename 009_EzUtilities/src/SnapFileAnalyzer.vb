@@ -136,11 +136,11 @@ Public Class SnapFileAnalyzer
     Private Sub ugrSnapData_Openning(ByVal sender As Object, ByVal e As CancelEventArgs)
         Dim typGrid As Type = sender.GetType()
 
-        Dim loc As Point = CType(ugrSnapData, Control).PointToClient(System.Windows.Forms.Control.MousePosition)
+        Dim loc As Point = ugrSnapData.PointToClient(System.Windows.Forms.Control.MousePosition)
 
         ' Start at gr.DisplayLayout.UIElement and get
         ' the element that was clicked
-        Dim uie As Infragistics.Win.UltraWinGrid.UltraGridUIElement = CType(ugrSnapData.DisplayLayout.UIElement, Infragistics.Win.UltraWinGrid.UltraGridUIElement)
+        Dim uie As Infragistics.Win.UltraWinGrid.UltraGridUIElement = ugrSnapData.DisplayLayout.UIElement
         Dim elem As Infragistics.Win.UIElement = uie.ElementFromPoint(New System.Drawing.Point(loc.X, loc.Y))
 
         Dim cell As Infragistics.Win.UltraWinGrid.UltraGridCell

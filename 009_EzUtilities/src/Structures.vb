@@ -27,7 +27,7 @@ Public Class Structures
             _Row("Name") = item
             _Row("Offset") = Hex(Offset)
             ' The size is divided by 8, so a returned 12 shows as 1.5.
-            _Row("Size") = CDbl(Size / 8)
+            _Row("Size") = Size / 8
 
         Next
         Me.Show()
