@@ -29,9 +29,9 @@ Public Class Statistics
         If failedFiles.Count > 0 Then
             Windows.Forms.MessageBox.Show("The following statistics files could not be read:" & Environment.NewLine & String.Join(Environment.NewLine, failedFiles.ToArray()))
         End If
-        For Each MYell As LogsWizard.WebServices.EzBackupUsers.Statistic In Users
-            If Not MYell.UserId = "" Then
-                CBUserID.Items.Add(MYell.UserId)
+        For Each User As LogsWizard.WebServices.EzBackupUsers.Statistic In Users
+            If Not User.UserId = "" Then
+                CBUserID.Items.Add(User.UserId)
             End If
         Next
         If CBUserID.Items.Count > 0 Then
@@ -65,9 +65,9 @@ Public Class Statistics
             End Try
 
         Next
-        For Each MYell As LogsWizard.WebServices.EzBackupUsers.Statistic In Users
-            If Not MYell.UserId = "" Then
-                CBUserID.Items.Add(MYell.UserId)
+        For Each User As LogsWizard.WebServices.EzBackupUsers.Statistic In Users
+            If Not User.UserId = "" Then
+                CBUserID.Items.Add(User.UserId)
             End If
         Next
         If CBUserID.Items.Count > 0 Then
@@ -81,8 +81,8 @@ Public Class Statistics
         TBEmail.Text = Users(CBUserID.SelectedIndex).UserEmail
         TBUserName.Text = Users(CBUserID.SelectedIndex).UserName
         TBIntilizationTime.Text = Users(CBUserID.SelectedIndex).InstallTime
-        For Each MYell As LogsWizard.WebServices.EzBackupUsers.Detail In Users(CBUserID.SelectedIndex).Details
-            CBStatisticDate.Items.Add(MYell.Time)
+        For Each MyDetail As LogsWizard.WebServices.EzBackupUsers.Detail In Users(CBUserID.SelectedIndex).Details
+            CBStatisticDate.Items.Add(MyDetail.Time)
         Next
         If CBStatisticDate.Items.Count > 0 Then
             CBStatisticDate.Enabled = True
@@ -96,16 +96,16 @@ Public Class Statistics
 
     Private Sub CBStatisticDate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBStatisticDate.SelectedIndexChanged
         UDSStatistics.Rows.Clear()
-        For Each MYell As LogsWizard.WebServices.EzBackupUsers.Detail In Users(CBUserID.SelectedIndex).Details
+        For Each MyDetail As LogsWizard.WebServices.EzBackupUsers.Detail In Users(CBUserID.SelectedIndex).Details
             Try
                 Dim Newrow As Infragistics.Win.UltraWinDataSource.UltraDataRow = Nothing
 
                 Newrow = UDSStatistics.Rows.Add()
-                Newrow("Time") = MYell.Time
-                Newrow("Backup Type") = MYell.Type
-                Newrow("Source Drive ID") = MYell.SourceID
-                Newrow("Target Drive ID") = MYell.TargetID
-                Newrow("Count") = MYell.Count
+                Newrow("Time") = MyDetail.Time
+                Newrow("Backup Type") = MyDetail.Type
+                Newrow("Source Drive ID") = MyDetail.SourceID
+                Newrow("Target Drive ID") = MyDetail.TargetID
+                Newrow("Count") = MyDetail.Count
                 Newrow("#") = UDSStatistics.Rows.Count
             Catch ex As Exception
 
