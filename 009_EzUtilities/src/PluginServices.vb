@@ -123,8 +123,8 @@ Class PluginServices
         obj.Initialize(objHost)
        
         Try
-            Dim saveToPDF As Double
-            saveToPDF = obj.EntryPoint(HexEditor)
+            Dim pluginResult As Double
+            pluginResult = obj.EntryPoint(HexEditor)
 
         Catch
 
