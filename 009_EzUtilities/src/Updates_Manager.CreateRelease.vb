@@ -10,10 +10,10 @@ Partial Public Class Updates_Manager
 
         Dim Persentage As String = ""
         Dim CurrentFile As String
-        Dim NextVersionFile As String
+        Dim PreviousVersionFile As String
         Dim CurrentDirectory As String
         Dim CurrentVersionpath As String = CType(UTreeNextFiles.Tag, String)
-        Dim NextVersionpath As String = CType(UTreePriviousFiles.Tag, String)
+        Dim PreviousVersionPath As String = CType(UTreePriviousFiles.Tag, String)
 
         CurrentDirectory = CurrentVersionpath + Persentage
 
@@ -21,17 +21,17 @@ Partial Public Class Updates_Manager
             If ShouldweExcludeThisFile(FilePath) Then Continue For
 
             CurrentFile = FilePath
-            NextVersionFile = FilePath.Replace(CType(UTreeNextFiles.Tag, String), NextVersionpath)
-            If File.Exists(NextVersionFile) Then
-                If Not IsSameVersion(NextVersionFile, CurrentFile) Then
+            PreviousVersionFile = FilePath.Replace(CType(UTreeNextFiles.Tag, String), PreviousVersionPath)
+            If File.Exists(PreviousVersionFile) Then
+                If Not IsSameVersion(PreviousVersionFile, CurrentFile) Then
                     UnMatchedversionFiles.Add(CurrentFile)
                     TBProcess.Text = TBProcess.Text + "Version -> " + CurrentFile + vbCrLf
-                ElseIf Not IsSameProperty(NextVersionFile, CurrentFile, "Last Write") Then
-                    AnyVersionConflict(NextVersionFile, CurrentFile)
+                ElseIf Not IsSameProperty(PreviousVersionFile, CurrentFile, "Last Write") Then
+                    AnyVersionConflict(PreviousVersionFile, CurrentFile)
                     UnMatchedModifiedTimeStampFiles.Add(CurrentFile)
                     TBProcess.Text = TBProcess.Text + "Last Write -> " + CurrentFile + vbCrLf
-                ElseIf Not IsSameProperty(NextVersionFile, CurrentFile, "Size") Then
-                    AnyVersionConflict(NextVersionFile, CurrentFile)
+                ElseIf Not IsSameProperty(PreviousVersionFile, CurrentFile, "Size") Then
+                    AnyVersionConflict(PreviousVersionFile, CurrentFile)
                     UnMatchedSizeFiles.Add(CurrentFile)
                     TBProcess.Text = TBProcess.Text + "Size -> " + CurrentFile + vbCrLf
 
@@ -44,7 +44,7 @@ Partial Public Class Updates_Manager
         Next
 
         For Each RootDirectory As String In Directory.GetDirectories(CurrentVersionpath + "EzBackup 5.0\")
-            GetLisOfAllFilesInCurrrentDirectory(RootDirectory, NextVersionpath)
+            GetLisOfAllFilesInCurrrentDirectory(RootDirectory, PreviousVersionPath)
         Next
 
     End Sub
@@ -55,32 +55,32 @@ Partial Public Class Updates_Manager
             Exit Sub
         End If
 
+        Dim CurrentFile As String
         Dim PreviousFile As String
-        Dim NextFilePath As String
 
         For Each FilePath As String In Directory.GetFiles(folder)
 
             If ShouldweExcludeThisFile(FilePath) Then Continue For
 
-            PreviousFile = FilePath
-            NextFilePath = FilePath.Replace(CType(UTreeNextFiles.Tag, String), PriviousVersionPath)
-            If File.Exists(NextFilePath) Then
-                If Not IsSameVersion(NextFilePath, PreviousFile) Then
-                    UnMatchedversionFiles.Add(PreviousFile)
-                    TBProcess.Text = TBProcess.Text + "Version -> " + PreviousFile + vbCrLf
-                ElseIf Not IsSameProperty(NextFilePath, PreviousFile, "Last Write") Then
-                    AnyVersionConflict(NextFilePath, PreviousFile)
-                    UnMatchedModifiedTimeStampFiles.Add(PreviousFile)
-                    TBProcess.Text = TBProcess.Text + "Last Write -> " + PreviousFile + vbCrLf
-                ElseIf Not IsSameProperty(NextFilePath, PreviousFile, "Size") Then
-                    AnyVersionConflict(NextFilePath, PreviousFile)
-                    UnMatchedSizeFiles.Add(PreviousFile)
-                    TBProcess.Text = TBProcess.Text + "Size -> " + PreviousFile + vbCrLf
+            CurrentFile = FilePath
+            PreviousFile = FilePath.Replace(CType(UTreeNextFiles.Tag, String), PriviousVersionPath)
+            If File.Exists(PreviousFile) Then
+                If Not IsSameVersion(PreviousFile, CurrentFile) Then
+                    UnMatchedversionFiles.Add(CurrentFile)
+                    TBProcess.Text = TBProcess.Text + "Version -> " + CurrentFile + vbCrLf
+                ElseIf Not IsSameProperty(PreviousFile, CurrentFile, "Last Write") Then
+                    AnyVersionConflict(PreviousFile, CurrentFile)
+                    UnMatchedModifiedTimeStampFiles.Add(CurrentFile)
+                    TBProcess.Text = TBProcess.Text + "Last Write -> " + CurrentFile + vbCrLf
+                ElseIf Not IsSameProperty(PreviousFile, CurrentFile, "Size") Then
+                    AnyVersionConflict(PreviousFile, CurrentFile)
+                    UnMatchedSizeFiles.Add(CurrentFile)
+                    TBProcess.Text = TBProcess.Text + "Size -> " + CurrentFile + vbCrLf
 
                 End If
             Else
-                PriviousVersionMissingFiles.Add(PreviousFile)
-                TBProcess.Text = TBProcess.Text + "Privious -> Missing File -> " + PreviousFile + vbCrLf
+                PriviousVersionMissingFiles.Add(CurrentFile)
+                TBProcess.Text = TBProcess.Text + "Privious -> Missing File -> " + CurrentFile + vbCrLf
 
             End If
 
