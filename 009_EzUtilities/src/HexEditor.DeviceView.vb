@@ -537,14 +537,14 @@ Partial Public Class HexEditor
         If SelectedIteam.ToString.ToLower.Contains("report file:") Then
 
             Dim ReportFile = SelectedIteam.ToString
-            Dim Array As String()
-            Array = ReportFile.Split(vbTab)
+            Dim Fields As String()
+            Fields = ReportFile.Split(vbTab)
 
-            If Array(1) Is Nothing Then
+            If Fields(1) Is Nothing Then
                 Exit Sub
             End If
             Dim proc As Process = New Process()
-            Process.Start("notepad.exe", Array(1))
+            Process.Start("notepad.exe", Fields(1))
 
         End If
 

@@ -241,9 +241,9 @@ Partial Public Class HexEditor
                 ' The list is cleared before the delete. If the delete fails, the error is
                 ' shown and the list stays empty while the file remains.
                 LBBookMarks.Items.Clear()
-                Dim str2 As String = String.Format("{0}{1}", SOLROTIA.DataType.GlobalFunctions.GetIntallDir("Software\SOLROTIA\HexEditor\"), "HexEdittorBookMarks.dat")
+                Dim BookMarksFile As String = String.Format("{0}{1}", SOLROTIA.DataType.GlobalFunctions.GetIntallDir("Software\SOLROTIA\HexEditor\"), "HexEdittorBookMarks.dat")
                 ' File.Delete does not throw when the file is already absent.
-                File.Delete(str2)
+                File.Delete(BookMarksFile)
                 Dim ugrrow As UltraGridRow
                 Dim ugrcell As UltraGridCell
                 For Each ugrrow In ugrHexEditor.Rows

@@ -111,13 +111,13 @@ Partial Public Class Updates_Manager
         Dim LocalSource As String = ""
         Dim node As Infragistics.Win.UltraWinTree.UltraTreeNode
         Dim nodes As Infragistics.Win.UltraWinTree.UltraTreeNodesCollection
-        Dim old As String
+        Dim FilesPath As String
         NewPath = UTree_Compare_FTP.Tag
         LocalSource = Me.UTree_Compare_Local.Tag
         nodes = UTree_Compare_FTP.Nodes
         For Each node In nodes
-            old = node.Key
-            CollectAllFiles_A(old, NewPath, LocalSource)
+            FilesPath = node.Key
+            CollectAllFiles_A(FilesPath, NewPath, LocalSource)
         Next
         Me.ActivityIndicator.Enabled = False
         Me.BtnCompare.Enabled = True
