@@ -238,9 +238,9 @@ Public Class PassTru
 
         LBInformation.Items.Clear()
 
-        Dim Temp As UInt64
+        Dim TotalSectors64 As UInt64
 
-        Dim Temp32 As UInt32
+        Dim TotalSectors32 As UInt32
         Dim Word As Integer
         Dim Index As Integer
 
@@ -447,8 +447,8 @@ Public Class PassTru
         Index = 120
         ' Words 60-61 form a 32-bit sector count with word 60 as the low half. The four bytes are
         ' passed in ascending address order.
-        Temp32 = ConvertToLong(Buffer(Index), Buffer(Index + 1), Buffer(Index + 2), Buffer(Index + 3))
-        LBInformation.Items.Add(String.Format("Total Sectors {0}{0}{1} (0x{2})", vbTab, Temp32, Hex(Temp32)))
+        TotalSectors32 = ConvertToLong(Buffer(Index), Buffer(Index + 1), Buffer(Index + 2), Buffer(Index + 3))
+        LBInformation.Items.Add(String.Format("Total Sectors {0}{0}{1} (0x{2})", vbTab, TotalSectors32, Hex(TotalSectors32)))
 
         'Word (62)
         'bits (7-0) single word DMA transfer protocol(s)  we only wanted bits 0-2
@@ -629,8 +629,8 @@ Public Class PassTru
         ' Words 100-103 hold the 48-bit sector count as a 64-bit little-endian field. For example,
         ' 976773168 sectors times 512 is 500107862016 bytes, shown as "500.0 GB".
         Index = 200 '// 100d
-        Temp = SOLROTIA.DataType.GlobalModeul.ConvertToULongLong(Buffer(Index), Buffer(Index + 1), Buffer(Index + 2), Buffer(Index + 3), Buffer(Index + 4), Buffer(Index + 5), Buffer(Index + 6), Buffer(Index + 7))
-        LBInformation.Items.Add(String.Format("Total Sectors {0}{0}{1} {2} (0x{3})", vbTab, FormatCapacityAsString(Temp * 512), Temp, Hex(Temp)))
+        TotalSectors64 = SOLROTIA.DataType.GlobalModeul.ConvertToULongLong(Buffer(Index), Buffer(Index + 1), Buffer(Index + 2), Buffer(Index + 3), Buffer(Index + 4), Buffer(Index + 5), Buffer(Index + 6), Buffer(Index + 7))
+        LBInformation.Items.Add(String.Format("Total Sectors {0}{0}{1} {2} (0x{3})", vbTab, FormatCapacityAsString(TotalSectors64 * 512), TotalSectors64, Hex(TotalSectors64)))
 
         Index = 188
         Word = Buffer(Index)

@@ -446,28 +446,28 @@ Public Class SnapFileAnalyzer
         TotalBytes = TotalBytes + Snapcatalog.Header.Reserved.Length
         Snapcatalog.Header.EndSignatute = EzSnap.ReadUInt16
         TotalBytes = TotalBytes + 2
-        Dim Temp As WriteAttempt
+        Dim Attempt As WriteAttempt
 
         For s As Integer = 1 To Convert.ToInt32(Snapcatalog.Header.TotalRecords)
-            Temp = Nothing
-            Temp.Type = EzSnap.ReadByte
-            Temp.CrossingBAT = EzSnap.ReadByte
-            Temp.ValidRecord = EzSnap.ReadByte
-            Temp.Threshold = EzSnap.ReadByte
-            Temp.LBA = EzSnap.ReadUInt64
-            Temp.Blocks = EzSnap.ReadUInt32
-            Temp.BATPointer = EzSnap.ReadUInt32
-            Temp.FilePosition = EzSnap.ReadUInt32
-            Temp.BitmapBlockPosition = EzSnap.ReadUInt32
-            Temp.NewBlocks = EzSnap.ReadUInt32
-            Temp.SkippedBlocks = EzSnap.ReadUInt32
-            Temp.Status = EzSnap.ReadUInt32
-            Temp.CurrentBAT = EzSnap.ReadUInt32
-            Temp.DifferedBAT = EzSnap.ReadUInt32
-            Temp.ThresholdLBA = EzSnap.ReadUInt64
-            Temp.SnapFileOffset = EzSnap.ReadUInt64
-            Temp.DataBuffer = EzSnap.ReadUInt32
-            Snapcatalog.WriteAttempt.Add(Temp)
+            Attempt = Nothing
+            Attempt.Type = EzSnap.ReadByte
+            Attempt.CrossingBAT = EzSnap.ReadByte
+            Attempt.ValidRecord = EzSnap.ReadByte
+            Attempt.Threshold = EzSnap.ReadByte
+            Attempt.LBA = EzSnap.ReadUInt64
+            Attempt.Blocks = EzSnap.ReadUInt32
+            Attempt.BATPointer = EzSnap.ReadUInt32
+            Attempt.FilePosition = EzSnap.ReadUInt32
+            Attempt.BitmapBlockPosition = EzSnap.ReadUInt32
+            Attempt.NewBlocks = EzSnap.ReadUInt32
+            Attempt.SkippedBlocks = EzSnap.ReadUInt32
+            Attempt.Status = EzSnap.ReadUInt32
+            Attempt.CurrentBAT = EzSnap.ReadUInt32
+            Attempt.DifferedBAT = EzSnap.ReadUInt32
+            Attempt.ThresholdLBA = EzSnap.ReadUInt64
+            Attempt.SnapFileOffset = EzSnap.ReadUInt64
+            Attempt.DataBuffer = EzSnap.ReadUInt32
+            Snapcatalog.WriteAttempt.Add(Attempt)
         Next
 
         Finally
