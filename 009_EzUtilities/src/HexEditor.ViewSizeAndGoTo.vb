@@ -115,7 +115,7 @@ Partial Public Class HexEditor
     End Sub
     Private Sub UBGoToAdrress_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UBGoToAdrress.Click
         Dim AddressOffset As ULong = CULng(NudGoToAdrressNumber.Value)
-        Dim Offsetx As String
+        Dim OffsetText As String
         ' The mode is keyed by the group box caption, so these strings must match the captions set
         ' elsewhere character for character; any other caption, such as the one FindString sets,
         ' makes this click do nothing.
@@ -139,15 +139,15 @@ Partial Public Class HexEditor
                 ' The text must be built exactly as the grid's Offset column shows it, because
                 ' HighLightSelectedOffset matches by string. For 5120 the decimal form is
                 ' "0000005120" and the hex form "0x0000001400".
-                Offsetx = ""
+                OffsetText = ""
                 Select Case ViewInfo.OffsetDisplayMode
                     Case SOLROTIA.DataType.DataTypes.DisplayType.Offset_as_Decimal
-                        Offsetx = Format(AddressOffset, "000000000#")
+                        OffsetText = Format(AddressOffset, "000000000#")
                     Case SOLROTIA.DataType.DataTypes.DisplayType.Offset_as_Hex
-                        Offsetx = String.Format("0x{0}", Format(AddressOffset, "X10"))
+                        OffsetText = String.Format("0x{0}", Format(AddressOffset, "X10"))
                 End Select
                 ' Only an address equal to the start offset of a row finds a row to mark.
-                Me.HighLightSelectedOffset(Offsetx)
+                Me.HighLightSelectedOffset(OffsetText)
             Case "Serach Value"
 
                 ' The reset runs first so marks from an earlier search do not stay. Only cells
