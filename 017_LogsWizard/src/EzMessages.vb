@@ -118,31 +118,31 @@ Public Class EzMessages
         SOLROTIA.DataType.GlobalFunctions.LaunchURL(target.AbsoluteUri)
     End Sub
     Public Function IsInternetConnectionAvailable() As Boolean
-        Dim HttpWebRequest1 As System.Net.WebRequest
-        Dim HttpWebResponse1 As System.Net.WebResponse
+        Dim request As System.Net.WebRequest
+        Dim response As System.Net.WebResponse
         'This URL can be changed to your company's home page
         Dim uri As Uri = New Uri("http://www.google.com/")
         'HttpWebRequest
-        HttpWebRequest1 = System.Net.WebRequest.Create(uri)
+        request = System.Net.WebRequest.Create(uri)
         'set 4 sec timeout
-        HttpWebRequest1.Timeout = 4000
+        request.Timeout = 4000
         ' Any exception, including the 4 second timeout, counts as no connection. The click
         ' handler waits up to that long.
         Try
             'HttpWebResponse
-            HttpWebResponse1 = HttpWebRequest1.GetResponse()
+            response = request.GetResponse()
 
             'Close
-            HttpWebResponse1.Close()
-            'Set HttpWebRequest1 to nothing
-            HttpWebRequest1 = Nothing
+            response.Close()
+            'Set request to nothing
+            request = Nothing
 
             'Return True for established connection
             Return True
 
         Catch e As Exception
-            'Set HttpWebRequest1 to nothing
-            HttpWebRequest1 = Nothing
+            'Set request to nothing
+            request = Nothing
 
             'Return False for No Internet connection
             Return False
