@@ -321,7 +321,7 @@ Public Class LogSupportManager
 
 
         Try
-            Dim ws_1 As New LogsWizard.WebServices.EzSupport.Support
+            Dim supportService As New LogsWizard.WebServices.EzSupport.Support
 
             Dim sp As New LogsWizard.WebServices.EzSupport.UserInfo()
             sp.Process = "Logs"
@@ -340,8 +340,8 @@ Public Class LogSupportManager
             sp.From = String.Format("{0} Log Support", logSupportPackage.ProductName)
             ' The call returns True on success. False is turned into an exception so the Catch
             ' below reports it.
-            Dim Err = ws_1.SendNotifyEmailToSOLROTIA(sp)
-            If Not Err Then
+            Dim sent = supportService.SendNotifyEmailToSOLROTIA(sp)
+            If Not sent Then
                 Throw New System.Exception(AppName & " was unable to send the application logs to SOLROTIA. Please try again later or contact SOLROTIA.")
             End If
         Catch ex As Exception
