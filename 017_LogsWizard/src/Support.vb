@@ -48,7 +48,7 @@ Public Class Support
 #Region "Send EzBackup Logs"
     Public Sub SendEzBackupLogs()
         If IsInternetConnectionAvailable() = False Then
-            MsgBox("This feature requires an internet connection", 0, "Send Logs to Support...")
+            MsgBox("This feature requires an internet connection", MsgBoxStyle.OkOnly, "Send Logs to Support...")
             Me.Close()
             Exit Sub
         End If
@@ -356,7 +356,7 @@ Public Class Support
     End Sub
     Private Function SendLogPackage() As Boolean
         Dim Resualt As DialogResult = MsgBox(String.Format("{0} needs to collect a small amount of system information, {1}such as the size of your drives, your version of Windows, etc. {1} No personal information will be collected. Do you wish to proceed?", ApplicationName, vbNewLine) _
-           & Environment.NewLine & Environment.NewLine & "If you select No, your logs will not be sent to SOLROTIA.", 4, "")
+           & Environment.NewLine & Environment.NewLine & "If you select No, your logs will not be sent to SOLROTIA.", MsgBoxStyle.YesNo, "")
         PanelCollectingData.BringToFront()
         Dim NewUserInfo As New UserInfo
         _LogSupportManager = New LogSupportManager
