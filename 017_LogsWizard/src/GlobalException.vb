@@ -107,7 +107,6 @@ Public Class GlobalException
         Dim EzSuppotFile As String = AppPath & Me.Request_Application
         Dim assm As Assembly
 
-        Dim exe As String = ""
         If IO.File.Exists(EzSuppotFile) Then
             assm = Assembly.LoadFrom(AppPath & Me.Request_Application)
             EzSupport.EzBackupAssembly = assm.GetName().Version.ToString()

@@ -309,9 +309,8 @@ Public Class LogSupportManager
     ''' </summary>
     Private Sub SendLogSupportPackage(logSupportPackage As LogSupportPackage, zipFileName As String)
         Dim supp As New Support
-        Dim ftpResultFile, remoteFile As String
+        Dim remoteFile As String
 
-        ftpResultFile = ""
         remoteFile = ""
         ' Upload path and notification attachment path must name the same product folder and zip
         ' file name. This one uses backslashes, the attachment uses forward slashes under

@@ -92,13 +92,13 @@ Public Class Support
         If txtFirstName.Text = "" OrElse txtLastName.Text = "" OrElse txtPhoneNumber.Text = "" OrElse _
             txtEmailAddress.Text = "" Then
 
-            Dim Result As DialogResult = MsgBox("Please make sure to fill all required fields ")
+            MsgBox("Please make sure to fill all required fields ")
             Exit Sub
         End If
         If txtFirstName.Text = " " OrElse txtLastName.Text = " " OrElse txtPhoneNumber.Text = " " OrElse _
              txtEmailAddress.Text = " " Then
 
-            Dim Result As DialogResult = MsgBox("Please make sure to fill all required fields ")
+            MsgBox("Please make sure to fill all required fields ")
             Exit Sub
         End If
         Dim _TimerProgress As New Timer
@@ -251,9 +251,7 @@ Public Class Support
     Public Function GetComponenetVersions() As String
         Dim AppPathAndExe As String = AppPath & ExeApplication
 
-        Dim ModulesVersion As New List(Of GlobalModeul.ModuleVersion)
         Dim LogHostInfo As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(AppPathAndExe)
-        Dim Biult As String = ""
 
         Dim asmToCheck As Reflection.Assembly = Reflection.Assembly.LoadFrom(AppPathAndExe)
         Dim asmVer As String = LogHostInfo.FileVersion
@@ -506,9 +504,7 @@ Public Class Support
         Dim s As String = e.Argument.ToString
         Dim arr As String() = s.Split("@")
         Dim objFTP As New EnterpriseDT.Net.Ftp.FTPConnection
-        Dim oFtp As New EnterpriseDT.Net.Ftp.FTPConnection
         objFTP = GetFtpConnection()
-        oFtp = objFTP
         Try
             objFTP.UploadFile(arr(0), arr(1))
 
