@@ -255,7 +255,6 @@ Namespace Infragistics.Win.Misc
         End Sub
     End Class
 
-    ''' <summary>Shows a control as a pop-up.</summary>
     ''' <summary>Shows its PopupControl at the mouse pointer, inside the control's parent, until Close.</summary>
     Public Class UltraPopupControlContainer
         Inherits Component
