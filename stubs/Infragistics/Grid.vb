@@ -642,11 +642,11 @@ Namespace Infragistics.Win.UltraWinGrid
         Private _cellAppearance As AppearanceBase
         Private _hidden As Boolean
         Private _activation As Activation
-        Friend Index_ As Integer
+        Friend ScreenIndex As Integer
         ' A row of a child band (an UltraDataRow's child rows): its band, its place among its siblings and
-        ' its depth; it shows indented under its parent (Index_ is its place on screen).
+        ' its depth; it shows indented under its parent (ScreenIndex is its place on screen).
         Friend BandOf As UltraGridBand
-        Friend Sibling_ As Integer = -1
+        Friend SiblingIndex As Integer = -1
         Friend Depth As Integer
 
         Friend Sub New(grid As UltraGrid, listObject As Object)
@@ -663,7 +663,7 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Public ReadOnly Property Index As Integer
             Get
-                Return If(Sibling_ < 0, Index_, Sibling_)
+                Return If(SiblingIndex < 0, ScreenIndex, SiblingIndex)
             End Get
         End Property
 
@@ -735,10 +735,10 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Public Property Selected As Boolean
             Get
-                Return Index_ >= 0 AndAlso Index_ < Grid.BaseRows.Count AndAlso Grid.BaseRows(Index_).Selected
+                Return ScreenIndex >= 0 AndAlso ScreenIndex < Grid.BaseRows.Count AndAlso Grid.BaseRows(ScreenIndex).Selected
             End Get
             Set(value As Boolean)
-                If Index_ >= 0 AndAlso Index_ < Grid.BaseRows.Count Then Grid.BaseRows(Index_).Selected = value
+                If ScreenIndex >= 0 AndAlso ScreenIndex < Grid.BaseRows.Count Then Grid.BaseRows(ScreenIndex).Selected = value
             End Set
         End Property
 
@@ -1081,7 +1081,7 @@ Namespace Infragistics.Win.UltraWinGrid
             Dim src As IList = SourceList()
             If e.ListChangedType = ListChangedType.ItemAdded AndAlso _rowList IsNot Nothing AndAlso e.NewIndex = _rowList.Count AndAlso src.Count = _rowList.Count + 1 Then
                 ' A row added at the end: the grid grows by one row.
-                Dim r As New UltraGridRow(Me, src(e.NewIndex)) With {.Index_ = e.NewIndex}
+                Dim r As New UltraGridRow(Me, src(e.NewIndex)) With {.ScreenIndex = e.NewIndex}
                 _rowList.Add(r)
                 If r.ListObject IsNot Nothing Then _rowOf(r.ListObject) = r
                 If MyBase.Columns.Count > 0 Then MyBase.RowCount = _rowList.Count
@@ -1108,8 +1108,8 @@ Namespace Infragistics.Win.UltraWinGrid
                         Dim o As Object = src(i)
                         Dim r As UltraGridRow = Nothing
                         If o Is Nothing OrElse Not _rowOf.TryGetValue(o, r) Then r = New UltraGridRow(Me, o)
-                        r.Index_ = list.Count
-                        r.Sibling_ = i
+                        r.ScreenIndex = list.Count
+                        r.SiblingIndex = i
                         list.Add(r)
                         If o IsNot Nothing Then seen(o) = r
                         AddChildRows(list, seen, r)
@@ -1145,9 +1145,9 @@ Namespace Infragistics.Win.UltraWinGrid
                     Dim r As UltraGridRow = Nothing
                     If Not _rowOf.TryGetValue(rows(i), r) Then r = New UltraGridRow(Me, rows(i))
                     r.BandOf = band
-                    r.Sibling_ = i
+                    r.SiblingIndex = i
                     r.Depth = parent.Depth + 1
-                    r.Index_ = list.Count
+                    r.ScreenIndex = list.Count
                     list.Add(r)
                     seen(rows(i)) = r
                     AddChildRows(list, seen, r)
@@ -1295,9 +1295,9 @@ Namespace Infragistics.Win.UltraWinGrid
         End Sub
 
         Friend Sub SyncRowState(r As UltraGridRow)
-            If r.Index_ < 0 OrElse r.Index_ >= MyBase.Rows.Count Then Return
-            Dim dr As DataGridViewRow = MyBase.Rows(r.Index_)
-            If CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = r.Index_ AndAlso r.Hidden Then CurrentCell = Nothing
+            If r.ScreenIndex < 0 OrElse r.ScreenIndex >= MyBase.Rows.Count Then Return
+            Dim dr As DataGridViewRow = MyBase.Rows(r.ScreenIndex)
+            If CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = r.ScreenIndex AndAlso r.Hidden Then CurrentCell = Nothing
             dr.Visible = Not r.Hidden
             dr.ReadOnly = (r.Activation <> Activation.AllowEdit)
             dr.DefaultCellStyle.ForeColor = If(r.Activation = Activation.Disabled, SystemColors.GrayText, Color.Empty)
@@ -1344,7 +1344,7 @@ Namespace Infragistics.Win.UltraWinGrid
         End Sub
 
         Friend Function GridCell(cell As UltraGridCell) As DataGridViewCell
-            Dim ri As Integer = cell.Row.Index_
+            Dim ri As Integer = cell.Row.ScreenIndex
             If ri < 0 OrElse ri >= MyBase.Rows.Count Then Return Nothing
             If cell.Row.Depth > 0 Then
                 Dim p As Integer = ChildColumns(cell.Row).IndexOf(cell.Column)
@@ -1432,9 +1432,9 @@ Namespace Infragistics.Win.UltraWinGrid
             Set(value As UltraGridRow)
                 If value Is Nothing Then
                     CurrentCell = Nothing
-                ElseIf value.Index_ < MyBase.Rows.Count Then
+                ElseIf value.ScreenIndex < MyBase.Rows.Count Then
                     Dim col As DataGridViewColumn = MyBase.Columns.Cast(Of DataGridViewColumn)().Where(Function(x) x.Visible).OrderBy(Function(x) x.DisplayIndex).FirstOrDefault()
-                    If col IsNot Nothing Then CurrentCell = Me(col.Index, value.Index_)
+                    If col IsNot Nothing Then CurrentCell = Me(col.Index, value.ScreenIndex)
                 End If
             End Set
         End Property
@@ -1558,7 +1558,7 @@ Namespace Infragistics.Win.UltraWinGrid
         ''' <summary>With ShowEmptyRows, the area below the rows holds empty rows: the empty row (Index -1) at a
         ''' hit there, Nothing elsewhere.</summary>
         Private Function EmptyRowAt(hit As HitTestInfo) As UltraGridRow
-            If DisplayLayout.EmptyRowSettings.ShowEmptyRows AndAlso hit.Type = DataGridViewHitTestType.None Then Return New UltraGridRow(Me, Nothing) With {.Index_ = -1}
+            If DisplayLayout.EmptyRowSettings.ShowEmptyRows AndAlso hit.Type = DataGridViewHitTestType.None Then Return New UltraGridRow(Me, Nothing) With {.ScreenIndex = -1}
             Return Nothing
         End Function
 
