@@ -1917,25 +1917,25 @@ Namespace Utilities
             Private Shared Function GetSystemTypeString(ByVal systemType As Byte) As String
 
                 Select Case systemType
-                    Case 1
+                    Case PartitionsType._FAT12
                         Return "FAT12"
 
-                    Case 4
+                    Case PartitionsType._FAT16
                         Return "FAT16"
 
-                    Case 6
+                    Case PartitionsType._UnFormated
                         Return "Unformatted"
 
-                    Case 14
+                    Case PartitionsType._FAT16_B
                         Return "FAT16"
 
-                    Case 7
+                    Case PartitionsType.NTFS
                         Return "NTFS"
 
-                    Case 11
+                    Case PartitionsType.FAT32
                         Return "FAT32"
 
-                    Case 12
+                    Case PartitionsType._FAT32_A
                         Return "FAT32"
 
                     Case 219
