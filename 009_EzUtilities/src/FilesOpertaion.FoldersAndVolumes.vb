@@ -240,7 +240,6 @@ Partial Public Class FilesOpertaion
         ' DisposePath is the source's parent path with its trailing separator. For example,
         ' "D:\Data\Photos" gives folder "Photos" and DisposePath "D:\Data\".
         Dim DisposePath As String = SourceFolder.Substring(0, SourceFolder.Length - folder.Length)
-        Dim duplicateStatus As Integer
         Dim SourceFile As String
         Dim TargetFile As String
         Dim subFolders() As String
@@ -255,12 +254,7 @@ Partial Public Class FilesOpertaion
             ' DisposePath in the path, not just the leading one.
             TargetFile = file.Replace(DisposePath, TargetFolder.Substring(0, 3))
             Directory.CreateDirectory(Path.GetDirectoryName(TargetFile))
-            duplicateStatus = DuplicateFile(SourceFile, TargetFile, AddressOf FileDuplication_Progress)
-            If duplicateStatus = 38 Then
-                System.IO.File.Copy(SourceFile, TargetFile, True)
-            ElseIf duplicateStatus <> 0 Then
-                MsgBox("Error Duplicating -> " & SourceFile & " -> " & duplicateStatus)
-            End If
+            DuplicateFolderFile(SourceFile, TargetFile)
         Next
         subFolders = Directory.GetDirectories(SourceFolder)
         For Each folder In subFolders
@@ -278,7 +272,6 @@ Partial Public Class FilesOpertaion
         ' TargetFolder, and is created before its files are copied.
         Dim currentfolder As String = SourceFolder.Replace(DisposePath, TargetFolder.Substring(0, 3))
         If Not Directory.Exists(currentfolder) Then Directory.CreateDirectory(currentfolder)
-        Dim duplicateStatus As Integer
         Dim SourceFile As String
         Dim TargetFile As String
         Dim subFolders() As String
@@ -288,12 +281,7 @@ Partial Public Class FilesOpertaion
             SourceFile = file
             TargetFile = file.Replace(DisposePath, TargetFolder.Substring(0, 3))
             Directory.CreateDirectory(Path.GetDirectoryName(TargetFile))
-            duplicateStatus = DuplicateFile(SourceFile, TargetFile, AddressOf FileDuplication_Progress)
-            If duplicateStatus = 38 Then
-                System.IO.File.Copy(SourceFile, TargetFile, True)
-            ElseIf duplicateStatus <> 0 Then
-                MsgBox("Error Duplicating -> " & SourceFile & " -> " & duplicateStatus)
-            End If
+            DuplicateFolderFile(SourceFile, TargetFile)
         Next
         subFolders = Directory.GetDirectories(SourceFolder)
         For Each folder As String In subFolders
@@ -301,6 +289,18 @@ Partial Public Class FilesOpertaion
 
         Next
 
+    End Sub
+    ''' <summary>
+    ''' Copies one file of a folder duplication through the engine. Status 38 falls back to a
+    ''' plain copy; any other non-zero status is shown.
+    ''' </summary>
+    Private Sub DuplicateFolderFile(ByVal SourceFile As String, ByVal TargetFile As String)
+        Dim duplicateStatus As Integer = DuplicateFile(SourceFile, TargetFile, AddressOf FileDuplication_Progress)
+        If duplicateStatus = 38 Then
+            System.IO.File.Copy(SourceFile, TargetFile, True)
+        ElseIf duplicateStatus <> 0 Then
+            MsgBox("Error Duplicating -> " & SourceFile & " -> " & duplicateStatus)
+        End If
     End Sub
 
     Private Sub FileToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstItemToLoad.Click
