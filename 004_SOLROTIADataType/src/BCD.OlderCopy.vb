@@ -70,7 +70,7 @@ Public Class BCD
                 If Volume <> String.Empty Then
                     If IO.File.Exists(Volume & "boot\bcd") Then
                         'Read The BCD into an array
-                        ReadBCDFile(Volume, SOLROTIA.DataType.GlobalModeul.AppPath & "SourceBcdData.txt", True)
+                        ReadBCDFile(Volume, SOLROTIA.DataType.GlobalModeul.AppPath & "SourceBcdData.txt")
                         ' ReadBCDFile does not check what bcdedit wrote, so the presence of the
                         ' dump file is the only sign that it ran.
                         If IO.File.Exists(SOLROTIA.DataType.GlobalModeul.AppPath & "SourceBcdData.txt") = True Then

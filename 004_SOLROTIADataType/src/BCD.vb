@@ -97,11 +97,10 @@ Public Class BCD
         Try
             For Each destinationVolume In TargetDrive.Volumes
                 If destinationVolume <> String.Empty AndAlso System.IO.File.Exists(destinationVolume & "boot\bcd") = True Then
-                    ' With Master set, the running system's store is enumerated, not the store
-                    ' on destinationVolume. Each volume holding boot\bcd repeats the read, and
-                    ' its entries are appended after the earlier ones because ObjectIdx is not
+                    ' The store on destinationVolume is read. Each volume holding boot\bcd
+                    ' appends its entries after the earlier ones, because ObjectIdx is not
                     ' reset.
-                    ReadBCDFile(destinationVolume, MG.AppPath & "SourceBcdData.txt", True)
+                    ReadBCDFile(destinationVolume, MG.AppPath & "SourceBcdData.txt")
                     If System.IO.File.Exists(MG.AppPath & "SourceBcdData.txt") = True Then
                         dataLine = System.IO.File.OpenText(MG.AppPath & "SourceBcdData.txt")
                         Do While dataLine.Peek <> -1
@@ -619,7 +618,7 @@ Public Class BCD
         End Try
     End Sub
     ''' <summary>
-    ''' A variant that reads each target volume's own store instead of the running system's. It
+    ''' A variant that reads each target volume's own store, as PrepareVistaBootManager does. It
     ''' pairs volumes by position, numbers each response file and reports errors in message
     ''' boxes. It returns 0 when no target volume holds boot\bcd.
     ''' </summary>
