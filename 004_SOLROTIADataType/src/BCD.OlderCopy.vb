@@ -311,7 +311,7 @@ Public Class BCD
                 End If
                 Try
                     'Read The Overwrite BCD info
-                    ReadBCDFile("", "SourceBcdData.txt", True)
+                    ReadBCDFile("", SOLROTIA.DataType.GlobalModeul.AppPath & "SourceBcdData.txt", True)
 
 
                     ' With no dump there is nothing to parse, so the method returns the

@@ -342,7 +342,7 @@ Public Class BCD
             Try
                 ' An empty Store is accepted here because Master uses the form without /store
                 ' and never reads Store.
-                ReadBCDFile("", "SourceBcdData.txt", True)
+                ReadBCDFile("", MG.AppPath & "SourceBcdData.txt", True)
                 If Not System.IO.File.Exists(MG.AppPath & "SourceBcdData.txt") Then
                     Exit Function
                 End If

@@ -304,6 +304,24 @@ Public Class SOLROTIADataTypeTests
         Assert.Equal("disk1.img", disks(1).SymbolicName.Substring(disks(1).SymbolicName.LastIndexOf("#"c) + 1))
     End Sub
 
+    ' On Windows 6.x the running system's store is dumped by a batch file in the current folder
+    ' (Mono cannot run it); the dump must go where the method then reads it, under AppPath.
+    <Fact>
+    Public Sub FixVistaBootManager_DumpsTheStoreIntoTheFileItReads()
+        Dim target As New DiskDrive(1, NewFolder(), "Physical")
+        Directory.CreateDirectory(target.FirstDriveLetter & "boot")
+        File.WriteAllText(target.FirstDriveLetter & "boot/bcd", "")
+        Environment.CurrentDirectory = NewFolder()
+        Dim version As Version = GlobalModeul.windowsVersion
+        GlobalModeul.windowsVersion = New Version(6, 1)
+        Try
+            Call New BCD().FixVistaBootManager(New DiskDrive(0, NewFolder(), "Physical"), target)
+        Finally
+            GlobalModeul.windowsVersion = version
+        End Try
+        Assert.Contains("""" & GlobalModeul.AppPath & "SourceBcdData.txt""", File.ReadAllText("ReadVistaBCDData.bat"))
+    End Sub
+
     <Fact>
     Public Sub ConfigurationCreate_OnImageDisks_SavesAndLoadsBack()
         Dim dir As String = NewDisks({8, 4, "E"}, {8, 4, "F"})
