@@ -1584,7 +1584,7 @@ Public Class DiskDrive
         Try
             For i As Integer = 1 To Current_Configuration.BackupDrive.DeviceLayOut.Units
 
-                If Current_Configuration.SourceDrive.DeviceLayOut.SymbolicName(i - 1).ToLower = DeviceName Then
+                If Current_Configuration.BackupDrive.DeviceLayOut.SymbolicName(i - 1).ToLower = DeviceName Then
                     If IsAConfigurationDriveVolumeChanged(Current_Configuration.BackupDrive.SymbolicName.ToLower) Then
                         DeviceNameStr = Current_Configuration.BackupDrive.SymbolicName
                         Exit For

@@ -304,6 +304,23 @@ Public Class SOLROTIADataTypeTests
         Assert.Equal("disk1.img", disks(1).SymbolicName.Substring(disks(1).SymbolicName.LastIndexOf("#"c) + 1))
     End Sub
 
+    <Fact>
+    Public Sub RemoveVolume_OfTheBackupDrive_RebuildsItsLayout()
+        NewDisks({8, 4, "E"}, {8, 4, "F"})
+        Dim disks() As DiskDrive = DiskDrive.GetDiskDrives(Enums.ProductsType.EzBackup50, True)
+        Dim current As New ConfigurationSetting.CurrentConfigurationInfo With {.IsValid = True,
+            .SourceDrive = disks(0), .BackupDrive = disks(1),
+            .SourceDriveSymbolicName = disks(0).SymbolicName.ToLower, .BackupDriveSymbolicName = disks(1).SymbolicName.ToLower}
+        GlobalModeul.Current_Configuration = current
+        GlobalModeul.SystemDisks.Clear()
+        GlobalModeul.SystemDisks.Add(disks(1)) : GlobalModeul.SystemDisks.Add(disks(0))
+        Dim layout As DeviceLayOut = disks(1).DeviceLayOut
+
+        DiskDrive.RemoveVolume(layout.SymbolicName(0).ToLower)
+        Assert.Equal({disks(0), disks(1)}, GlobalModeul.SystemDisks)
+        Assert.NotSame(layout, disks(1).DeviceLayOut)
+    End Sub
+
     ' On Windows 6.x the running system's store is dumped by a batch file in the current folder
     ' (Mono cannot run it); the dump must go where the method then reads it, under AppPath.
     <Fact>
