@@ -620,7 +620,7 @@ Public Class BCD
     ''' <summary>
     ''' A variant that reads each target volume's own store, as PrepareVistaBootManager does. It
     ''' pairs volumes by position, numbers each response file and reports errors in message
-    ''' boxes. It returns 0 when no target volume holds boot\bcd.
+    ''' boxes. It returns 0 when no target volume holds boot\bcd or no entry was read.
     ''' </summary>
     Public Function PrepareVistaBootManager_A(SourceDrive As DiskDrive, TargetDrive As DiskDrive) As Integer
         Dim BcdStoreIndx As Integer = 0
@@ -745,6 +745,15 @@ Public Class BCD
                 End If
             Next
         Catch ex As Exception
+        End Try
+        ' As in PrepareVistaBootManager, no identifier read leaves StoreObject Nothing, and the
+        ' method ends here.
+        Try
+            If BcdStores(BcdStoreIndx).StoreObject.Length = 0 Then
+                Exit Function
+            End If
+        Catch ex As Exception
+            Exit Function
         End Try
 
         ' Every file in AppPath whose name contains "RestopnseFile" is deleted, so no response

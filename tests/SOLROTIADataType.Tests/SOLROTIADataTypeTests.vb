@@ -339,6 +339,18 @@ Public Class SOLROTIADataTypeTests
         Assert.Contains("""" & GlobalModeul.AppPath & "SourceBcdData.txt""", File.ReadAllText("ReadVistaBCDData.bat"))
     End Sub
 
+    ' A target volume holds boot\bcd but no entry could be read from it (here Mono cannot run the
+    ' dump's batch file): nothing is rewritten, and the copy that called it goes on.
+    <Fact>
+    Public Sub PrepareVistaBootManagerA_WithNoEntryRead_ReturnsWithoutChanges()
+        Dim target As New DiskDrive(1, NewFolder(), "Physical")
+        Directory.CreateDirectory(target.FirstDriveLetter & "boot")
+        File.WriteAllText(target.FirstDriveLetter & "boot/bcd", "")
+        Environment.CurrentDirectory = NewFolder()
+        File.Delete(GlobalModeul.AppPath & "SourceBcdData.txt")
+        Assert.Equal(0, New BCD().PrepareVistaBootManager_A(New DiskDrive(0, NewFolder(), "Physical"), target))
+    End Sub
+
     <Fact>
     Public Sub ConfigurationCreate_OnImageDisks_SavesAndLoadsBack()
         Dim dir As String = NewDisks({8, 4, "E"}, {8, 4, "F"})
