@@ -234,7 +234,8 @@ Partial Public Class DupliDisk5
     ''' <summary>
     ''' Erases the 64 KB sector at MyHexRecord.LiniarAddress in MyHexRecord.FlashAreaType. It then
     ''' polls the erase status every 100 ms, at most 30 times (about 3 s). Returns the command
-    ''' status if the erase request itself fails.
+    ''' status if the erase request itself fails, and Err_FalshSegmetIsnotErased if the erase does
+    ''' not finish in that time.
     ''' </summary>
     Public Function EraseCurrentSector(ByVal Device As Integer)
         Dim Status As Integer
@@ -260,7 +261,7 @@ Partial Public Class DupliDisk5
                 count = count - 1
                 If count = 0 Then
                     MsgBox("erase time out...")
-                    Exit While
+                    Return DD4ErrorCodes.Err_FalshSegmetIsnotErased
                 End If
             End If
         End While
