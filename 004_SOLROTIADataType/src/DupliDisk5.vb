@@ -1393,9 +1393,10 @@ Partial Public Class DupliDisk5
         MsgBox(Msg)
     End Sub
     ''' <summary>
-    ''' Writes the list as NUL-terminated strings from byte 0 of a zeroed 4096-byte image. It sends
-    ''' the image in 8 chunks of 512 to the env area, then repeats chunk 0 with save set to True.
-    ''' The text must fit in 4096 bytes (one byte per character plus one per entry), and every
+    ''' Writes the list as NUL-terminated strings from byte 4 of a zeroed 4096-byte image, after the
+    ''' 4-byte size field that ReadEnvInformation skips. It sends the image in 8 chunks of 512 to
+    ''' the env area, then repeats chunk 0 with save set to True.
+    ''' The text must fit in 4092 bytes (one byte per character plus one per entry), and every
     ''' character must be below 256 for Convert.ToByte.
     ''' </summary>
     Public Sub SaveEnvInformation(ByVal EnvironmentInfo As List(Of String), ByVal startoffset As UInteger)
@@ -1417,7 +1418,7 @@ Partial Public Class DupliDisk5
             buffer(i) = &H0
         Next
 
-        CurrSize = 0
+        CurrSize = 4
         Count = 0
         For Each CurrString In EnvironmentInfo
             Count = Count + 1
@@ -1429,6 +1430,7 @@ Partial Public Class DupliDisk5
             buffer(CurrSize) = 0
             CurrSize = CurrSize + 1
         Next
+        BitConverter.GetBytes(CurrSize - 4).CopyTo(buffer, 0)
 
         pointer = startoffset
 

@@ -116,15 +116,16 @@ Public Class dd5_env
 
         For r As Integer = 0 To buf.Length - 1 : buf(r) = 0 : Next
 
-        ' We need to format the Environment info as NULL terminated
-        ebuf_idx = 0 : envcnt = 0
+        ' We need to format the Environment info as NULL terminated, after the 4-byte length that
+        ' ReadEnvInformation skips
+        ebuf_idx = 4 : envcnt = 0
         For Each s As String In EnvironmentInfo
             envcnt += 1
             Dim c As Char
 
             For msg_cnt As Integer = 0 To s.Length - 1
                 c = Convert.ToChar(s.Substring(msg_cnt, 1))
-                ' Convert.ToByte throws for characters above 255. More than 4096 bytes of entries
+                ' Convert.ToByte throws for characters above 255. More than 4092 bytes of entries
                 ' overruns the buffer.
                 buf(ebuf_idx) = Convert.ToByte(c)
                 ebuf_idx += 1
@@ -133,6 +134,9 @@ Public Class dd5_env
             buf(ebuf_idx) = 0
             ebuf_idx += 1
         Next
+        ' The length of the entries, low byte first as ConvertToLong reads it
+        tmpsize = ebuf_idx - 4
+        BitConverter.GetBytes(tmpsize).CopyTo(buf, 0)
 
         Dim toggle As Boolean = False
         ' Send the Environment information to DD5 memory
