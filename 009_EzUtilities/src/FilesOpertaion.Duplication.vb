@@ -250,9 +250,9 @@ Partial Public Class FilesOpertaion
 
 
 #Region "Duplication"
-    Private WithEvents EzFileCopy As System.ComponentModel.BackgroundWorker
-    Private WithEvents EzDiskCopy As System.ComponentModel.BackgroundWorker
-    Private WithEvents DataMigrationWorker As System.ComponentModel.BackgroundWorker
+    Private WithEvents EzFileCopy As New System.ComponentModel.BackgroundWorker
+    Private WithEvents EzDiskCopy As New System.ComponentModel.BackgroundWorker
+    Private WithEvents DataMigrationWorker As New System.ComponentModel.BackgroundWorker
     Private _fileCopyError As Exception
 
     Private Sub UBStart_VolumeDuplication()

@@ -207,6 +207,46 @@ Public Class ToolsMenuTests
         End Using
     End Sub
 
+    ' Hex editor, File > Duplicate > Volumes > File by File, volume "S:/" to "T:/" (No to formatting T:):
+    ' Start copies every file.
+    <Fact>
+    Public Sub VolumeDuplication_CopiesTheVolume()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "vd" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(root, "S:", "data"))
+        For i As Integer = 1 To 300
+            IO.File.WriteAllText(Path.Combine(root, "S:", "data", i & ".txt"), "file " & i)
+        Next
+        Dim copied = Function() If(Directory.Exists(Path.Combine(root, "T:", "data")), Directory.GetFiles(Path.Combine(root, "T:", "data")).Length, 0)
+        Dim here As String = Directory.GetCurrentDirectory()
+        Directory.SetCurrentDirectory(root)
+        Dim shown As New List(Of String)
+        Try
+            Using files As New EzUtilities.FilesOpertaion, answer As New Timer With {.Interval = 200}
+                files.FileOpertion("Duplicate Volumes (file by file)")
+                CType(T.Friendly(files, "CBSourceVolume"), ComboBox).Text = "S:/"
+                CType(T.Friendly(files, "CBBackupVolume"), ComboBox).Text = "T:/"
+                AddHandler answer.Tick,
+                    Sub()
+                        Dim box = Application.OpenForms.OfType(Of EzMsgBox.frmEzbMsgBox)().LastOrDefault(Function(f) f.Visible)
+                        If box Is Nothing Then Return
+                        Dim text As String = box.Controls.Find("lblMessage", True)(0).Text
+                        Dim press = Sub(b As String) CType(box.Controls.Find(b, True)(0), IButtonControl).PerformClick()
+                        If Not text.StartsWith("Format Volume") Then
+                            shown.Add(text) : press("btnOK")
+                        Else
+                            press("BtnNo")
+                        End If
+                    End Sub
+                answer.Start()
+                Click(files, "UBStartVolume_DuplicateFileByFileHandler")
+            End Using
+        Finally
+            Directory.SetCurrentDirectory(here)
+        End Try
+        Assert.Equal({"Duplication Successfully Completed"}, shown)
+        Assert.Equal(300, copied())
+    End Sub
+
     Private Shared Function SaveSchedule(type As String) As DT.Schedule
         Dim schedule As New DT.Schedule With {.ID = Guid.NewGuid().ToString(), .Valid = True, .IsEnabled = True, .Type = type, .Frequency = "Daily", .NextRun = Now.AddDays(1)}
         Using fs As New FileStream(SOLROTIA.DataType.GlobalModeul.AppPath & "EzBackupScheulesList.dat", FileMode.Create)
