@@ -263,6 +263,7 @@ Partial Public Class FilesOpertaion
         Dim Drive As DiskDrive
 
 
+        _OperationCancelled = False
         CBSourceVolume.Enabled = False
         CBBackupVolume.Enabled = False
 
@@ -318,9 +319,16 @@ Partial Public Class FilesOpertaion
             FileCopyProgressBar.Value = DuplicationProgress
             TBActiviy.Text = FileInProgress
             lblProgressStatus.Text = String.Format("File: {0} Out Of {1}", CurrentFile, totalFileCount)
-            ' The flag is checked only here, between DoEvents calls. Cancelling returns at once
-            ' without the success message and re-enables the volume pickers.
+            ' The flag is checked only here, between DoEvents calls; each Start clears it first.
+            ' Cancelling stops the copy at the next file, waits for the worker to end, clears the
+            ' duplicator's cancel request and returns without the success message, with the volume
+            ' pickers enabled again.
             If _OperationCancelled = True Then
+                FileDuplicator.CancelRequested = True
+                While (EzFileCopy.IsBusy = True)
+                    Application.DoEvents()
+                End While
+                FileDuplicator.CancelRequested = False
                 EzFileCopy.Dispose()
                 CBSourceVolume.Enabled = True
                 CBBackupVolume.Enabled = True

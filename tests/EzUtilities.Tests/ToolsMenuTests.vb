@@ -208,9 +208,10 @@ Public Class ToolsMenuTests
     End Sub
 
     ' Hex editor, File > Duplicate > Volumes > File by File, volume "S:/" to "T:/" (No to formatting T:):
-    ' Start copies every file.
+    ' Cancel, pressed and confirmed at the format question, stops the copy as it begins, with no success
+    ' message; Start again copies every file.
     <Fact>
-    Public Sub VolumeDuplication_CopiesTheVolume()
+    Public Sub VolumeDuplication_CancelStopsTheCopy()
         Dim root As String = Path.Combine(Path.GetTempPath(), "vd" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(root, "S:", "data"))
         For i As Integer = 1 To 300
@@ -220,6 +221,7 @@ Public Class ToolsMenuTests
         Dim here As String = Directory.GetCurrentDirectory()
         Directory.SetCurrentDirectory(root)
         Dim shown As New List(Of String)
+        Dim cancel As Integer = 1 ' 1: Cancel is pressed at the format question, 2: it asks, 0: done
         Try
             Using files As New EzUtilities.FilesOpertaion, answer As New Timer With {.Interval = 200}
                 files.FileOpertion("Duplicate Volumes (file by file)")
@@ -231,13 +233,25 @@ Public Class ToolsMenuTests
                         If box Is Nothing Then Return
                         Dim text As String = box.Controls.Find("lblMessage", True)(0).Text
                         Dim press = Sub(b As String) CType(box.Controls.Find(b, True)(0), IButtonControl).PerformClick()
-                        If Not text.StartsWith("Format Volume") Then
+                        If text.StartsWith("Would you like to cancel") Then
+                            cancel = 0 : press("btnYes")
+                        ElseIf Not text.StartsWith("Format Volume") Then
                             shown.Add(text) : press("btnOK")
-                        Else
+                        ElseIf cancel = 1 Then
+                            cancel = 2 : files.BeginInvoke(Sub() Click(files, "UltraButton1_Click"))
+                        ElseIf cancel = 0 Then
                             press("BtnNo")
                         End If
                     End Sub
                 answer.Start()
+                Click(files, "UBStartVolume_DuplicateFileByFileHandler")
+                Dim worker = CType(T.Friendly(files, "EzFileCopy"), ComponentModel.BackgroundWorker)
+                Dim waited As Stopwatch = Stopwatch.StartNew()
+                While worker.IsBusy AndAlso waited.Elapsed.TotalSeconds < 60
+                    Application.DoEvents()
+                End While
+                Assert.True(copied() < 300, copied() & " files copied after Cancel")
+                Assert.Empty(shown)
                 Click(files, "UBStartVolume_DuplicateFileByFileHandler")
             End Using
         Finally
