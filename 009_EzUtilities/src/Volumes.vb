@@ -161,7 +161,7 @@ Public Class Volumes
         UDSBitMap.Band.Columns.Add("Offset")
         ugrHexEditor.DisplayLayout.Bands(0).Columns("Offset").Header.VisiblePosition = 0
         Dim i As Integer = 0
-        For i = 0 To ViewInfo.MaxColumns
+        For i = 0 To ViewInfo.MaxColumns - 1
             UDSBitMap.Band.Columns.Add(i)
         Next
 
@@ -213,7 +213,7 @@ Public Class Volumes
         UDSBitMap.Band.Columns.Add("Offset")
         ugrHexEditor.DisplayLayout.Bands(0).Columns("Offset").Header.VisiblePosition = 0
         Dim i As Integer = 0
-        For i = 0 To ViewInfo.MaxColumns
+        For i = 0 To ViewInfo.MaxColumns - 1
             UDSBitMap.Band.Columns.Add(i)
         Next
 

@@ -324,4 +324,18 @@ Public Class DiskToolsTests
         Assert.Equal(0, merged(2 * 1048576 + 512))
     End Sub
 
+    ' Hex editor, File > Volumes > Analyze: the bit-map grid holds one byte column per byte of the view size
+    ' picked (8 when it opens, then 16), beside the offset column.
+    <Fact>
+    Public Sub VolumeAnalyze_ShowsOneColumnPerByteOfTheViewSize()
+        NewDisks({16, 8, "E"})
+        Using analyze As New EzUtilities.Volumes
+            analyze.Show()
+            Dim columns = CType(Friendly(analyze, "UDSBitMap"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Band.Columns
+            Assert.Equal(9, columns.Count)
+            CType(Friendly(analyze, "CBViewSize"), ToolStripComboBox).SelectedIndex = 1
+            Assert.Equal(17, columns.Count)
+        End Using
+    End Sub
+
 End Class
