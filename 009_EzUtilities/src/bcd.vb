@@ -111,6 +111,10 @@ Public Class bcd
             WriteToLog("PrepareVistaBootManager->(1) " & ex.Message)
             Return Enums.BcdDataReturnCods.ModifingBcdError
         End Try
+        ' No dump, or one with no identifier line, leaves no store to rewrite, as an empty dump.
+        If BcdStores(0).StoreObject Is Nothing Then
+            Return Enums.BcdDataReturnCods.Failed
+        End If
 
         ' Response files from an earlier run are deleted so that each numbered file holds only
         ' this run's output.

@@ -338,4 +338,14 @@ Public Class DiskToolsTests
         End Using
     End Sub
 
+    ' Boot preparation after a disk copy (PrepareVistaBootManager) on a target whose volume holds no
+    ' boot store: nothing is dumped, and it reports Failed.
+    <Fact>
+    Public Sub BootPreparation_FailsWhenTheTargetHoldsNoStore()
+        Dim dir As String = NewDisks({16, 8, "E"}, {16, 8, "F"})
+        Dim drives = SOLROTIA.DataType.DiskDrive.GetDiskDrives(SOLROTIA.DataType.Enums.ProductsType.All, False)
+        Dim store As New EzUtilities.bcd With {.AppPath = dir}
+        Assert.Equal(SOLROTIA.DataType.Enums.BcdDataReturnCods.Failed, store.PrepareVistaBootManager(drives(0), drives(1)))
+    End Sub
+
 End Class
