@@ -196,11 +196,15 @@ Partial Public Class MainWindow
                     pbProgress.Value = DuplicationProgress
                     TBFileInProgress.Text = FileInProgress
                     lblProgressStatus.Text = String.Format("File: {0} Out Of {1}", CurrentFile, totalFileCount)
-                    ' Cancelling leaves the copy loop. The boot steps are skipped, and the cleanup
-                    ' below still runs.
+                    ' Cancelling waits until the worker has stopped (it checks before each file),
+                    ' then leaves the copy loop. The boot steps are skipped, and the cleanup below
+                    ' still runs.
                     If _OperationCancelled Then
                         EzUtilities.FileDuplicator.CancelRequested = True
                         EzFileCopy.CancelAsync()
+                        While EzFileCopy.IsBusy
+                            Application.DoEvents()
+                        End While
                         EzFileCopy.Dispose()
                         Exit For
                     End If
