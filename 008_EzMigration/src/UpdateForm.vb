@@ -5,6 +5,7 @@ Public Class UpdateForm
     Private _UpdateManager As Manager = New SOLROTIA.Update.Manager
     Private _UpdateVersion As String
     Private _DownloadError As Exception
+    Private _DownloadCancelled As Boolean
     Private ReadOnly CURRENT_VERSION_INFORMATION As String
     Private Const COMPONENT_NAME As String = "lblUpdate"
 
@@ -153,7 +154,13 @@ Public Class UpdateForm
             Application.DoEvents()
         End While
 
-        ' This runs once the worker has stopped, whether the download finished or not.
+        ' This runs once the worker has stopped, whether the download finished or not. A
+        ' download that Cancel stopped only closes the form; one that finished first goes on.
+        If _DownloadCancelled AndAlso _DownloadError IsNot Nothing Then
+            Me.Hide()
+            Me.Close()
+            Return
+        End If
         If _DownloadError IsNot Nothing Then
             WriteToDebug("--> Error downloading update v." & _UpdateVersion & ": " & _DownloadError.ToString())
             WriteToLog("Error downloading update: " & _DownloadError.ToString())
@@ -188,8 +195,13 @@ Public Class UpdateForm
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        ' During the download the manager is told to abort it; the loop in btnInstallUpdates_Click
+        ' closes the form once the worker has stopped.
         If UpdateWorker.IsBusy Then
             UpdateWorker.CancelAsync()
+            _DownloadCancelled = True
+            _UpdateManager.Abort()
+            Return
         End If
         Me.Hide()
         Me.Close()

@@ -287,6 +287,49 @@ Public Class EzMigrationTests
         End Try
     End Sub
 
+    ' Cancel during the download (once its first file is installed) stops it: the form closes once
+    ' the download has stopped, with no error shown, and the files not yet fetched are not installed.
+    <Fact>
+    Public Sub Help_CheckForUpdates_CancelDuringTheDownloadStopsIt()
+        Dim product As String = "EzMigrationTest" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim offered As String = IO.Path.Combine(ServerData, "ftp", product)
+        Dim names() As String = Enumerable.Range(1, 4).Select(Function(i) product & "-" & i & ".txt").ToArray()
+        IO.Directory.CreateDirectory(IO.Path.Combine(offered, "3.1.0.0", "Help"))
+        For Each n As String In names
+            IO.File.WriteAllText(IO.Path.Combine(offered, "3.1.0.0", "Help", n), "new help")
+        Next
+        Call <VersionInformation xmlns="http://updates.example/webservices/EzUpdate"><Product Name=<%= product %> LatestVersion="3.0.0.0">
+                 <Versions><Version Number="3.0.0.0"><Components><Component Name="Help" Version="3.0.0.0"/></Components></Version></Versions>
+             </Product></VersionInformation>.Save(IO.Path.Combine(GlobalModule.ApplicationDataPath, "CurrentVersionInformation.xml"))
+        ' The downloader lists %TEMP%, which Windows always sets.
+        Dim temp As String = Environment.GetEnvironmentVariable("TEMP")
+        Environment.SetEnvironmentVariable("TEMP", IO.Path.GetTempPath())
+        Try
+            Dim w As MainWindow = Start("btnDemo")
+            Inv(w, "btnCheckForUpdates_Click", w, EventArgs.Empty)
+            Dim f As UpdateForm = Application.OpenForms.OfType(Of UpdateForm).First()
+            Using t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       If Not IO.File.Exists(names(0)) Then Return
+                                       t.Stop()
+                                       Ctl(Of Button)(f, "btnCancel").PerformClick()
+                                   End Sub
+                t.Start()
+                Ctl(Of Button)(f, "btnInstallUpdates").PerformClick()
+            End Using
+            Assert.True(f.IsDisposed)
+            Assert.DoesNotContain(Shown, Function(s) s.StartsWith("Error downloading update: "))
+            Assert.DoesNotContain("Updates installed successfully.", Shown)
+            Assert.False(IO.File.Exists(names.Last()))
+        Finally
+            Environment.SetEnvironmentVariable("TEMP", temp)
+            IO.Directory.Delete(offered, True)
+            For Each n As String In names
+                IO.File.Delete(n)
+            Next
+        End Try
+    End Sub
+
     ' Help lists the program and the engine components the EzImage stand-in reports installed.
     <Fact>
     Public Sub Help_ListsTheEngineComponentVersions()
