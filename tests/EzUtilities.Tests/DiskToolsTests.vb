@@ -10,7 +10,7 @@ Public Class DiskToolsTests
 
     ' A folder of image disks, made the working directory so that "X:\" is its folder "X:". Each
     ' disk: (size MB, partition MB or 0, letter or "").
-    Private Shared Function NewDisks(ParamArray disks As Object()()) As String
+    Friend Shared Function NewDisks(ParamArray disks As Object()()) As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "disktools-" & Guid.NewGuid().ToString("N")) & "/"
         Directory.CreateDirectory(dir)
         Environment.SetEnvironmentVariable("EZIMAGE_DISKS", dir)

@@ -360,6 +360,29 @@ Public Class EzUtilitiesTests
         End Using
     End Sub
 
+    ' Updates Wizard, Global File > View and Editors > Modified Files: the global list and a release's
+    ' modified-files list as the wizard writes them load; a file of either holding a Hashtable is
+    ' refused as it is read, with the reader's message.
+    <Fact>
+    Public Sub UpdatesWizard_RefusesListsOfAnotherType()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "upd-" & Guid.NewGuid().ToString("N")) & "/"
+        Directory.CreateDirectory(root & "other")
+        Dim release As New DT.EzUpdatesInfo With {.TotalFiles = 1, .ModifiedFilesList = New List(Of DT.EzFilesVersions) From {New DT.EzFilesVersions With {.Name = "EzBackup.exe", .Version = "5.0.8"}}}
+        Dim history As New DT.UpdateHistory With {.CurrentRelease = 508, .Releases = New List(Of DT.EzUpdatesInfo) From {release}}
+        Using wizard As New EzUtilities.Updates_Manager
+            wizard.Show()
+            Dim handler = Function(name As String) CType(Sub() GetType(EzUtilities.Updates_Manager).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {Nothing, EventArgs.Empty}), Action)
+            GetType(EzUtilities.Updates_Manager).GetMethod("SaveGlobalFilesList", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {root, history})
+            GetType(EzUtilities.Updates_Manager).GetMethod("SaveModifiedFilesListChanges", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, New Object() {root & "ModifiedList.dat", release})
+            Saved(root & "other/GlobalModifiedList.dat", New Hashtable From {{"CurrentRelease", 508}})
+            Saved(root & "other/ModifiedList.dat", New Hashtable From {{"TotalFiles", 1}})
+            Assert.Empty(OpeningFile(root & "GlobalModifiedList.dat", handler("ViewToolStripMenuItem1_Click")))
+            Assert.Equal({"Unexpected type in data file: System.Collections.Hashtable"}, OpeningFile(root & "other/GlobalModifiedList.dat", handler("ViewToolStripMenuItem1_Click")))
+            Assert.Equal({"FileUpdateEditor"}, OpeningFile(root & "ModifiedList.dat", handler("ModifiedFilesToolStripMenuItem_Click")))
+            Assert.Equal({"Unexpected type in data file: System.Collections.Hashtable"}, OpeningFile(root & "other/ModifiedList.dat", handler("ModifiedFilesToolStripMenuItem_Click")))
+        End Using
+    End Sub
+
     ' The Editors menu opens its tools.
     <Theory>
     <InlineData("HexEditorToolStripMenuItem_Click", "HexEditor")>
@@ -429,6 +452,69 @@ Public Class EzUtilitiesTests
         End Using
     End Sub
 
+    ' Writes value to a new file, as the program's data files are written.
+    Private Shared Function Saved(file As String, value As Object) As String
+        Using fs As New FileStream(file, FileMode.Create)
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, value)
+        End Using
+        Return file
+    End Function
+
+    ' A copy of the data file's contents, read back as the program wrote them.
+    Private Shared Function Copied(Of T)(file As String) As T
+        Using fs As New FileStream(file, FileMode.Open)
+            Return CType(New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs), T)
+        End Using
+    End Function
+
+    ' Configuration Editor and the configuration file box of the menu: a configuration of two disks
+    ' saved by 004 (its drives with their pictures) loads in both, and one whose drive letters also
+    ' hold a Uri is refused as it is read, with each reader's message.
+    <Fact>
+    Public Sub ConfigurationFile_HoldingAnotherTypeIsRefusedByItsReaders()
+        Dim dir As String = DiskToolsTests.NewDisks({64, 32, "E"}, {64, 32, "F"})
+        Dim d = SOLROTIA.DataType.GlobalModeul.SystemDisks
+        Dim config As New SOLROTIA.DataType.ConfigurationSetting.EzConfiguration With {.SourceDrive = d(0), .BackupDrive = d(1), .User = "ann", .IsValidConfiguration = True}
+        SOLROTIA.DataType.ConfigurationSetting.Save(config, New SOLROTIA.DataType.ConfigurationSetting.CurrentConfigurationInfo, True)
+        Dim file As String = dir & "E:/" & SOLROTIA.DataType.GlobalModeul.ConfigurationFile
+        Dim other = Copied(Of SOLROTIA.DataType.ConfigurationSetting.EzConfiguration)(file)
+        other.SourceDrive.m_DriveLetters.Add(New Uri("http://example.com/"))
+        Dim otherFile As String = Saved(dir & "Other.dat", other)
+        Using editor As New EzUtilities.Configuration
+            editor.Show()
+            Dim files As ComboBox = CType(Friendly(editor, "CBConfigurationFilesList"), ComboBox)
+            files.Items.AddRange({file, otherFile})
+            Assert.Empty(FormsOpenedBy(Sub() files.SelectedItem = file))
+            Assert.Equal({"Unexpected type in data file: System.Uri"}, FormsOpenedBy(Sub() files.SelectedItem = otherFile))
+        End Using
+        Using menu As New EzUtilities.General
+            Dim open As Action = Sub() GetType(EzUtilities.General).GetMethod("CBConfigurationFile_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu, New Object() {Nothing, EventArgs.Empty})
+            Assert.Empty(OpeningFile(file, open))
+            Assert.Contains("User Name->ann", CType(Friendly(menu, "LBConfigurationItems"), ListBox).Items.Cast(Of String)())
+            Assert.Equal({"Error Reading Configuration File -> Unexpected type in data file: System.Uri"}, OpeningFile(otherFile, open))
+        End Using
+    End Sub
+
+    ' View User Drives List: a user's drives list (the drives as 017's report writes them) is read,
+    ' and one whose drive letters also hold a Uri is refused as it is read.
+    <Fact>
+    Public Sub ViewUserDrivesList_RefusesAListHoldingAnotherType()
+        Dim dir As String = DiskToolsTests.NewDisks({64, 32, "E"})
+        Dim file As String = Saved(dir & "DrivesList.dat", SOLROTIA.DataType.GlobalModeul.SystemDisks)
+        Dim other = Copied(Of List(Of SOLROTIA.DataType.DiskDrive))(file)
+        other(0).m_DriveLetters.Add(New Uri("http://example.com/"))
+        Dim otherFile As String = Saved(dir & "Other.dat", other)
+        Using menu As New EzUtilities.General
+            Dim list As ListBox = CType(Friendly(menu, "LBUtilityFunctions"), ListBox)
+            list.Items.Add("View User Drives List")
+            list.SelectedItem = "View User Drives List"
+            Dim start As Action = Sub() GetType(EzUtilities.General).GetMethod("ButtonSelectUtilityFunction_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu, New Object() {Nothing, EventArgs.Empty})
+            Assert.Empty(OpeningFile(file, start))
+            Dim refused As TargetInvocationException = Assert.Throws(Of TargetInvocationException)(Sub() OpeningFile(otherFile, start))
+            Assert.Equal("Unexpected type in data file: System.Uri", Assert.IsType(Of Runtime.Serialization.SerializationException)(refused.InnerException).Message)
+        End Using
+    End Sub
+
     ' Statistic Editor: every user's statistics file of the folder is listed by its user ID, with
     ' the user's details and backups.
     <Fact>
@@ -446,6 +532,23 @@ Public Class EzUtilitiesTests
             Assert.Equal("Ann Lee", CType(Friendly(editor, "TBUserName"), TextBox).Text)
             Dim rows = CType(Friendly(editor, "UDSStatistics"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Rows
             Assert.Equal("Image", Assert.Single(rows)("Backup Type"))
+        End Using
+    End Sub
+
+    ' Statistic Editor: a statistics file holding a Hashtable is refused as it is read, both in the
+    ' folder (beside a user's file, which is still listed) and when loaded with Browse.
+    <Fact>
+    Public Sub StatisticEditor_RefusesAStatisticsFileOfAnotherType()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "st" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(folder)
+        Saved(folder & "U17_statistics.dat", New LogsWizard.WebServices.EzBackupUsers.Statistic With {.UserName = "Ann Lee", .Details = {}})
+        Dim other As String = Saved(folder & "X9_statistics.dat", New Hashtable From {{"UserName", "Ann Lee"}})
+        Using editor As New EzUtilities.Statistics
+            Assert.Equal({"The following statistics files could not be read:" & Environment.NewLine & "X9_statistics.dat", "Statistics"}, FormsOpenedBy(Sub() editor.ViewAllRecord(folder)))
+            Assert.Equal({"U17"}, CType(Friendly(editor, "CBUserID"), ComboBox).Items.Cast(Of String)())
+            Dim browse As Action = Sub() GetType(EzUtilities.Statistics).GetMethod("ButtonLoadStatistic_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(editor, New Object() {Nothing, EventArgs.Empty})
+            Assert.Equal({"The statistics file could not be loaded: Unexpected type in data file: System.Collections.Hashtable"}, OpeningFile(other, browse))
+            Assert.Equal({"U17"}, CType(Friendly(editor, "CBUserID"), ComboBox).Items.Cast(Of String)())
         End Using
     End Sub
 
@@ -509,6 +612,19 @@ Public Class EzUtilitiesTests
             t.Dispose()
         End Try
     End Sub
+
+    ' Runs act, answering the file dialog it opens with file; gives back what else it opened (as
+    ' FormsOpenedBy: message boxes by their text).
+    Friend Shared Function OpeningFile(file As String, act As Action) As List(Of String)
+        Dim opened As List(Of String) = Nothing
+        Answering("DialogForm",
+            Sub(f)
+                f.Controls.OfType(Of ComboBox)().Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                CType(f.AcceptButton, Button).PerformClick()
+            End Sub,
+            Sub() opened = FormsOpenedBy(act))
+        Return opened.Where(Function(name) name <> "DialogForm").ToList()
+    End Function
 
     ' Hex editor, Find Value: a byte value is searched through the whole file; every place it
     ' occurs is kept as the view's newest search.
