@@ -394,6 +394,7 @@ Public Class ConfigurationSetting
     Public Shared Function Load(ByRef CurrentConfiguration As CurrentConfigurationInfo) As ReturnCodes
 
         Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+        bf.Binder = New DataFileBinder(GetType(EzConfiguration))
         Dim Configuration As New EzConfiguration
 
         Configuration = Nothing
@@ -774,6 +775,7 @@ Public Class ConfigurationSetting
 
     Public Shared Function Read(ByVal drive As DiskDrive, ByRef Configuration As EzConfiguration) As ReturnCodes
         Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+        bf.Binder = New DataFileBinder(GetType(EzConfiguration))
         'Try to load from physical drive
         Configuration = Nothing
         Dim stream As System.IO.FileStream = Nothing
@@ -835,6 +837,7 @@ Public Class ConfigurationSetting
 
     Public Shared Function ReadSpecificConfigurationFile(ByVal ConfigurationFile As String, ByRef Configuration As EzConfiguration) As ReturnCodes
         Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+        bf.Binder = New DataFileBinder(GetType(EzConfiguration))
         'Try to load from physical drive
         Configuration = Nothing
         Dim RC As ReturnCodes = ReturnCodes.FAILURE

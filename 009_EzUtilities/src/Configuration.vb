@@ -68,7 +68,7 @@ Public Class Configuration
                                                               Handles CBConfigurationFilesList.SelectedIndexChanged
         Dim Configuration As String
         Dim ConfigurationSerializer As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
-        ConfigurationSerializer.Binder = New DataFileBinder(GetType(SOLROTIA.DataType.ConfigurationSetting.EzConfiguration))
+        ConfigurationSerializer.Binder = New SOLROTIA.DataType.DataFileBinder(GetType(SOLROTIA.DataType.ConfigurationSetting.EzConfiguration))
 
         Configuration = CBConfigurationFilesList.Text
 

@@ -75,7 +75,7 @@ Partial Public Class General
 
     Private Sub CBConfigurationFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBConfigurationFile.Click
         Dim binFormatter As New BinaryFormatter
-        binFormatter.Binder = New DataFileBinder(GetType(ConfigurationSetting.EzConfiguration))
+        binFormatter.Binder = New SOLROTIA.DataType.DataFileBinder(GetType(ConfigurationSetting.EzConfiguration))
         Dim fs As FileStream = Nothing
         Dim config As ConfigurationSetting.EzConfiguration
         OpenFileDialog1.CheckFileExists = True

@@ -137,7 +137,7 @@ Partial Public Class General
                 End If
 
                 Dim binaryFormatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-                binaryFormatter.Binder = New DataFileBinder(GetType(List(Of SOLROTIA.DataType.DiskDrive)))
+                binaryFormatter.Binder = New SOLROTIA.DataType.DataFileBinder(GetType(List(Of SOLROTIA.DataType.DiskDrive)))
                 Dim fileStream As System.IO.FileStream = New System.IO.FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read)
                 Try
                     Dr = CType(binaryFormatter.Deserialize(fileStream), List(Of SOLROTIA.DataType.DiskDrive))

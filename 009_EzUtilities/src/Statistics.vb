@@ -7,7 +7,7 @@ Public Class Statistics
         'Add All RecordS to LIst of Dat
         Dim myUser As New LogsWizard.WebServices.EzBackupUsers.Statistic
         Dim bf As New BinaryFormatter
-        bf.Binder = New DataFileBinder(GetType(LogsWizard.WebServices.EzBackupUsers.Statistic))
+        bf.Binder = New SOLROTIA.DataType.DataFileBinder(GetType(LogsWizard.WebServices.EzBackupUsers.Statistic))
         CBUserID.Items.Clear()
         CBStatisticDate.Items.Clear()
         Users.Clear()
@@ -118,7 +118,7 @@ Public Class Statistics
         'Add All RecordS to LIst of Dat
         Dim myUser As New LogsWizard.WebServices.EzBackupUsers.Statistic
         Dim bf As New BinaryFormatter
-        bf.Binder = New DataFileBinder(GetType(LogsWizard.WebServices.EzBackupUsers.Statistic))
+        bf.Binder = New SOLROTIA.DataType.DataFileBinder(GetType(LogsWizard.WebServices.EzBackupUsers.Statistic))
 
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = "DAT files (*.dat)|*.dat"

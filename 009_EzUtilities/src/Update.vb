@@ -388,7 +388,7 @@ Partial Public Class Updates_Manager
         Dim InStream As System.IO.FileStream
         updateHistoryFile = New SOLROTIA.DataType.DataTypes.UpdateHistory
         serializer = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-        serializer.Binder = New DataFileBinder(GetType(SOLROTIA.DataType.DataTypes.UpdateHistory))
+        serializer.Binder = New SOLROTIA.DataType.DataFileBinder(GetType(SOLROTIA.DataType.DataTypes.UpdateHistory))
         Me.OpenFileDialog1.FileName = ""
         Me.OpenFileDialog1.Filter = "Dat Files (*.dat)|*.dat"
         Me.OpenFileDialog1.ShowDialog()

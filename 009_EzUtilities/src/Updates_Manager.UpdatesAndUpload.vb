@@ -150,7 +150,7 @@ Partial Public Class Updates_Manager
         Dim IsOK As Boolean = False
         Dim filename As String = AppPath + "ModifiedList.dat"
         Dim formatter As New BinaryFormatter
-        formatter.Binder = New DataFileBinder(GetType(EzUpdatesInfo))
+        formatter.Binder = New SOLROTIA.DataType.DataFileBinder(GetType(EzUpdatesInfo))
         Dim dataStream As FileStream
 
 

@@ -7,7 +7,7 @@ Imports System.Runtime.Serialization
 ''' of the fields it is written by, and so on down. Any other type named in the file throws
 ''' SerializationException, so the file is refused before anything of that type is made.
 ''' </summary>
-Friend Class DataFileBinder
+Public Class DataFileBinder
     Inherits SerializationBinder
 
     Private ReadOnly Expected As New List(Of Type)
