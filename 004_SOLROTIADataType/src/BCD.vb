@@ -746,15 +746,10 @@ Public Class BCD
             Next
         Catch ex As Exception
         End Try
-        ' As in PrepareVistaBootManager, no identifier read leaves StoreObject Nothing, and the
-        ' method ends here.
-        Try
-            If BcdStores(BcdStoreIndx).StoreObject.Length = 0 Then
-                Exit Function
-            End If
-        Catch ex As Exception
+        ' No identifier read leaves no store to rewrite, and the method ends here.
+        If BcdStores(BcdStoreIndx).StoreObject Is Nothing Then
             Exit Function
-        End Try
+        End If
 
         ' Every file in AppPath whose name contains "RestopnseFile" is deleted, so no response
         ' file from an earlier run remains.

@@ -321,10 +321,12 @@ Public Class SOLROTIADataTypeTests
         Assert.NotSame(layout, disks(1).DeviceLayOut)
     End Sub
 
-    ' On Windows 6.x the running system's store is dumped by a batch file in the current folder
-    ' (Mono cannot run it); the dump must go where the method then reads it, under AppPath.
+    ' A target volume holds boot\bcd, and Mono cannot run the batch files that dump a store. On
+    ' Windows 6.x FixVistaBootManager dumps the running system's store where it then reads it,
+    ' under AppPath; PrepareVistaBootManager_A, with no entry read, rewrites nothing and the copy
+    ' that called it goes on.
     <Fact>
-    Public Sub FixVistaBootManager_DumpsTheStoreIntoTheFileItReads()
+    Public Sub BootStores_OfATargetThatHoldsOne()
         Dim target As New DiskDrive(1, NewFolder(), "Physical")
         Directory.CreateDirectory(target.FirstDriveLetter & "boot")
         File.WriteAllText(target.FirstDriveLetter & "boot/bcd", "")
@@ -337,16 +339,7 @@ Public Class SOLROTIADataTypeTests
             GlobalModeul.windowsVersion = version
         End Try
         Assert.Contains("""" & GlobalModeul.AppPath & "SourceBcdData.txt""", File.ReadAllText("ReadVistaBCDData.bat"))
-    End Sub
 
-    ' A target volume holds boot\bcd but no entry could be read from it (here Mono cannot run the
-    ' dump's batch file): nothing is rewritten, and the copy that called it goes on.
-    <Fact>
-    Public Sub PrepareVistaBootManagerA_WithNoEntryRead_ReturnsWithoutChanges()
-        Dim target As New DiskDrive(1, NewFolder(), "Physical")
-        Directory.CreateDirectory(target.FirstDriveLetter & "boot")
-        File.WriteAllText(target.FirstDriveLetter & "boot/bcd", "")
-        Environment.CurrentDirectory = NewFolder()
         File.Delete(GlobalModeul.AppPath & "SourceBcdData.txt")
         Assert.Equal(0, New BCD().PrepareVistaBootManager_A(New DiskDrive(0, NewFolder(), "Physical"), target))
     End Sub
