@@ -279,10 +279,11 @@ Public Class NetDrive
         If TBSharedLocation.Text <> "" AndAlso CBAvalibleVolumes.Text <> "" Then
             ' The text box is passed ByRef to a ByRef parameter, so VB copies the rewritten value
             ' back and the box then shows the UNC path produced by ShareFolder.
-            MapNetworkDrives(CBAvalibleVolumes.Text, TBSharedLocation.Text)
-            ' MapNetworkDrives swallows every exception, so OK is set whenever both fields are
-            ' non-empty, and the dialog then closes.
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
+            ' MapNetworkDrives shows a failed connection and returns False; OK is set, and the
+            ' dialog closes, only when the drive was mapped.
+            If MapNetworkDrives(CBAvalibleVolumes.Text, TBSharedLocation.Text) Then
+                Me.DialogResult = System.Windows.Forms.DialogResult.OK
+            End If
         End If
         PanelButtons.Enabled = True
     End Sub
@@ -310,7 +311,7 @@ Public Class NetDrive
         objNet = Nothing
     End Sub
 
-    Private Sub MapNetworkDrives(ByVal DriveLetter As String, ByRef SharedPath As String)
+    Private Function MapNetworkDrives(ByVal DriveLetter As String, ByRef SharedPath As String) As Boolean
 
         Dim Password As String = Nothing
         Dim UserName As String = Nothing
@@ -332,11 +333,13 @@ Public Class NetDrive
         Try
             AddConnect(SharedPath, LetterSelected, Password, UserName)
             SelectedSharedPath = SharedPath
+            Return True
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            Return False
         End Try
 
-    End Sub
+    End Function
 
     Public Sub AddConnect(ByVal SharedPath As String, ByVal DriveLetter As String, ByVal UserName As String, ByVal Password As String)
         Dim nr As New NETRESOURCE
@@ -357,7 +360,7 @@ Public Class NetDrive
 
                 ' A local shared folder gets one attempt with no credentials.
                 ' CONNECT_UPDATE_PROFILE makes the mapping persistent. A non-zero code throws out
-                ' of this method, so the message box at the end is never reached for this option.
+                ' of this method, and the caller shows it.
                 res = WNetAddConnection2(nr, Nothing, Nothing, CONNECT_UPDATE_PROFILE)
                 Select Case res
                     Case NO_ERROR
@@ -379,8 +382,8 @@ Public Class NetDrive
         'Try connecting
 
         res = WNetAddConnection2(nr, Nothing, Nothing, flags)
-        ' The Try covers only the retry, so the Win32Exception thrown below is caught and shown
-        ' here.
+        ' The Try covers only the retry, so the Win32Exception thrown below is caught here and
+        ' thrown on with the code.
         Try
 
             Select Case res
@@ -402,9 +405,9 @@ Public Class NetDrive
             End Select
 
         Catch ex As Exception
-            ' A failure here is shown but not rethrown, so the caller still sets
-            ' SelectedSharedPath for a network path even when both attempts failed.
-            MsgBox(String.Format("Net Connection Failed with error code:{0}{1}{2}", res, vbNewLine, ex.Message))
+            ' A failure here reaches the caller, which shows it and does not set
+            ' SelectedSharedPath when both attempts failed.
+            Throw New Win32Exception(res, String.Format("Net Connection Failed with error code:{0}{1}{2}", res, vbNewLine, ex.Message))
         End Try
 
     End Sub

@@ -383,4 +383,49 @@ Public Class SOLROTIADataTypeTests
         Assert.True(Assert.Single(DiskDrive.GetDiskDrives(Enums.ProductsType.EzBackup50, True)).IsDD4Device)
     End Sub
 
+    ' The shared-volume dialog (NetDrive.ConnectSharedVolume) on a connection call that throws (here
+    ' Mono cannot pass the Nothing user and password to mpr's WNetAddConnection2W): the failure is
+    ' shown, after the share's own error for a folder (no WMI here), the dialog stays open, and
+    ' Cancel then adds no account and leaves the caller's account as it was.
+    <Theory>
+    <InlineData("Shared Folder")>
+    <InlineData("Shared Network")>
+    Public Sub NetDrive_AFailedConnection_AddsNoAccount(mappingType As String)
+        CCAcountManager.FTPAccountsPath = NewFolder() & "FTPAcounts.dat"
+        GlobalModeul.LicenseSystem = New With {.Features = New With {.AllowCarbonCopy = True}}
+        Dim shown As New List(Of String)
+        Dim cancelled As Boolean
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick,
+            Sub()
+                Dim boxes = Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                For Each box As Form In boxes
+                    shown.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+                    box.Close()
+                Next
+                Dim dialog As NetDrive = Application.OpenForms.OfType(Of NetDrive).FirstOrDefault(Function(f) f.Visible)
+                If boxes.Count > 0 OrElse dialog Is Nothing Then Return
+                Dim location As Control = dialog.Controls.Find("TBSharedLocation", True)(0)
+                If location.Text = "" Then
+                    Dim options As Control = dialog.Controls.Find("osMappingType", True)(0)
+                    options.GetType().GetProperty("Value").SetValue(options, mappingType)
+                    location.Text = If(mappingType = "Shared Folder", NewFolder(), "\\server\share")
+                    dialog.BeginInvoke(New Action(AddressOf CType(dialog.Controls.Find("UBNext", True)(0), Button).PerformClick))
+                ElseIf dialog.Controls.Find("PanelButtons", True)(0).Enabled Then
+                    cancelled = True
+                    CType(dialog.Controls.Find("UBCancle", True)(0), Button).PerformClick()
+                End If
+            End Sub
+        Dim account As New DT.CCAccount With {.SiteName = "share"}
+        timer.Start()
+        Using dialog As New NetDrive
+            dialog.ConnectSharedVolume(account)
+        End Using
+        timer.Stop()
+        Assert.True(cancelled)
+        Assert.Equal(If(mappingType = "Shared Folder", 2, 1), shown.Count)
+        Assert.False(File.Exists(CCAcountManager.FTPAccountsPath))
+        Assert.Null(account.SharedVolumePath)
+    End Sub
+
 End Class
