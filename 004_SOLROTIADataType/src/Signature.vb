@@ -528,7 +528,7 @@ Partial Public Class Signature
                     CopyStr2AsciiBuffer(BackupDrive_SerialNumber, buffer, BackupDrive_SerialNumber_StartIndex, SerialNumber_Length)
                     CopyStr2AsciiBuffer(User_Computer_ID, buffer, User_Computer_ID_StartIndex, 32)
 
-                    buffer(84) = GetBusTypeInHex(BackupDrive_InterfaceType)
+                    buffer(62) = GetBusTypeInHex(BackupDrive_InterfaceType)
 
                     'Convert Backup drive capacity to sectors and write to buffer
                     Dim cap As Long

@@ -51,6 +51,7 @@ Partial Public Class Signature
                 BackupDrive_SerialNumber = GetStrFromAsciiBuffer(buffer, BackupDrive_SerialNumber_StartIndex, SerialNumber_Length)
                 User_Computer_ID = GetStrFromAsciiBuffer(buffer, User_Computer_ID_StartIndex, 32)
                 BackupDrive_Capacity_MB = Sectors48(buffer, 56) \ 2048
+                BackupDrive_InterfaceType = FillInMyBusType(buffer(62))
 
                 SourceDrive_ModelNumber = GetStrFromAsciiBuffer(buffer, SourceDrive_ModelNumber_StartIndex, ModelNumber_Length)
                 SourceDrive_Capacity_MB = Sectors48(buffer, 168) \ 2048

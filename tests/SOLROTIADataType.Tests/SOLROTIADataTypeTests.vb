@@ -383,6 +383,25 @@ Public Class SOLROTIADataTypeTests
         Assert.True(Assert.Single(DiskDrive.GetDiskDrives(Enums.ProductsType.EzBackup50, True)).IsDD4Device)
     End Sub
 
+    ' A signature written to a volume and read back keeps both drives' bus types and the image
+    ' phase (the backup drive's bus type has its own byte, 62, beside its capacity).
+    <Fact>
+    Public Sub Signature_WriteToDriveThenRead_KeepsTheBusTypes()
+        Dim volume As String = NewFolder()
+        Dim sig As New Signature.EzBackupSignature
+        sig.Initialize()
+        sig.BackupDrive_InterfaceType = " USB" : sig.BackupDrive_Capacity_MB = 500
+        sig.SourceDrive_InterfaceType = " ATA"
+        Assert.Equal(0, sig.WriteToDrive(volume))
+        Dim block As Byte() = File.ReadAllBytes(volume & Signature.SignatureFile)
+        Assert.Equal({7, 0, 3}, {CInt(block(62)), block(84), block(174)})
+        Dim read As New Signature.EzBackupSignature
+        Assert.Equal(0, read.ReadFromDrive(volume))
+        Assert.True(read.IsValidSignature)
+        Assert.Equal(" USB", read.BackupDrive_InterfaceType)
+        Assert.Equal(500, read.BackupDrive_Capacity_MB)
+    End Sub
+
     ' The shared-volume dialog (NetDrive.ConnectSharedVolume) on a connection call that throws (here
     ' Mono cannot pass the Nothing user and password to mpr's WNetAddConnection2W): the failure is
     ' shown, after the share's own error for a folder (no WMI here), the dialog stays open, and
