@@ -55,7 +55,7 @@ Partial Public Class Signature
 
                 SourceDrive_ModelNumber = GetStrFromAsciiBuffer(buffer, SourceDrive_ModelNumber_StartIndex, ModelNumber_Length)
                 SourceDrive_Capacity_MB = Sectors48(buffer, 168) \ 2048
-                SourceDrive_InterfaceType = FillInMyBusType(buffer(205)).Trim()
+                SourceDrive_InterfaceType = FillInMyBusType(buffer(174))
 
                 LastImage_BackupDate = GetDateTimeFromAsciiBuffer(buffer, 104)
                 LastImage_BytesTransferred_MB = (CLng(buffer(197)) << 24) Or (CLng(buffer(198)) << 16) Or (CLng(buffer(199)) << 8) Or buffer(200)

@@ -399,6 +399,7 @@ Public Class SOLROTIADataTypeTests
         Assert.Equal(0, read.ReadFromDrive(volume))
         Assert.True(read.IsValidSignature)
         Assert.Equal(" USB", read.BackupDrive_InterfaceType)
+        Assert.Equal(" ATA", read.SourceDrive_InterfaceType)
         Assert.Equal(500, read.BackupDrive_Capacity_MB)
     End Sub
 
