@@ -131,6 +131,7 @@ namespace SOLROTIA.Update
 
         public ErrorCode UpdateFiles()
         {
+            ErrorCode ret = ErrorCode.SUCCESS;
             try
             {
                 WebServices.EzUpdate.VersionInformation updatesReq = ParseUpdatesRequiredFile();
@@ -174,6 +175,7 @@ namespace SOLROTIA.Update
                         catch (Exception ex)
                         {
                             Console.WriteLine("Error processing update file " + srcFile + ": " + ex.Message);
+                            ret = ErrorCode.FAILURE;
                         }
                     }
                 }
@@ -182,9 +184,10 @@ namespace SOLROTIA.Update
             catch (Exception e)
             {
                 MessageBox.Show("UpdateFiles(): " + Environment.NewLine + e.Message + Environment.NewLine + Environment.NewLine + e.InnerException);
+                ret = ErrorCode.FAILURE;
             }
 
-            return ErrorCode.SUCCESS;
+            return ret;
         }
 
         public WebServices.EzUpdate.VersionInformation ParseUpdatesRequiredFile()

@@ -93,6 +93,27 @@ public class ManagerTests : IDisposable
     }
 
     [Fact]
+    public void InstallHelper_FileThatCannotBeCopied_EndsInFailure()
+    {
+        // A downloaded driver whose folder this install lacks: its copy fails and it stays downloaded.
+        string downloads = Path.Combine(InstallDir, "data", "SOLROTIA", "Updates", "Downloads");
+        Directory.CreateDirectory(downloads);
+        File.WriteAllText(Path.Combine(downloads, "EzDrv.sys"), "new driver");
+        File.WriteAllText("Update.xml", "<VersionInformation xmlns=\"http://updates.example/webservices/EzUpdate\"><Product Name=\"" + Product + "\"><Versions><Version Number=\"1.1.0.0\"><Components>" +
+            "<Component Name=\"Drivers\" Version=\"1.1.0.0\" InstallerRequired=\"true\"><Files><File Name=\"EzDrv.sys\" RelativeInstallPath=\"Drivers\\\" /></Files></Component></Components></Version></Versions></Product></VersionInformation>");
+        // As Installer.StartInstallHelper starts it, with no program to close or restart.
+        ProcessStartInfo info = new ProcessStartInfo("mono", "SOLROTIA.InstallHelper.exe True \"Update.xml\" 0 \"\"") { UseShellExecute = false };
+        info.EnvironmentVariables["XDG_DATA_HOME"] = Path.Combine(InstallDir, "data");
+        info.EnvironmentVariables["MONO_IOMAP"] = "all";
+        using (Process helper = Process.Start(info))
+        {
+            Assert.True(helper.WaitForExit(60000));
+            Assert.Equal((int)ErrorCode.FAILURE, helper.ExitCode);
+        }
+        Assert.True(File.Exists(Path.Combine(downloads, "EzDrv.sys")));
+    }
+
+    [Fact]
     public void SameVersion_MeansNoUpdate()
     {
         Offer("1.0.0.0", "Program", "EzMigration.exe", "same program");
