@@ -616,6 +616,29 @@ Public Class EzMigrationTests
         Assert.Matches("^B@[0-9]+\+16384$", Partitions(file))
     End Sub
 
+    ' Move and expand: a volume dropped on the free space, then grown by all the slider offers;
+    ' Next, Yes moves it and then expands it. The notice tells what became of the expansion.
+    <Fact>
+    Public Sub ManagePartitions_DragThenExpand_NoticeTellsWhetherTheExpansionWasDone()
+        Dim file As String = MakeFatDisk()
+        Dim w As MainWindow = Start("btnDemo")
+        Dim volumes As List(Of UltraLabel) = OpenDiskMap(w)
+        Dim dragged As Control = CType(Mem(w, "_DragControlCopy"), Control)
+        dragged.Tag = volumes(0)
+        dragged.Location = New Point(-10000, -10000)
+        Inv(w, "VolumeLabel_MouseEnter", volumes(1), EventArgs.Empty)
+        OpenVolumeMenu(VolumeLabels(w).First(Function(l) l.Text.EndsWith("MB (FAT32)"))).Cast(Of ToolStripItem).First(Function(i) i.Text = "Expand Partition").PerformClick()
+        Ctl(Of TrackBar)(w, "tbPartitionExpander").Value = Ctl(Of TrackBar)(w, "tbPartitionExpander").Maximum
+        Ctl(Of Button)(w, "btnForward").PerformClick()
+
+        GlobalModule.LicenseSystem.AllowFullDemo = True
+        ConfirmPartitionChange(w)
+        Assert.Matches("^B@[0-9]+\+[0-9]+$", Partitions(file))
+        Assert.NotEqual("B@2048+16384", Partitions(file))
+        Dim expanded As Boolean = Not Partitions(file).EndsWith("+16384")
+        Assert.Equal(If(expanded, AppResources.Messages.VolumeMoveAndExpandSuccess, AppResources.Messages.VolumeExpansionFailed), Shown.Last())
+    End Sub
+
     ' Create partition (the button the volume menu keeps disabled): the wizard's Finish makes the
     ' partition in the free space.
     <Fact>
