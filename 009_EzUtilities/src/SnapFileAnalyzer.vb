@@ -313,7 +313,7 @@ Public Class SnapFileAnalyzer
         Dim SnapDataOffset As ULong
         Dim StoppedLogging As Byte
         Dim Reserved1 As Byte
-        Dim TotalNewBlocks As Byte
+        Dim TotalNewBlocks As ULong
         Dim TotalWrites As ULong
         Dim Reserved() As Byte
         Dim EndSignatute As UInteger

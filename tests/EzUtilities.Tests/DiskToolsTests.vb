@@ -286,7 +286,8 @@ Public Class DiskToolsTests
     End Sub
 
     ' Snap Merger: the snapshot C.snp (a dynamic VHD of 2 MB blocks, block 1 with sectors 0 and 5
-    ' changed) lists its one used block with 2 modified sectors, and Merge writes them into C.vhd.
+    ' changed) lists its one used block with 2 modified sectors (and in brackets the 1 write its log
+    ' records there), and Merge writes them into C.vhd.
     <Fact>
     Public Sub SnapMerger_ListsModifiedBlocksAndMerges()
         Dim dir As String = NewDisks({16, 8, "E"})
@@ -308,6 +309,12 @@ Public Class DiskToolsTests
         snp(2048) = &H84
         snp(2560) = &HAB : snp(2560 + 5 * 512) = &HCD
         File.WriteAllBytes(dir & "C.snp", snp)
+        ' Its log C.ezlog: a header counting 300 new blocks, and one write into the block at sector 4.
+        Dim log(512 + 67) As Byte
+        BitConverter.GetBytes(1).CopyTo(log, 24)
+        BitConverter.GetBytes(300).CopyTo(log, 50)
+        BitConverter.GetBytes(4).CopyTo(log, 512 + 20)
+        File.WriteAllBytes(dir & "C.ezlog", log)
         Using merger As New EzUtilities.SnapFileAnalyzer
             merger.Show()
             CType(Friendly(merger, "CBSnapFile"), ComboBox).Text = dir & "C.snp"
@@ -315,7 +322,7 @@ Public Class DiskToolsTests
             Assert.Equal(dir & "C.vhd", CType(Friendly(merger, "CBVhdFile"), ComboBox).Text)
             Dim row = Assert.Single(CType(Friendly(merger, "UDSSnapData"), Infragistics.Win.UltraWinDataSource.UltraDataSource).Rows.Cast(Of Infragistics.Win.UltraWinDataSource.UltraDataRow)())
             Assert.Equal(1, CInt(row("BAT")))
-            Assert.Equal("2(0)", row("Modified Blocks"))
+            Assert.Equal("2(1)", row("Modified Blocks"))
             ClosingDialogs(Sub() Click(merger, "MergeToolStripMenuItem_Click"))
         End Using
         Dim merged As Byte() = File.ReadAllBytes(dir & "C.vhd")
