@@ -58,17 +58,24 @@ Public Class DLEdit
             Case Is = "Add"
                 If Me.RBAssignDriveLetter.Checked Then
                     Dim s As Integer = EzUtilities.Utilities.DiskManager.DLEdit(0, CBAvalibleDriveLetters.Text, VolumeInfo.DeviceName)
+                    If s <> 0 Then MsgBox("The drive letter could not be assigned.") : Exit Sub
                 End If
             Case Is = "Change"
-                ' The current letter is removed before the new one is assigned.
+                ' The current letter is removed before the new one is assigned. If the new one
+                ' cannot be assigned (none picked, or the call fails), the old one is given back.
                 Dim h As Integer = EzUtilities.Utilities.DiskManager.DLEdit(1, VolumeInfo.DriveLetter, VolumeInfo.DeviceName)
                 If Me.RBAssignDriveLetter.Checked Then
                     Dim j As Integer = EzUtilities.Utilities.DiskManager.DLEdit(0, CBAvalibleDriveLetters.Text, VolumeInfo.DeviceName)
+                    If j <> 0 Then
+                        EzUtilities.Utilities.DiskManager.DLEdit(0, VolumeInfo.DriveLetter, VolumeInfo.DeviceName)
+                        MsgBox("The drive letter could not be assigned.") : Exit Sub
+                    End If
                 End If
         End Select
 
-        ' Setting DialogResult closes the modal form and is what ShowDialog returns. A Tag other
-        ' than Add or Change makes no call but still returns OK.
+        ' Setting DialogResult closes the modal form and is what ShowDialog returns; a failed
+        ' assign above leaves it unset, so the dialog stays open for another choice or Cancel. A
+        ' Tag other than Add or Change makes no call but still returns OK.
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 

@@ -125,6 +125,26 @@ Public Class DiskToolsTests
         Assert.DoesNotContain("letter1=", File.ReadAllText(dir & "disk0.img.info"))
     End Sub
 
+    ' Partition Tools Wizard, Change Drive Letter: OK with no letter picked assigns none, so the
+    ' volume keeps its letter E (the dialog stays for another choice, here Cancel).
+    <Fact>
+    Public Sub PartitionTools_ChangeDriveLetterWithNoLetterKeepsTheOldOne()
+        Dim dir As String = NewDisks({16, 8, "E"})
+        Using wizard As New EzUtilities.DiskManagerWizard
+            wizard.ShowDiskManager(True, New Button)
+            Dim e = VolumeLabels(wizard).Single(Function(l) CType(l.Tag, EzUtilities.Utilities.Volume).DriveLetter = "E:\")
+            e.ContextMenuStrip.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Change Drive Letter").PerformClick()
+            EzUtilitiesTests.Answering("DLEdit",
+                Sub(f)
+                    CType(Friendly(f, "CBAvalibleDriveLetters"), ComboBox).Text = ""
+                    ClosingDialogs(Sub() CType(Friendly(f, "BOk"), Button).PerformClick())
+                    If f.Visible Then CType(Friendly(f, "BCancel"), Button).PerformClick()
+                End Sub,
+                Sub() Click(wizard, "BChangeDriveLetter_Click"))
+        End Using
+        Assert.Contains("letter1=E", File.ReadAllText(dir & "disk0.img.info"))
+    End Sub
+
     ' Partition Tools Wizard, Extend: Extened Partition on a volume puts the slider over the free
     ' space after it; at 50 % Next grows the partition by half of that space (3 of 7 MB, whole MB).
     <Fact>
