@@ -204,6 +204,21 @@ Partial Public Class DiskManagerWizard
         diskGroupBox.GroupBox.Tag = disk
         ClearDiskLayout(diskGroupBox.DiskLayout)
 
+        ' The disk's volumes are added again as PopulatePartitionManager first adds them.
+        Try
+            For x = 0 To disk.DeviceLayOut.Units - 1
+                Try
+                    Dim vol As New Utilities.Volume
+                    FillInDeviceLayout(x, vol, disk, 15)
+                    AddVolumeToDiskLayout(vol, diskGroupBox.DiskLayout)
+                Catch ee As Exception
+
+                End Try
+            Next
+        Catch ex As Exception
+
+        End Try
+
         AdjustVolumeLabels(diskGroupBox.DiskLayout)
 
     End Sub

@@ -145,6 +145,22 @@ Public Class DiskToolsTests
         Assert.Contains("letter1=E", File.ReadAllText(dir & "disk0.img.info"))
     End Sub
 
+    ' Partition Tools Wizard: a disk box rebuilt from its disk (as Cancel of a pending move does)
+    ' shows the disk's volumes again.
+    <Fact>
+    Public Sub PartitionTools_RebuiltDiskBoxShowsItsVolumes()
+        NewDisks({16, 8, "E"})
+        Using wizard As New EzUtilities.DiskManagerWizard
+            wizard.ShowDiskManager(True, New Button)
+            Dim formats = Function() VolumeLabels(wizard).Select(Function(l) CType(l.Tag, EzUtilities.Utilities.Volume).PartionFormat).ToList()
+            Dim shown = formats()
+            Dim disk As Object = wizard.GetType().GetField("_DiskGroupBoxes", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(wizard)(0).GroupBox.Tag
+            wizard.GetType().GetMethod("RebuildDiskGroupBox", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, {disk})
+            Assert.Equal({"NTFS", "Unallocated"}, shown)
+            Assert.Equal(shown, formats())
+        End Using
+    End Sub
+
     ' Partition Tools Wizard, Extend: Extened Partition on a volume puts the slider over the free
     ' space after it; at 50 % Next grows the partition by half of that space (3 of 7 MB, whole MB).
     <Fact>
