@@ -597,8 +597,12 @@ Public Class EzMigrationTests
     End Sub
 
     ' Move: a volume dropped on the free space is shown there at once; Next, Yes moves it on the disk.
-    <Fact>
-    Public Sub ManagePartitions_DragVolumeOntoFreeSpace_MovesIt()
+    ' Move and expand (the dropped volume then grown by all the slider offers): the notice tells what
+    ' became of the expansion.
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub ManagePartitions_DragVolumeOntoFreeSpace_MovesIt(expand As Boolean)
         Dim file As String = MakeFatDisk()
         Dim w As MainWindow = Start("btnDemo")
         Dim volumes As List(Of UltraLabel) = OpenDiskMap(w)
@@ -607,36 +611,18 @@ Public Class EzMigrationTests
         dragged.Location = New Point(-10000, -10000)
         Inv(w, "VolumeLabel_MouseEnter", volumes(1), EventArgs.Empty)
         Assert.Contains(VolumeLabels(w), Function(l) l.Text.EndsWith("MB (FAT32)"))
+        If expand Then
+            OpenVolumeMenu(VolumeLabels(w).First(Function(l) l.Text.EndsWith("MB (FAT32)"))).Cast(Of ToolStripItem).First(Function(i) i.Text = "Expand Partition").PerformClick()
+            Ctl(Of TrackBar)(w, "tbPartitionExpander").Value = Ctl(Of TrackBar)(w, "tbPartitionExpander").Maximum
+        End If
 
         GlobalModule.LicenseSystem.AllowFullDemo = True
         Ctl(Of Button)(w, "btnForward").PerformClick()
         ConfirmPartitionChange(w)
-        Assert.Equal(AppResources.Messages.VolumeMoveSuccess, Shown.Last())
-        Assert.NotEqual("B@2048+16384", Partitions(file))
-        Assert.Matches("^B@[0-9]+\+16384$", Partitions(file))
-    End Sub
-
-    ' Move and expand: a volume dropped on the free space, then grown by all the slider offers;
-    ' Next, Yes moves it and then expands it. The notice tells what became of the expansion.
-    <Fact>
-    Public Sub ManagePartitions_DragThenExpand_NoticeTellsWhetherTheExpansionWasDone()
-        Dim file As String = MakeFatDisk()
-        Dim w As MainWindow = Start("btnDemo")
-        Dim volumes As List(Of UltraLabel) = OpenDiskMap(w)
-        Dim dragged As Control = CType(Mem(w, "_DragControlCopy"), Control)
-        dragged.Tag = volumes(0)
-        dragged.Location = New Point(-10000, -10000)
-        Inv(w, "VolumeLabel_MouseEnter", volumes(1), EventArgs.Empty)
-        OpenVolumeMenu(VolumeLabels(w).First(Function(l) l.Text.EndsWith("MB (FAT32)"))).Cast(Of ToolStripItem).First(Function(i) i.Text = "Expand Partition").PerformClick()
-        Ctl(Of TrackBar)(w, "tbPartitionExpander").Value = Ctl(Of TrackBar)(w, "tbPartitionExpander").Maximum
-        Ctl(Of Button)(w, "btnForward").PerformClick()
-
-        GlobalModule.LicenseSystem.AllowFullDemo = True
-        ConfirmPartitionChange(w)
-        Assert.Matches("^B@[0-9]+\+[0-9]+$", Partitions(file))
         Assert.NotEqual("B@2048+16384", Partitions(file))
         Dim expanded As Boolean = Not Partitions(file).EndsWith("+16384")
-        Assert.Equal(If(expanded, AppResources.Messages.VolumeMoveAndExpandSuccess, AppResources.Messages.VolumeExpansionFailed), Shown.Last())
+        Assert.Equal(If(Not expand, AppResources.Messages.VolumeMoveSuccess, If(expanded, AppResources.Messages.VolumeMoveAndExpandSuccess, AppResources.Messages.VolumeExpansionFailed)), Shown.Last())
+        Assert.Matches("^B@[0-9]+\+" & If(expand, "[0-9]+", "16384") & "$", Partitions(file))
     End Sub
 
     ' Create partition (the button the volume menu keeps disabled): the wizard's Finish makes the
