@@ -467,19 +467,20 @@ Public Class NetDrive
             Dim vFolderName As String = IO.Path.GetFileName(folderToShare)
             wmiMethodParameters("Description") = "EzBackup Shared Drive"
             wmiMethodParameters("Name") = vFolderName
-            wmiMethodParameters("Path") = IO.Path.GetDirectoryName(folderToShare)
+            wmiMethodParameters("Path") = folderToShare
             wmiMethodParameters("Type") = 0  'disk drive
             Dim wmiOutParameters As Management.ManagementBaseObject = wmiClass.InvokeMethod("Create", wmiMethodParameters, Nothing)
 
             If System.Convert.ToUInt32(wmiOutParameters.Properties("ReturnValue").Value) <> 0 Then
-                ' The resulting path is the same whether Create returned 0 or not, and it is built
-                ' from the full local path rather than the new share's name: folder C:\Data on
-                ' machine PC1 becomes \\PC1\C$\Data.
+                ' Create failed (for example the name is shared already): the folder is reached
+                ' through its drive's admin share instead: folder C:\Data on machine PC1 becomes
+                ' \\PC1\C$\Data.
                 NewFolderToBeShared = String.Format("\\{0}\{1}", machineName, folderToShare.Replace(":", "$"))
                 folderToShare = NewFolderToBeShared
 
             Else
-                NewFolderToBeShared = String.Format("\\{0}\{1}", machineName, folderToShare.Replace(":", "$"))
+                ' The share was created: folder C:\Data on machine PC1 becomes \\PC1\Data.
+                NewFolderToBeShared = String.Format("\\{0}\{1}", machineName, vFolderName)
                 folderToShare = NewFolderToBeShared
             End If
 
