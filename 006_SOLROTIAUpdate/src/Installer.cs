@@ -386,6 +386,7 @@ namespace SOLROTIA.Update
 				{
 					return ErrorCode.FAILURE;
 				}
+				return ErrorCode.FAILURE;
 			}
 			
 			return ErrorCode.SUCCESS;
