@@ -3091,6 +3091,8 @@ Public Class DiskDrive
         Dim EzCommand As New DupliDisk5.DD5Command
         Dim CmdArrat(16) As Byte
         EzCommand.Adapter = Adapter
+        EzCommand.Channel = Channel
+        EzCommand.Port = Potr
         EzCommand.CommandCode = DupliDisk5.EzCodes.DD5CommandCode.Set_Serial_Port
         EzCommand.SubCommandCode = DupliDisk5.EzCodes.DD5SetSerialPortSubCommand.Get_Descriptor_Info
         EzCommand.Protocol = DupliDisk5.DD4ProtocolTransfer.Serial_Port

@@ -1090,6 +1090,8 @@ Partial Public Class DupliDisk5
 
         Dim Request As New DD5Command
         Request.Adapter = Adapter
+        Request.Channel = Channel
+        Request.Port = Potr
         Request.CommandCode = MIVEZO_Commands.DD5_Get_Adapter_Channel_Port_Information
         Request.SubCommandCode = DD5_Get_Backup_Device_Port_Information_Sub.Partitions
 
