@@ -458,7 +458,7 @@ Public Class SysDebuger
         ViewBootRomHeadr(UTSystem, buffer)
 
       Case "SATA"
-        UpdateRegistersStructure(DupliDisk5.mv6192MemberInfo.UART, "Spi Registers")
+        UpdateRegistersStructure(DupliDisk5.mv6192MemberInfo.SATA, "Sata Registers")
 
       Case "UART"
 
