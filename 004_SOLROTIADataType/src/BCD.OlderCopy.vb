@@ -154,13 +154,12 @@ Public Class BCD
         End Try
         Try
             ' When no identifier line was parsed, StoreObject is Nothing and Length throws. Both
-            ' paths leave without building commands. From here on no return value is set, so the
-            ' caller gets the default of ReturnCodes.
+            ' paths leave without building commands and return FAILURE.
             If BcdStores(0).StoreObject.Length = 0 Then
-                Exit Function
+                Return ReturnCodes.FAILURE
             End If
         Catch ex As Exception
-            Exit Function
+            Return ReturnCodes.FAILURE
         End Try
 
         ' On a restore, drive letters are mapped through the configuration saved for the source,
@@ -277,6 +276,7 @@ Public Class BCD
         Catch ex As Exception
 
         End Try
+        Return ReturnCodes.SUCCESS
     End Function
     ''' <summary>
     ''' This does the same parse and rewrite as PrepareVistaBootManager, but it always maps letters
@@ -314,10 +314,9 @@ Public Class BCD
                     ReadBCDFile("", SOLROTIA.DataType.GlobalModeul.AppPath & "SourceBcdData.txt", True)
 
 
-                    ' With no dump there is nothing to parse, so the method returns the
-                    ' ReturnCodes default.
+                    ' With no dump there is nothing to parse, so the method returns FAILURE.
                     If IO.File.Exists(SOLROTIA.DataType.GlobalModeul.AppPath & "SourceBcdData.txt") = False Then
-                        Exit Function
+                        Return ReturnCodes.FAILURE
                     End If
                     StreamInput = IO.File.OpenText(SOLROTIA.DataType.GlobalModeul.AppPath & "SourceBcdData.txt")
                     Do While StreamInput.Peek <> -1
@@ -386,10 +385,10 @@ Public Class BCD
                 End Try
                 Try
                     If BcdStores(0).StoreObject.Length = 0 Then
-                        Exit Function
+                        Return ReturnCodes.FAILURE
                     End If
                 Catch ex As Exception
-                    Exit Function
+                    Return ReturnCodes.FAILURE
                 End Try
 
                 Try
@@ -461,6 +460,7 @@ Public Class BCD
 
             End If
         End If
+        Return ReturnCodes.SUCCESS
     End Function
     ''' <summary>
     ''' Returns the letter of the first volume on the disk that holds boot\bcd, such as "E:", or ""

@@ -180,13 +180,14 @@ Public Class BCD
         End Try
 
         ' If no identifier was read, StoreObject is still Nothing and .Length throws. Both
-        ' that case and an empty array end the method here.
+        ' that case and an empty array end the method here with FAILURE: a store is there but
+        ' none of it was read.
         Try
             If BcdStores(BcdStoreIndx).StoreObject.Length = 0 Then
-                Exit Function
+                Return MG.ReturnCodes.FAILURE
             End If
         Catch ex As Exception
-            Exit Function
+            Return MG.ReturnCodes.FAILURE
         End Try
 
         ' The configuration is only needed for the "Restored" pairing.
@@ -287,6 +288,7 @@ Public Class BCD
             Next
         Catch ex As Exception
         End Try
+        Return MG.ReturnCodes.SUCCESS
     End Function
     ''' <summary>
     ''' Does the same parsing and rewriting as PrepareVistaBootManager with the "Backup"
@@ -344,7 +346,7 @@ Public Class BCD
                 ' and never reads Store.
                 ReadBCDFile("", MG.AppPath & "SourceBcdData.txt", True)
                 If Not System.IO.File.Exists(MG.AppPath & "SourceBcdData.txt") Then
-                    Exit Function
+                    Return MG.ReturnCodes.FAILURE
                 End If
                 dataLine = System.IO.File.OpenText(MG.AppPath & "SourceBcdData.txt")
 
@@ -415,10 +417,10 @@ Public Class BCD
 
             Try
                 If BcdStores(BcdStoreIndx).StoreObject.Length = 0 Then
-                    Exit Function
+                    Return MG.ReturnCodes.FAILURE
                 End If
             Catch ex As Exception
-                Exit Function
+                Return MG.ReturnCodes.FAILURE
             End Try
 
             Try
@@ -475,6 +477,7 @@ Public Class BCD
             End Try
 
         End If
+        Return MG.ReturnCodes.SUCCESS
     End Function
     ''' <summary>
     ''' Returns the "X:" prefix of the first volume holding boot\bcd, or "" if none does. Each

@@ -323,8 +323,9 @@ Public Class SOLROTIADataTypeTests
 
     ' A target volume holds boot\bcd, and Mono cannot run the batch files that dump a store. On
     ' Windows 6.x FixVistaBootManager dumps the running system's store where it then reads it,
-    ' under AppPath; PrepareVistaBootManager_A, with no entry read, rewrites nothing and the copy
-    ' that called it goes on.
+    ' under AppPath, and with no dump it reports FAILURE. PrepareVistaBootManager_A, with no entry
+    ' read, rewrites nothing and the copy that called it goes on. PrepareVistaBootManager reports
+    ' FAILURE when no entry was read and SUCCESS once it has rewritten what it read.
     <Fact>
     Public Sub BootStores_OfATargetThatHoldsOne()
         Dim target As New DiskDrive(1, NewFolder(), "Physical")
@@ -332,16 +333,22 @@ Public Class SOLROTIADataTypeTests
         File.WriteAllText(target.FirstDriveLetter & "boot/bcd", "")
         Environment.CurrentDirectory = NewFolder()
         Dim version As Version = GlobalModeul.windowsVersion
+        Dim fixed As GlobalModeul.ReturnCodes
         GlobalModeul.windowsVersion = New Version(6, 1)
         Try
-            Call New BCD().FixVistaBootManager(New DiskDrive(0, NewFolder(), "Physical"), target)
+            fixed = New BCD().FixVistaBootManager(New DiskDrive(0, NewFolder(), "Physical"), target)
         Finally
             GlobalModeul.windowsVersion = version
         End Try
         Assert.Contains("""" & GlobalModeul.AppPath & "SourceBcdData.txt""", File.ReadAllText("ReadVistaBCDData.bat"))
+        Assert.Equal(GlobalModeul.ReturnCodes.FAILURE, fixed)
 
         File.Delete(GlobalModeul.AppPath & "SourceBcdData.txt")
         Assert.Equal(0, New BCD().PrepareVistaBootManager_A(New DiskDrive(0, NewFolder(), "Physical"), target))
+        Assert.Equal(GlobalModeul.ReturnCodes.FAILURE, New BCD().PrepareVistaBootManager(New DiskDrive(0, NewFolder(), "Physical"), target, "Backup"))
+        File.WriteAllText(GlobalModeul.AppPath & "SourceBcdData.txt", "identifier              {bootmgr}" & vbLf & "device                  partition=C:" & vbLf)
+        Assert.Equal(GlobalModeul.ReturnCodes.SUCCESS, New BCD().PrepareVistaBootManager(New DiskDrive(0, NewFolder(), "Physical"), target, "Backup"))
+        File.Delete(GlobalModeul.AppPath & "SourceBcdData.txt")
     End Sub
 
     <Fact>
