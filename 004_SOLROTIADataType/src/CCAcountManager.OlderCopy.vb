@@ -65,7 +65,7 @@ Public Class CCAcountManager
 
         Try
             ' The list is serialized in memory before FileMode.Create truncates the file, and a
-            ' failed save is swallowed, so callers get no sign of it.
+            ' failed save is shown in a message box.
             Using ms As New System.IO.MemoryStream()
                 binaryFormatter.Serialize(ms, CCAccounts)
                 fs = New System.IO.FileStream(FTPAccountsPath, IO.FileMode.Create, IO.FileAccess.ReadWrite)
@@ -74,6 +74,7 @@ Public Class CCAcountManager
                 End Using
             End Using
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class

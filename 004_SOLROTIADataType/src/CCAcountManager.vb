@@ -62,6 +62,7 @@ Public Class CCAcountManager
             Format.Serialize(FS, CCAccounts)
             FS.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             If FS IsNot Nothing Then FS.Close()
         End Try

@@ -111,6 +111,22 @@ Public Class SOLROTIADataTypeTests
         CCAcountManager.LoadAccounts()
         Dim left As DT.CCAccount = Assert.Single(ReadFile(Of List(Of DT.CCAccount))(CCAcountManager.FTPAccountsPath))
         Assert.Equal("second", left.SiteName)
+
+        ' A save that cannot open the file (its folder is gone) shows why.
+        CCAcountManager.FTPAccountsPath = NewFolder() & "gone/FTPAcounts.dat"
+        Dim shown As New List(Of String)
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                    shown.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+                    box.Close()
+                Next
+            End Sub
+        timer.Start()
+        CCAcountManager.Add(a)
+        timer.Stop()
+        Assert.Contains("FTPAcounts.dat", Assert.Single(shown))
     End Sub
 
     <Fact>
