@@ -74,6 +74,8 @@ Partial Public Class EzBackupSwap
         Select Case e.Group.Key
 
             Case "Properties"
+                ' With no dock there is no drive to show, and Eject and Load stay disabled.
+                If drive Is Nothing Then Exit Select
                 LoadPanelHardwareInfo_MIVEZO(drive)
                 ' Only one of Eject and Load is enabled, based on whether the drive is mounted.
                 If IsMounted(drive) Then
@@ -87,7 +89,7 @@ Partial Public Class EzBackupSwap
                 PanelSwapHardwareProperty.BringToFront()
 
             Case "Security Guard"
-                StartTheSecurityGuard()
+                If drive IsNot Nothing Then StartTheSecurityGuard()
             Case "Frimware Upgrade"
                 SetButtonPositions(False, False, True, "Firmware - Location Selector")
                 PanelFrimWareUpgrade.BringToFront()

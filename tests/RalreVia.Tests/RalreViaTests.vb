@@ -344,6 +344,18 @@ Public Class RalreViaTests
         Assert.True(Saw("Would You like to scan for a EzBackup Swap drive?"))
         Assert.False(f.Visible)
         Assert.True(Open("Properties").Visible)
+
+        ' The host loads its shown manager again once the dock is gone and the user declines the scan:
+        ' Security Guard and Properties then open with no drive, and neither Eject nor Load is offered.
+        File.WriteAllLines(Path.Combine(Disks, "disk1.img.info"), {"removed=1"})
+        DiskDrive.GetDiskDrives(Enums.ProductsType.EzBackup50, True)
+        Answers.Enqueue("No")
+        Swap.LoadSwapPanel(New ConfigurationSetting.CurrentConfigurationInfo, "Properties")
+        Assert.Null(Bar(Swap).Tag)
+        Bar(Swap).ActiveGroup = Bar(Swap).Groups("Security Guard")
+        Bar(Swap).ActiveGroup = Bar(Swap).Groups("Properties")
+        Assert.False(CType(Mem(Swap, "ToolStripEjectDrive"), ToolStripItem).Enabled)
+        Assert.False(CType(Mem(Swap, "ToolStripLoadDrive"), ToolStripItem).Enabled)
     End Sub
 
     ' Rules of the rotation editor: capacity against the backup mode, and reminder conflicts.
