@@ -52,8 +52,8 @@ Partial Public Class EzBackupSwap
     End Sub
 
     ''' <summary>
-    ''' Returns True only when no duplicate of this drive's model and serial is found. Every False
-    ''' path has already shown a dialog and brought another panel forward.
+    ''' Returns True only when the drive is large enough and no duplicate of its model and serial
+    ''' is found. Every False path has already shown a dialog.
     ''' </summary>
     Private Function IsCurrentRotationSettingValid(ByVal drive As DiskDrive) As Boolean
 
@@ -83,11 +83,12 @@ Partial Public Class EzBackupSwap
 
             Dim res As DialogResult = frmEzbMsgBox.ShowEzbMsgBox("Would you like to load another drive?", frmEzbMsgBox.EzbMsgBoxButtons.YesNo, "Drive Rotation", Me)
 
-            ' Any answer other than Yes abandons the add and returns to the setup panel.
+            ' The drive is too small, so either answer abandons its add; any answer other than Yes
+            ' also returns to the setup panel.
             If res <> Windows.Forms.DialogResult.Yes Then
                 PanelRotationSetup.BringToFront()
-                Return False
             End If
+            Return False
 
         End If
 

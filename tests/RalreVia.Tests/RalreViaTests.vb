@@ -360,15 +360,18 @@ Public Class RalreViaTests
 
     ' Rules of the rotation editor: capacity against the backup mode, and reminder conflicts.
     <Fact>
-    Public Sub RotationDrive_SmallerThanTheSource_IsRefusedUnlessTheUserGoesOn()
+    Public Sub RotationDrive_SmallerThanTheSource_IsRefusedWhateverTheUserAnswers()
         MakeDisk("disk0.img", 128)
-        Dim f = Open("Properties")
+        Dim f = Open("Rotation Editor")
         Dim drive As DiskDrive = Bar(f).Tag
         Answers.Enqueue("No")
         Assert.False(Inv(f, "IsCurrentRotationSettingValid", drive))
         Assert.True(Saw("Your EzBackup configuration set for Image Backup mode."))
+        ' Yes to loading another drive adds no rotation for this one either.
         Answers.Enqueue("Yes")
-        Assert.True(Inv(f, "IsCurrentRotationSettingValid", drive))
+        DoubleClickEmptyRow(Mem(f, "ugrRotationDrives"))
+        Assert.True(Saw("Would you like to load another drive?"))
+        Assert.Equal(0, CType(Mem(f, "ugrRotationDrives"), UltraGrid).Rows.Count)
     End Sub
 
     <Fact>
