@@ -336,7 +336,7 @@ Partial Public Class Scheduling_Manager
         Dim EzAccountManager As New EzUtilities.FTPAccountWizard
         Me.BtnEdit.Enabled = False
         Dim BackupLocation As DataType.Enums.BackupLocations = Enums.BackupLocations.Same
-        Select Case ugrScheduls.ActiveRow.Cells.Item("Backup To..").Text
+        Select Case If(ugrScheduls.ActiveRow Is Nothing, "", ugrScheduls.ActiveRow.Cells.Item("Backup To..").Text)
             Case DataType.Enums.BackupLocations.Virtual.ToString
                 BackupLocation = Enums.BackupLocations.Virtual
             Case DataType.Enums.BackupLocations.Offsite.ToString

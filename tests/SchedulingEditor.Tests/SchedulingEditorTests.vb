@@ -206,6 +206,17 @@ Public Class SchedulingEditorTests
         Inv(f, "BtnMore_Click", Mem(f, "BtnEdit"), EventArgs.Empty)
         Assert.True(Inv(f, "CheckForBackupLocation", row))
         Assert.Contains("Invalid Offsite account", Shown.Last)
+
+        ' Delete All leaves no active row: Edit still opens the wizard and is enabled again after it.
+        CType(Mem(f, "DeleteAllSchedulesToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+        Assert.Null(CType(Mem(f, "ugrScheduls"), UltraGrid).ActiveRow)
+        SitePassword = "renewed"
+        Inv(f, "BtnMore_Click", Mem(f, "BtnEdit"), EventArgs.Empty)
+        Using s As New FileStream(AppPath & "FTPAcounts.dat", FileMode.Open)
+            Assert.Contains(CType(New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(s), List(Of CCAccount)), Function(a) a.Password = "renewed")
+        End Using
+        ' The button's own flag: Enabled also asks its panel, which no row enables here.
+        Assert.True(CBool(GetType(Control).GetField("is_enabled", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Mem(f, "BtnEdit"))))
         f.Dispose()
     End Sub
 
