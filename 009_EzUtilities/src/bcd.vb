@@ -127,6 +127,9 @@ Public Class bcd
         Dim builder As New System.Text.StringBuilder
 
         BcdPath = GetTagetBCDPath(TargetDrive)
+        ' No lettered target volume holds a store (the dump came through a letter given only for it, or
+        ' from an earlier run), and /store would name a store on the current drive: nothing is set.
+        If BcdPath = "" Then Return Enums.BcdDataReturnCods.Failed
         '' Need to Mark boot mgr description as this should not be overwrite by source
         Dim TotalStores As Integer = BcdStores(0).StoreObject.Length - 1
 

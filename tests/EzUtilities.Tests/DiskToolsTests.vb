@@ -382,13 +382,18 @@ Public Class DiskToolsTests
     End Sub
 
     ' Boot preparation after a disk copy (PrepareVistaBootManager) on a target whose volume holds no
-    ' boot store: nothing is dumped, and it reports Failed.
-    <Fact>
-    Public Sub BootPreparation_FailsWhenTheTargetHoldsNoStore()
+    ' boot store: nothing is dumped, and it reports Failed. So too when an earlier run's dump is still in
+    ' the Boot folder: no target volume has a store path for its /set commands.
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub BootPreparation_FailsWhenTheTargetHoldsNoStore(earlierDump As Boolean)
         Dim dir As String = NewDisks({16, 8, "E"}, {16, 8, "F"})
         Dim drives = SOLROTIA.DataType.DiskDrive.GetDiskDrives(SOLROTIA.DataType.Enums.ProductsType.All, False)
         Dim store As New EzUtilities.bcd With {.AppPath = dir}
+        If earlierDump Then File.WriteAllText(dir & "SourceBcdData.txt", vbCrLf & "Windows Boot Manager" & vbCrLf & "--------------------" & vbCrLf & "identifier              {bootmgr}" & vbCrLf & "device                  partition=E:" & vbCrLf)
         Assert.Equal(SOLROTIA.DataType.Enums.BcdDataReturnCods.Failed, store.PrepareVistaBootManager(drives(0), drives(1)))
+        Assert.False(File.Exists(dir & "ChangeVistaBootSettings.bat"))
     End Sub
 
 End Class
