@@ -21,6 +21,16 @@ Public Class SOLROTIADataTypeTests
         Return Registry.LocalMachine.CreateSubKey(ProductKey)
     End Function
 
+    ' Closes the message boxes that are open and gives their texts.
+    Private Shared Function CloseMessageBoxes() As List(Of String)
+        Dim texts As New List(Of String)
+        For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+            texts.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+            box.Close()
+        Next
+        Return texts
+    End Function
+
     Private Shared Function ReadFile(Of T)(file As String) As T
         Using fs As New FileStream(file, FileMode.Open)
             Return CType(New BinaryFormatter().Deserialize(fs), T)
@@ -116,13 +126,7 @@ Public Class SOLROTIADataTypeTests
         CCAcountManager.FTPAccountsPath = NewFolder() & "gone/FTPAcounts.dat"
         Dim shown As New List(Of String)
         Dim timer As New Timer With {.Interval = 200}
-        AddHandler timer.Tick,
-            Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                    shown.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
-                    box.Close()
-                Next
-            End Sub
+        AddHandler timer.Tick, Sub() shown.AddRange(CloseMessageBoxes())
         timer.Start()
         CCAcountManager.Add(a)
         timer.Stop()
@@ -441,11 +445,8 @@ Public Class SOLROTIADataTypeTests
         Dim timer As New Timer With {.Interval = 200}
         AddHandler timer.Tick,
             Sub()
-                Dim boxes = Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                For Each box As Form In boxes
-                    shown.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
-                    box.Close()
-                Next
+                Dim boxes = CloseMessageBoxes()
+                shown.AddRange(boxes)
                 Dim dialog As NetDrive = Application.OpenForms.OfType(Of NetDrive).FirstOrDefault(Function(f) f.Visible)
                 If boxes.Count > 0 OrElse dialog Is Nothing Then Return
                 Dim location As Control = dialog.Controls.Find("TBSharedLocation", True)(0)
