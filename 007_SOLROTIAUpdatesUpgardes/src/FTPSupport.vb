@@ -628,7 +628,9 @@ Public Class FTPSupport
         Dim fileVer As FileVersionInfo = FileVersionInfo.GetVersionInfo(FileN)
 
 
-        If EzFile.Version > fileVer.FileVersion Then Return True
+        ' Versions that both parse compare by number (10.0 is above 9.0); others, such as a file without one, as text.
+        Dim OfferedVer As Version = Nothing, InstalledVer As Version = Nothing
+        If If(Version.TryParse(EzFile.Version, OfferedVer) AndAlso Version.TryParse(fileVer.FileVersion, InstalledVer), OfferedVer > InstalledVer, EzFile.Version > fileVer.FileVersion) Then Return True
 
         Dim NewFile As New FileInfo(FileN)
 

@@ -187,16 +187,20 @@ Public Class UpdatesUpgardesTests
     End Sub
 
     ' An offered file replaces the installed one when it is missing, of a higher version, or of
-    ' another size unless the installed file is newer.
+    ' another size unless the installed file is newer. FluentFTP.dll (installed from the test's
+    ' folder) is version 55.1.0.0: 100.0.0.0 is higher, 9.0.0.0 lower.
     <Theory>
     <InlineData("Missing.exe", "0.0.0.0", 0, 0, True)>
     <InlineData("UpdateFilesInstaller.exe", "5.0.0.1", 0, 0, True)>
     <InlineData("UpdateFilesInstaller.exe", "0.0.0.0", 0, 0, False)>
     <InlineData("UpdateFilesInstaller.exe", "0.0.0.0", 0, 1, True)>
     <InlineData("UpdateFilesInstaller.exe", "0.0.0.0", -1, 1, False)>
+    <InlineData("FluentFTP.dll", "100.0.0.0", -1, 0, True)>
+    <InlineData("FluentFTP.dll", "9.0.0.0", 0, 0, False)>
     Public Sub IsInstalledFileShouldBeReplaced_ComparesVersionDateAndSize(name As String, version As String, days As Integer, sizeDelta As Integer, expected As Boolean)
         Dim install As String = NewInstall()
-        Dim installed As New FileInfo(install & "UpdateFilesInstaller.exe")
+        If name = "FluentFTP.dll" Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), install & name)
+        Dim installed As New FileInfo(install & If(name = "FluentFTP.dll", name, "UpdateFilesInstaller.exe"))
         Dim offered As New WebServices.EzUpdates.EzFilesVersions With {
             .Name = name, .Version = version, .Size = CStr(installed.Length + sizeDelta), .RelativeInstallPath = "C:\" & install.Substring(3).TrimEnd("/"c),
             .LastWriteTime = installed.LastWriteTime.AddDays(days), .LastWriteTimeUtc = installed.LastWriteTimeUtc.AddDays(days)}
