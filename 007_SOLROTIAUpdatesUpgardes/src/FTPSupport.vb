@@ -794,7 +794,7 @@ Public Class FTPSupport
                     Try
                         Dim FileTorent As New FileInfo(APPDATAPATH & Ver.Name)
 
-                        Progress = (FileTorent.Length * 100) / Ver.Size
+                        If FileTorent.Exists Then Progress = (FileTorent.Length * 100) / Ver.Size
                         UR.UltraProgressBar1.Value = Progress
 
                         Application.DoEvents()
@@ -833,7 +833,8 @@ Public Class FTPSupport
     Private Shared WithEvents DownLoadFile As New ComponentModel.BackgroundWorker
 
     Public Shared Sub DownLoadFile_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles DownLoadFile.DoWork
-        Dim VerInfo As WebServices.EzUpdates.EzFilesVersions = DirectCast(e.Argument, WebServices.EzUpdates.EzFilesVersions)
+        ' EzUpdates' or EzBackupUpdates' EzFilesVersions (ViewUpdatedFiles, StartMinorUpdate): both have Name and PhysicalPath.
+        Dim VerInfo As Object = e.Argument
 
         If Not IsPlainFileName(VerInfo.Name) Then
             e.Result = False

@@ -165,6 +165,20 @@ Public Class UpdatesUpgardesTests
         Assert.StartsWith("Notes.txt@", File.ReadAllText(install & "UpdateFiles.txt"))
     End Sub
 
+    ' The minor update of an EzBackupUpdates list: OK downloads each file over FTP into Updates and
+    ' copies it to its folder.
+    <Fact>
+    Public Sub StartMinorUpdate_DownloadsAndCopiesTheFiles()
+        Dim install As String = NewInstall()
+        Offer("90.0.0.4", install, "Notes.txt", "newer notes")
+        Dim notes As New WebServices.EzBackupUpdates.EzFilesVersions With {.Name = "Notes.txt", .Size = "11", .RelativeInstallPath = install.TrimEnd("/"c),
+            .PhysicalPath = "d:\inetpub\updateserver\webservices\Updates\90.0.0.4\" & install.Substring(3).Replace("/"c, "\"c) & "Notes.txt"}
+        Using Drive(Sub(f, panel) If panel = "PanelUpdateReminder" Then C(f, "UBUpadte_OK").PerformClick())
+            Assert.True(New FTPSupport().StartMinorUpdate(New List(Of WebServices.EzBackupUpdates.EzFilesVersions) From {notes}))
+        End Using
+        Assert.Equal("newer notes", File.ReadAllText(install & "Notes.txt"))
+    End Sub
+
     <Fact>
     Public Sub UpgradeNow_DownloadsTheInstallerAnd015StartsIt()
         Dim install As String = NewInstall()
