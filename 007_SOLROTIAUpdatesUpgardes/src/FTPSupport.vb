@@ -114,6 +114,8 @@ Public Class FTPSupport
         Try
             m_FtpConnection.UploadFile(LocalFilePath, RemoteFilePath)
         Catch ex As Exception
+            MsgBox("FTP_UpLoad ->" & ex.Message)
+            Return False
         End Try
 
         m_FtpConnection.Close()

@@ -179,6 +179,17 @@ Public Class UpdatesUpgardesTests
         Assert.Equal("newer notes", File.ReadAllText(install & "Notes.txt"))
     End Sub
 
+    ' The upload of Updates Wizard's UpLoad (009): one that fails, here of a file that is gone,
+    ' says why and returns False.
+    <Fact>
+    Public Sub FTP_UpLoad_AFailedUploadReturnsFalse()
+        Dim connection As EnterpriseDT.Net.Ftp.FTPConnection = Nothing
+        Using Drive(Sub(f, panel) f.Close())
+            Assert.False(FTPSupport.FTP_UpLoad("Upgrades/Gone.exe", Path.Combine(Path.GetTempPath(), "u007-" & Guid.NewGuid().ToString("N") & ".exe"), connection))
+        End Using
+        Assert.Contains(Boxes, Function(b) b.StartsWith("FTP_UpLoad ->"))
+    End Sub
+
     <Fact>
     Public Sub UpgradeNow_DownloadsTheInstallerAnd015StartsIt()
         Dim install As String = NewInstall()
