@@ -610,6 +610,7 @@ Public Class FTPSupport
                 End Try
 
                 ViewUpdatedFiles(Ver.UpdateType, UpdateFileList)
+                Return UpdateFileList.Count <> 0
 
             End If
 
@@ -773,7 +774,7 @@ Public Class FTPSupport
         ur2.StartUpgrade(VerInfo.Name)
     End Sub
     Public Shared Function AnyAvalibleUpdates(ByVal EzBackupAssambly As String, ByVal EzBackupBuild As String, Optional ByVal Silent As Boolean = False) As Boolean
-        GetLatestUpdate(EzBackupAssambly, EzBackupBuild, Silent)
+        Return GetLatestUpdate(EzBackupAssambly, EzBackupBuild, Silent)
     End Function
     Public Function StartMinorUpdate(ByRef UpdateFileList As List(Of WebServices.EzBackupUpdates.EzFilesVersions)) As Boolean
         Dim UR As New UpadteReminder

@@ -118,7 +118,7 @@ Public Class UpdatesUpgardesTests
                             listed.AddRange(CType(C(f, "ListBoxUpadteFiles"), ListBox).Items.Cast(Of String))
                             C(f, "UBUpadte_OK").PerformClick()
                         End Sub)
-            FTPSupport.GetLatestUpdate("EzBackup", "90.0.0.0")
+            Assert.True(FTPSupport.GetLatestUpdate("EzBackup", "90.0.0.0"))
         End Using
         Assert.Equal({"Engine.dll", "Notes.txt", "EzTest.sys"}, listed)
         Assert.Equal("newer notes", File.ReadAllText(install & "Notes.txt"))
@@ -139,7 +139,7 @@ Public Class UpdatesUpgardesTests
                         CType(C(f, "NumericUpDownDaysToRemindeMe"), NumericUpDown).Value = 3
                         C(f, "UBUpadte_OK").PerformClick()
                     End Sub)
-            FTPSupport.GetLatestUpdate("EzBackup", "90.0.0.0")
+            Assert.True(FTPSupport.AnyAvalibleUpdates("EzBackup", "90.0.0.0"))
         End Using
         Using k As RegistryKey = Registry.LocalMachine.OpenSubKey(ProductKey & "Tasks\Check Updates")
             Assert.Equal(Now.AddDays(3).Date, CDate(k.GetValue("Reminder Time")).Date)
