@@ -1213,7 +1213,7 @@ Public Class Enums
         Success = BCD_Success
         Succeeded = BCD_Success
         Failed = BCD_Faild
-        NoVolume
+        NoVolume = BCD_Success + 1
         ModifingBcdError
         DISKPART_returnd_error
         Repair_Boot_File_Failed
